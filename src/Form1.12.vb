@@ -1,0 +1,288 @@
+Imports Microsoft.Win32
+Imports System.Data.SqlClient
+Imports System.Drawing.Printing
+Imports System.Runtime.InteropServices
+Imports System.Management
+Imports AppGlobals
+Imports DataAccess
+
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Private Sub HandleSalesShortcutKey(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        Try
+            If Me.TabControl1.SelectedTab Is Me.TabPage1前台销售 Then
+                Select Case e.KeyCode
+                    Case Keys.F2
+                        Checkout(Me.Button前台销售_挂单, Nothing)
+                    Case Keys.F3
+                        LoadHistoryOrder2(Nothing, Nothing)
+                    Case Keys.F4
+                        OpenHistoryOrders(Me.Button前台销售_历史订单, Nothing)
+                    Case Keys.F5
+                        Checkout(Nothing, Nothing)
+                    Case Keys.F6
+                        EditSaleItem(Nothing, Nothing)
+                    Case Keys.F7
+                        LoadVipMember(Nothing, Nothing)
+                    Case Keys.F8
+                        ApplyOrderDiscount(Nothing, Nothing)
+                    Case Keys.F9
+                        ExecuteF9Action(Nothing, Nothing)
+                    Case Keys.F10
+                        PickProductForSale(Nothing, Nothing)
+                    Case Keys.F11
+                        Me.TextBox1前台销售_VIP会员.Focus()
+                    Case Keys.F12
+                        Checkout(Nothing, Nothing)
+
+
+                    Case Keys.Escape
+
+                        ClearSale(Me.Button前台销售_清空, Nothing)
+
+                    Case Keys.Delete
+                        RemoveCurrentRow(Nothing, Nothing)
+
+                End Select
+            End If
+
+        Catch ex As Exception
+            ErrorLogger.捕获错误日志(ex)
+        End Try
+    End Sub
+
+    Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        Try
+            If ErrorLogger.xSql.Trim <> "" Then
+                My.Computer.FileSystem.WriteAllText(_dataFilePath, ErrorLogger.xSql, False)
+            End If
+
+            If e.CloseReason = CloseReason.UserClosing Then
+                If MsgBox("确定要退出？", MsgBoxStyle.YesNo, "财厨未来智慧餐饮系统") = MsgBoxResult.Yes Then
+                    ErrorLogger.二维信息写入("窗体状态", "我的信息孤软件", CStr(Me.WindowState), ErrorLogger.wh)
+                    Process.GetCurrentProcess().Kill()
+                Else
+                    e.Cancel = True
+                End If
+            End If
+        Catch ex As Exception
+            ErrorLogger.捕获错误日志(ex)
+
+        End Try
+    End Sub
+
+    Private Sub RefreshForm(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+        Try
+            Me.Refresh()
+        Catch ex As Exception
+
+        End Try
+    End Sub
+    Private Sub UpdateClockLabel(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1一秒刷新.Tick
+
+        Try
+            Me.Label1前台销售_日期时间.Text = DateTime.Now.ToString("yyyy年MM月dd日 HH时mm分ss秒")
+            Me.Label1前台销售_日期时间.TextAlign = ContentAlignment.TopRight
+        Catch ex As Exception
+
+        End Try
+
+
+    End Sub
+    Private Sub OpenPurchaseStats(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 进货统计分析ToolStripMenuItem.Click
+        Try
+            If ErrorLogger.sl.Contains("122") = False Then
+                MsgBox(ErrorLogger.乱码, MsgBoxStyle.OkOnly)
+                Exit Sub
+            End If
+            Me.TabControl1.SelectTab(Me.TabPage1进货统计分析)
+            Me.ComboBox_进货统计明细_筛选条件.SelectedIndex = 0
+            进货统计_读取仓库()
+
+        Catch ex As Exception
+            ErrorLogger.捕获错误日志(ex)
+        End Try
+    End Sub
+
+    Public Sub 进货统计_读取仓库()
+        Try
+            Try
+                Me.ComboBox_进货统计分析_仓库.DataSource = Nothing
+            Catch ex As Exception
+
+            End Try
+
+            Dim dt As DataTable = Database.dbo_read("select distinct 仓库类型 from 库存")
+            If dt.Rows.Count > 0 Then
+                Me.ComboBox_进货统计分析_仓库.ValueMember = "仓库类型"
+                Me.ComboBox_进货统计分析_仓库.DisplayMember = "仓库类型"
+            End If
+            Me.ComboBox_进货统计分析_仓库.DataSource = dt
+            Me.ComboBox_进货统计分析_仓库.SelectedIndex = 0
+        Catch ex As Exception
+            ErrorLogger.捕获错误日志(ex)
+        End Try
+    End Sub
+
+    Private Sub PurchaseStatsButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_进货统计分析_开始统计.Click
+        Try
+            进货统计()
+        Catch ex As Exception
+            ErrorLogger.捕获错误日志(ex)
+
+        End Try
+    End Sub
+    ''' <summary>
+    ''' 进货统计 
+    ''' </summary>
+    Public Sub 进货统计()
+        Try
+            Dim rq As String = ""
+            Try
+                If Me.DateTimePicker_进货统计分析_日期1.Value > Me.DateTimePicker_进货统计分析_日期2.Value Then
+                    MsgBox("起始时间不能小于截至时间", MsgBoxStyle.OkOnly)
+                    Me.DateTimePicker_进货统计分析_日期1.Value = Me.DateTimePicker_进货统计分析_日期2.Value.Date.ToString("yyyy年MM月dd日 00时00分00秒")
+                End If
+            Catch ex As Exception
+
+            End Try
+            rq = "'  and 采购日期  between '" & Me.DateTimePicker_进货统计分析_日期1.Value.Date.ToString("yyyy年MM月dd日 00时00分00秒") & "' and '" & Me.DateTimePicker_进货统计分析_日期2.Value.Date.ToString("yyyy年MM月dd日 23时59分59秒") & " '"
+            Dim dt As DataTable = Database.dbo_read("select 成本金额,操作员工,备注,采购ID,单据编号,数量,供应商,最后更新时间 from 采购_主单 where 仓库='" & Convert.ToString(Me.ComboBox_进货统计分析_仓库.SelectedValue).Replace("'", "''") & rq & " order by 最后更新时间 desc ")
+
+            Me.Column1_进货统计分析_成本金额.DataPropertyName = "成本金额"
+            Me.Column1_进货统计分析_操作员工.DataPropertyName = "操作员工"
+            Me.Column1_进货统计分析_备注.DataPropertyName = "备注"
+            Me.Column1_进货统计分析_采购id.DataPropertyName = "采购ID"
+            Me.Column1_进货统计分析_单据编号.DataPropertyName = "单据编号"
+            Me.Column1_进货统计分析_数量.DataPropertyName = "数量"
+            Me.Column1_进货统计分析_供应商.DataPropertyName = "供应商"
+            Me.Column1_进货统计分析_更新日期.DataPropertyName = "最后更新时间"
+            Dim dh As String = ""
+            Dim c As Integer = 0
+            Dim zsl As Integer = 0
+            Dim zzje As Double = 0
+            For Each dr As DataRow In dt.Rows
+                If c = 0 Then
+                    dh = dr("单据编号").ToString.Replace("'", "''")
+                Else
+                    dh = dh & "','" & dr("单据编号").ToString.Replace("'", "''")
+
+                End If
+                zsl = zsl + dr("数量")
+                zzje = zzje + dr("成本金额")
+                c = c + 1
+
+            Next
+            Dim dr2 As DataRow = dt.NewRow
+            dt.Rows.Add(dr2)
+            Me.DataGridView_进货统计分析_订单.DataSource = dt
+            Dim row As DataGridViewRow
+            row = Me.DataGridView_进货统计分析_订单.Rows(Me.DataGridView_进货统计分析_订单.Rows.Count - 1)
+            row.Cells("操作员工").Value = "合计："
+            row.Cells("数量").Value = zsl
+            row.Cells("成本金额").Value = Convert.ToDouble(zzje).ToString(ErrorLogger.保留2位小数)
+            row.DefaultCellStyle.BackColor = Color.FromArgb(227, 244, 255)
+            row.DefaultCellStyle.Font = New System.Drawing.Font("宋体", 9, FontStyle.Bold)
+            row.DefaultCellStyle.ForeColor = Color.Coral
+            读取进货统计明细("select * from 采购_副单 where 单据编号 in ('" & dh & "')")
+        Catch ex As Exception
+            ErrorLogger.捕获错误日志(ex)
+        End Try
+    End Sub
+
+    Private Sub PurchaseOrdersCellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView_进货统计分析_订单.CellDoubleClick
+        Try
+            Dim sql As String = Me.DataGridView_进货统计分析_订单.CurrentRow.Cells("单据编号").Value.ToString.Trim.Replace("'", "''")
+            If sql.Trim <> "" Then
+                读取进货统计明细("select * from 采购_副单 where 单据编号 in ('" & sql)
+            End If
+        Catch ex As Exception
+            ErrorLogger.捕获错误日志(ex)
+        End Try
+
+    End Sub
+
+    Public Sub 读取进货统计明细(ByVal sql As String)
+        Try
+            Try
+                Me.DataGridView_进货统计分析_明细.DataSource = Nothing
+            Catch ex As Exception
+
+            End Try
+
+            Dim dt As DataTable = Database.dbo_read("select 商品名称,商品编码,数量,颜色,单位,规格型号,限价价格,合计,最后更新时间,单据编号 from (" & sql & ") as s")
+            Me.Column1_进货统计明细_商品名称.DataPropertyName = "商品名称"
+            Me.Column1_进货统计明细_商品编码.DataPropertyName = "商品编码"
+            Me.Column1_进货统计明细_数量.DataPropertyName = "数量"
+            Me.Column1_进货统计明细_颜色.DataPropertyName = "颜色"
+            Me.Column1_进货统计明细_单位.DataPropertyName = "单位"
+            Me.Column1_进货统计明细_规格型号.DataPropertyName = "规格型号"
+            Me.Column1_进货统计明细_进货价.DataPropertyName = "限价价格"
+            Me.Column1_进货统计明细_合计.DataPropertyName = "合计"
+            Me.Column1_进货统计明细_最后更新时间.DataPropertyName = "最后更新时间"
+            Me.Column1_进货统计明细_单据编号.DataPropertyName = "单据编号"
+
+            Dim zsl As Integer = 0
+            Dim zzje As Double = 0
+            Dim zch As Double = 0
+            For Each dr As DataRow In dt.Rows
+
+                zsl = zsl + dr("数量")
+                zzje = zzje + dr("合计")
+                zch = zch + dr("限价价格")
+
+            Next
+            Dim dr2 As DataRow = dt.NewRow
+            dt.Rows.Add(dr2)
+            Me.DataGridView_进货统计分析_明细.DataSource = dt
+            Dim row As DataGridViewRow
+            row = Me.DataGridView_进货统计分析_明细.Rows(Me.DataGridView_进货统计分析_明细.Rows.Count - 1)
+            row.Cells("商品名称").Value = "合计："
+            row.Cells("数量").Value = zsl
+            row.Cells("限价价格").Value = Convert.ToDouble(zzje).ToString(ErrorLogger.保留2位小数)
+            row.Cells("合计").Value = Convert.ToDouble(zch).ToString(ErrorLogger.保留2位小数)
+            row.DefaultCellStyle.BackColor = Color.FromArgb(227, 244, 255)
+            row.DefaultCellStyle.Font = New System.Drawing.Font("宋体", 9, FontStyle.Bold)
+            row.DefaultCellStyle.ForeColor = Color.Coral
+        Catch ex As Exception
+            ErrorLogger.捕获错误日志(ex)
+        End Try
+
+    End Sub
+
+    Private Sub SearchPurchaseDetails(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_进货统计明细_开始筛选.Click
+        Try
+            Dim cc As String = Me.ComboBox_进货统计明细_筛选条件.Text.Trim
+            Dim tj As String = ""
+            Dim nr As String = Me.TextBox_进货统计明细_筛选内容.Text.Trim.Replace("'", "''")
+            If nr.Trim <> "" Then
+                Select Case cc
+                    Case "供应商"
+                        tj = "  供应商 like '%" & nr & "%' "
+                    Case "商品名称"
+                        tj = "  商品名称 like '%" & nr & "%' "
+                    Case "商品编码"
+                        tj = "  商品编码 like '%" & nr & "%' "
+                    Case "操作员"
+                        tj = "  操作员工 like '%" & nr
+                    Case "采购ID"
+                        tj = "  采购ID like '%" & nr
+
+                End Select
+                Try
+                    If Me.DateTimePicker_进货统计分析_日期1.Value > Me.DateTimePicker_进货统计分析_日期2.Value Then
+                        Me.DateTimePicker_进货统计分析_日期1.Value = Me.DateTimePicker_进货统计分析_日期2.Value.Date.ToString("yyyy年MM月dd日 00时00分00秒")
+                    End If
+                Catch ex As Exception
+
+                End Try
+
+                tj = tj & " and  采购日期  between '" & Me.DateTimePicker_进货统计分析_日期1.Value.Date.ToString("yyyy年MM月dd日 00时00分00秒") & "' and '" & Me.DateTimePicker_进货统计分析_日期2.Value.Date.ToString("yyyy年MM月dd日 23时59分59秒") & " ' "
+                读取进货统计明细(tj)
+            End If
+        Catch ex As Exception
+            ErrorLogger.捕获错误日志(ex)
+        End Try
+    End Sub
+End Class

@@ -1,0 +1,222 @@
+Imports System.Array
+Imports System.Data.OleDb
+Imports Microsoft.Win32
+Imports Microsoft.VisualBasic
+Imports System.Math
+Imports System.Web.HttpUtility
+
+Partial Public Class Form1
+  Inherits System.Windows.Forms.Form
+
+  ''' <summary>
+  ''' Doubles single quotes so the text can sit inside a quoted SQL literal. Nothing becomes "".
+  ''' </summary>
+  Private Shared Function SqlText(ByVal value As String) As String
+    If value Is Nothing Then Return ""
+    Return value.Replace("'", "''")
+  End Function
+
+  Private Sub OnAddPurchaseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1_采购进货_添加商品.Click
+    '加入按钮
+    Try
+
+      If Me.TextBox1_采购进货_商品编码.Text.Trim = "" Then
+        MsgBox(Language.弹出对话框_请选择商品)
+        Me.TextBox1_采购进货_商品编码.Focus()
+        Exit Sub
+      End If
+
+      If Me.TextBox1_采购进货_商品名称.Text.Trim = "" Then
+        MsgBox(Language.弹出对话框_请选择商品)
+        Me.TextBox1_采购进货_商品名称.Focus()
+        Exit Sub
+      End If
+
+      ' Only empty text or a literal "0" is rejected here. Non-numeric text fails later in CInt,
+      ' and the Catch below logs it.
+      If Me.TextBox1_采购进货_进货数量.Text.Trim = "" OrElse Me.TextBox1_采购进货_进货数量.Text.Trim = "0" Then
+        MsgBox(Language.弹出对话框_数量不能为空)
+        Me.TextBox1_采购进货_进货数量.Focus()
+        Exit Sub
+      End If
+
+      ' "无" means no code, so it is stored as an empty string.
+      If Me.TextBox1_采购进货_商品编码.Text = "无" Then Me.TextBox1_采购进货_商品编码.Text = ""
+
+      Dim k As Integer
+
+      ' After the first successful add, _currentPurchaseId stays above zero, so every later add
+      ' takes this branch. A row whose column 15 already holds that id is merged into; otherwise a
+      ' new grid row is tied to the same buffer id.
+      If _currentPurchaseId > 0 Then
+        Dim isExit As Boolean = False
+        For i As Integer = 0 To Me.DataGridView1采购进货.Rows.Count - 1
+          If Me.DataGridView1采购进货.Rows(i).Cells(15).Value.ToString = _currentPurchaseId.ToString Then
+            ' Merging adds the new quantity to the old one and reprices the whole line at the
+            ' prices now in the text boxes. For example, 3 + 2 = 5 at a purchase price of 4.5
+            ' gives 22.5.
+            Me.DataGridView1采购进货.Rows(i).Cells(6).Value = CInt(Me.DataGridView1采购进货.Rows(i).Cells(6).Value) + CInt(Me.TextBox1_采购进货_进货数量.Text.Trim)
+            '保存进货总金额
+            Me.DataGridView1采购进货.Rows(i).Cells(10).Value = Convert.ToDouble(CInt(Me.DataGridView1采购进货.Rows(i).Cells(6).Value.ToString.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_进货价.Text.Trim))
+            Me.DataGridView1采购进货.Rows(i).Cells(11).Value = Convert.ToDouble(CInt(Me.DataGridView1采购进货.Rows(i).Cells(6).Value.ToString.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_销售价.Text.Trim))
+            isExit = True
+            Exit For
+          End If
+        Next i
+        If isExit = False Then
+          k = Me.DataGridView1采购进货.Rows.Add()
+          Me.DataGridView1采购进货.Rows(k).Cells(0).Value = Me.TextBox1_采购进货_商品编码.Text.Trim
+          Me.DataGridView1采购进货.Rows(k).Cells(1).Value = Me.TextBox1_采购进货_商品名称.Text.Trim
+          Me.DataGridView1采购进货.Rows(k).Cells(2).Value = Me.TextBox1_采购进货_规格型号.Text.Trim
+          ' The selected category's id is what gets written to 仓库id. SelectedItem must be a
+          ' ComboItem, and no selection makes this line throw.
+          Dim shangpinleibie As Integer = CInt(CType(Me.ComboBox1_采购进货_商品类别.SelectedItem, AppGlobals.ErrorLogger.ComboItem).GetId().ToString.Trim)
+          Me.DataGridView1采购进货.Rows(k).Cells(3).Value = Me.ComboBox1_采购进货_颜色.Text
+          Me.DataGridView1采购进货.Rows(k).Cells(4).Value = Me.ComboBox1_采购进货_单位.Text
+          Me.DataGridView1采购进货.Rows(k).Cells(5).Value = Me.TextBox1_采购进货_销售价.Text.Trim
+          Me.DataGridView1采购进货.Rows(k).Cells(6).Value = Me.TextBox1_采购进货_进货数量.Text.Trim
+          Me.DataGridView1采购进货.Rows(k).Cells(7).Value = Me.TextBox1_采购进货_进货价.Text.Trim
+          '保存进货总金额
+          Me.DataGridView1采购进货.Rows(k).Cells(10).Value = Convert.ToDouble(CInt(Me.TextBox1_采购进货_进货数量.Text.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_进货价.Text.Trim))
+          Me.DataGridView1采购进货.Rows(k).Cells(11).Value = Convert.ToDouble(CInt(Me.TextBox1_采购进货_进货数量.Text.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_销售价.Text.Trim))
+
+          Me.DataGridView1采购进货.Rows(k).Cells(15).Value = _currentPurchaseId
+          ' This branch updates the existing buffer row and does not insert a new one.
+          DataAccess.Database.ExecuteNonQuery("update 订单缓冲_采购数量表 set 仓库id='" & shangpinleibie & "', 商品名称='" & SqlText(Me.TextBox1_采购进货_商品名称.Text.Trim) & "', 单位='" & Me.ComboBox1_采购进货_单位.SelectedValue & "', 规格='" & SqlText(Me.TextBox1_采购进货_规格型号.Text.Trim) & "', 进货价='" & SqlText(Me.TextBox1_采购进货_进货价.Text.Trim) & "', 销售价='" & SqlText(Me.TextBox1_采购进货_销售价.Text.Trim) & "', 商品颜色_id='" & Me.ComboBox1_采购进货_颜色.SelectedValue & "' where id=" & _currentPurchaseId)
+          Me.DataGridView1采购进货.Columns(15).Visible = True
+        End If
+        Me.采购进货DGV合计(Me.DataGridView1采购进货)
+        Me.采购进货撤消()
+      Else
+        k = Me.DataGridView1采购进货.Rows.Add()
+        Me.DataGridView1采购进货.Rows(k).Cells(0).Value = Me.TextBox1_采购进货_商品编码.Text.Trim
+        Me.DataGridView1采购进货.Rows(k).Cells(1).Value = Me.TextBox1_采购进货_商品名称.Text.Trim
+        Me.DataGridView1采购进货.Rows(k).Cells(2).Value = Me.TextBox1_采购进货_规格型号.Text.Trim
+        Dim shangpinleibie As Integer = CInt(CType(Me.ComboBox1_采购进货_商品类别.SelectedItem, AppGlobals.ErrorLogger.ComboItem).GetId().ToString.Trim)
+        Me.DataGridView1采购进货.Rows(k).Cells(3).Value = Me.ComboBox1_采购进货_颜色.Text
+        Me.DataGridView1采购进货.Rows(k).Cells(4).Value = Me.ComboBox1_采购进货_单位.Text
+        Me.DataGridView1采购进货.Rows(k).Cells(5).Value = Me.TextBox1_采购进货_销售价.Text.Trim
+        Me.DataGridView1采购进货.Rows(k).Cells(6).Value = Me.TextBox1_采购进货_进货数量.Text.Trim
+        Me.DataGridView1采购进货.Rows(k).Cells(7).Value = Me.TextBox1_采购进货_进货价.Text.Trim
+        Me.DataGridView1采购进货.Rows(k).Cells(10).Value = Convert.ToDouble(CInt(Me.TextBox1_采购进货_进货数量.Text.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_进货价.Text.Trim))
+        Me.DataGridView1采购进货.Rows(k).Cells(11).Value = Convert.ToDouble(CInt(Me.TextBox1_采购进货_进货数量.Text.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_销售价.Text.Trim))
+
+        Dim x_sql As String = "insert into 订单缓冲_采购数量表  (编码, 商品id, 仓库id,  商品名称, 单位, 规格,  进货价, 销售价, 数量, 商品颜色_id, 生产日期, 客户id) values ('" & SqlText(Me.TextBox1_采购进货_商品编码.Text.Trim) & "' , '" & SqlText(Me.TextBox1_采购进货_商品编码.Text.Trim) & "' ,'" & shangpinleibie & "','" & SqlText(Me.TextBox1_采购进货_商品名称.Text.Trim.Replace("'", "")) & "', '" & Me.ComboBox1_采购进货_单位.SelectedValue & "','" & SqlText(Me.TextBox1_采购进货_规格型号.Text.Trim) & "', '" & SqlText(Me.TextBox1_采购进货_进货价.Text.Trim) & "', '" & SqlText(Me.TextBox1_采购进货_销售价.Text.Trim) & "', '" & SqlText(Me.TextBox1_采购进货_销售价.Text.Trim) & "', '" & Me.ComboBox1_采购进货_颜色.SelectedValue & "', '" & DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") & "', '" & Me.ComboBox1采购进货_供应商.SelectedValue & "' )"
+        ' Ids above zero are the "buffer row exists" flag. When the insert yields 0 or less, the
+        ' warehouse links are skipped, but the grid still receives that value.
+        _currentPurchaseId = DataAccess.Database.InsertAndGetId(x_sql)
+
+        If _currentPurchaseId > 0 Then
+          ' Every item in the warehouse list must parse as an integer. A link is inserted only
+          ' when the pair is not already present, so repeated adds never duplicate it.
+          For j As Integer = 0 To Me.ListBox仓库.Items.Count - 1
+            Dim UseID As Integer
+            UseID = CInt(Me.ListBox仓库.Items(j).ToString)
+            Dim dt100 As DataTable = DataAccess.Database.ExecuteQuery("select * From 订单缓冲_采购仓库表 where 缓冲单号id=" & UseID & " And 订单缓冲_采购数量表id =" & _currentPurchaseId)
+            If (dt100.Rows.Count = 0) Then
+              DataAccess.Database.ExecuteNonQuery("insert into 订单缓冲_采购仓库表 (缓冲单号id, 订单缓冲_采购数量表id ) values ('" & UseID & "', '" & _currentPurchaseId & "')")
+            End If
+          Next j
+        End If
+        Me.DataGridView1采购进货.Rows(k).Cells(8).Value = _currentPurchaseId
+        Me.DataGridView1采购进货.Rows(k).Cells(14).Value = _currentPurchaseId
+        Me.DataGridView1采购进货.Columns(15).Visible = True
+        Me.采购进货DGV合计(Me.DataGridView1采购进货)
+        Me.采购进货撤消()
+      End If
+
+
+      ' Reached only when every step above succeeded, because any exception jumps to the Catch and
+      ' leaves the button as it was.
+      Me.Button1采购进货_审核订单.Enabled = True
+
+    Catch ex As Exception
+      AppGlobals.ErrorLogger.LogError(ex)
+    End Try
+  End Sub
+
+  ''' <summary>
+  ''' Sums columns 10, 11 and 6 over every row. Empty cells convert to 0, and an empty grid shows
+  ''' zeros.
+  ''' </summary>
+  Public Sub 采购进货DGV合计(ByVal dg As DataGridView)
+    Try
+      Dim total999 As Double = 0.0
+      Dim total7891 As Double = 0.0
+
+      Dim Num As Integer = 0
+      For i As Integer = 0 To dg.Rows.Count - 1
+        total999 = total999 + Convert.ToDouble(dg.Rows(i).Cells(10).Value)
+        total7891 = total7891 + Convert.ToDouble(dg.Rows(i).Cells(11).Value)
+        Num = Num + CInt(dg.Rows(i).Cells(6).Value)
+      Next i
+      Me.Label11_采购进货_进货合计金额.Text = Language.counter_label_mon & Convert.ToDouble(total999)
+      Me.Label11_采购进货_金额合计.Text = Language.counter_label_mon & Convert.ToDouble(total7891)
+      Me.Label11_采购进货_数量合计.Text = CStr(Num)
+    Catch ex As Exception
+      AppGlobals.ErrorLogger.LogError(ex)
+    End Try
+  End Sub
+
+  ''' <summary>
+  ''' Clearing the cell on entry makes typed input replace the old value instead of appending to it.
+  ''' </summary>
+  Private Sub OnPriceCellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DataGridView1采购进货.CellEnter
+    Try
+      If (e.ColumnIndex = 6) Or (e.ColumnIndex = 7) Then
+        Me.DataGridView1采购进货.CurrentCell.Value = ""
+        Me.DataGridView1采购进货.BeginEdit(True)
+      End If
+    Catch ex As Exception
+      AppGlobals.ErrorLogger.LogError(ex)
+    End Try
+  End Sub
+
+
+  Private Sub OnGridCellValueChanged2(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DataGridView1采购进货.CellEndEdit
+    '单元格改变时，触发此函数，可在编辑DGV的过程中同时编辑总额
+    Try
+      If (e.ColumnIndex = 6) Or (e.ColumnIndex = 7) Then
+        If (Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(6).Value.ToString.Trim = "") Then
+          Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(6).Value = (Language.counter_datagridview_value)
+        End If
+        If (Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(7).Value.ToString.Trim = "") Then
+          Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(7).Value = (Language.counter_datagridview_value)
+        End If
+        ' Purchase total is quantity times purchase price (column 7). Sale total is quantity times
+        ' sale price (column 5). CInt rounds fractional quantities to even, so 2.5 becomes 2 and
+        ' 3.5 becomes 4.
+        Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(10).Value = Convert.ToDouble(CInt(Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(6).Value) * Convert.ToDouble(Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(7).Value))
+        Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(11).Value = Convert.ToDouble(CInt(Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(6).Value) * Convert.ToDouble(Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(5).Value))
+        Me.采购进货DGV合计(Me.DataGridView1采购进货)
+      End If
+    Catch ex As Exception
+      AppGlobals.ErrorLogger.LogError(ex)
+    End Try
+  End Sub
+
+  ''' <summary>
+  ''' Removing a row first deletes its 采购仓库表 link when both the order id and the row's column-15 id
+  ''' are above zero. The 采购数量表 row itself is left in place.
+  ''' </summary>
+  Private Sub OnDeleteRowClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DataGridView1采购进货.CellContentClick
+    Try
+      ' Column 11 is the click target that removes a row.
+      If e.ColumnIndex = 11 Then
+        Dim Aid As Integer
+        If _currentOrderId > 0 Then
+          Aid = CInt(Me.DataGridView1采购进货.CurrentRow.Cells(15).Value)
+          If Aid > 0 Then
+            DataAccess.Database.ExecuteNonQuery("delete From 订单缓冲_采购仓库表 Where 缓冲单号id=" & _currentOrderId & " And 订单缓冲_采购数量表id =" & Aid)
+          End If
+        End If
+        Me.DataGridView1采购进货.Rows.RemoveAt(e.RowIndex)
+        Me.采购进货DGV合计(Me.DataGridView1采购进货)
+      End If
+    Catch ex As Exception
+      AppGlobals.ErrorLogger.LogError(ex)
+    End Try
+  End Sub
+
+
+End Class

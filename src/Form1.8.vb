@@ -1,0 +1,277 @@
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+#Region "采购进货"
+    Private Sub DeleteSelectedRecord(ByVal as1 As System.Object, ByVal by1 As System.EventArgs) Handles Button1采购进货_删除订单.Click
+        Try
+            ' An ID of 0 or less means no purchase order is selected.
+            If _currentOrderId > 0 Then
+                If MsgBox("确定要删除选中的进货单吗？", MsgBoxStyle.Information + MsgBoxStyle.YesNo, "删除确认") = MsgBoxResult.Yes Then
+                    ' TOP (1) deletes at most one row. The log entry and the refresh happen only
+                    ' when ExecuteSql returns True.
+                    If DataAccess.Database.ExecuteSql("DELETE TOP (1) FROM tb_进货单 WHERE ID= " & _currentOrderId) = True Then
+                        AppGlobals.ErrorLogger.WriteLog("删除进货单", "删除采购进货单", True)
+                        RefreshPurchaseOrders(Nothing, Nothing)
+                    End If
+                End If
+            Else
+                MsgBox("未选择要删除的采购进货单！", MsgBoxStyle.OkOnly, Nothing)
+            End If
+        Catch ex As Exception
+            AppGlobals.ErrorLogger.errmsg(ex)
+        End Try
+    End Sub
+
+    Private Sub FillDefaultPurchasePrice(ByVal as1 As System.Object, ByVal by1 As System.EventArgs) Handles TextBox1_采购进货_进货价.Leave
+        Try
+            If TextBox1_采购进货_进货价.Text.Trim = "" Then TextBox1_采购进货_进货价.Text = AppGlobals.ErrorLogger.NumberFormat
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub FillDefaultSalePrice(ByVal as1 As System.Object, ByVal by1 As System.EventArgs) Handles TextBox1_采购进货_销售价.Leave
+        Try
+            If TextBox1_采购进货_销售价.Text.Trim = "" Then TextBox1_采购进货_销售价.Text = AppGlobals.ErrorLogger.NumberFormat
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub SyncMemberPriceFromSalePrice(ByVal as1 As System.Object, ByVal by1 As System.EventArgs) Handles TextBox1_采购进货_销售价.TextChanged
+        Try
+            ' The Focused check limits mirroring to the user's own typing. Values set from code do
+            ' not overwrite the member price.
+            If _barcodeScanMode = True AndAlso TextBox1_采购进货_销售价.Focused Then
+                TextBox1_采购进货_会员价.Text = TextBox1_采购进货_销售价.Text
+            End If
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub PrintBarcodeLabels(ByVal as1 As System.Object, ByVal by1 As System.EventArgs) Handles Button1采购进货_条码打印.Click
+        Try
+            ' The check for an empty grid keeps the IN list from being built with no IDs.
+            If DataGridView1采购进货.Rows.Count <= 0 Then
+                MsgBox("该订单中没有数据！", MsgBoxStyle.OkOnly, Nothing)
+                Exit Sub
+            End If
+            Dim frm As New Form2_商品条码_模板设计
+            frm.模板路径 = AppGlobals.ErrorLogger.TemplateFolder & "\模板1.txt" '模板文件
+            Dim sqlstr As String = ""
+            ' This builds a comma-separated ID list such as "3, 7, 12", with no leading comma. A
+            ' cell that fails is logged and skipped, and the loop goes on.
+            For i As Integer = 0 To DataGridView1采购进货.Rows.Count - 1
+                Try
+                    Dim int As String = ", "
+                    If i = 0 Then int = ""
+                    sqlstr = sqlstr & (int & DataGridView1采购进货.Rows(i).Cells("商品编号").Value)
+                Catch ex As Exception
+                    AppGlobals.ErrorLogger.errmsg(ex)
+                End Try
+            Next
+            ' IDs are inserted unquoted, so 商品编号 must hold numeric values.
+            frm.模板SQL语句 = "SELECT 编号,名称,规格,条码,最小单位,条码 FROM tb_产品 WHERE 编号 in ( " & sqlstr & " )" '数据源SQL语句
+            frm.Label1头.Text = "采购进货订单"          '标题
+            frm.Text = "条码打印模板设计"               '标题
+            frm.ShowDialog()
+        Catch ex As Exception
+            AppGlobals.ErrorLogger.errmsg(ex)
+        End Try
+    End Sub
+
+    Private Sub OpenBarcodeDesigner(ByVal as1 As System.Object, ByVal by1 As System.EventArgs) Handles Button1采购进货_打印进货单.Click
+        Try
+            If DataGridView1采购进货.Rows.Count <= 0 Then
+                MsgBox("该订单中没有数据！", MsgBoxStyle.OkOnly, Nothing)
+                Exit Sub
+            End If
+            Dim frm As New Form2_商品条码_模板设计
+            frm.模板路径 = AppGlobals.ErrorLogger.TemplateFolder & "\采购订货单.txt" '模板文件
+            Dim sqlstr As String = ""
+            For i As Integer = 0 To DataGridView1采购进货.Rows.Count - 1
+                Try
+                    Dim int As String = ", "
+                    If i = 0 Then int = ""
+                    ' This report takes its IDs from the 编号1 column, not 商品编号.
+                    sqlstr = sqlstr & (int & DataGridView1采购进货.Rows(i).Cells("编号1").Value)
+                Catch ex As Exception
+                    AppGlobals.ErrorLogger.errmsg(ex)
+                End Try
+            Next
+            frm.模板SQL语句 = "SELECT 编号,名称,规格,条码 FROM tb_产品 WHERE 编号 in ( " & sqlstr & " )" '数据源SQL语句
+            frm.Label1头.Text = "采购进货订单"          '标题
+            frm.Text = "采购进货打印模板设计"               '标题
+            frm.ShowDialog()
+        Catch ex As Exception
+            AppGlobals.ErrorLogger.errmsg(ex)
+        End Try
+    End Sub
+#End Region
+
+#Region "前台销售"
+    Private Sub OnBarcodeScanned(ByVal as1 As Object, ByVal by1 As System.EventArgs) Handles TextBox1前台销售_扫描条码.TextChanged
+        Try
+            ' While the settlement button is disabled, no product can be added.
+            If Button1前台销售_开始结算.Enabled = False Then Exit Sub
+            ' Only text typed or scanned in scan mode triggers a lookup. Blank text does nothing.
+            If Not _barcodeScanMode OrElse TextBox1前台销售_扫描条码.Text.Trim = "" Then Exit Sub
+            Dim str_len As Integer = TextBox1前台销售_扫描条码.Text.Length  '文字长度 
+2:          Select Case True
+                Case str_len < 14
+                    TextBox1前台销售_扫描条码.Font = New Font("Arial", 36, TextBox1前台销售_扫描条码.Font.Style)
+                Case str_len > 14 And str_len < 17
+                    TextBox1前台销售_扫描条码.Font = New Font("Arial", 30, TextBox1前台销售_扫描条码.Font.Style)
+                Case str_len > 17 And str_len < 47
+                    TextBox1前台销售_扫描条码.Font = New Font("Arial", 20, TextBox1前台销售_扫描条码.Font.Style)
+                Case str_len > 47
+                    TextBox1前台销售_扫描条码.Font = New Font("Arial", 10, TextBox1前台销售_扫描条码.Font.Style)
+            End Select
+            前台销售读取商品数据(" ( [条码] = '" & Replace(CType(as1, TextBox).Text.ToString.Trim, "'", "''") & "')")
+            ' This runs after the lookup, which moves focus to the settlement button, so focus
+            ' ends back in the scan box, ready for the next scan.
+            TextBox1前台销售_扫描条码.Focus()
+        Catch ex As Exception
+            AppGlobals.ErrorLogger.errmsg(ex)
+        End Try
+    End Sub
+
+    Public Sub 前台销售读取商品数据(ByVal strsql As String)
+        Try
+            Dim ck_id As String = ComboBox1前台_出货仓库.SelectedValue '选择仓库的id
+            ' A product matches when it is shown in stock and either has no warehouse or belongs
+            ' to the selected one. TOP 1 means each lookup adds at most one row.
+            Dim dt1 As DataTable = DataAccess.Database.GetDataTable(" SELECT top 1 *  FROM tb_产品 WHERE [是否在库存显示] = 1 and ([仓库ID] is null or [仓库ID]='' or [仓库ID]='" & Replace(ck_id, "'", "''") & "' ) and " & strsql)
+            If dt1.Rows.Count > 0 Then
+                For Each dr As DataRow In dt1.Rows
+                    ' The stock check runs only when negative stock is not allowed. When stock is
+                    ' 0 or less, this branch adds no row.
+                    If AppGlobals.ErrorLogger.AllowNegativeStock = False AndAlso CInt(dr("库存")) <= 0 Then
+                        If MsgBox("该商品已在库存中销售完！" & vbNewLine & "是否继续销售？任意键继续！", MsgBoxStyle.YesNo, "警告") = MsgBoxResult.Yes Then
+                            GoTo 1
+                        End If
+                    Else
+                        Dim nn As Integer = DataGridView1前台销售.Rows.Add()
+                        DataGridView1前台销售.Rows(nn).Cells("编号3").Value = dr("编号")
+                        DataGridView1前台销售.Rows(nn).Cells("名称2").Value = dr("名称")
+                        DataGridView1前台销售.Rows(nn).Cells("规格2").Value = dr("规格")
+                        DataGridView1前台销售.Rows(nn).Cells("条码2").Value = dr("条码")
+                        DataGridView1前台销售.Rows(nn).Cells("最小单位2").Value = dr("最小单位")
+                        DataGridView1前台销售.Rows(nn).Cells("原销售价").Value = CDbl(dr("销售价")).ToString(AppGlobals.ErrorLogger.NumberFormat) '单价----用于计算，显示是需要*折扣率
+                        DataGridView1前台销售.Rows(nn).Cells("原会员价").Value = "1"
+                        ' A discount of 1 means no member rate. The price stays as is, and only a
+                        ' product-level rate changes 会员价. For example, 20.00 × 0.9 gives 18.00.
+                        If _memberDiscount = 1 Then
+                            DataGridView1前台销售.Rows(nn).Cells("原数量").Value = "1"
+                            DataGridView1前台销售.Rows(nn).Cells("销售价").ToolTipText = "销售价= 原价 * 会员折扣"
+                            DataGridView1前台销售.Rows(nn).Cells("销售价").Value = CDbl(dr("销售价")).ToString(AppGlobals.ErrorLogger.NumberFormat)
+                            DataGridView1前台销售.Rows(nn).Cells("原销售价").Value = CDbl(dr("销售价")).ToString(AppGlobals.ErrorLogger.NumberFormat)
+                            If CBool(dr("商品折扣")) = True Then
+                                DataGridView1前台销售.Rows(nn).Cells("折扣率").Value = dr("商品折扣率")
+                                DataGridView1前台销售.Rows(nn).Cells("销售价").ToolTipText = CStr(dr("会员名称"))
+                                DataGridView1前台销售.Rows(nn).Cells("会员价").Value = (CDbl(dr("销售价")) * CDbl(dr("商品折扣率"))).ToString(AppGlobals.ErrorLogger.NumberFormat)
+                                DataGridView1前台销售.Rows(nn).Cells("原会员价").Value = (CDbl(dr("销售价")) * CDbl(dr("商品折扣率"))).ToString(AppGlobals.ErrorLogger.NumberFormat)
+                            End If
+
+                        Else
+                            ' With a member rate, 原数量 holds the rate itself and 会员价 is the price
+                            ' times that rate. For example, 20.00 × 0.85 gives 17.00.
+                            DataGridView1前台销售.Rows(nn).Cells("原数量").Value = _memberDiscount
+                            DataGridView1前台销售.Rows(nn).Cells("销售价").ToolTipText = dr("会员名称")
+                            DataGridView1前台销售.Rows(nn).Cells("会员价").Value = (CDbl(dr("销售价")) * _memberDiscount).ToString(AppGlobals.ErrorLogger.NumberFormat)
+                            DataGridView1前台销售.Rows(nn).Cells("原会员价").Value = CDbl(dr("销售价") * _memberDiscount).ToString(AppGlobals.ErrorLogger.NumberFormat)
+                        End If
+                        DataGridView1前台销售.Rows(nn).Cells("原会员名称").Value = "1"
+                        DataGridView1前台销售.Rows(nn).Cells("会员名称").Value = dr("会员名称")
+                        ' 优惠折扣 is copied from the product only when it has a member name;
+                        ' otherwise it is 0.
+                        If dr("会员名称").ToString() <> "" Then
+                            DataGridView1前台销售.Rows(nn).Cells("优惠折扣").Value = dr("优惠折扣")
+                        Else
+                            DataGridView1前台销售.Rows(nn).Cells("优惠折扣").Value = 0
+                        End If
+                        ' Only stock-managed products are marked with "1". The others get an empty
+                        ' 销售库存.
+                        If CBool(dr("是否有库存管理")) = True Then
+                            DataGridView1前台销售.Rows(nn).Cells("有无库存管理").Value = "1"
+                        Else
+                            DataGridView1前台销售.Rows(nn).Cells("销售库存").Value = ""
+                        End If
+                    End If
+1:
+                Next
+
+                ' Clearing the box raises TextChanged again, but the blank text makes
+                ' OnBarcodeScanned exit before another lookup.
+                If TextBox1前台销售_扫描条码.Text <> "" Then TextBox1前台销售_扫描条码.Text = ""
+                前台销售合计()
+                Button1前台销售_开始结算.Focus()
+            End If
+        Catch ex As Exception
+            AppGlobals.ErrorLogger.errmsg(ex)
+        End Try
+    End Sub
+
+    Public Sub 前台销售合计()
+        Try
+            Dim intg As Integer = 0       '合计数量
+            _originalTotal = 0    '合计售价
+            _amountDue = 0     '会员价合计
+            For i As Integer = 0 To DataGridView1前台销售.RowCount - 1
+                ' Rows with an empty 编号3 are left out of all three totals.
+                If DataGridView1前台销售.Rows(i).Cells("编号3").Value.ToString() <> "" Then
+                    intg = intg + CInt(DataGridView1前台销售.Rows(i).Cells("销售数量2").Value)
+                    ' 合计售价 adds 原销售价 × 销售数量2 for each row. For example, 12.50 × 3 adds 37.50.
+                    _originalTotal = _originalTotal + CDbl(DataGridView1前台销售.Rows(i).Cells("原销售价").Value) * CDbl(DataGridView1前台销售.Rows(i).Cells("销售数量2").Value)
+                    _amountDue = _amountDue + CDbl(DataGridView1前台销售.Rows(i).Cells("会员价").Value) '合计会员价
+                End If
+            Next
+            Label1前台销售_数量合计.Text = "总数量: " & intg
+            Label1前台销售_原价格.Text = "合计售价: " & Convert.ToDouble(_originalTotal).ToString(AppGlobals.ErrorLogger.NumberFormat)
+            Label1前台销售_销售金额合计.Text = "会员价金额: " & Convert.ToDouble(_amountDue).ToString(AppGlobals.ErrorLogger.NumberFormat)
+            ' The saving label appears only when the original total exceeds the amount due. For
+            ' example, 37.50 − 33.75 shows 3.75.
+            If _originalTotal > _amountDue Then
+                Label1前台销售_优惠金额.Visible = True
+                Label1前台销售_优惠金额.Text = "优惠金额： " & Convert.ToDouble(_originalTotal - _amountDue).ToString(AppGlobals.ErrorLogger.NumberFormat)
+            Else
+                Label1前台销售_优惠金额.Visible = False
+            End If
+        Catch ex As Exception
+            AppGlobals.ErrorLogger.errmsg(ex)
+        End Try
+    End Sub
+
+    Private Sub PickProductForSale(ByVal as1 As System.Object, ByVal by1 As System.EventArgs) Handles Button1前台销售_预览商品.Click
+        Try
+            If Button1前台销售_开始结算.Enabled = False Then Exit Sub
+            Dim bh As String = ""
+            Dim Form2 As New Form2_商品中心
+            Form2.Text = "选择商品"
+            Form2.Label1头.Text = "选择商品"
+            Form2.Button1条形码打印.Visible = False
+            Form2.Button1添加新产品.Visible = False
+            Form2.Button1批量导入产品.Visible = False
+            Form2.Button1批量操作.Text = "选择"
+            Form2.Button1批量操作.Width += 50
+            Form2.DataGridView1.Columns("relatedSku").Visible = False
+            Form2.DataGridView1.Columns("商品删除").Visible = False
+            Form2.前台销售选择商品 = True
+            ' The selected warehouse is passed on so the picker shows products for the same
+            ' warehouse as the scan lookup.
+            Form2.仓库选择id = ComboBox1前台_出货仓库.SelectedValue  '传送仓库 id 到 Form2_商品中心
+            If Form2.ShowDialog = Windows.Forms.DialogResult.OK Then
+                ' An empty ID means the dialog closed with OK but no product was chosen.
+                If Form2.前台销售选择商品id <> "" Then
+                    bh = Form2.前台销售选择商品id
+                    前台销售读取商品数据(" ( [编号] = " & bh & ")")
+                End If
+            End If
+        Catch ex As Exception
+            AppGlobals.ErrorLogger.errmsg(ex)
+        End Try
+    End Sub
+#End Region
+
+End Class

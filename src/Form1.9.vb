@@ -1,0 +1,204 @@
+Imports AppGlobals
+Imports DataAccess
+
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Private Sub SalesGridCellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1前台销售.CellEndEdit
+        Try
+            If DataGridView1前台销售.Columns(e.ColumnIndex).Name = "单价" Then
+                If DataGridView1前台销售.CurrentRow.Cells(e.ColumnIndex).Value.ToString = "" Then
+                    DataGridView1前台销售.CurrentRow.Cells(e.ColumnIndex).Value = _cellValueBackup
+                    ' Cleared after one use, so a later emptied cell is not given a stale value.
+                    _cellValueBackup = ""
+                End If
+            End If
+            If DataGridView1前台销售.Columns(e.ColumnIndex).Name = "数量" Then
+                If DataGridView1前台销售.CurrentRow.Cells(e.ColumnIndex).Value.ToString = "" Then
+                    DataGridView1前台销售.CurrentRow.Cells(e.ColumnIndex).Value = _cellValueBackup
+                    _cellValueBackup = ""
+                End If
+            End If
+
+            ' Line amount is quantity times unit price, e.g. 3 × 2.5 = 7.5. If either cell is not
+            ' numeric, CDbl throws, the error is logged, and neither the amount nor the totals
+            ' change.
+            DataGridView1前台销售.CurrentRow.Cells("金额").Value = CDbl(DataGridView1前台销售.CurrentRow.Cells("数量").Value) * CDbl(DataGridView1前台销售.CurrentRow.Cells("单价").Value)
+            DataGridView1前台销售.CurrentRow.Cells("净损益").Value = CDbl(DataGridView1前台销售.CurrentRow.Cells("单价").Value) * CDbl(DataGridView1前台销售.CurrentRow.Cells("成本价").Value) * CDbl(DataGridView1前台销售.CurrentRow.Cells("数量").Value)
+            前台销售合计()
+        Catch ex As Exception
+            ErrorLogger.LogError(ex)
+        End Try
+    End Sub
+
+    Private Sub BeginCellEdit(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1前台销售.CellContentDoubleClick
+        Try
+            ' Only a double-click on cell content takes the backup. An edit started any other way
+            ' restores whatever value was saved earlier.
+            _cellValueBackup = DataGridView1前台销售.CurrentRow.Cells(e.ColumnIndex).Value
+            DataGridView1前台销售.CurrentRow.Cells(e.ColumnIndex).Selected = True
+        Catch ex As Exception
+            ErrorLogger.LogError(ex)
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Set to "文件" once a held order has been reloaded. While it has that value, both delete paths
+    ''' do nothing.
+    ''' </summary>
+    Dim filesPBWq1 As String
+    Private Sub RemoveSelectedRow(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1前台销售.CellContentClick
+        Try
+            ' Runs only for a click in the 删除 column.
+            If DataGridView1前台销售.Columns(e.ColumnIndex).Name = "删除" And filesPBWq1 <> "文件" Then
+
+                Try
+                    Dim hasProductId As Integer
+                    Dim productId As Integer
+                    If DataGridView1前台销售.CurrentRow.Cells("商品ID").Value Is Nothing OrElse DataGridView1前台销售.CurrentRow.Cells("商品ID").Value.ToString = "" Then
+                        hasProductId = 0
+                    Else
+                        hasProductId = 1
+                    End If
+
+                    If hasProductId Then
+                        productId = DataGridView1前台销售.CurrentRow.Cells("商品ID").Value.ToString
+                        ' Marks the product as not on sale, and only if it is not flagged deleted.
+                        ' A rows without a 商品ID is removed without touching the database.
+                        Database.ExecuteNonQuery("update 商品 set 在售 ='否' where 删除 ='否' and 商品ID = " & CStr(productId))
+                    End If
+                Catch innerEx As Exception
+
+                End Try
+
+                ' The inner Try swallows database and ID conversion errors, so the grid row is
+                ' removed even if the product update failed.
+                DataGridView1前台销售.Rows.RemoveAt(DataGridView1前台销售.CurrentCell.RowIndex)
+                前台销售合计()
+            End If
+        Catch ex As Exception
+            ErrorLogger.LogError(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Same removal as a 删除 cell click, but acts on whichever row is current.
+    ''' </summary>
+    Private Sub RemoveCurrentRow(sender As Object, e As EventArgs) Handles 删除选中行ToolStripMenuItem.Click
+        Try
+            If filesPBWq1 <> "文件" Then
+                Try
+                    Dim hasProductId As Integer
+                    Dim productId As Integer
+                    If DataGridView1前台销售.CurrentRow.Cells("商品ID").Value Is Nothing OrElse DataGridView1前台销售.CurrentRow.Cells("商品ID").Value.ToString = "" Then
+                        hasProductId = 0
+                    Else
+                        hasProductId = 1
+                    End If
+
+                    If hasProductId Then
+                        productId = DataGridView1前台销售.CurrentRow.Cells("商品ID").Value.ToString
+                        Database.ExecuteNonQuery("update 商品 set 在售 ='否' where 删除 ='否' and 商品ID = " & CStr(productId))
+                    End If
+                Catch innerEx As Exception
+
+                End Try
+
+                DataGridView1前台销售.Rows.RemoveAt(DataGridView1前台销售.CurrentCell.RowIndex)
+                前台销售合计()
+            End If
+        Catch ex As Exception
+            ErrorLogger.LogError(ex)
+        End Try
+    End Sub
+
+    Private Sub LoadHistoryOrder2(sender As Object, e As EventArgs) Handles Button前台销售_解挂.Click
+        Try
+            Dim Form10 As New Form_前台销售_解单
+            ' Cleared before the dialog opens, so closing it without Yes leaves no order ID shown.
+            Label_前台销售_历史订单ID.Text = ""
+            If Form10.ShowDialog = Windows.Forms.DialogResult.Yes Then
+                Try
+                    ' Empties the grid so the reloaded lines replace the current sale instead of
+                    ' adding to it.
+                    DataGridView1前台销售.Rows.Clear()
+                Catch innerEx As Exception
+                End Try
+
+                filesPBWq1 = "文件"
+                Label_前台销售_历史订单ID.Text = Form10.历史订单ID
+                Dim SelectID_表1 As DataTable = Nothing
+                SelectID_表1 = Database.GetDataTable("select * from 订单 where 订单ID =" & Form10.历史订单ID)
+                If SelectID_表1.Rows.Count > 0 Then
+                    TextBox1前台销售_单据编号.Text = SelectID_表1.Rows(0).Item("单据编号")
+                    TextBox1前台销售_备注.Text = SelectID_表1.Rows(0).Item("备注")
+                    DateTimePicker1前台销售_销售日期.Value = SelectID_表1.Rows(0).Item("销售日期")
+                    ComboBox1前台_出货仓库.SelectedValue = SelectID_表1.Rows(0).Item("出货仓库")
+                    Dim SelectID_VIP As DataTable = Nothing
+                    SelectID_VIP = Database.GetDataTable("select * from VIP where VIPID = " & SelectID_表1.Rows(0).Item("VIPID"))
+                    ' If the member row is missing, the VIP fields keep the values they had
+                    ' before.
+                    If SelectID_VIP.Rows.Count > 0 Then
+                        TextBox1前台销售_VIP会员.Text = SelectID_VIP.Rows(0).Item("电话")
+                        TextBox1前台销售_VIP会员.Tag = SelectID_VIP.Rows(0).Item("VIPID")
+                        Label前台销售_VIP姓名.Text = "姓名：" & SelectID_VIP.Rows(0).Item("姓名")
+                        Label前台销售_VIP积分.Text = "积分：" & SelectID_VIP.Rows(0).Item("积分")
+                    End If
+
+                    ' INNER JOIN drops any order line whose 条码 has no 货品 row.
+                    Dim SelectWork As DataTable = Database.GetDataTable("select 订单明细.* ,货品.货品编号,货品.单位 from 订单明细 " _
+                        & " INNER JOIN 货品 ON 订单明细.条码 = 货品.条码 " _
+                        & " where 订单明细.订单ID =" & Form10.历史订单ID)
+                    If SelectWork.Rows.Count > 0 Then
+                        For Each RowIndex As DataRow In SelectWork.Rows
+                            Dim RowNo As Integer = DataGridView1前台销售.Rows.Add()
+                            DataGridView1前台销售.Rows(RowNo).Cells("编号").Value = RowIndex("货品编号")
+                            DataGridView1前台销售.Rows(RowNo).Cells("条码").Value = RowIndex("条码")
+                            DataGridView1前台销售.Rows(RowNo).Cells("品名").Value = RowIndex("品名")
+                            DataGridView1前台销售.Rows(RowNo).Cells("规格").Value = RowIndex("规格")
+                            DataGridView1前台销售.Rows(RowNo).Cells("单位").Value = RowIndex("单位")
+                            DataGridView1前台销售.Rows(RowNo).Cells("批号").Value = RowIndex("批号")
+                            DataGridView1前台销售.Rows(RowNo).Cells("仓库").Value = RowIndex("仓库名称")
+                            ' The grid shows quantity in base units, e.g. 2 × 换算 12 = 24.
+                            DataGridView1前台销售.Rows(RowNo).Cells("数量").Value = CDbl(RowIndex("数量")) * RowIndex("换算")
+                            ' Amount is 单价 × 换算 × 数量, e.g. 1.5 × 12 × 2 = 36.
+                            DataGridView1前台销售.Rows(RowNo).Cells("金额").Value = RowIndex("单价") * RowIndex("换算") * RowIndex("数量")
+                            DataGridView1前台销售.Rows(RowNo).Cells("成本价").Value = RowIndex("成本价")
+                            DataGridView1前台销售.Rows(RowNo).Cells("净损益").ToolTipText = RowIndex("成本价")
+                            DataGridView1前台销售.Rows(RowNo).Cells("换算").Value = RowIndex("换算")
+                            DataGridView1前台销售.Rows(RowNo).Cells("货架").Value = RowIndex("货架")
+
+                            ' A null 零头 gives "" here and is stored as 0.
+                            If RowIndex("零头").ToString <> "" Then
+                                DataGridView1前台销售.Rows(RowNo).Cells("零头").Value = RowIndex("零头")
+                            Else
+                                DataGridView1前台销售.Rows(RowNo).Cells("零头").Value = 0
+                            End If
+                            DataGridView1前台销售.Rows(RowNo).Cells("备注").Value = RowIndex("备注")
+                        Next
+                        ' The scan box is cleared only when at least one line was loaded.
+                        If TextBox1前台销售_扫描条码.Text <> "" Then
+                            TextBox1前台销售_扫描条码.Text = ""
+                        End If
+                        前台销售合计()
+                    End If
+                End If
+            End If
+        Catch ex As Exception
+            ErrorLogger.LogError(ex)
+        End Try
+    End Sub
+
+    Public Sub 正在处理()
+        Try
+            ' Invoke runs ShowProcessingState on the UI thread and blocks the caller until it
+            ' returns. It fails if the form's handle does not exist yet, and that error is only
+            ' logged.
+            Me.Invoke(New MethodInvoker(AddressOf ShowProcessingState))
+        Catch ex As Exception
+            ErrorLogger.LogError(ex)
+        End Try
+    End Sub
+
+End Class

@@ -1,0 +1,220 @@
+''' <summary>
+''' Modal picker for adjustment records. After DialogResult OK, the caller reads 调整历史单据id and
+''' 订单是否审核.
+''' </summary>
+Public Class Form2_库存调整历史记录
+    ''' <summary>
+    ''' This text is placed verbatim in the query after the joins and ahead of the status clause.
+    ''' The value "客户订单" also switches the customer column on.
+    ''' </summary>
+    Public 标记 As String = "" '默认标记
+    Public 订单是否审核 As Integer
+    ''' <summary>
+    ''' Stays 0 until a row is confirmed.
+    ''' </summary>
+    Public 调整历史单据id As Integer = 0
+    Private Sub Button1关闭本窗口_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1关闭本窗口.Click
+        Me.Close()
+    End Sub
+
+    Private Sub Form2_库存调整历史记录_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Try
+            ' Only the designer columns are shown; table columns without a matching
+            ' DataPropertyName are not displayed.
+            DataGridView1.AutoGenerateColumns = False
+            '默认显示最近三天的记录
+            DateTimePicker1从.Value = Date.Now.AddDays(-3).ToString("yyyy-MM-dd")
+            ' The date strings convert back to midnight of the day.
+            DateTimePicker1到.Value = Date.Now.ToString("yyyy-MM-dd")
+            读取历史订单("")
+        Catch ex As Exception
+        End Try
+    End Sub
+    'Dim SQLStr这里格式化为  and so.customer_id='" &  & "' 使用时候一定要用()隔开，并且使用and前后空格
+    Dim 当前查询语句 As String = ""
+    Public Sub 读取历史订单(ByVal sqlstr As String)
+        Try
+            Dim CustomerId As String = "" '客户ID
+            Dim dtFrom As String = ""
+            ' The status clause opens the WHERE that the date clause and sqlstr append to with
+            ' "and". Status codes follow the radio names: 1 reviewed, 0 not reviewed, 2 deleted.
+            If RadioButton1全部.Checked = True Then
+                CustomerId = " where (S.Id>0) "
+            ElseIf RadioButton1已审核.Checked = True Then
+                CustomerId = " Where (S.IsChecked =1) "
+            ElseIf RadioButton1未审核.Checked = True Then
+                CustomerId = " Where (S.IsChecked =0) and not S.Id is null "
+            ElseIf RadioButton1已删除.Checked = True Then
+                CustomerId = " Where (S.IsChecked =2) "
+            End If
+            ' Only ticked pickers filter: both give an inclusive range, one gives an open-ended
+            ' bound, none gives no date filter.
+            If DateTimePicker1从.Checked = True And DateTimePicker1到.Checked = True Then
+                dtFrom = " and (S.Date  between '" & DateTimePicker1从.Value.ToString("yyyy/MM/dd") & "' and '" & DateTimePicker1到.Value.ToString("yyyy/MM/dd") & "') "
+            ElseIf DateTimePicker1从.Checked = True Then
+                dtFrom = " and S.Date >= '" & DateTimePicker1从.Value.ToString("yyyy/MM/dd") & "' "
+            ElseIf DateTimePicker1到.Checked = True Then
+                dtFrom = " and S.Date <= '" & DateTimePicker1到.Value.ToString("yyyy/MM/dd") & "' "
+            End If
+            Try
+                ' The old binding is dropped before the new table is attached.
+                DataGridView1.DataSource = Nothing
+            Catch ex As Exception
+            End Try
+            当前查询语句 = ""
+            Dim str As String = "select S.Id,S.Date ,customer.full_name 客户全称 ,S.BillNo ,S.Name ,S.Telephone ,S.Address ,S.Comment,S.Sum,S.IsChecked,user.full_name 经办人" & _
+                    " from tSaleOrderDeleted S join tCustomer customer on S.CustomerId =customer.id left join tUser user on S.Operator = user.id  " & _
+                    标记 & CustomerId & dtFrom & sqlstr & " Order By S.[Date] desc"
+            If 标记 = "客户订单" Then
+                str = "select S.Id,S.Date ,customer.full_name 客户全称 ,S.BillNo ,S.Name ,S.Telephone ,S.Address ,S.Comment,S.Sum,S.IsChecked,user.full_name 经办人" & _
+                    " from tSaleOrderDeleted S join tCustomer customer on S.CustomerId =customer.id left join tUser user on S.Operator = user.id  " & _
+                    标记 & CustomerId & dtFrom & sqlstr & " Order By S.[Date] desc"
+                Me.DataGridView1.Columns("Column1客户ID").HeaderText = "客户全称"
+                Me.DataGridView1.Columns("Column1客户ID").Visible = True
+            Else
+                Me.DataGridView1.Columns("Column1客户ID").Visible = False
+            End If
+            当前查询语句 = str
+            Dim Dt As DataTable = Global.DataAccess.Database.ReadDT(str)
+            If Dt.Rows.Count > 0 Then
+                Column1单号.DataPropertyName = ""
+                Column1单据日期.DataPropertyName = ""
+                Column1订单ID.DataPropertyName = ""
+                If 标记 = "" Then
+                    Column1调入仓.DataPropertyName = ""
+                End If
+                Column1金额.DataPropertyName = ""
+                Column1调整仓.DataPropertyName = ""
+                Column1数量.DataPropertyName = ""
+                Column1最后操作员.DataPropertyName = ""
+                Column1最后更新日期.DataPropertyName = ""
+                Column1备注.DataPropertyName = ""
+                Column1调整原因.DataPropertyName = ""
+                Column1订单是否审核.DataPropertyName = ""
+            End If
+
+            DataGridView1.DataSource = Dt
+            ' Total errors are logged on their own, so the grid stays filled when a cell can't be
+            ' summed.
+            Try
+                Dim heji As Double = 0.0
+                Dim heji2 As Double = 0.0
+                Dim heji3 As Integer = 0
+                For i As Integer = 0 To DataGridView1.Rows.Count - 1
+                    heji2 += Convert.ToDouble(DataGridView1.Rows(i).Cells("").Value)
+                    heji3 += CInt(DataGridView1.Rows(i).Cells("").Value)
+                Next
+                Me.Label1金额合计.Text = "合计 " & (Convert.ToDouble(heji2))
+                Me.Label1数量.Text = (heji3)
+            Catch ex As Exception
+                Global.AppGlobals.ErrorLogger.LogError(ex)
+            End Try
+        Catch ex As Exception
+            Global.AppGlobals.ErrorLogger.LogError(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Re-queries always pass an empty sqlstr, so an extra filter from a caller applies only to the
+    ''' call that passed it.
+    ''' </summary>
+    Private Sub Button1查找_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1查找.Click
+        Try
+            读取历史订单("")
+        Catch ex As Exception
+            Global.AppGlobals.ErrorLogger.LogError(ex)
+        End Try
+    End Sub
+
+    Private Sub Button1当天_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1当天.Click
+        Try
+            DateTimePicker1从.Value = Date.Now.ToString("yyyy-MM-dd")
+            DateTimePicker1到.Value = Date.Now.ToString("yyyy-MM-dd")
+            Button1查找_Click(Nothing, Nothing)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub Button1昨天_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1昨天.Click
+        Try
+            DateTimePicker1从.Value = Date.Now.AddDays(-1).ToString("yyyy-MM-dd")
+            DateTimePicker1到.Value = Date.Now.AddDays(-1).ToString("yyyy-MM-dd")
+            Button1查找_Click(Nothing, Nothing)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub Button1本周_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1本周.Click
+        Try
+            ' The string round trip passes today at midnight.
+            Dim firstday As DateTime = Global.AppGlobals.ErrorLogger.DateWeekMin(CDate(Date.Now.ToString("yyyy-MM-dd")))
+            DateTimePicker1从.Value = firstday
+            DateTimePicker1到.Value = Date.Now.ToString("yyyy-MM-dd")
+            Button1查找_Click(Nothing, Nothing)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub Button1本月_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1本月.Click
+        Try
+            DateTimePicker1从.Value = Date.Now.ToString("yyyy-MM-dd")
+            DateTimePicker1到.Value = Date.Now.ToString("yyyy-MM-dd")
+            Button1查找_Click(Nothing, Nothing)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub Button1本季_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1本季.Click
+        Try
+            ' Mod binds tighter than the minus, so this steps back (Month - 1) Mod 3 months: on 15
+            ' May, (5 - 1) Mod 3 = 1, giving 15 April. The day of month is kept.
+            DateTimePicker1从.Value = DateTime.Now.AddMonths(0 - (DateTime.Now.Month - 1) Mod 3).ToString(("yyyy-MM-dd"))
+            DateTimePicker1到.Value = Date.Now.ToString("yyyy-MM-dd")
+            Button1查找_Click(Nothing, Nothing)
+        Catch ex As Exception
+            Global.AppGlobals.ErrorLogger.LogError(ex)
+        End Try
+    End Sub
+
+    Private Sub Button1本年_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1本年.Click
+        Try
+            ' From January 1 of the current year to today.
+            DateTimePicker1从.Value = New DateTime(DateTime.Now.Year, 1, 1)
+            DateTimePicker1到.Value = DateTime.Now.ToString(("yyyy-MM-dd"))
+            Button1查找_Click(Nothing, Nothing)
+        Catch ex As Exception
+            Global.AppGlobals.ErrorLogger.LogError(ex)
+        End Try
+    End Sub
+
+    Private Sub DataGridView1_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
+        Try
+            Button1确定选择订单_Click(Nothing, Nothing)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' When there is no current row, the exception is swallowed, DialogResult stays unset and the
+    ''' public fields keep their previous values.
+    ''' </summary>
+    Private Sub Button1确定选择订单_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1确定选择订单.Click
+        Try
+            调整历史单据id = DataGridView1.CurrentRow.Cells("Column1订单ID").Value '订单号
+            订单是否审核 = DataGridView1.CurrentRow.Cells("Column1订单是否审核").Value
+            ' Setting DialogResult on a modal form closes it.
+            Me.DialogResult = Windows.Forms.DialogResult.OK
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' One handler for all four radios, so changing the status filter re-runs the query at once.
+    ''' </summary>
+    Private Sub RadioButton全部_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1全部.Click, RadioButton1未审核.Click, RadioButton1已审核.Click, RadioButton1已删除.Click
+        Try
+            Button1查找_Click(Button1查找, Nothing)
+        Catch ex As Exception
+        End Try
+    End Sub
+End Class

@@ -1,0 +1,111 @@
+Public Class Form2_盘点_分类批量导入
+    '此窗体被调用时，设置返回sql条件属性为自己的条件
+    Public 返回sql条件 As String = ""
+    Private str产品类别 As String = ""
+
+    Private Sub Button1关闭本窗口_Click(ByVal 发件人 As System.Object, ByVal 事件 As System.EventArgs) Handles Button1关闭本窗口.Click
+        Try
+            Me.Close()
+        Catch ex As Exception
+        End Try
+    End Sub
+    Public Sub 产品类别()
+        Try
+            Try
+                Me.TreeView1类别.Nodes.Clear()
+            Catch ex As Exception
+                Global.AppGlobals.ErrorLogger.ShowErrorBox(ex)
+            End Try
+            Dim str As String = ""
+            Dim dtb As DataTable = Global.DataAccess.Database.数据库查询("select * from product_kind where father=0")
+            treeview填充(0, TreeView1类别.Nodes, dtb)
+            TreeView1类别.ExpandAll()
+        Catch ex As Exception
+            Global.AppGlobals.ErrorLogger.ShowErrorBox(ex)
+        End Try
+    End Sub
+    Private Sub treeview填充(ByVal father As Integer, ByVal 节点集合 As TreeNodeCollection, ByVal 数据表 As DataTable)
+        Dim dtbs() As DataRow
+        dtbs = 数据表.Select("father=" & father)
+        Dim 节点 As TreeNode = Nothing
+        For Each row As DataRow In dtbs
+            节点 = New TreeNode
+            节点.Text = row("name").ToString
+            节点.Tag = row("id").ToString & "/" & row("name").ToString
+            treeview填充(Convert.ToInt32(row("id").ToString), 节点.Nodes, 数据表) '由于是一个表装了所有数据,下面一个节点直接接第一个.
+            节点集合.Add(节点)
+        Next
+    End Sub
+
+    Private Sub Form2_商品名称管理_Load(ByVal 发件人 As System.Object, ByVal 事件 As System.EventArgs) Handles MyBase.Load
+        Try
+            Call 产品类别()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub TreeView1类别_AfterSelect(ByVal 发件人 As System.Object, ByVal e As TreeViewEventArgs) Handles TreeView1类别.AfterSelect
+        Try
+            Dim 当前分类 As String = TreeView1类别.SelectedNode.Tag.ToString
+            Dim str(0) As Char
+            str(0) = "/"
+            Dim 当前分类数据() As String = 当前分类.Split(str)
+            Dim dtb As DataTable = Global.DataAccess.Database.数据库查询("select * from product_kind")
+            If dtb.Rows.Count > 0 Then
+                str产品类别 = ""
+                查询子分类(当前分类数据(0), dtb)
+                str产品类别 = str产品类别 & 当前分类数据(0)
+            Else
+                If 当前分类数据(0) IsNot Nothing AndAlso 当前分类数据(0).Trim <> "" Then
+                    str产品类别 = str产品类别 & 当前分类数据(0)
+                End If
+            End If
+        Catch ex As Exception
+            Global.AppGlobals.ErrorLogger.ShowErrorBox(ex)
+        End Try
+    End Sub
+    Private Sub 查询子分类(ByVal father As Integer, ByVal dtb As DataTable)
+        Try
+            Dim dtbs() As DataRow
+            dtbs = dtb.Select("father=" & father)
+            For Each row As DataRow In dtbs
+                str产品类别 = str产品类别 & row("id") & "/"
+                Call 查询子分类(Convert.ToInt32(row("id").ToString), dtb)
+            Next
+        Catch ex As Exception
+            Global.AppGlobals.ErrorLogger.ShowErrorBox(ex)
+        End Try
+    End Sub
+    Private Sub Button1确定导入_Click(ByVal 发件人 As System.Object, ByVal 事件 As System.EventArgs) Handles Button1确定导入.Click
+        Try
+            返回sql条件 = "and pr.kind like '" & str产品类别 & "%"
+            If Me.RadioButton1全部分类商品.Checked = True Then
+                返回sql条件 = ""
+            End If
+            If Me.RadioButton1本月未盘点商品.Checked = True Then
+                返回sql条件 = ""
+                Dim dtb As DataTable = Global.DataAccess.Database.数据库查询("select * from (select sale_detail.* from sale_detail left join inventory on sale_detail.inventory_id=inventory.id where inventory.ok=1 and year(inventory.okTime)*100+MONTH(inventory.okTime)=" & DateTime.Now.ToString("yyyyMM") & ")") '找出本月已经盘点了的商品.
+                Dim sqlstr As String = ""
+                If dtb.Rows.Count > 0 Then
+                    Dim n As Integer = 0
+                    For Each row As DataRow In dtb.Rows
+                        If n = 0 Then
+                            sqlstr = row("bar_code").ToString.Replace("'", "''")
+                            n = 1
+                        Else
+                            sqlstr = sqlstr & "','" & row("bar_code").ToString.Replace("'", "''")
+                        End If
+                    Next
+                    返回sql条件 = "and pr.bar_code not in ('" & sqlstr & "')"
+                End If
+            End If
+            If Me.RadioButton1只选择上架商品.Checked = True Then
+                返回sql条件 = 返回sql条件 & "and pr.bar_code not like '%_X'"
+            ElseIf Me.RadioButton1只选择下架商品.Checked = True Then
+                返回sql条件 = 返回sql条件 & "and pr.bar_code not like '%_S'"
+            End If
+            DialogResult = System.Windows.Forms.DialogResult.OK
+        Catch ex As Exception
+        End Try
+    End Sub
+End Class

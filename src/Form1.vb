@@ -391,9 +391,9 @@ Partial Public Class Form1
     Friend WithEvents _stockCountPictureBox As PictureBox
     Friend WithEvents _homePicture1 As PictureBox
     Friend WithEvents _topRightPictureBox As PictureBox
-    Friend WithEvents _pictureBox2 As PictureBox
-    Friend WithEvents _pictureBox1 As PictureBox
-    Friend WithEvents _pictureBox3 As PictureBox
+    Friend WithEvents _pictureBox2_ As PictureBox
+    Friend WithEvents _pictureBox1_ As PictureBox
+    Friend WithEvents _pictureBox3_ As PictureBox
     Friend WithEvents _dateLabel As Label
     Friend WithEvents _productLedgerTab As TabPage
     Friend WithEvents _productLedgerMenuItem As ToolStripMenuItem

@@ -47,7 +47,7 @@ Partial Public Class Form2_程序设置
             End Try
             '如果数据库文件存在的时候才可以写
 
-            If Compat.Storage.FileSystemAccess.FileSystem.FileExists(AppGlobals.ErrorLogger.数据库_文件路径) = True Then
+            If My.Computer.FileSystem.FileExists(AppGlobals.ErrorLogger.数据库_文件路径) = True Then
                 AppGlobals.ErrorLogger.使用自带数据库 = CheckBox1使用自带SQL数据库.Checked
                 AppGlobals.ErrorLogger.IniWriteValue(ProcessPatcher.LoadResourceString(135126), ProcessPatcher.LoadResourceString(135142), CStr(AppGlobals.ErrorLogger.使用自带数据库),
                                                                  AppGlobals.ErrorLogger.数据库_文件路径)

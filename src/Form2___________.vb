@@ -193,7 +193,7 @@ Public Class Form2_商品中心_添加新产品
 
                     TextBox1产品图片.Text = 数据.Rows(0)("产品图片").ToString
 
-                    If TextBox1产品图片.Text.Trim = "" OrElse Compat.Storage.FileSystemAccess.FileSystem.FileExists(AppGlobals.ErrorLogger.AppPath & "商品图片\" & TextBox1产品图片.Text.Trim) = False Then
+                    If TextBox1产品图片.Text.Trim = "" OrElse My.Computer.FileSystem.FileExists(AppGlobals.ErrorLogger.AppPath & "商品图片\" & TextBox1产品图片.Text.Trim) = False Then
 
                     Else
                         PictureBox1产品图片.SizeMode = PictureBoxSizeMode.StretchImage
@@ -244,12 +244,12 @@ Public Class Form2_商品中心_添加新产品
                 PictureBox1产品图片.ImageLocation = openFI.FileName
                 Dim 当前时间 As String = Date.Now.ToString("yyyyMMddhhmmss") & Path.GetFileName(openFI.FileName)
                 Dim 服务器文件路径 As String = AppGlobals.ErrorLogger.AppPath & "\图片\" & 当前时间
-                If Compat.Storage.FileSystemAccess.FileSystem.FileExists(服务器文件路径) Then File.Delete(服务器文件路径)
+                If My.Computer.FileSystem.FileExists(服务器文件路径) Then File.Delete(服务器文件路径)
                 Try
                     Dim ima As Image = ReduceImage(openFI.FileName, 100, 100)
                     ima.Save(服务器文件路径)
                 Catch ex As Exception
-                    Compat.Storage.FileSystemAccess.FileSystem.CopyFile(openFI.FileName, 服务器文件路径)
+                    My.Computer.FileSystem.CopyFile(openFI.FileName, 服务器文件路径)
                 End Try
 
                 TextBox1产品图片.Text = 当前时间

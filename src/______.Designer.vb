@@ -45,4 +45,39 @@ Partial Class Form2_商品批量导入
     Friend WithEvents Label13 As System.Windows.Forms.Label
     Friend WithEvents ComboBox预设进货价 As System.Windows.Forms.ComboBox
     Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents ListBox颜色 As System.Windows.Forms.ListBox
+    Friend WithEvents ListBox单位 As System.Windows.Forms.ListBox
+    Friend WithEvents Panel3底 As System.Windows.Forms.Panel
+    Friend WithEvents Button1确定导入 As System.Windows.Forms.Button
+    Friend WithEvents PictureBox1雷达效果 As System.Windows.Forms.PictureBox
+    Friend WithEvents CheckBox1跳过相同的条码 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label25导入状态 As System.Windows.Forms.Label
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
+    Friend WithEvents ListBox现在商品条码 As System.Windows.Forms.ListBox
+    Friend WithEvents Panel4状态窗口 As System.Windows.Forms.Panel
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Label122222 As System.Windows.Forms.Label
+    Friend WithEvents ProgressBar1状态窗口 As System.Windows.Forms.ProgressBar
+    Friend WithEvents Label1状态窗口 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
+    Friend WithEvents ContextMenuStrip1批量等待导入数据 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents 删除选中行ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ListBox仓库 As System.Windows.Forms.ListBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox1上架 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox积分 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox特价商品 As System.Windows.Forms.CheckBox
+    Friend WithEvents ComboBox备注 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox会员价 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox供应商 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Button1重新读取 As System.Windows.Forms.Button
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
 End Class

@@ -4,9 +4,19 @@ Imports System.Text
 ''' <summary>程序各处直接使用的全局参数：路径、INI 读取、数据库连接参数、当前用户、系统参数和授权状态。</summary>
 Public Module 全局变量
     ''' <summary>程序所在文件夹，末尾带分隔符。</summary>
-    Public ReadOnly 程序硬盘号 As String = System.Windows.Forms.Application.StartupPath & Path.DirectorySeparatorChar
-    Public ReadOnly 全局参数文件 As String = 程序硬盘号 & "Data" & Path.DirectorySeparatorChar & "全局参数.ini"
-    Public ReadOnly 本地配置文件 As String = 程序硬盘号 & "Data" & Path.DirectorySeparatorChar & "本地配置.ini"
+    Public 程序硬盘号 As String = System.Windows.Forms.Application.StartupPath & Path.DirectorySeparatorChar
+
+    Public ReadOnly Property 全局参数文件 As String
+        Get
+            Return 程序硬盘号 & "Data" & Path.DirectorySeparatorChar & "全局参数.ini"
+        End Get
+    End Property
+
+    Public ReadOnly Property 本地配置文件 As String
+        Get
+            Return 程序硬盘号 & "Data" & Path.DirectorySeparatorChar & "本地配置.ini"
+        End Get
+    End Property
 
     ' 数据库连接参数（全局参数文件 [数据库]）
     Public 服务器地址 As String = "127.0.0.1"

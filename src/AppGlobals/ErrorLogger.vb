@@ -155,7 +155,11 @@ Namespace Global.AppGlobals
         Public Shared _标题, _类别, _明文网址, _发送数据, _排序, _新格式数据, _升级, _建站, _建站1, _建站2, _建站3 As String
         Public Shared _多店, _多店1, _多店2, _多店3, _强制, _网盘链接 As String
         Public Shared _本地模式, _已注册, _跳过更新 As Boolean
-        Public Shared _程序运行目录 As String = mirivo.程序硬盘号
+        Public Shared ReadOnly Property _程序运行目录 As String
+            Get
+                Return mirivo.程序硬盘号
+            End Get
+        End Property
         Public Shared BarCodeUnlaw As Boolean
         Public Shared BarCodeFilse As String = ""
         Public Shared xSql As String = ""

@@ -60,7 +60,7 @@ Partial Public Class Form1
 
             If e.CloseReason = CloseReason.UserClosing Then
                 If MsgBox("确定要退出？", MsgBoxStyle.YesNo, "财厨未来智慧餐饮系统") = MsgBoxResult.Yes Then
-                    ErrorLogger.二维信息写入("窗体状态", "我的信息孤软件", CStr(Me.WindowState), ErrorLogger.wh)
+                    ErrorLogger.二维信息写入("系统设置", "当前Form1窗体状态", CStr(Me.WindowState), ErrorLogger.wh)
                     Process.GetCurrentProcess().Kill()
                 Else
                     e.Cancel = True
@@ -113,10 +113,10 @@ Partial Public Class Form1
 
             End Try
 
-            Dim dt As DataTable = Database.dbo_read("select distinct 仓库类型 from 库存")
+            Dim dt As DataTable = Database.dbo_read("select distinct 仓库名称 from 仓库")
             If dt.Rows.Count > 0 Then
-                Me.ComboBox_进货统计分析_仓库.ValueMember = "仓库类型"
-                Me.ComboBox_进货统计分析_仓库.DisplayMember = "仓库类型"
+                Me.ComboBox_进货统计分析_仓库.ValueMember = "仓库名称"
+                Me.ComboBox_进货统计分析_仓库.DisplayMember = "仓库名称"
             End If
             Me.ComboBox_进货统计分析_仓库.DataSource = dt
             Me.ComboBox_进货统计分析_仓库.SelectedIndex = 0
@@ -147,30 +147,30 @@ Partial Public Class Form1
             Catch ex As Exception
 
             End Try
-            rq = "'  and 采购日期  between '" & Me.DateTimePicker_进货统计分析_日期1.Value.Date.ToString("yyyy年MM月dd日 00时00分00秒") & "' and '" & Me.DateTimePicker_进货统计分析_日期2.Value.Date.ToString("yyyy年MM月dd日 23时59分59秒") & " '"
-            Dim dt As DataTable = Database.dbo_read("select 成本金额,操作员工,备注,采购ID,单据编号,数量,供应商,最后更新时间 from 采购_主单 where 仓库='" & Convert.ToString(Me.ComboBox_进货统计分析_仓库.SelectedValue).Replace("'", "''") & rq & " order by 最后更新时间 desc ")
+            rq = "'  and 单据日期  between '" & Me.DateTimePicker_进货统计分析_日期1.Value.Date.ToString("yyyy年MM月dd日 00时00分00秒") & "' and '" & Me.DateTimePicker_进货统计分析_日期2.Value.Date.ToString("yyyy年MM月dd日 23时59分59秒") & " '"
+            Dim dt As DataTable = Database.dbo_read("select 金额,最后操作员,备注,订单ID,订单单号,数量,供应商,最后更新日期 from 单据订单表 where 进货仓库='" & Convert.ToString(Me.ComboBox_进货统计分析_仓库.SelectedValue).Replace("'", "''") & rq & " order by 最后更新日期 desc ")
 
-            Me.Column1_进货统计分析_成本金额.DataPropertyName = "成本金额"
-            Me.Column1_进货统计分析_操作员工.DataPropertyName = "操作员工"
+            Me.Column1_进货统计分析_成本金额.DataPropertyName = "金额"
+            Me.Column1_进货统计分析_操作员工.DataPropertyName = "最后操作员"
             Me.Column1_进货统计分析_备注.DataPropertyName = "备注"
-            Me.Column1_进货统计分析_采购id.DataPropertyName = "采购ID"
-            Me.Column1_进货统计分析_单据编号.DataPropertyName = "单据编号"
+            Me.Column1_进货统计分析_采购id.DataPropertyName = "订单ID"
+            Me.Column1_进货统计分析_单据编号.DataPropertyName = "订单单号"
             Me.Column1_进货统计分析_数量.DataPropertyName = "数量"
             Me.Column1_进货统计分析_供应商.DataPropertyName = "供应商"
-            Me.Column1_进货统计分析_更新日期.DataPropertyName = "最后更新时间"
+            Me.Column1_进货统计分析_更新日期.DataPropertyName = "最后更新日期"
             Dim dh As String = ""
             Dim c As Integer = 0
             Dim zsl As Integer = 0
             Dim zzje As Double = 0
             For Each dr As DataRow In dt.Rows
                 If c = 0 Then
-                    dh = dr("单据编号").ToString.Replace("'", "''")
+                    dh = dr("订单单号").ToString.Replace("'", "''")
                 Else
-                    dh = dh & "','" & dr("单据编号").ToString.Replace("'", "''")
+                    dh = dh & "','" & dr("订单单号").ToString.Replace("'", "''")
 
                 End If
                 zsl = zsl + dr("数量")
-                zzje = zzje + dr("成本金额")
+                zzje = zzje + dr("金额")
                 c = c + 1
 
             Next

@@ -63,7 +63,7 @@ Partial Public Class Form1
 
             End Try
 
-            Dim dt As DataTable = Database.GetDataTable("select * from data_仓库")
+            Dim dt As DataTable = Database.GetDataTable("select * from 仓库")
 
             ' ValueMember and DisplayMember are only set when the table has rows.
             If dt.Rows.Count > 0 Then
@@ -89,7 +89,7 @@ Partial Public Class Form1
 
             End Try
 
-            Dim dt As DataTable = Database.GetDataTable("select * from data_仓库")
+            Dim dt As DataTable = Database.GetDataTable("select * from 仓库")
 
             If dt.Rows.Count > 0 Then
                 ComboBox_库存调整_入仓库.ValueMember = "id"
@@ -251,7 +251,7 @@ Partial Public Class Form1
             If form2.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 If form2.前台销售选择商品id <> "" Then
                     xzbh = form2.前台销售选择商品id
-                    库存调整读取商品数据("select * from data_products where 商品编号='" + Replace(xzbh, "'", "''") + "'")
+                    库存调整读取商品数据("select * from 商品表 where 商品编码='" + Replace(xzbh, "'", "''") + "'")
                 End If
             End If
         Catch ex As Exception
@@ -271,7 +271,7 @@ Partial Public Class Form1
 
 
             ' Only products in the warehouse picked in ComboBox_库存调整_仓库 are loaded.
-            dt = Database.GetDataTable("select *,0 as cgdjjjj from data_products where 仓库id='" + Replace(仓库之, "'", "''") + "'" + strsql)
+            dt = Database.GetDataTable("select *,0 as cgdjjjj from 商品表 where 仓库ID='" + Replace(仓库之, "'", "''") + "'" + strsql)
 
             If dt.Rows.Count > 0 Then
 
@@ -285,7 +285,7 @@ Partial Public Class Form1
                             ' Rows with no 商品编号 are skipped so they never match.
                             If Not (DataGridView1库存调整.Rows(j).Cells("商品编号").Value Is Nothing) Then
                                 If DataGridView1库存调整.Rows(j).Cells("商品编号").Value.ToString <> "" Then
-                                    If DataGridView1库存调整.Rows(j).Cells("商品编号").Value.ToString = dr("商品编号") Then '相同 即可加1"
+                                    If DataGridView1库存调整.Rows(j).Cells("商品编号").Value.ToString = dr("商品编码") Then '相同 即可加1"
                                         DataGridView1库存调整.Rows(j).Cells("所调数量").Value += 1
                                         已有该行 = True
                                         Exit For
@@ -303,16 +303,16 @@ Partial Public Class Form1
                     '不存在，新建一行
                     Dim dd As Integer = DataGridView1库存调整.Rows.Add()
                     DataGridView1库存调整.Rows(dd).Cells("库存商品id").Value = dr("id")
-                    DataGridView1库存调整.Rows(dd).Cells("商品编号").Value = dr("商品编号")
+                    DataGridView1库存调整.Rows(dd).Cells("商品编号").Value = dr("商品编码")
                     DataGridView1库存调整.Rows(dd).Cells("商品名称").Value = dr("商品名称")
                     DataGridView1库存调整.Rows(dd).Cells("规格型号").Value = dr("规格型号")
                     DataGridView1库存调整.Rows(dd).Cells("单位").Value = dr("单位")
-                    DataGridView1库存调整.Rows(dd).Cells("库存数量").Value = CDbl(dr("库存数量")).ToString(ErrorLogger.QuantityFormat)
+                    DataGridView1库存调整.Rows(dd).Cells("库存数量").Value = CDbl(dr("库存")).ToString(ErrorLogger.QuantityFormat)
 
                     If _actionType = "library_pandian" Then
                         ' 实际库存 starts at the book quantity so the user only edits items that
                         ' differ.
-                        DataGridView1库存调整.Rows(dd).Cells("实际库存").Value = dr("库存数量")
+                        DataGridView1库存调整.Rows(dd).Cells("实际库存").Value = dr("库存")
                         ' When several products match, 所调数量 is left blank; a single match shows 0.
                         If dt.Rows.Count > 1 Then
                             DataGridView1库存调整.Rows(dd).Cells("所调数量").Value = ""
@@ -323,7 +323,7 @@ Partial Public Class Form1
                         DataGridView1库存调整.Rows(dd).Cells("所调数量").Value = ""
                     End If
 
-                    DataGridView1库存调整.Rows(dd).Cells("成本单价").Value = dr("cost")
+                    DataGridView1库存调整.Rows(dd).Cells("成本单价").Value = dr("预设进货价")
                     ' 成本金额 is left empty here.
                     DataGridView1库存调整.Rows(dd).Cells("成本金额").Value = ""
 

@@ -189,14 +189,14 @@ Partial Public Class Form1
     ''' </summary>
     Public Sub 来往帐仓库(ByVal id As Integer)
         Try
-            Dim dt As DataTable = DataAccess.Database.GetDataTable("select * from 仓库库存表 where 商品id=" & id)
+            Dim dt As DataTable = DataAccess.Database.GetDataTable("select * from cangku where 商品ID=" & id)
 
             Column1_来往帐_仓库_仓库名称.DataPropertyName = "仓库名称"
-            Column1_来往帐_仓库_库存数.DataPropertyName = "库存"
+            Column1_来往帐_仓库_库存数.DataPropertyName = "库存量"
             Dim 数量 As Integer = 0
             ' Each addition is converted back to Integer, so fractional stock would be rounded.
             For Each dr As DataRow In dt.Rows
-                数量 = 数量 + dr("库存")
+                数量 = 数量 + dr("库存量")
             Next
             Dim dr_add As DataRow = dt.NewRow '不通过 dt.rows.add方式，而是dt的datarow添加到datatable方式 注意：add的不是datatable是datarow
             ' This blank row becomes the grid's last row once bound, and it is then filled in as
@@ -224,19 +224,19 @@ Partial Public Class Form1
         Try
             ' The summed amount comes from 销售金额. It is not the displayed price 销售原价 times
             ' quantity.
-            Dim dt As DataTable = DataAccess.Database.GetDataTable("select * from 销售明细表 where 商品id =" & id)
+            Dim dt As DataTable = DataAccess.Database.GetDataTable("select * from 销售明细 where 商品id =" & id)
 
-            Column1_来往帐_销售明细_单号.DataPropertyName = "销售单据编号"
+            Column1_来往帐_销售明细_单号.DataPropertyName = "小票单号"
             Column1_来往帐_销售明细_日期.DataPropertyName = "销售日期"
-            Column1_来往帐_销售明细_出货仓库.DataPropertyName = "仓库名"
-            Column1_来往帐_销售明细_数量.DataPropertyName = "销售数量"
-            Column1_来往帐_销售明细_价格.DataPropertyName = "销售原价"
-            Column1_来往帐_销售明细_订单备注.DataPropertyName = "订单备注"
+            Column1_来往帐_销售明细_出货仓库.DataPropertyName = "仓库名称"
+            Column1_来往帐_销售明细_数量.DataPropertyName = "number"
+            Column1_来往帐_销售明细_价格.DataPropertyName = "单价"
+            Column1_来往帐_销售明细_订单备注.DataPropertyName = "备注"
             Dim 数量 As Integer = 0
             Dim 合计金额 As Double = 0
             For Each dr As DataRow In dt.Rows
-                数量 = 数量 + dr("销售数量")
-                合计金额 = 合计金额 + dr("销售金额")
+                数量 = 数量 + dr("number")
+                合计金额 = 合计金额 + dr("合计")
             Next
             Dim dr_add As DataRow = dt.NewRow '不通过 dt.rows.add方式，而是dt的datarow添加到datatable方式 注意：add的不是datatable是datarow
             dt.Rows.Add(dr_add)
@@ -259,19 +259,19 @@ Partial Public Class Form1
     Public Sub 来往帐进货明细(ByVal id As Integer)
         Try
             ' Only rows typed '进货' are listed and summed.
-            Dim dt As DataTable = DataAccess.Database.GetDataTable("select * from 购货单明细表 where 单据类型 ='进货' and 商品id =" & id)
+            Dim dt As DataTable = DataAccess.Database.GetDataTable("select * from 采购_副单 where 单据类型 ='进货' and 商品id =" & id)
 
-            Column1_来往帐_进货明细_单号.DataPropertyName = "购货单据编号"
-            Column1_来往帐_进货明细_日期.DataPropertyName = "购货日期"
+            Column1_来往帐_进货明细_单号.DataPropertyName = "单据编号"
+            Column1_来往帐_进货明细_日期.DataPropertyName = "采购日期"
             Column1_来往帐_进货明细_收货仓库.DataPropertyName = "仓库名"
-            Column1_来往帐_进货明细_数量.DataPropertyName = "购货数量"
-            Column1_来往帐_进货明细_价格.DataPropertyName = "购货原价"
+            Column1_来往帐_进货明细_数量.DataPropertyName = "数量"
+            Column1_来往帐_进货明细_价格.DataPropertyName = "限价价格"
             Column1_来往帐_进货明细_备注.DataPropertyName = "订单备注"
             Dim 数量 As Integer = 0
             Dim 合计金额 As Double = 0
             For Each dr As DataRow In dt.Rows
-                数量 = 数量 + dr("购货数量")
-                合计金额 = 合计金额 + dr("购货金额")
+                数量 = 数量 + dr("数量")
+                合计金额 = 合计金额 + dr("合计")
             Next
             Dim dr_add As DataRow = dt.NewRow '不通过 dt.rows.add方式，而是dt的datarow添加到datatable方式 注意：add的不是datatable是datarow
             dt.Rows.Add(dr_add)
@@ -303,7 +303,7 @@ Partial Public Class Form1
             Column1_来往帐_调整明细_日期.DataPropertyName = "调整日期"
             Column1_来往帐_调整明细_仓库.DataPropertyName = "仓库名"
             Column1_来往帐_调整明细_数量.DataPropertyName = "单据数量"
-            Column1_来往帐_调整明细_备注.DataPropertyName = "订单备注"
+            Column1_来往帐_调整明细_备注.DataPropertyName = "单据备注"
             Dim 数量 As Integer = 0
             For Each dr As DataRow In dt.Rows
                 数量 = 数量 + dr("单据数量")

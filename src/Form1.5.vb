@@ -34,6 +34,23 @@ Partial Public Class Form1
         End Try
     End Sub
 
+    ''' <summary>从系统参数取销售设置，并按销售小数位数设数字格式（DGV金额格式 之前调用）。</summary>
+    Sub 函数一()
+        Try
+            Dim dt As DataTable = Database.执行查询("select * from 系统参数")
+            If dt.Rows.Count > 0 Then
+                ErrorLogger.允许负库存销货 = CBool(dt.Rows(0)("允许负库存销货"))
+                ErrorLogger.temp = dt.Rows(0)("VIP升级方式").ToString
+                ErrorLogger.temp_up_down = CDbl(dt.Rows(0)("金额转积分"))
+                ErrorLogger.temp_mja行个数 = CDbl(dt.Rows(0)("积分转金额"))
+                ErrorLogger.销售小数位数 = dt.Rows(0)("销售小数位数").ToString
+                ErrorLogger.NumberFormat = If(CInt(ErrorLogger.销售小数位数) > 0, "0." & New String("0"c, CInt(ErrorLogger.销售小数位数)), "0")
+            End If
+        Catch ex As Exception
+            ErrorLogger.写错误日志(ex)
+        End Try
+    End Sub
+
     '前台销售 工具柜单击事件
     Private Sub OpenFrontSalesTab(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton1前台销售.Click, PictureBox1主页_前台销售.Click
         Try

@@ -82,7 +82,7 @@ Partial Public Class Form1
 
           Me.DataGridView1采购进货.Rows(k).Cells(15).Value = _currentPurchaseId
           ' This branch updates the existing buffer row and does not insert a new one.
-          DataAccess.Database.ExecuteNonQuery("update 订单缓冲_采购数量表 set 仓库id='" & shangpinleibie & "', 商品名称='" & SqlText(Me.TextBox1_采购进货_商品名称.Text.Trim) & "', 单位='" & Me.ComboBox1_采购进货_单位.SelectedValue & "', 规格='" & SqlText(Me.TextBox1_采购进货_规格型号.Text.Trim) & "', 进货价='" & SqlText(Me.TextBox1_采购进货_进货价.Text.Trim) & "', 销售价='" & SqlText(Me.TextBox1_采购进货_销售价.Text.Trim) & "', 商品颜色_id='" & Me.ComboBox1_采购进货_颜色.SelectedValue & "' where id=" & _currentPurchaseId)
+          DataAccess.Database.ExecuteNonQuery("update 商品表 set 类别='" & shangpinleibie & "', 商品名称='" & SqlText(Me.TextBox1_采购进货_商品名称.Text.Trim) & "', 单位='" & Me.ComboBox1_采购进货_单位.SelectedValue & "', 规格型号='" & SqlText(Me.TextBox1_采购进货_规格型号.Text.Trim) & "', 预设进货价='" & SqlText(Me.TextBox1_采购进货_进货价.Text.Trim) & "', 销售价='" & SqlText(Me.TextBox1_采购进货_销售价.Text.Trim) & "', 颜色='" & Me.ComboBox1_采购进货_颜色.SelectedValue & "' where ID=" & _currentPurchaseId)
           Me.DataGridView1采购进货.Columns(15).Visible = True
         End If
         Me.采购进货DGV合计(Me.DataGridView1采购进货)
@@ -101,7 +101,7 @@ Partial Public Class Form1
         Me.DataGridView1采购进货.Rows(k).Cells(10).Value = Convert.ToDouble(CInt(Me.TextBox1_采购进货_进货数量.Text.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_进货价.Text.Trim))
         Me.DataGridView1采购进货.Rows(k).Cells(11).Value = Convert.ToDouble(CInt(Me.TextBox1_采购进货_进货数量.Text.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_销售价.Text.Trim))
 
-        Dim x_sql As String = "insert into 订单缓冲_采购数量表  (编码, 商品id, 仓库id,  商品名称, 单位, 规格,  进货价, 销售价, 数量, 商品颜色_id, 生产日期, 客户id) values ('" & SqlText(Me.TextBox1_采购进货_商品编码.Text.Trim) & "' , '" & SqlText(Me.TextBox1_采购进货_商品编码.Text.Trim) & "' ,'" & shangpinleibie & "','" & SqlText(Me.TextBox1_采购进货_商品名称.Text.Trim.Replace("'", "")) & "', '" & Me.ComboBox1_采购进货_单位.SelectedValue & "','" & SqlText(Me.TextBox1_采购进货_规格型号.Text.Trim) & "', '" & SqlText(Me.TextBox1_采购进货_进货价.Text.Trim) & "', '" & SqlText(Me.TextBox1_采购进货_销售价.Text.Trim) & "', '" & SqlText(Me.TextBox1_采购进货_销售价.Text.Trim) & "', '" & Me.ComboBox1_采购进货_颜色.SelectedValue & "', '" & DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") & "', '" & Me.ComboBox1采购进货_供应商.SelectedValue & "' )"
+        Dim x_sql As String = "insert into 商品表  (商品编码, 商品条码, 类别,  商品名称, 单位, 规格型号,  预设进货价, 销售价, 会员价, 颜色, 制单时间, 供应商) values ('" & SqlText(Me.TextBox1_采购进货_商品编码.Text.Trim) & "' , '" & SqlText(Me.TextBox1_采购进货_商品编码.Text.Trim) & "' ,'" & shangpinleibie & "','" & SqlText(Me.TextBox1_采购进货_商品名称.Text.Trim.Replace("'", "")) & "', '" & Me.ComboBox1_采购进货_单位.SelectedValue & "','" & SqlText(Me.TextBox1_采购进货_规格型号.Text.Trim) & "', '" & SqlText(Me.TextBox1_采购进货_进货价.Text.Trim) & "', '" & SqlText(Me.TextBox1_采购进货_销售价.Text.Trim) & "', '" & SqlText(Me.TextBox1_采购进货_销售价.Text.Trim) & "', '" & Me.ComboBox1_采购进货_颜色.SelectedValue & "', '" & DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") & "', '" & Me.ComboBox1采购进货_供应商.SelectedValue & "' )"
         ' Ids above zero are the "buffer row exists" flag. When the insert yields 0 or less, the
         ' warehouse links are skipped, but the grid still receives that value.
         _currentPurchaseId = DataAccess.Database.InsertAndGetId(x_sql)
@@ -112,9 +112,9 @@ Partial Public Class Form1
           For j As Integer = 0 To Me.ListBox仓库.Items.Count - 1
             Dim UseID As Integer
             UseID = CInt(Me.ListBox仓库.Items(j).ToString)
-            Dim dt100 As DataTable = DataAccess.Database.ExecuteQuery("select * From 订单缓冲_采购仓库表 where 缓冲单号id=" & UseID & " And 订单缓冲_采购数量表id =" & _currentPurchaseId)
+            Dim dt100 As DataTable = DataAccess.Database.ExecuteQuery("select * From cangku where 仓库=" & UseID & " And 商品ID =" & _currentPurchaseId)
             If (dt100.Rows.Count = 0) Then
-              DataAccess.Database.ExecuteNonQuery("insert into 订单缓冲_采购仓库表 (缓冲单号id, 订单缓冲_采购数量表id ) values ('" & UseID & "', '" & _currentPurchaseId & "')")
+              DataAccess.Database.ExecuteNonQuery("insert into cangku (仓库, 商品ID ) values ('" & UseID & "', '" & _currentPurchaseId & "')")
             End If
           Next j
         End If
@@ -207,7 +207,7 @@ Partial Public Class Form1
         If _currentOrderId > 0 Then
           Aid = CInt(Me.DataGridView1采购进货.CurrentRow.Cells(15).Value)
           If Aid > 0 Then
-            DataAccess.Database.ExecuteNonQuery("delete From 订单缓冲_采购仓库表 Where 缓冲单号id=" & _currentOrderId & " And 订单缓冲_采购数量表id =" & Aid)
+            DataAccess.Database.ExecuteNonQuery("delete From cangku Where 仓库=" & _currentOrderId & " And 商品ID =" & Aid)
           End If
         End If
         Me.DataGridView1采购进货.Rows.RemoveAt(e.RowIndex)

@@ -9,7 +9,7 @@ Partial Public Class Form1
                 If MsgBox("确定要删除选中的进货单吗？", MsgBoxStyle.Information + MsgBoxStyle.YesNo, "删除确认") = MsgBoxResult.Yes Then
                     ' TOP (1) deletes at most one row. The log entry and the refresh happen only
                     ' when ExecuteSql returns True.
-                    If DataAccess.Database.ExecuteSql("DELETE TOP (1) FROM tb_进货单 WHERE ID= " & _currentOrderId) = True Then
+                    If DataAccess.Database.ExecuteSql("DELETE TOP (1) FROM 单据订单表 WHERE 订单ID= " & _currentOrderId) = True Then
                         AppGlobals.ErrorLogger.WriteLog("删除进货单", "删除采购进货单", True)
                         RefreshPurchaseOrders(Nothing, Nothing)
                     End If
@@ -72,7 +72,7 @@ Partial Public Class Form1
                 End Try
             Next
             ' IDs are inserted unquoted, so 商品编号 must hold numeric values.
-            frm.模板SQL语句 = "SELECT 编号,名称,规格,条码,最小单位,条码 FROM tb_产品 WHERE 编号 in ( " & sqlstr & " )" '数据源SQL语句
+            frm.模板SQL语句 = "SELECT ID,商品名称,规格型号,商品条码,单位,商品条码 FROM 商品表 WHERE ID in ( " & sqlstr & " )" '数据源SQL语句
             frm.Label1头.Text = "采购进货订单"          '标题
             frm.Text = "条码打印模板设计"               '标题
             frm.ShowDialog()
@@ -100,7 +100,7 @@ Partial Public Class Form1
                     AppGlobals.ErrorLogger.errmsg(ex)
                 End Try
             Next
-            frm.模板SQL语句 = "SELECT 编号,名称,规格,条码 FROM tb_产品 WHERE 编号 in ( " & sqlstr & " )" '数据源SQL语句
+            frm.模板SQL语句 = "SELECT ID,商品名称,规格型号,商品条码 FROM 商品表 WHERE ID in ( " & sqlstr & " )" '数据源SQL语句
             frm.Label1头.Text = "采购进货订单"          '标题
             frm.Text = "采购进货打印模板设计"               '标题
             frm.ShowDialog()
@@ -128,7 +128,7 @@ Partial Public Class Form1
                 Case str_len > 47
                     TextBox1前台销售_扫描条码.Font = New Font("Arial", 10, TextBox1前台销售_扫描条码.Font.Style)
             End Select
-            前台销售读取商品数据(" ( [条码] = '" & Replace(CType(as1, TextBox).Text.ToString.Trim, "'", "''") & "')")
+            前台销售读取商品数据(" ( [商品条码] = '" & Replace(CType(as1, TextBox).Text.ToString.Trim, "'", "''") & "')")
             ' This runs after the lookup, which moves focus to the settlement button, so focus
             ' ends back in the scan box, ready for the next scan.
             TextBox1前台销售_扫描条码.Focus()
@@ -142,7 +142,7 @@ Partial Public Class Form1
             Dim ck_id As String = ComboBox1前台_出货仓库.SelectedValue '选择仓库的id
             ' A product matches when it is shown in stock and either has no warehouse or belongs
             ' to the selected one. TOP 1 means each lookup adds at most one row.
-            Dim dt1 As DataTable = DataAccess.Database.GetDataTable(" SELECT top 1 *  FROM tb_产品 WHERE [是否在库存显示] = 1 and ([仓库ID] is null or [仓库ID]='' or [仓库ID]='" & Replace(ck_id, "'", "''") & "' ) and " & strsql)
+            Dim dt1 As DataTable = DataAccess.Database.GetDataTable(" SELECT top 1 *  FROM 商品表 WHERE [是否上架] = 1 and ([仓库ID] is null or [仓库ID]='' or [仓库ID]='" & Replace(ck_id, "'", "''") & "' ) and " & strsql)
             If dt1.Rows.Count > 0 Then
                 For Each dr As DataRow In dt1.Rows
                     ' The stock check runs only when negative stock is not allowed. When stock is
@@ -153,11 +153,11 @@ Partial Public Class Form1
                         End If
                     Else
                         Dim nn As Integer = DataGridView1前台销售.Rows.Add()
-                        DataGridView1前台销售.Rows(nn).Cells("编号3").Value = dr("编号")
-                        DataGridView1前台销售.Rows(nn).Cells("名称2").Value = dr("名称")
-                        DataGridView1前台销售.Rows(nn).Cells("规格2").Value = dr("规格")
-                        DataGridView1前台销售.Rows(nn).Cells("条码2").Value = dr("条码")
-                        DataGridView1前台销售.Rows(nn).Cells("最小单位2").Value = dr("最小单位")
+                        DataGridView1前台销售.Rows(nn).Cells("编号3").Value = dr("ID")
+                        DataGridView1前台销售.Rows(nn).Cells("名称2").Value = dr("商品名称")
+                        DataGridView1前台销售.Rows(nn).Cells("规格2").Value = dr("规格型号")
+                        DataGridView1前台销售.Rows(nn).Cells("条码2").Value = dr("商品条码")
+                        DataGridView1前台销售.Rows(nn).Cells("最小单位2").Value = dr("单位")
                         DataGridView1前台销售.Rows(nn).Cells("原销售价").Value = CDbl(dr("销售价")).ToString(AppGlobals.ErrorLogger.NumberFormat) '单价----用于计算，显示是需要*折扣率
                         DataGridView1前台销售.Rows(nn).Cells("原会员价").Value = "1"
                         ' A discount of 1 means no member rate. The price stays as is, and only a
@@ -167,11 +167,11 @@ Partial Public Class Form1
                             DataGridView1前台销售.Rows(nn).Cells("销售价").ToolTipText = "销售价= 原价 * 会员折扣"
                             DataGridView1前台销售.Rows(nn).Cells("销售价").Value = CDbl(dr("销售价")).ToString(AppGlobals.ErrorLogger.NumberFormat)
                             DataGridView1前台销售.Rows(nn).Cells("原销售价").Value = CDbl(dr("销售价")).ToString(AppGlobals.ErrorLogger.NumberFormat)
-                            If CBool(dr("商品折扣")) = True Then
-                                DataGridView1前台销售.Rows(nn).Cells("折扣率").Value = dr("商品折扣率")
+                            If CBool(dr("是否特价")) = True Then
+                                DataGridView1前台销售.Rows(nn).Cells("折扣率").Value = dr("销售折扣")
                                 DataGridView1前台销售.Rows(nn).Cells("销售价").ToolTipText = CStr(dr("会员名称"))
-                                DataGridView1前台销售.Rows(nn).Cells("会员价").Value = (CDbl(dr("销售价")) * CDbl(dr("商品折扣率"))).ToString(AppGlobals.ErrorLogger.NumberFormat)
-                                DataGridView1前台销售.Rows(nn).Cells("原会员价").Value = (CDbl(dr("销售价")) * CDbl(dr("商品折扣率"))).ToString(AppGlobals.ErrorLogger.NumberFormat)
+                                DataGridView1前台销售.Rows(nn).Cells("会员价").Value = (CDbl(dr("销售价")) * CDbl(dr("销售折扣"))).ToString(AppGlobals.ErrorLogger.NumberFormat)
+                                DataGridView1前台销售.Rows(nn).Cells("原会员价").Value = (CDbl(dr("销售价")) * CDbl(dr("销售折扣"))).ToString(AppGlobals.ErrorLogger.NumberFormat)
                             End If
 
                         Else
@@ -265,7 +265,7 @@ Partial Public Class Form1
                 ' An empty ID means the dialog closed with OK but no product was chosen.
                 If Form2.前台销售选择商品id <> "" Then
                     bh = Form2.前台销售选择商品id
-                    前台销售读取商品数据(" ( [编号] = " & bh & ")")
+                    前台销售读取商品数据(" ( [ID] = " & bh & ")")
                 End If
             End If
         Catch ex As Exception

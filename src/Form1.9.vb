@@ -66,7 +66,7 @@ Partial Public Class Form1
                         productId = DataGridView1前台销售.CurrentRow.Cells("商品ID").Value.ToString
                         ' Marks the product as not on sale, and only if it is not flagged deleted.
                         ' A rows without a 商品ID is removed without touching the database.
-                        Database.ExecuteNonQuery("update 商品 set 在售 ='否' where 删除 ='否' and 商品ID = " & CStr(productId))
+                        Database.ExecuteNonQuery("update 商品表 set 是否上架 ='否' where 删除 ='否' and ID = " & CStr(productId))
                     End If
                 Catch innerEx As Exception
 
@@ -99,7 +99,7 @@ Partial Public Class Form1
 
                     If hasProductId Then
                         productId = DataGridView1前台销售.CurrentRow.Cells("商品ID").Value.ToString
-                        Database.ExecuteNonQuery("update 商品 set 在售 ='否' where 删除 ='否' and 商品ID = " & CStr(productId))
+                        Database.ExecuteNonQuery("update 商品表 set 是否上架 ='否' where 删除 ='否' and ID = " & CStr(productId))
                     End If
                 Catch innerEx As Exception
 
@@ -129,41 +129,41 @@ Partial Public Class Form1
                 filesPBWq1 = "文件"
                 Label_前台销售_历史订单ID.Text = Form10.历史订单ID
                 Dim SelectID_表1 As DataTable = Nothing
-                SelectID_表1 = Database.GetDataTable("select * from 订单 where 订单ID =" & Form10.历史订单ID)
+                SelectID_表1 = Database.GetDataTable("select * from 前台销售_历史订单 where 订单ID =" & Form10.历史订单ID)
                 If SelectID_表1.Rows.Count > 0 Then
-                    TextBox1前台销售_单据编号.Text = SelectID_表1.Rows(0).Item("单据编号")
+                    TextBox1前台销售_单据编号.Text = SelectID_表1.Rows(0).Item("单号")
                     TextBox1前台销售_备注.Text = SelectID_表1.Rows(0).Item("备注")
-                    DateTimePicker1前台销售_销售日期.Value = SelectID_表1.Rows(0).Item("销售日期")
+                    DateTimePicker1前台销售_销售日期.Value = SelectID_表1.Rows(0).Item("归档日期")
                     ComboBox1前台_出货仓库.SelectedValue = SelectID_表1.Rows(0).Item("出货仓库")
                     Dim SelectID_VIP As DataTable = Nothing
-                    SelectID_VIP = Database.GetDataTable("select * from VIP where VIPID = " & SelectID_表1.Rows(0).Item("VIPID"))
+                    SelectID_VIP = Database.GetDataTable("select * from vip where carno = " & SelectID_表1.Rows(0).Item("VIPID"))
                     ' If the member row is missing, the VIP fields keep the values they had
                     ' before.
                     If SelectID_VIP.Rows.Count > 0 Then
-                        TextBox1前台销售_VIP会员.Text = SelectID_VIP.Rows(0).Item("电话")
-                        TextBox1前台销售_VIP会员.Tag = SelectID_VIP.Rows(0).Item("VIPID")
-                        Label前台销售_VIP姓名.Text = "姓名：" & SelectID_VIP.Rows(0).Item("姓名")
+                        TextBox1前台销售_VIP会员.Text = SelectID_VIP.Rows(0).Item("Accounter")
+                        TextBox1前台销售_VIP会员.Tag = SelectID_VIP.Rows(0).Item("carno")
+                        Label前台销售_VIP姓名.Text = "姓名：" & SelectID_VIP.Rows(0).Item("metedate")
                         Label前台销售_VIP积分.Text = "积分：" & SelectID_VIP.Rows(0).Item("积分")
                     End If
 
                     ' INNER JOIN drops any order line whose 条码 has no 货品 row.
-                    Dim SelectWork As DataTable = Database.GetDataTable("select 订单明细.* ,货品.货品编号,货品.单位 from 订单明细 " _
-                        & " INNER JOIN 货品 ON 订单明细.条码 = 货品.条码 " _
-                        & " where 订单明细.订单ID =" & Form10.历史订单ID)
+                    Dim SelectWork As DataTable = Database.GetDataTable("select 销售明细.* ,商品表.商品编码,商品表.单位 from 销售明细 " _
+                        & " INNER JOIN 商品表 ON 销售明细.条码 = 商品表.商品条码 " _
+                        & " where 销售明细.订单ID =" & Form10.历史订单ID)
                     If SelectWork.Rows.Count > 0 Then
                         For Each RowIndex As DataRow In SelectWork.Rows
                             Dim RowNo As Integer = DataGridView1前台销售.Rows.Add()
-                            DataGridView1前台销售.Rows(RowNo).Cells("编号").Value = RowIndex("货品编号")
+                            DataGridView1前台销售.Rows(RowNo).Cells("编号").Value = RowIndex("商品编码")
                             DataGridView1前台销售.Rows(RowNo).Cells("条码").Value = RowIndex("条码")
-                            DataGridView1前台销售.Rows(RowNo).Cells("品名").Value = RowIndex("品名")
-                            DataGridView1前台销售.Rows(RowNo).Cells("规格").Value = RowIndex("规格")
+                            DataGridView1前台销售.Rows(RowNo).Cells("品名").Value = RowIndex("商品名称")
+                            DataGridView1前台销售.Rows(RowNo).Cells("规格").Value = RowIndex("型号")
                             DataGridView1前台销售.Rows(RowNo).Cells("单位").Value = RowIndex("单位")
                             DataGridView1前台销售.Rows(RowNo).Cells("批号").Value = RowIndex("批号")
                             DataGridView1前台销售.Rows(RowNo).Cells("仓库").Value = RowIndex("仓库名称")
                             ' The grid shows quantity in base units, e.g. 2 × 换算 12 = 24.
-                            DataGridView1前台销售.Rows(RowNo).Cells("数量").Value = CDbl(RowIndex("数量")) * RowIndex("换算")
+                            DataGridView1前台销售.Rows(RowNo).Cells("数量").Value = CDbl(RowIndex("number")) * RowIndex("换算")
                             ' Amount is 单价 × 换算 × 数量, e.g. 1.5 × 12 × 2 = 36.
-                            DataGridView1前台销售.Rows(RowNo).Cells("金额").Value = RowIndex("单价") * RowIndex("换算") * RowIndex("数量")
+                            DataGridView1前台销售.Rows(RowNo).Cells("金额").Value = RowIndex("单价") * RowIndex("换算") * RowIndex("number")
                             DataGridView1前台销售.Rows(RowNo).Cells("成本价").Value = RowIndex("成本价")
                             DataGridView1前台销售.Rows(RowNo).Cells("净损益").ToolTipText = RowIndex("成本价")
                             DataGridView1前台销售.Rows(RowNo).Cells("换算").Value = RowIndex("换算")

@@ -48,7 +48,7 @@ Public Class Form2_VIP会员积分调整
             ' lone "-" makes CInt throw, so nothing is saved.
             intPoint = CInt(TextBox1目前积分.Text) + CInt(TextBox1本次调整积分.Text.Trim)
             ' The history row is written, and OK returned, only after the balance update succeeds.
-            If Database.exec("update vvip set 积分=" & intPoint & " where 编号=" & 调整积分VIPID) = True Then
+            If Database.exec("update vip set 积分=" & intPoint & " where carno=" & 调整积分VIPID) = True Then
                 ' Quotes in the note are doubled to stay inside the SQL literal; only the date
                 ' part is stored.
                 Database.exec("insert into 积分调整 (VIP编号,备注,操作时间,调整积分) values(" & 调整积分VIPID & ",'" & TextBox1备注.Text.Replace("'", "''") & "','" & DateTimePicker1.Value.ToString("yyyy-MM-dd") & "'," & TextBox1本次调整积分.Text.Trim & ")")

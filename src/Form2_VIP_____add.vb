@@ -73,7 +73,7 @@ Public Class Form2_VIP会员管理_add
             If 修改 Then
                 ' Fields map to reused column names. For example, homepage holds the card date,
                 ' SinaBlog the spending, 地址 the sex and TBao the 1/0 valid flag.
-                DataAccess.Database.ExecuteSql("UPDATE vip SET blog='" & VIPQQ.Replace("'", "''") & "',homepage='" & 办卡日期 & "',menberlevel='" & 备注.Replace("'", "''") & "',Accounter='" & 手机.Replace("'", "''") & "',cardno='" & 积分.Replace("'", "''") & "',id=N'" & 卡号.Replace("'", "''") & "',gooddata='" & 类别 & "' ,postalcode='" & 固定电话.Replace("'", "''") & "',companyPhoneNumber='" & 身份证.Replace("'", "''") & "',faxnumber='" & 条码.Replace("'", "''") & "',SinaBlog='" & 消费金额 & "',地址='" & sex & "',HuiyuanBH='" & 最近消费日期 & "',TBao='" & 有效 & "',我们的网店='' WHERE         carno=" & 修改id)
+                DataAccess.Database.ExecuteSql("UPDATE vip SET blog='" & VIPQQ.Replace("'", "''") & "',homepage='" & 办卡日期 & "',menberlevel='" & 备注.Replace("'", "''") & "',Accounter='" & 手机.Replace("'", "''") & "',积分='" & 积分.Replace("'", "''") & "',id=N'" & 卡号.Replace("'", "''") & "',gooddata='" & 类别 & "' ,postalcode='" & 固定电话.Replace("'", "''") & "',companyPhoneNumber='" & 身份证.Replace("'", "''") & "',faxnumber='" & 条码.Replace("'", "''") & "',SinaBlog='" & 消费金额 & "',地址='" & sex & "',HuiyuanBH='" & 最近消费日期 & "',TBao='" & 有效 & "',我们的网店='' WHERE         carno=" & 修改id)
                 MsgBox(姓名 & ",恭喜你，修改成功。")
                 Me.DialogResult = Windows.Forms.DialogResult.OK '1.让上级窗口知道我们关闭的原因
                 Me.Close() '2.关闭窗口
@@ -86,7 +86,7 @@ Public Class Form2_VIP会员管理_add
                     TextBox1VIP姓名.Focus()
                     Exit Sub
                 End If
-                If DataAccess.Database.ExecuteSql("INSERT INTO vip ( blog,  homepage,menberlevel,Accounter,cardno,id,gooddata,postalcode ,companyPhoneNumber,faxnumber,SinaBlog,metedate,HuiyuanBH,地址,我们的网店 ) VALUES (        '" & VIPQQ.Replace("'", "''") & "',  N'" & 办卡日期 & "', N'" & 备注.Replace("'", "''") & "', N'" & 手机.Replace("'", "''") & "', N'" & 积分.Replace("'", "''") & "', N'" & 卡号.Replace("'", "''") & "'  , '" & 类别 & "', N'" & 固定电话.Replace("'", "''") & "', N'" & 身份证.Replace("'", "''") & "', N'" & 条码.Replace("'", "''") & "', '" & 消费金额 & "', N'" & 姓名.Replace("'", "''") & "', N'" & 最近消费日期 & "', N'" & sex & "', '' )") Then
+                If DataAccess.Database.ExecuteSql("INSERT INTO vip ( blog,  homepage,menberlevel,Accounter,积分,id,gooddata,postalcode ,companyPhoneNumber,faxnumber,SinaBlog,metedate,HuiyuanBH,地址,我们的网店 ) VALUES (        '" & VIPQQ.Replace("'", "''") & "',  N'" & 办卡日期 & "', N'" & 备注.Replace("'", "''") & "', N'" & 手机.Replace("'", "''") & "', N'" & 积分.Replace("'", "''") & "', N'" & 卡号.Replace("'", "''") & "'  , '" & 类别 & "', N'" & 固定电话.Replace("'", "''") & "', N'" & 身份证.Replace("'", "''") & "', N'" & 条码.Replace("'", "''") & "', '" & 消费金额 & "', N'" & 姓名.Replace("'", "''") & "', N'" & 最近消费日期 & "', N'" & sex & "', '' )") Then
                     ' The button is told apart by its caption, so renaming the caption changes
                     ' this behaviour.
                     If CType(sender, Button).Text.Trim = "确定保存并新建" Then
@@ -153,7 +153,7 @@ Public Class Form2_VIP会员管理_add
                     TextBox1VIP手机.Text = RZD_SET.Rows(0).Item("companyPhoneNumber")
                     DateTimePicker1VIP办卡日期.Value = RZD_SET.Rows(0).Item("homepage")
                     DateTimePicker1VIP最近消费日期.Value = RZD_SET.Rows(0).Item("HuiyuanBH")
-                    TextBox1VIP积分.Text = RZD_SET.Rows(0).Item("cardno")
+                    TextBox1VIP积分.Text = RZD_SET.Rows(0).Item("积分")
                     TextBox1VIP电话.Text = RZD_SET.Rows(0).Item("Accounter")
                     TextBox1VIPQQ.Text = RZD_SET.Rows(0).Item("blog")
                     TextBox1vip备注.Text = RZD_SET.Rows(0).Item("menberlevel")

@@ -107,7 +107,7 @@ Partial Public Class Form2_商品批量导入
                                 End If
                             Next
                             If 判断字段是否存在于列表 = False Then
-                                Dim ss2 As Integer = DataAccess.Database.SQL_ADD("INSERT INTO yanse (NAME2) VALUES ('" & 字段 & "')")
+                                Dim ss2 As Integer = DataAccess.Database.SQL_ADD("INSERT INTO 颜色 (颜色) VALUES ('" & 字段 & "')")
                                 ListBox颜色.Items.Add(字段 & "/" & ss2)
                                 颜色 = ss2
                             End If
@@ -133,7 +133,7 @@ Partial Public Class Form2_商品批量导入
                                 End If
                             Next
                             If 判断字段是否存在于列表 = False Then
-                                Dim ssss2 As Integer = DataAccess.Database.SQL_ADD("INSERT INTO danwei (NAME2) VALUES ('" & 字段 & "')")
+                                Dim ssss2 As Integer = DataAccess.Database.SQL_ADD("INSERT INTO 单位表 (单位) VALUES ('" & 字段 & "')")
                                 ListBox单位.Items.Add(字段 & "/" & ssss2)
                                 单位 = ssss2
                             End If
@@ -202,9 +202,9 @@ Partial Public Class Form2_商品批量导入
                     End If
 
                     导入成功商品数 += 1
-                    Dim shangp商品编号 As Integer = DataAccess.Database.SQL_ADD("INSERT INTO shangp (" _
-                             & "beizhu,类别,商品名称,单位,供应商,规格型号,会员价,bohuojia,最大库存,最小库存," _
-                             & "商品编码,商品条码,shangjia,tejia,leishoujia,规格颜色,拼音助记,jifen) " _
+                    Dim shangp商品编号 As Integer = DataAccess.Database.SQL_ADD("INSERT INTO 商品表 (" _
+                             & "备注,类别,商品名称,单位,供应商,规格型号,会员价,预设进货价,库存上限,库存下限," _
+                             & "商品编码,商品条码,是否上架,是否特价,销售价,颜色,拼音助记,积分) " _
                                                       & "VALUES ('" & 商品备注 & "','" & 商品类别 & "','" & 商品名称 & "','" & 单位 & "','" & 供应商 & "','" & 规格型号 & "','" & 会员价 _
                                                       & "','" & 预设进货价 & "','" & 最大存量 & "','" & 最小存量 & "','" & 商品编码 & "','" & 商品条码 & "','" & isTrendingGD & "','" & iSTJ & "','" & 零售价 _
                                                       & "','" & 颜色 & "','" & 拼音代码 & "','" & isJF & "')")
@@ -214,11 +214,11 @@ Partial Public Class Form2_商品批量导入
 
                         For c As Integer = 0 To ListBox仓库.Items.Count - 1
                             Dim 获取仓库ID As Integer = ListBox仓库.Items(c).ToString
-                            Dim dt As DataTable = DataAccess.Database.SQL_SELECT_DataTable("select id from cangku where 仓库=" & 获取仓库ID & " and 商品编号=" & shangp商品编号)
+                            Dim dt As DataTable = DataAccess.Database.SQL_SELECT_DataTable("select id from cangku where 仓库=" & 获取仓库ID & " and 商品ID=" & shangp商品编号)
                             If dt.Rows.Count = 0 Then
 
                                 DataAccess.Database.SQL_EXEC("INSERT INTO cangku (" _
-                             & "仓库,商品编号,库存量" _
+                             & "仓库,商品ID,库存量" _
                              & ") " _
                                                       & "VALUES ('" & 获取仓库ID & "','" & shangp商品编号 & "','0')")
 

@@ -39,22 +39,22 @@ Public Class Form2_库存调整历史记录
             ' The status clause opens the WHERE that the date clause and sqlstr append to with
             ' "and". Status codes follow the radio names: 1 reviewed, 0 not reviewed, 2 deleted.
             If RadioButton1全部.Checked = True Then
-                CustomerId = " where (S.Id>0) "
+                CustomerId = " where (S.调整历史单据_id>0) "
             ElseIf RadioButton1已审核.Checked = True Then
                 CustomerId = " Where (S.IsChecked =1) "
             ElseIf RadioButton1未审核.Checked = True Then
-                CustomerId = " Where (S.IsChecked =0) and not S.Id is null "
+                CustomerId = " Where (S.IsChecked =0) and not S.调整历史单据_id is null "
             ElseIf RadioButton1已删除.Checked = True Then
                 CustomerId = " Where (S.IsChecked =2) "
             End If
             ' Only ticked pickers filter: both give an inclusive range, one gives an open-ended
             ' bound, none gives no date filter.
             If DateTimePicker1从.Checked = True And DateTimePicker1到.Checked = True Then
-                dtFrom = " and (S.Date  between '" & DateTimePicker1从.Value.ToString("yyyy/MM/dd") & "' and '" & DateTimePicker1到.Value.ToString("yyyy/MM/dd") & "') "
+                dtFrom = " and (S.调整日期  between '" & DateTimePicker1从.Value.ToString("yyyy/MM/dd") & "' and '" & DateTimePicker1到.Value.ToString("yyyy/MM/dd") & "') "
             ElseIf DateTimePicker1从.Checked = True Then
-                dtFrom = " and S.Date >= '" & DateTimePicker1从.Value.ToString("yyyy/MM/dd") & "' "
+                dtFrom = " and S.调整日期 >= '" & DateTimePicker1从.Value.ToString("yyyy/MM/dd") & "' "
             ElseIf DateTimePicker1到.Checked = True Then
-                dtFrom = " and S.Date <= '" & DateTimePicker1到.Value.ToString("yyyy/MM/dd") & "' "
+                dtFrom = " and S.调整日期 <= '" & DateTimePicker1到.Value.ToString("yyyy/MM/dd") & "' "
             End If
             Try
                 ' The old binding is dropped before the new table is attached.
@@ -62,13 +62,13 @@ Public Class Form2_库存调整历史记录
             Catch ex As Exception
             End Try
             当前查询语句 = ""
-            Dim str As String = "select S.Id,S.Date ,customer.full_name 客户全称 ,S.BillNo ,S.Name ,S.Telephone ,S.Address ,S.Comment,S.Sum,S.IsChecked,user.full_name 经办人" & _
-                    " from tSaleOrderDeleted S join tCustomer customer on S.CustomerId =customer.id left join tUser user on S.Operator = user.id  " & _
-                    标记 & CustomerId & dtFrom & sqlstr & " Order By S.[Date] desc"
+            Dim str As String = "select S.调整历史单据_id,S.调整日期 ,customer.gysmc 客户全称 ,S.调整单据编号 ,S.Name ,S.Telephone ,S.Address ,S.单据备注,S.单据金额,S.IsChecked,user.full_name 经办人" & _
+                    " from 库存调整order S join 公司_客户供应商表 customer on S.CustomerId =customer.ID left join tUser user on S.Operator = user.id  " & _
+                    标记 & CustomerId & dtFrom & sqlstr & " Order By S.[调整日期] desc"
             If 标记 = "客户订单" Then
-                str = "select S.Id,S.Date ,customer.full_name 客户全称 ,S.BillNo ,S.Name ,S.Telephone ,S.Address ,S.Comment,S.Sum,S.IsChecked,user.full_name 经办人" & _
-                    " from tSaleOrderDeleted S join tCustomer customer on S.CustomerId =customer.id left join tUser user on S.Operator = user.id  " & _
-                    标记 & CustomerId & dtFrom & sqlstr & " Order By S.[Date] desc"
+                str = "select S.调整历史单据_id,S.调整日期 ,customer.gysmc 客户全称 ,S.调整单据编号 ,S.Name ,S.Telephone ,S.Address ,S.单据备注,S.单据金额,S.IsChecked,user.full_name 经办人" & _
+                    " from 库存调整order S join 公司_客户供应商表 customer on S.CustomerId =customer.ID left join tUser user on S.Operator = user.id  " & _
+                    标记 & CustomerId & dtFrom & sqlstr & " Order By S.[调整日期] desc"
                 Me.DataGridView1.Columns("Column1客户ID").HeaderText = "客户全称"
                 Me.DataGridView1.Columns("Column1客户ID").Visible = True
             Else

@@ -59,22 +59,22 @@ Public Class Form2_商品条码_模板设计
 
                 ' Only the first row is used. With zero rows, every company parameter keeps the
                 ' template's value.
-                Dim dtsingle As DataTable = DataAccess.Database.Excute_SQL_Datatable("SELECT * from t_内部企业信息")
+                Dim dtsingle As DataTable = DataAccess.Database.Excute_SQL_Datatable("SELECT * from 公司资料")
                 If dtsingle.Rows.Count > 0 Then
 
                     ' ParameterByName returns Nothing when the template lacks that name, so each
                     ' is guarded and a template may use any subset of these parameters.
                     If (Not (MyReport.ParameterByName("__Company__") Is Nothing)) Then
-                        MyReport.ParameterByName("__Company__").AsString = dtsingle.Rows(0)("单位名称").ToString
+                        MyReport.ParameterByName("__Company__").AsString = dtsingle.Rows(0)("公司名称").ToString
                     End If
                     If (Not (MyReport.ParameterByName("__Oper__") Is Nothing)) Then
                         MyReport.ParameterByName("__Oper__").AsString = dtsingle.Rows(0)("经手人").ToString
                     End If
                     If (Not (MyReport.ParameterByName("__Tel__") Is Nothing)) Then
-                        MyReport.ParameterByName("__Tel__").AsString = dtsingle.Rows(0)("固定电话").ToString
+                        MyReport.ParameterByName("__Tel__").AsString = dtsingle.Rows(0)("电话").ToString
                     End If
                     If (Not (MyReport.ParameterByName("__Add__") Is Nothing)) Then
-                        MyReport.ParameterByName("__Add__").AsString = dtsingle.Rows(0)("单位地址").ToString
+                        MyReport.ParameterByName("__Add__").AsString = dtsingle.Rows(0)("门面地址").ToString
                     End If
                     If (Not (MyReport.ParameterByName("__HeadLine__") Is Nothing)) Then
                         MyReport.ParameterByName("__HeadLine__").AsString = dtsingle.Rows(0)("报头横幅").ToString
@@ -104,11 +104,11 @@ Public Class Form2_商品条码_模板设计
                     ' The logo path is AppDir & "\Logo\" & the stored name, so "a.png" gives
                     ' AppDir\Logo\a.png. It is applied only when that file exists and the template
                     ' has a Pic_Logo control.
-                    If Not dtsingle.Rows(0)("企业LOGO") Is Nothing Then
-                        If My.Computer.FileSystem.FileExists(AppGlobals.ErrorLogger.AppDir & "\Logo\" & dtsingle.Rows(0)("企业LOGO").ToString) Then
+                    If Not dtsingle.Rows(0)("LOGO") Is Nothing Then
+                        If My.Computer.FileSystem.FileExists(AppGlobals.ErrorLogger.AppDir & "\Logo\" & dtsingle.Rows(0)("LOGO").ToString) Then
                             If (Not (MyReport.ControlByName("Pic_Logo") Is Nothing)) Then
                                 MyReport.ControlByName("Pic_Logo").AsPictureBox.ImageFile = AppGlobals.ErrorLogger.AppDir & "\Logo\" & _
-                                    dtsingle.Rows(0)("企业LOGO").ToString
+                                    dtsingle.Rows(0)("LOGO").ToString
 
                             End If
                         End If

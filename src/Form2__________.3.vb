@@ -17,7 +17,7 @@ Public Class Form2_盘点_分类批量导入
                 Global.AppGlobals.ErrorLogger.ShowErrorBox(ex)
             End Try
             Dim str As String = ""
-            Dim dtb As DataTable = Global.DataAccess.Database.数据库查询("select * from product_kind where father=0")
+            Dim dtb As DataTable = Global.DataAccess.Database.数据库查询("select * from 商品类别表 where father=0")
             treeview填充(0, TreeView1类别.Nodes, dtb)
             TreeView1类别.ExpandAll()
         Catch ex As Exception
@@ -30,8 +30,8 @@ Public Class Form2_盘点_分类批量导入
         Dim 节点 As TreeNode = Nothing
         For Each row As DataRow In dtbs
             节点 = New TreeNode
-            节点.Text = row("name").ToString
-            节点.Tag = row("id").ToString & "/" & row("name").ToString
+            节点.Text = row("类别名称").ToString
+            节点.Tag = row("id").ToString & "/" & row("类别名称").ToString
             treeview填充(Convert.ToInt32(row("id").ToString), 节点.Nodes, 数据表) '由于是一个表装了所有数据,下面一个节点直接接第一个.
             节点集合.Add(节点)
         Next
@@ -50,7 +50,7 @@ Public Class Form2_盘点_分类批量导入
             Dim str(0) As Char
             str(0) = "/"
             Dim 当前分类数据() As String = 当前分类.Split(str)
-            Dim dtb As DataTable = Global.DataAccess.Database.数据库查询("select * from product_kind")
+            Dim dtb As DataTable = Global.DataAccess.Database.数据库查询("select * from 商品类别表")
             If dtb.Rows.Count > 0 Then
                 str产品类别 = ""
                 查询子分类(当前分类数据(0), dtb)
@@ -78,31 +78,31 @@ Public Class Form2_盘点_分类批量导入
     End Sub
     Private Sub Button1确定导入_Click(ByVal 发件人 As System.Object, ByVal 事件 As System.EventArgs) Handles Button1确定导入.Click
         Try
-            返回sql条件 = "and pr.kind like '" & str产品类别 & "%"
+            返回sql条件 = "and pr.类别 like '" & str产品类别 & "%"
             If Me.RadioButton1全部分类商品.Checked = True Then
                 返回sql条件 = ""
             End If
             If Me.RadioButton1本月未盘点商品.Checked = True Then
                 返回sql条件 = ""
-                Dim dtb As DataTable = Global.DataAccess.Database.数据库查询("select * from (select sale_detail.* from sale_detail left join inventory on sale_detail.inventory_id=inventory.id where inventory.ok=1 and year(inventory.okTime)*100+MONTH(inventory.okTime)=" & DateTime.Now.ToString("yyyyMM") & ")") '找出本月已经盘点了的商品.
+                Dim dtb As DataTable = Global.DataAccess.Database.数据库查询("select * from (select 库存调整明细.* from 库存调整明细 left join 库存调整order on 库存调整明细.调整历史单据_id=库存调整order.调整历史单据_id where 库存调整order.IsChecked=1 and year(库存调整order.okTime)*100+MONTH(库存调整order.okTime)=" & DateTime.Now.ToString("yyyyMM") & ")") '找出本月已经盘点了的商品.
                 Dim sqlstr As String = ""
                 If dtb.Rows.Count > 0 Then
                     Dim n As Integer = 0
                     For Each row As DataRow In dtb.Rows
                         If n = 0 Then
-                            sqlstr = row("bar_code").ToString.Replace("'", "''")
+                            sqlstr = row("条码").ToString.Replace("'", "''")
                             n = 1
                         Else
-                            sqlstr = sqlstr & "','" & row("bar_code").ToString.Replace("'", "''")
+                            sqlstr = sqlstr & "','" & row("条码").ToString.Replace("'", "''")
                         End If
                     Next
-                    返回sql条件 = "and pr.bar_code not in ('" & sqlstr & "')"
+                    返回sql条件 = "and pr.商品条码 not in ('" & sqlstr & "')"
                 End If
             End If
             If Me.RadioButton1只选择上架商品.Checked = True Then
-                返回sql条件 = 返回sql条件 & "and pr.bar_code not like '%_X'"
+                返回sql条件 = 返回sql条件 & "and pr.商品条码 not like '%_X'"
             ElseIf Me.RadioButton1只选择下架商品.Checked = True Then
-                返回sql条件 = 返回sql条件 & "and pr.bar_code not like '%_S'"
+                返回sql条件 = 返回sql条件 & "and pr.商品条码 not like '%_S'"
             End If
             DialogResult = System.Windows.Forms.DialogResult.OK
         Catch ex As Exception

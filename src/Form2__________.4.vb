@@ -247,7 +247,7 @@ Public Class Form2_采购进货_历史单据
             ' unbound afterwards, but the totals labels are left unchanged.
             If InputBox("请输入密码", "请输入恒源科技密码") = AppGlobals.ErrorLogger.AdminPassword Then
                 DataAccess.Database.ExecuteNonQuery("truncate table 单据订单表;")
-                DataAccess.Database.ExecuteNonQuery("truncate table 单据订单附加表;")
+                DataAccess.Database.ExecuteNonQuery("truncate table 采购_副单;")
                 Me.DataGridView1.DataSource = Nothing
             End If
         Catch ex As Exception

@@ -28,18 +28,18 @@ Public Class Form2_商品中心_批量操作
             ComboBox1商品类别.Items.Add(New AppGlobals.ErrorLogger.ComboItem("", "主目录"))
             ComboBox1批量折扣_商品类别.Items.Add(New AppGlobals.ErrorLogger.ComboItem("", "主目录"))
             ComboBox1批量特价_商品类别.Items.Add(New AppGlobals.ErrorLogger.ComboItem("", "主目录"))
-            Dim dt As DataTable = DataAccess.Database.GetDataTable("SELECT 商品类别ID,ssfl1,等级,最后一级,排列顺序 FROM 公司_商品类别表 ORDER BY 序列号 ASC")
+            Dim dt As DataTable = DataAccess.Database.GetDataTable("SELECT ID,类别名称,father,ID,father FROM 商品类别表 ORDER BY father ASC")
             Dim rows As DataRow() = dt.Select(ProcessMemory.ProcessPatcher.LoadResourceString(105184))
 
             For i As Integer = 0 To rows.Length - 1
-                ComboBox1商品类别.Items.Add(New AppGlobals.ErrorLogger.ComboItem(rows(i)("ssfl1").ToString(), rows(i)("商品类别ID").ToString()))
-                AppGlobals.ErrorLogger.AddSubCategories(CInt(rows(i)("最后一级").ToString()), CInt(rows(i)("排列顺序").ToString()), 0, dt, ComboBox1商品类别, 0, CStr(刷新数据类型))
+                ComboBox1商品类别.Items.Add(New AppGlobals.ErrorLogger.ComboItem(rows(i)("类别名称").ToString(), rows(i)("ID").ToString()))
+                AppGlobals.ErrorLogger.AddSubCategories(CInt(rows(i)("ID").ToString()), CInt(rows(i)("father").ToString()), 0, dt, ComboBox1商品类别, 0, CStr(刷新数据类型))
 
-                ComboBox1批量折扣_商品类别.Items.Add(New AppGlobals.ErrorLogger.ComboItem(rows(i)("ssfl1").ToString(), rows(i)("商品类别ID").ToString()))
-                AppGlobals.ErrorLogger.AddSubCategories(CInt(rows(i)("最后一级").ToString()), CInt(rows(i)("排列顺序").ToString()), 0, dt, ComboBox1批量折扣_商品类别, 0, CStr(刷新数据类型))
+                ComboBox1批量折扣_商品类别.Items.Add(New AppGlobals.ErrorLogger.ComboItem(rows(i)("类别名称").ToString(), rows(i)("ID").ToString()))
+                AppGlobals.ErrorLogger.AddSubCategories(CInt(rows(i)("ID").ToString()), CInt(rows(i)("father").ToString()), 0, dt, ComboBox1批量折扣_商品类别, 0, CStr(刷新数据类型))
 
-                ComboBox1批量特价_商品类别.Items.Add(New AppGlobals.ErrorLogger.ComboItem(rows(i)("ssfl1").ToString(), rows(i)("商品类别ID").ToString()))
-                AppGlobals.ErrorLogger.AddSubCategories(CInt(rows(i)("最后一级").ToString()), CInt(rows(i)("排列顺序").ToString()), 0, dt, ComboBox1批量特价_商品类别, 0, CStr(刷新数据类型))
+                ComboBox1批量特价_商品类别.Items.Add(New AppGlobals.ErrorLogger.ComboItem(rows(i)("类别名称").ToString(), rows(i)("ID").ToString()))
+                AppGlobals.ErrorLogger.AddSubCategories(CInt(rows(i)("ID").ToString()), CInt(rows(i)("father").ToString()), 0, dt, ComboBox1批量特价_商品类别, 0, CStr(刷新数据类型))
             Next
             ComboBox1商品类别.SelectedIndex = 0
             ComboBox1批量折扣_商品类别.SelectedIndex = 0
@@ -57,19 +57,19 @@ Public Class Form2_商品中心_批量操作
             Catch ex As Exception
             End Try
             Dim dt As DataTable
-            dt = DataAccess.Database.GetDataTable("SELECT gysID,gysmc FROM 公司_客户供应商表 WHERE fl=1")
+            dt = DataAccess.Database.GetDataTable("SELECT ID,gysmc FROM 公司_客户供应商表 WHERE fl=1")
             If dt.Rows.Count > 0 Then
                 ComboBox1供应商.DisplayMember = "gysmc"
-                ComboBox1供应商.ValueMember = "gysID"
+                ComboBox1供应商.ValueMember = "ID"
                 ComboBox1批量折扣_供应商.DisplayMember = "gysmc"
-                ComboBox1批量折扣_供应商.ValueMember = "gysID"
+                ComboBox1批量折扣_供应商.ValueMember = "ID"
                 ComboBox1批量特价_供应商.DisplayMember = "gysmc"
-                ComboBox1批量特价_供应商.ValueMember = "gysID"
+                ComboBox1批量特价_供应商.ValueMember = "ID"
             End If
             ' The blank 主目录 row is inserted at index 0 even when the table is empty, so each
             ' supplier box always has a "no supplier filter" entry.
             Dim dr As DataRow = dt.NewRow
-            dr("gysID") = ""
+            dr("ID") = ""
             dr("gysmc") = "主目录"
             dt.Rows.InsertAt(dr, 0)
             ' All three boxes bind the same DataTable, so its rows are shared between them.
@@ -113,25 +113,25 @@ Public Class Form2_商品中心_批量操作
             ' first tab targets products whose stock is exactly 0.
             Select Case 库存类别
                 Case "库存数"
-                    条件 = "AND 库存数=" & 库存数 '现有库存数
+                    条件 = "AND 库存=" & 库存数 '现有库存数
                 Case ">"
-                    条件 = "AND 库存数>" & 库存数 '大于某个值
+                    条件 = "AND 库存>" & 库存数 '大于某个值
                 Case "<"
-                    条件 = "AND 库存数<" & 库存数 '小于某个值
+                    条件 = "AND 库存<" & 库存数 '小于某个值
             End Select
             ' A blank or non-positive ID adds no supplier filter. A non-numeric ID makes CDbl
             ' throw, which is logged, and no update runs.
             If 供应商ID.Trim() <> "" AndAlso CDbl(供应商ID) > 0 Then
-                条件 = 条件 & " AND 供应商ID=" & 供应商ID
+                条件 = 条件 & " AND 供应商=" & 供应商ID
             End If
             If 商品类别ID.Trim() <> "" AndAlso CDbl(商品类别ID) > 0 Then
-                条件 = 条件 & " AND 所属一级分类=" & 商品类别ID
+                条件 = 条件 & " AND 类别=" & 商品类别ID
             End If
             Dim 处理方式 As Integer = 1
             If RadioButton1下架处理.Checked Then 处理方式 = 0
             ' WHERE 1=1 lets every filter start with AND. With no filters chosen, every product
             ' row is updated. ssxj becomes 0 for 下架处理 and 1 otherwise.
-            If DataAccess.Database.ExecuteSql("UPDATE 公司_商品资料表 SET ssxj=" & CStr(处理方式) & " WHERE 1=1 " & 条件) Then
+            If DataAccess.Database.ExecuteSql("UPDATE 商品表 SET 是否上架=" & CStr(处理方式) & " WHERE 1=1 " & 条件) Then
                 需要刷新的 = True
                 AppGlobals.ErrorLogger.ShowMessage("提示", "恭喜，批量操作完成！", True)
             End If
@@ -178,12 +178,12 @@ Public Class Form2_商品中心_批量操作
 
             Dim 条件 As String = ""
             If 供应商ID.Trim() <> "" AndAlso CDbl(供应商ID) > 0 Then
-                条件 = 条件 & " AND 供应商ID=" & 供应商ID
+                条件 = 条件 & " AND 供应商=" & 供应商ID
             End If
             If 商品类别ID.Trim() <> "" AndAlso CDbl(商品类别ID) > 0 Then
-                条件 = 条件 & " AND 所属一级分类=" & 商品类别ID
+                条件 = 条件 & " AND 类别=" & 商品类别ID
             End If
-            If DataAccess.Database.ExecuteSql("UPDATE 公司_商品资料表 SET ssxsfd=" & 销售折扣 & " WHERE 1=1 " & 条件) Then
+            If DataAccess.Database.ExecuteSql("UPDATE 商品表 SET 销售折扣=" & 销售折扣 & " WHERE 1=1 " & 条件) Then
                 需要刷新的 = True
                 AppGlobals.ErrorLogger.ShowMessage("提示", "恭喜，批量设置折扣完成！", True)
             End If
@@ -203,12 +203,12 @@ Public Class Form2_商品中心_批量操作
 
             Dim 条件 As String = ""
             If 供应商ID.Trim() <> "" AndAlso CDbl(供应商ID) > 0 Then
-                条件 = 条件 & " AND 供应商ID=" & 供应商ID
+                条件 = 条件 & " AND 供应商=" & 供应商ID
             End If
             If 商品类别ID.Trim() <> "" AndAlso CDbl(商品类别ID) > 0 Then
-                条件 = 条件 & " AND 所属一级分类=" & 商品类别ID
+                条件 = 条件 & " AND 类别=" & 商品类别ID
             End If
-            If DataAccess.Database.ExecuteSql("UPDATE 公司_商品资料表 SET 特价商品=" & CStr(处理方式) & " WHERE 1=1 " & 条件) Then
+            If DataAccess.Database.ExecuteSql("UPDATE 商品表 SET 是否特价=" & CStr(处理方式) & " WHERE 1=1 " & 条件) Then
                 需要刷新的 = True
                 AppGlobals.ErrorLogger.ShowMessage("提示", "恭喜，批量设置特价商品完成！", True)
             End If

@@ -22,14 +22,14 @@ Public Class Form2_商品中心_添加新产品
             Catch ex As Exception
                 Call AppGlobals.ErrorLogger.LogError(ex)
             End Try
-            Dim 数据 As DataTable = DataAccess.Database.GetTable("select ID,类别名称,Top from 商品类别表 order by Top ")
+            Dim 数据 As DataTable = DataAccess.Database.GetTable("select ID,类别名称,father from 商品类别表 order by father ")
             Dim dr() As DataRow
-            dr = 数据.Select("Top>=0")
+            dr = 数据.Select("father>=0")
 
             For 计数 As Integer = 0 To dr.Length - 1
 
                 ComboBox1商品类别.Items.Add(New AppGlobals.ErrorLogger.ComboItem(dr(计数)("类别名称").ToString, dr(计数)("ID").ToString))
-                Call AppGlobals.ErrorLogger.AddSubCategories(CInt(dr(计数)("ID").ToString), CInt(dr(计数)("Top").ToString), 0, 数据, ComboBox1商品类别, 0, CStr(类别层级))
+                Call AppGlobals.ErrorLogger.AddSubCategories(CInt(dr(计数)("ID").ToString), CInt(dr(计数)("father").ToString), 0, 数据, ComboBox1商品类别, 0, CStr(类别层级))
 
             Next
             ComboBox1商品类别.SelectedIndex = 0
@@ -48,9 +48,9 @@ Public Class Form2_商品中心_添加新产品
             Catch ex As Exception
 
             End Try
-            Dim 数据 As DataTable = DataAccess.Database.GetTable("select * from 供应商表 order by ID ")
+            Dim 数据 As DataTable = DataAccess.Database.GetTable("select * from 公司_客户供应商表 order by ID ")
             If 数据.Rows.Count > 0 Then
-                ComboBox1供应商.DisplayMember = "供应商"
+                ComboBox1供应商.DisplayMember = "gysmc"
                 ComboBox1供应商.ValueMember = "ID"
             End If
             ComboBox1供应商.DataSource = 数据
@@ -370,9 +370,9 @@ Public Class Form2_商品中心_添加新产品
                 If int产品id > 0 Then
                     For 计数 As Integer = 0 To ListBox仓库.Items.Count - 1
                         Dim int仓库 As Integer = ListBox仓库.Items(计数).ToString
-                        Dim 数据 As DataTable = DataAccess.Database.GetTable("select * from 商品库存存放表 where 仓库=" & int仓库 & " and 商品ID=" & int产品id)
+                        Dim 数据 As DataTable = DataAccess.Database.GetTable("select * from cangku where 仓库=" & int仓库 & " and 商品ID=" & int产品id)
                         If 数据.Rows.Count = 0 Then
-                            DataAccess.Database.Execute("insert into 商品库存存放表 (仓库,商品ID) values (" & int仓库 & "," & int产品id & ")")
+                            DataAccess.Database.Execute("insert into cangku (仓库,商品ID) values (" & int仓库 & "," & int产品id & ")")
                         End If
                     Next
 

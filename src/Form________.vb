@@ -57,7 +57,7 @@ Public Class Form_前台销售_解单
                     Dim 订单id As Integer = DataGridView1.CurrentRow.Cells(6).Value.ToString
                     ' Lines are deleted before the order header, so a failure between the two
                     ' statements leaves a header with no lines rather than lines with no header.
-                    DataAccess.Database.DeleteReader("delete from 前台销售_历史订单_明细 where 订单id=" & 订单id)
+                    DataAccess.Database.DeleteReader("delete from 销售明细 where 订单id=" & 订单id)
                     DataAccess.Database.DeleteReader("delete from 前台销售_历史订单 where 订单id=" & 订单id)
                     ' The grid row is removed only after both deletes succeed; on any exception it
                     ' stays visible.

@@ -16,7 +16,7 @@ Public Class Form_前台销售_历史订单
 
                 Dim sql As String = ""
 
-                sql = " order by Ddid desc "
+                sql = " order by 订单id desc "
 
                 读取数据(sql)
 
@@ -41,14 +41,14 @@ Public Class Form_前台销售_历史订单
             End If
             ' At most 50 rows come back. 天数 counts day boundaries from Dddate to the server clock,
             ' so an order from three days back gives 3.
-            Dim dt As DataTable = DataAccess.Database.ExecuteDataTable("select top 50 *,datediff(day,Dddate,getdate()) as 天数 from 单据 where " + sql + "")
+            Dim dt As DataTable = DataAccess.Database.ExecuteDataTable("select top 50 *,datediff(day,归档日期,getdate()) as 天数 from 前台销售_历史订单 where " + sql + "")
             '读取当前表数据到表格中
             If dt.Rows.Count > 0 Then
                 Column1单号.DataPropertyName = "输入时间"
                 Column1操作员.DataPropertyName = "单号"
-                Column1备注.DataPropertyName = "ID"
-                Column1订单id.DataPropertyName = "Ddid"
-                Column1金额.DataPropertyName = "drddjine"
+                Column1备注.DataPropertyName = "订单id"
+                Column1订单id.DataPropertyName = "订单id"
+                Column1金额.DataPropertyName = "金额"
                 Column1日期.DataPropertyName = "总帐金额"
 
                 Column1数量.DataPropertyName = "ZHSZHANGKUANjinE"
@@ -82,11 +82,11 @@ Public Class Form_前台销售_历史订单
             ' With both dates checked the range is inclusive. With only one checked the bound is
             ' strict.
             If Me.DateTimePicker1.Checked And Me.DateTimePicker2.Checked Then
-                sql = sql + " and Dddate between '" + Me.DateTimePicker1.Value.ToString("") + "' and '" + Me.DateTimePicker2.Value.ToString("") + "' "
+                sql = sql + " and 归档日期 between '" + Me.DateTimePicker1.Value.ToString("") + "' and '" + Me.DateTimePicker2.Value.ToString("") + "' "
             ElseIf Me.DateTimePicker1.Checked Then
-                sql = sql + "and Dddate>'" + Me.DateTimePicker1.Value.ToString("") + "' "
+                sql = sql + "and 归档日期>'" + Me.DateTimePicker1.Value.ToString("") + "' "
             ElseIf Me.DateTimePicker2.Checked Then
-                sql = sql + "and Dddate<'" + Me.DateTimePicker2.Value.ToString("") + "' "
+                sql = sql + "and 归档日期<'" + Me.DateTimePicker2.Value.ToString("") + "' "
             End If
             读取数据(sql)
         Catch ex As Exception
@@ -100,7 +100,7 @@ Public Class Form_前台销售_历史订单
             ' Quick periods are rolling windows ending now, not calendar ones. At 10:00 this takes
             ' orders after 10:00 the day before, and the other buttons count back 7, 30, 120 and
             ' 360 days the same way.
-            Dim sql As String = " and dateadd(day,+1,Dddate) > getdate() and Dddate< getdate() "
+            Dim sql As String = " and dateadd(day,+1,归档日期) > getdate() and 归档日期< getdate() "
             读取数据(sql)
         Catch ex As Exception
 
@@ -109,7 +109,7 @@ Public Class Form_前台销售_历史订单
     Private Sub Button本周_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button本周.Click
 
         Try
-            Dim sql As String = " and dateadd(day,+7,Dddate) > getdate() and Dddate< getdate() "
+            Dim sql As String = " and dateadd(day,+7,归档日期) > getdate() and 归档日期< getdate() "
             读取数据(sql)
         Catch ex As Exception
 
@@ -118,7 +118,7 @@ Public Class Form_前台销售_历史订单
     Private Sub Button本月_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button本月.Click
 
         Try
-            Dim sql As String = " and dateadd(day,+30,Dddate) > getdate() and Dddate< getdate() "
+            Dim sql As String = " and dateadd(day,+30,归档日期) > getdate() and 归档日期< getdate() "
             读取数据(sql)
         Catch ex As Exception
 
@@ -128,7 +128,7 @@ Public Class Form_前台销售_历史订单
     Private Sub Button本季_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button本季.Click
 
         Try
-            Dim sql As String = " and dateadd(day,+120,Dddate) > getdate() and Dddate< getdate() "
+            Dim sql As String = " and dateadd(day,+120,归档日期) > getdate() and 归档日期< getdate() "
             读取数据(sql)
         Catch ex As Exception
 
@@ -137,7 +137,7 @@ Public Class Form_前台销售_历史订单
     Private Sub Button1本年_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1本年.Click
 
         Try
-            Dim sql As String = " and dateadd(day,+360,Dddate) > getdate() and Dddate< getdate() "
+            Dim sql As String = " and dateadd(day,+360,归档日期) > getdate() and 归档日期< getdate() "
             读取数据(sql)
         Catch ex As Exception
 

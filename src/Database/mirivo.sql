@@ -12,8 +12,10 @@
 -- and column differently in different files; each given SQL statement in src/
 -- now uses the names below. A table's name is the one with the most columns
 -- and statements; a column's name is the one most statements use (ties: the
--- name the chosen table already used, else the name used for the same thing
--- elsewhere in the schema). Case-only differences (ID/id) are one name.
+-- name the chosen table already used, else the clearer one). Where two
+-- statements pass different columns to the same helper in the same place,
+-- they are one column (商品类别表.father). Case-only differences (ID/id) are
+-- one name.
 --
 -- Renamed tables (old name -> name used now)
 --   shangp, 公司_商品资料表, tb_产品, 商品, 货品, data_products,
@@ -38,23 +40,23 @@
 --     名称 -> 商品名称; 最小单位 -> 单位; 供应商ID, 客户id -> 供应商;
 --     规格 -> 规格型号; 数量 (采购数量表) -> 会员价; bohuojia, 进货价, cost -> 预设进货价;
 --     最大库存 -> 库存上限; 最小库存 -> 库存下限; 编码, 商品编号, 货品编号 -> 商品编码;
---     商品条码, 商品id (采购数量表), bar_code -> 条码;
+--     条码, 商品id (采购数量表), bar_code (pr.) -> 商品条码;
 --     shangjia, ssxj, 在售, 是否在库存显示 -> 是否上架; tejia, 特价商品, 商品折扣 -> 是否特价;
 --     leishoujia -> 销售价; 规格颜色, 商品颜色_id -> 颜色; ssxsfd, 商品折扣率 -> 销售折扣;
 --     jifen -> 积分; 生产日期 -> 制单时间; beizhu -> 备注; 库存数, 库存数量 -> 库存
 --   商品类别表: 商品类别ID, 最后一级 -> ID; ssfl1, name -> 类别名称;
 --     Top, 等级, 排列顺序, 序列号 -> father (parent category id; Top is reserved in T-SQL)
 --   颜色: NAME2 -> 颜色        单位表: NAME2 -> 单位
---   公司_客户供应商表: gysID -> ID; gysmc, full_name -> 供应商
+--   公司_客户供应商表: gysID -> ID; 供应商, full_name -> gysmc
 --   仓库: 仓库类型 -> 仓库名称
---   cangku: 商品编号, 订单缓冲_采购数量表id -> 商品ID; 缓冲单号id -> 仓库; 库存量 -> 库存
---   单据订单表: ID, 采购ID -> 订单ID; 订单单号 -> 单据编号; 采购日期 -> 单据日期;
+--   cangku: 商品编号, 订单缓冲_采购数量表id -> 商品ID; 缓冲单号id -> 仓库; 库存 -> 库存量
+--   单据订单表: ID, 采购ID -> 订单ID; 单据编号 -> 订单单号; 采购日期 -> 单据日期;
 --     仓库 -> 进货仓库; 成本金额 -> 金额; 操作员工 -> 最后操作员;
---     最后更新日期 -> 最后更新时间
+--     最后更新时间 -> 最后更新日期
 --   采购_副单: 购货单据编号 -> 单据编号; 购货日期 -> 采购日期; 购货数量 -> 数量;
 --     购货原价 -> 限价价格; 购货金额 -> 合计
 --   前台销售_历史订单: Ddid, ID (单据) -> 订单id; 单据编号 -> 单号;
---     Dddate, 归档日期 -> 销售日期; drddjine -> 金额
+--     Dddate, 销售日期 -> 归档日期; drddjine -> 金额
 --   销售明细: 品名 -> 商品名称; 规格 -> 型号; 数量, 销售数量 -> number;
 --     销售单据编号 -> 小票单号; 销售原价 -> 单价; 销售金额 -> 合计; 仓库名 -> 仓库名称;
 --     订单备注 -> 备注
@@ -163,7 +165,7 @@ GO
 
 CREATE TABLE 公司_客户供应商表 (
     ID int IDENTITY(1,1) PRIMARY KEY,
-    供应商 nvarchar(100) NOT NULL DEFAULT '',
+    gysmc nvarchar(100) NOT NULL DEFAULT '',
     fl int NOT NULL DEFAULT 1
 )
 GO
@@ -171,7 +173,7 @@ GO
 CREATE TABLE 商品表 (
     ID int IDENTITY(1,1) PRIMARY KEY,
     商品编码 nvarchar(50) NOT NULL DEFAULT '',
-    条码 nvarchar(50) NOT NULL DEFAULT '',
+    商品条码 nvarchar(50) NOT NULL DEFAULT '',
     商品名称 nvarchar(100) NOT NULL DEFAULT '',
     规格型号 nvarchar(100) NOT NULL DEFAULT '',
     类别 int NOT NULL DEFAULT 0,
@@ -205,7 +207,7 @@ CREATE TABLE cangku (
     id int IDENTITY(1,1) PRIMARY KEY,
     仓库 int NOT NULL DEFAULT 0,
     商品ID int NOT NULL DEFAULT 0,
-    库存 decimal(18,2) NOT NULL DEFAULT 0,
+    库存量 decimal(18,2) NOT NULL DEFAULT 0,
     仓库名称 nvarchar(50) NOT NULL DEFAULT ''
 )
 GO
@@ -213,7 +215,7 @@ GO
 CREATE TABLE 单据订单表 (
     订单ID int IDENTITY(1,1) PRIMARY KEY,
     订单标识 nvarchar(20) NOT NULL DEFAULT N'进货',
-    单据编号 nvarchar(50) NOT NULL DEFAULT '',
+    订单单号 nvarchar(50) NOT NULL DEFAULT '',
     单据日期 datetime NOT NULL DEFAULT (getdate()),
     进货仓库 nvarchar(50) NOT NULL DEFAULT '',
     供应商 nvarchar(100) NOT NULL DEFAULT '',
@@ -222,7 +224,7 @@ CREATE TABLE 单据订单表 (
     销售金额 decimal(18,2) NOT NULL DEFAULT 0,
     备注 nvarchar(max) NOT NULL DEFAULT '',
     最后操作员 nvarchar(50) NOT NULL DEFAULT '',
-    最后更新时间 datetime NOT NULL DEFAULT (getdate()),
+    最后更新日期 datetime NOT NULL DEFAULT (getdate()),
     订单是否审核 bit NOT NULL DEFAULT 0,
     单据状态 int NOT NULL DEFAULT 0
 )
@@ -256,7 +258,7 @@ CREATE TABLE 前台销售_历史订单 (
     订单id int IDENTITY(1,1) PRIMARY KEY,
     单号 nvarchar(50) NOT NULL DEFAULT '',
     danjutype nvarchar(20) NOT NULL DEFAULT N'销售',
-    销售日期 datetime NOT NULL DEFAULT (getdate()),
+    归档日期 datetime NOT NULL DEFAULT (getdate()),
     输入时间 datetime NOT NULL DEFAULT (getdate()),
     操作员 nvarchar(50) NOT NULL DEFAULT '',
     VIPID int NOT NULL DEFAULT 0,
@@ -417,7 +419,7 @@ GO
 INSERT INTO 仓库 (仓库名称) VALUES (N'主仓库')
 GO
 
-INSERT INTO 角色 (角色名称, 权限) VALUES (N'系统管理员', N'前台销售,商品中心,采购进货,采购进库,日销售明细,销售明细统计,统计分析,销售统计分析,进货统计分析,调整库存,库存调拨,盘点,库存盘点,公司资料,供应商管理,商品类别管理,商品颜色管理,商品单位管理,VIP会员分组,多仓库管理,VIP会员管理,员工中心,程序设置')
+INSERT INTO 角色 (角色名称, 权限) VALUES (N'系统管理员', N'前台销售,商品中心,采购进货,采购进库,日销售明细,销售明细统计,统计分析,销售统计分析,进货统计分析,调整库存,库存调拨,盘点,库存盘点,公司资料,供应商管理,商品类别管理,商品颜色管理,商品单位管理,VIP会员分组,多仓库管理,VIP会员管理,员工中心,程序设置,122')
 GO
 
 INSERT INTO tUser (用户名, 密码, full_name, 角色ID) VALUES ('admin', 'admin888', N'管理员', 1)

@@ -172,10 +172,11 @@ Partial Public Class Form1
                             End If
 
                         Else
-                            GoTo 2
+                            Continue For
                         End If
                     End If
                 Next
+                If CType(sender, Button).Name.Trim.Contains(ProcessPatcher.LoadResourceString(48648)) Then GoTo 2
 
                 If VIPid > 0 Then
                     If Database.写入操作(ProcessPatcher.LoadResourceString(48976) & Id & ProcessPatcher.LoadResourceString(49046) & Date.Now.ToString(ProcessPatcher.LoadResourceString(49074)) _

@@ -30,9 +30,9 @@ Partial Public Class Form1
                     If DataGridView1前台销售.RowCount > 0 Then
                         For rowi = 0 To DataGridView1前台销售.RowCount - 1
                             ' Each row keeps the applied member discount in colum7金额.
-                            DataGridView1前台销售.Rows(rowi).Cells("colum7金额").Value = _memberDiscount
-                            DataGridView1前台销售.Rows(rowi).Cells("金额").Value = CDbl(DataGridView1前台销售.Rows(rowi).Cells("数量").Value) * CInt(DataGridView1前台销售.Rows(rowi).Cells("小数位数").Value) * _memberDiscount
-                            DataGridView1前台销售.Rows(rowi).Cells("折后价").Value = CDbl(DataGridView1前台销售.Rows(rowi).Cells("colum5折后价").Value) * _memberDiscount
+                            DataGridView1前台销售.Rows(rowi).Cells("Column1前台销售_折扣").Value = _memberDiscount
+                            DataGridView1前台销售.Rows(rowi).Cells("Column1前台销售_合计金额").Value = (CDbl(DataGridView1前台销售.Rows(rowi).Cells("Column1前台销售_数量").Value) * CDbl(DataGridView1前台销售.Rows(rowi).Cells("Column1前台销售_销售价").Value) * _memberDiscount).ToString(AppGlobals.ErrorLogger.NumberFormat)
+                            DataGridView1前台销售.Rows(rowi).Cells("Column1前台销售_折后价").Value = (CDbl(DataGridView1前台销售.Rows(rowi).Cells("Column1前台销售_销售价").Value) * _memberDiscount).ToString(AppGlobals.ErrorLogger.NumberFormat)
                         Next
                         前台销售合计()
                     End If
@@ -50,9 +50,9 @@ Partial Public Class Form1
                         ' Restoring reads the pre-member values back from the ToolTipText of
                         ' colum7金额. If that text is not numeric, CDbl throws and the handler stops
                         ' with only the earlier rows restored.
-                        DataGridView1前台销售.Rows(rowi).Cells("colum5折后价").Value = DataGridView1前台销售.Rows(rowi).Cells("colum7金额").ToolTipText
-                        DataGridView1前台销售.Rows(rowi).Cells("金额").Value = CDbl(DataGridView1前台销售.Rows(rowi).Cells("数量").Value) * CInt(DataGridView1前台销售.Rows(rowi).Cells("小数位数").Value) * CDbl(DataGridView1前台销售.Rows(rowi).Cells("colum7金额").ToolTipText)
-                        DataGridView1前台销售.Rows(rowi).Cells("折后价").Value = CDbl(DataGridView1前台销售.Rows(rowi).Cells("列单价").Value) * CDbl(DataGridView1前台销售.Rows(rowi).Cells("colum5折后价").ToolTipText)
+                        DataGridView1前台销售.Rows(rowi).Cells("Column1前台销售_折扣").Value = DataGridView1前台销售.Rows(rowi).Cells("Column1前台销售_折扣").ToolTipText
+                        DataGridView1前台销售.Rows(rowi).Cells("Column1前台销售_合计金额").Value = (CDbl(DataGridView1前台销售.Rows(rowi).Cells("Column1前台销售_数量").Value) * CDbl(DataGridView1前台销售.Rows(rowi).Cells("Column1前台销售_销售价").Value) * CDbl(DataGridView1前台销售.Rows(rowi).Cells("Column1前台销售_折扣").ToolTipText)).ToString(AppGlobals.ErrorLogger.NumberFormat)
+                        DataGridView1前台销售.Rows(rowi).Cells("Column1前台销售_折后价").Value = (CDbl(DataGridView1前台销售.Rows(rowi).Cells("Column1前台销售_销售价").Value) * CDbl(DataGridView1前台销售.Rows(rowi).Cells("Column1前台销售_折扣").ToolTipText)).ToString(AppGlobals.ErrorLogger.NumberFormat)
                     Next
                     前台销售合计()
                 End If
@@ -87,9 +87,9 @@ Partial Public Class Form1
                 Label前台销售_VIP姓名.Focus()
                 If DataGridView1前台销售.RowCount > 0 Then
                     For rowi = 0 To DataGridView1前台销售.RowCount - 1
-                        DataGridView1前台销售.Rows(rowi).Cells("colum7金额").Value = _memberDiscount
-                        DataGridView1前台销售.Rows(rowi).Cells("金额").Value = CDbl(DataGridView1前台销售.Rows(rowi).Cells("数量").Value) * CInt(DataGridView1前台销售.Rows(rowi).Cells("小数位数").Value) * _memberDiscount
-                        DataGridView1前台销售.Rows(rowi).Cells("折后价").Value = CDbl(DataGridView1前台销售.Rows(rowi).Cells("colum5折后价").Value) * _memberDiscount
+                        DataGridView1前台销售.Rows(rowi).Cells("Column1前台销售_折扣").Value = _memberDiscount
+                        DataGridView1前台销售.Rows(rowi).Cells("Column1前台销售_合计金额").Value = (CDbl(DataGridView1前台销售.Rows(rowi).Cells("Column1前台销售_数量").Value) * CDbl(DataGridView1前台销售.Rows(rowi).Cells("Column1前台销售_销售价").Value) * _memberDiscount).ToString(AppGlobals.ErrorLogger.NumberFormat)
+                        DataGridView1前台销售.Rows(rowi).Cells("Column1前台销售_折后价").Value = (CDbl(DataGridView1前台销售.Rows(rowi).Cells("Column1前台销售_销售价").Value) * _memberDiscount).ToString(AppGlobals.ErrorLogger.NumberFormat)
                     Next
                     前台销售合计()
                 End If
@@ -104,36 +104,36 @@ Partial Public Class Form1
     Private Sub EditSaleItem(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 修改数量折金额ToolStripMenuItem.Click
         Try
             '═══修改数量 ,价格 ,折扣
-            If DataGridView1前台销售.CurrentRow.Cells("列商品编码").Value Is Nothing OrElse DataGridView1前台销售.CurrentRow.Cells("列商品编码").Value.ToString = "" Then Exit Sub
+            If DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_商品编码").Value Is Nothing OrElse DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_商品编码").Value.ToString = "" Then Exit Sub
 
             Dim frm修改商品信息 As New Form_前台销售_修改商品信息
 
 
-            frm修改商品信息.Label商品名称.Text = DataGridView1前台销售.CurrentRow.Cells("列商品名称").Value.ToString
-            frm修改商品信息.Label商品编码.Text = DataGridView1前台销售.CurrentRow.Cells("列商品编码").Value.ToString
-            frm修改商品信息.TextBox数量.Text = DataGridView1前台销售.CurrentRow.Cells("数量").Value.ToString
-            frm修改商品信息.TextBox数量.Tag = DataGridView1前台销售.CurrentRow.Cells("小数位数").Value.ToString
-            frm修改商品信息.TextBox折扣.Text = DataGridView1前台销售.CurrentRow.Cells("colum5折后价").Value.ToString
-            frm修改商品信息.TextBox折扣.Tag = DataGridView1前台销售.CurrentRow.Cells("colum7金额").Value.ToString
+            frm修改商品信息.Label商品名称.Text = DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_商品名称").Value.ToString
+            frm修改商品信息.Label商品编码.Text = DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_商品编码").Value.ToString
+            frm修改商品信息.TextBox数量.Text = DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_数量").Value.ToString
+            frm修改商品信息.TextBox数量.Tag = DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_销售价").Value.ToString
+            frm修改商品信息.TextBox折扣.Text = DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_折扣").Value.ToString
+            frm修改商品信息.TextBox折扣.Tag = DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_折扣").Value.ToString
 
-            frm修改商品信息.TextBox折后价.Text = CStr(CDbl(DataGridView1前台销售.CurrentRow.Cells("折后价").Value.ToString))
+            frm修改商品信息.TextBox折后价.Text = CStr(CDbl(DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_折后价").Value.ToString))
 
-            frm修改商品信息.TextBox折后价.Tag = CDbl(DataGridView1前台销售.CurrentRow.Cells("colum5折后价").Value.ToString)
-            frm修改商品信息.TextBox金额.Text = CStr(CDbl(DataGridView1前台销售.CurrentRow.Cells("金额").Value.ToString))
-            frm修改商品信息.TextBox金额.Tag = CDbl(DataGridView1前台销售.CurrentRow.Cells("colum7金额").Value.ToString)
+            frm修改商品信息.TextBox折后价.Tag = CDbl(DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_折扣").Value.ToString)
+            frm修改商品信息.TextBox金额.Text = CStr(CDbl(DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_合计金额").Value.ToString))
+            frm修改商品信息.TextBox金额.Tag = CDbl(DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_折扣").Value.ToString)
 
-            frm修改商品信息.TextBox备注.Text = DataGridView1前台销售.CurrentRow.Cells("列备注").Value.ToString
-            frm修改商品信息.单价 = CDbl(DataGridView1前台销售.CurrentRow.Cells("列单价").Value.ToString)
+            frm修改商品信息.TextBox备注.Text = DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_备注").Value & ""
+            frm修改商品信息.单价 = CDbl(DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_销售价").Value.ToString)
             ' Only Yes writes the edits back. The totals below are recomputed in either case.
             If frm修改商品信息.ShowDialog = DialogResult.Yes Then
                 ' Values go back into the cells as text, and later arithmetic parses them again
                 ' with CDbl.
-                DataGridView1前台销售.CurrentRow.Cells("数量").Value = frm修改商品信息.TextBox数量.Text.ToString.Trim
-                DataGridView1前台销售.CurrentRow.Cells("colum5折后价").Value = frm修改商品信息.TextBox折扣.Text.ToString.Trim
-                DataGridView1前台销售.CurrentRow.Cells("金额").Value = frm修改商品信息.TextBox金额.Text
-                DataGridView1前台销售.CurrentRow.Cells("折后价").Value = frm修改商品信息.TextBox折后价.Text.ToString
+                DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_数量").Value = frm修改商品信息.TextBox数量.Text.ToString.Trim
+                DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_折扣").Value = frm修改商品信息.TextBox折扣.Text.ToString.Trim
+                DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_合计金额").Value = frm修改商品信息.TextBox金额.Text
+                DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_折后价").Value = frm修改商品信息.TextBox折后价.Text.ToString
 
-                DataGridView1前台销售.CurrentRow.Cells("列备注").Value = frm修改商品信息.TextBox备注.Text.ToString.Trim
+                DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_备注").Value = frm修改商品信息.TextBox备注.Text.ToString.Trim
             End If
             前台销售合计()
         Catch ex As Exception
@@ -162,6 +162,7 @@ Partial Public Class Form1
             ' Re-enabling this button is what lets the whole-order discount run again, because it
             ' checks this flag first.
             Button1前台销售_开始结算.Enabled = True
+            filesPBWq1 = ""
 
             '这里是会员按钮	
             Label前台销售_VIP积分.Text = ""
@@ -232,20 +233,20 @@ Partial Public Class Form1
             If 整单打折方式.Trim <> "" Then
                 If DataGridView1前台销售.RowCount > 0 Then
                     For ii = 0 To DataGridView1前台销售.RowCount - 1
-                        If 整单打折方式 = "整单所有商品折扣" Then
-                            DataGridView1前台销售.Rows(ii).Cells("colum5折后价").Value = 新折扣
-                            DataGridView1前台销售.Rows(ii).Cells("金额").Value = CDbl(DataGridView1前台销售.Rows(ii).Cells("小数位数").Value) * CInt(DataGridView1前台销售.Rows(ii).Cells("数量").Value) * 新折扣
-                            DataGridView1前台销售.Rows(ii).Cells("折后价").Value = CDbl(DataGridView1前台销售.Rows(ii).Cells("列单价").Value) * 新折扣
-                        ElseIf 整单打折方式 = "自动改折扣到总金额" Then
+                        If 整单打折方式 = "折扣百分比" Then
+                            DataGridView1前台销售.Rows(ii).Cells("Column1前台销售_折扣").Value = Math.Round(新折扣, 4)
+                            DataGridView1前台销售.Rows(ii).Cells("Column1前台销售_合计金额").Value = (CDbl(DataGridView1前台销售.Rows(ii).Cells("Column1前台销售_销售价").Value) * CDbl(DataGridView1前台销售.Rows(ii).Cells("Column1前台销售_数量").Value) * 新折扣).ToString(AppGlobals.ErrorLogger.NumberFormat)
+                            DataGridView1前台销售.Rows(ii).Cells("Column1前台销售_折后价").Value = (CDbl(DataGridView1前台销售.Rows(ii).Cells("Column1前台销售_销售价").Value) * 新折扣).ToString(AppGlobals.ErrorLogger.NumberFormat)
+                        ElseIf 整单打折方式 = "固定金额" Then
                             ' The ratio is the target amount divided by the current amount due.
                             ' For example, a target of 180 against 200 due gives 0.9. _amountDue
                             ' does not change inside this loop, so every row gets the same ratio.
                             ' If 0 is due, the Double division gives Infinity or NaN rather than
                             ' throwing.
-                            Dim dd As Double = 新金额 / _amountDue
-                            DataGridView1前台销售.Rows(ii).Cells("colum5折后价").Value = dd
-                            DataGridView1前台销售.Rows(ii).Cells("金额").Value = CDbl(DataGridView1前台销售.Rows(ii).Cells("小数位数").Value) * CInt(DataGridView1前台销售.Rows(ii).Cells("数量").Value) * dd
-                            DataGridView1前台销售.Rows(ii).Cells("折后价").Value = CDbl(DataGridView1前台销售.Rows(ii).Cells("列单价").Value) * dd
+                            Dim dd As Double = 新金额 / _originalTotal
+                            DataGridView1前台销售.Rows(ii).Cells("Column1前台销售_折扣").Value = Math.Round(dd, 4)
+                            DataGridView1前台销售.Rows(ii).Cells("Column1前台销售_合计金额").Value = (CDbl(DataGridView1前台销售.Rows(ii).Cells("Column1前台销售_销售价").Value) * CDbl(DataGridView1前台销售.Rows(ii).Cells("Column1前台销售_数量").Value) * dd).ToString(AppGlobals.ErrorLogger.NumberFormat)
+                            DataGridView1前台销售.Rows(ii).Cells("Column1前台销售_折后价").Value = (CDbl(DataGridView1前台销售.Rows(ii).Cells("Column1前台销售_销售价").Value) * dd).ToString(AppGlobals.ErrorLogger.NumberFormat)
                         End If
 
 

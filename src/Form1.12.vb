@@ -20,7 +20,7 @@ Partial Public Class Form1
                     Case Keys.F4
                         OpenHistoryOrders(Me.Button前台销售_历史订单, Nothing)
                     Case Keys.F5
-                        Checkout(Nothing, Nothing)
+                        Checkout(Me.Button1前台销售_开始结算, Nothing)
                     Case Keys.F6
                         EditSaleItem(Nothing, Nothing)
                     Case Keys.F7
@@ -34,7 +34,7 @@ Partial Public Class Form1
                     Case Keys.F11
                         Me.TextBox1前台销售_VIP会员.Focus()
                     Case Keys.F12
-                        Checkout(Nothing, Nothing)
+                        Checkout(Me.Button1前台销售_开始结算, Nothing)
 
 
                     Case Keys.Escape

@@ -122,14 +122,14 @@ Partial Public Class Form1
 
             TabControl1.SelectTab(TabPage1库存调整)
             NewBill(Button1_库存调整_新建单据, Nothing)
-            DataGridView1库存调整.Columns("成本单价").Visible = False
-            DataGridView1库存调整.Columns("成本金额").Visible = False
-            DataGridView1库存调整.Columns("盈亏").Visible = False
-            DataGridView1库存调整.Columns("调入数量").Visible = True
-            DataGridView1库存调整.Columns("调出数量").Visible = True
-            ' This string is the table name that 设置调整库存单号 counts bills from, so it must be set
-            ' before that call at the end of this handler.
-            _actionType = "library_transfers"
+            DataGridView1库存调整.Columns("Column1_库存调整_销售价").Visible = False
+            DataGridView1库存调整.Columns("Column1_库存调整_金额合计").Visible = False
+            DataGridView1库存调整.Columns("Column1_库存调整_差异数").Visible = False
+            DataGridView1库存调整.Columns("Column1_库存调整_调整数量").Visible = True
+            DataGridView1库存调整.Columns("Column1_库存调整_调整数量").Visible = True
+            ' The mode (调拨, 盘点, 调整) is the bill type that 设置调整库存单号 counts bills of, so it
+            ' must be set before that call at the end of this handler.
+            _actionType = "调拨"
             Label_库存调整_库存调整单.Text = "库存调拨单"
             Label44.Text = "调拨日期:"
             Label48.Text = "调入仓库:"
@@ -155,12 +155,12 @@ Partial Public Class Form1
             _isLocked = True
             TabControl1.SelectTab(TabPage1库存调整)
             NewBill(Button1_库存调整_新建单据, Nothing)
-            DataGridView1库存调整.Columns("库存数量").Visible = True
-            DataGridView1库存调整.Columns("盘盈盘亏").Visible = True
-            DataGridView1库存调整.Columns("实际库存").Visible = True
-            DataGridView1库存调整.Columns("调入数量").Visible = False
-            DataGridView1库存调整.Columns("调出数量").Visible = False
-            _actionType = "library_pandian"
+            DataGridView1库存调整.Columns("Column1_库存调整_账面数").Visible = True
+            DataGridView1库存调整.Columns("Column1_库存调整_差异数").Visible = True
+            DataGridView1库存调整.Columns("Column1_库存调整_实盘数").Visible = True
+            DataGridView1库存调整.Columns("Column1_库存调整_调整数量").Visible = False
+            DataGridView1库存调整.Columns("Column1_库存调整_调整数量").Visible = False
+            _actionType = "盘点"
             Label_库存调整_库存调整单.Text = "库存盘点单"
             Label44.Text = "盘点日期:"
             TextBox_库存调整_调整原因.Text = ""
@@ -188,12 +188,12 @@ Partial Public Class Form1
 
             TabControl1.SelectTab(TabPage1库存调整)
             NewBill(Button1_库存调整_新建单据, Nothing)
-            DataGridView1库存调整.Columns("库存数量").Visible = False
-            DataGridView1库存调整.Columns("成本单价").Visible = False
-            DataGridView1库存调整.Columns("成本金额").Visible = False
-            DataGridView1库存调整.Columns("调入数量").Visible = True
-            DataGridView1库存调整.Columns("盘盈盘亏").Visible = True
-            _actionType = "library_adjust"
+            DataGridView1库存调整.Columns("Column1_库存调整_账面数").Visible = False
+            DataGridView1库存调整.Columns("Column1_库存调整_销售价").Visible = False
+            DataGridView1库存调整.Columns("Column1_库存调整_金额合计").Visible = False
+            DataGridView1库存调整.Columns("Column1_库存调整_调整数量").Visible = True
+            DataGridView1库存调整.Columns("Column1_库存调整_差异数").Visible = True
+            _actionType = "调整"
             Label_库存调整_库存调整单.Text = "调整库存单"
             Label44.Text = "操作日期:"
             Label48.Text = "备注:"
@@ -213,9 +213,8 @@ Partial Public Class Form1
         Try
             Dim ffss As String = DateTime.Now.ToString("yyyyMMdd")
             Dim dt As DataTable
-            ' The table name is joined into the SQL text; the shown handlers only assign
-            ' library_transfers, library_pandian or library_adjust.
-            dt = Database.GetDataTable("select 单据编号 from " + _actionType + " order by 日期 desc")
+            ' Bills of the current mode (_actionType: 调整, 调拨 or 盘点) are counted.
+            dt = Database.参数查询("select 调整单据编号 from 库存调整order where 单据类型=@p0 order by 调整日期 desc", _actionType)
             If dt.Rows.Count > 0 Then
                 ' The suffix counts every bill in the table, not just today's; with 2 existing
                 ' bills the number becomes yyyyMMdd-3.
@@ -251,7 +250,7 @@ Partial Public Class Form1
             If form2.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 If form2.前台销售选择商品id <> "" Then
                     xzbh = form2.前台销售选择商品id
-                    库存调整读取商品数据("select * from 商品表 where 商品编码='" + Replace(xzbh, "'", "''") + "'")
+                    库存调整读取商品数据(" and ID='" + Replace(xzbh, "'", "''") + "'")
                 End If
             End If
         Catch ex As Exception
@@ -283,10 +282,10 @@ Partial Public Class Form1
                         '若是支持扫描枪，则遍历datagridview如果已有该产品行，则那行的数量加1，若不存在则新建一行
                         For j = 0 To DataGridView1库存调整.RowCount - 1
                             ' Rows with no 商品编号 are skipped so they never match.
-                            If Not (DataGridView1库存调整.Rows(j).Cells("商品编号").Value Is Nothing) Then
-                                If DataGridView1库存调整.Rows(j).Cells("商品编号").Value.ToString <> "" Then
-                                    If DataGridView1库存调整.Rows(j).Cells("商品编号").Value.ToString = dr("商品编码") Then '相同 即可加1"
-                                        DataGridView1库存调整.Rows(j).Cells("所调数量").Value += 1
+                            If Not (DataGridView1库存调整.Rows(j).Cells("Column1_库存调整_商品编码").Value Is Nothing) Then
+                                If DataGridView1库存调整.Rows(j).Cells("Column1_库存调整_商品编码").Value.ToString <> "" Then
+                                    If DataGridView1库存调整.Rows(j).Cells("Column1_库存调整_商品编码").Value.ToString = dr("商品编码") Then '相同 即可加1"
+                                        DataGridView1库存调整.Rows(j).Cells("Column1_库存调整_调整数量").Value = Val(DataGridView1库存调整.Rows(j).Cells("Column1_库存调整_调整数量").Value) + 1
                                         已有该行 = True
                                         Exit For
                                     End If
@@ -302,30 +301,30 @@ Partial Public Class Form1
 
                     '不存在，新建一行
                     Dim dd As Integer = DataGridView1库存调整.Rows.Add()
-                    DataGridView1库存调整.Rows(dd).Cells("库存商品id").Value = dr("id")
-                    DataGridView1库存调整.Rows(dd).Cells("商品编号").Value = dr("商品编码")
-                    DataGridView1库存调整.Rows(dd).Cells("商品名称").Value = dr("商品名称")
-                    DataGridView1库存调整.Rows(dd).Cells("规格型号").Value = dr("规格型号")
-                    DataGridView1库存调整.Rows(dd).Cells("单位").Value = dr("单位")
-                    DataGridView1库存调整.Rows(dd).Cells("库存数量").Value = CDbl(dr("库存")).ToString(ErrorLogger.QuantityFormat)
+                    DataGridView1库存调整.Rows(dd).Cells("Column1_库存调整_商品ID").Value = dr("id")
+                    DataGridView1库存调整.Rows(dd).Cells("Column1_库存调整_商品编码").Value = dr("商品编码")
+                    DataGridView1库存调整.Rows(dd).Cells("Column1_库存调整_商品名称").Value = dr("商品名称")
+                    DataGridView1库存调整.Rows(dd).Cells("Column1_库存调整_规格型号").Value = dr("规格型号")
+                    DataGridView1库存调整.Rows(dd).Cells("Column1_库存调整_单位").Value = dr("单位")
+                    DataGridView1库存调整.Rows(dd).Cells("Column1_库存调整_账面数").Value = CDbl(dr("库存")).ToString(ErrorLogger.QuantityFormat)
 
-                    If _actionType = "library_pandian" Then
+                    If _actionType = "盘点" Then
                         ' 实际库存 starts at the book quantity so the user only edits items that
                         ' differ.
-                        DataGridView1库存调整.Rows(dd).Cells("实际库存").Value = dr("库存")
+                        DataGridView1库存调整.Rows(dd).Cells("Column1_库存调整_实盘数").Value = dr("库存")
                         ' When several products match, 所调数量 is left blank; a single match shows 0.
                         If dt.Rows.Count > 1 Then
-                            DataGridView1库存调整.Rows(dd).Cells("所调数量").Value = ""
+                            DataGridView1库存调整.Rows(dd).Cells("Column1_库存调整_调整数量").Value = ""
                         Else
-                            DataGridView1库存调整.Rows(dd).Cells("所调数量").Value = "0" '盘点时默认显示0 让他自己录入实际库存
+                            DataGridView1库存调整.Rows(dd).Cells("Column1_库存调整_调整数量").Value = "0" '盘点时默认显示0 让他自己录入实际库存
                         End If
                     Else
-                        DataGridView1库存调整.Rows(dd).Cells("所调数量").Value = ""
+                        DataGridView1库存调整.Rows(dd).Cells("Column1_库存调整_调整数量").Value = ""
                     End If
 
-                    DataGridView1库存调整.Rows(dd).Cells("成本单价").Value = dr("预设进货价")
+                    DataGridView1库存调整.Rows(dd).Cells("Column1_库存调整_销售价").Value = dr("预设进货价")
                     ' 成本金额 is left empty here.
-                    DataGridView1库存调整.Rows(dd).Cells("成本金额").Value = ""
+                    DataGridView1库存调整.Rows(dd).Cells("Column1_库存调整_金额合计").Value = ""
 
                 Next
 

@@ -16,7 +16,7 @@ Partial Public Class Form1
             Dim 单据号码 As String = ""
             Dim ZB1id As Integer = 0
 
-            If _actionType = "增加" Then
+            If _actionType = "调整" Then
                 Dim 当前时间 As DateTime = DateTime.Now
                 单据号码 = 当前时间.ToString("yyyyMMdd")
                 Dim dts As Data.DataTable

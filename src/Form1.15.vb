@@ -13,7 +13,7 @@ Partial Public Class Form1
 
             Dim dg As New Form2_库存调整历史记录
             dg.标记 = _actionType
-            If _actionType = "库存调整" Then
+            If _actionType = "调整" Then
                 dg.Label1头.Text = "库存调整选择历史单据 :"
                 dg.Text = "库存调整选择历史单据"
             End If
@@ -37,7 +37,7 @@ Partial Public Class Form1
                         Button1_库存调整_删除本单据.Enabled = False
                         Panel1_盘点_批量框.Enabled = False
 
-                        DataGridView1库存调整.Columns("库存调整_原价格").Visible = False
+                        DataGridView1库存调整.Columns("Column1_库存调整_销售价").Visible = False
                     End If
 
                     ' If 订单是否审核 is neither 0 nor 1, the buttons and flags keep their previous
@@ -50,7 +50,7 @@ Partial Public Class Form1
                         Button1_库存调整_删除本单据.Enabled = True
                         Panel1_盘点_批量框.Enabled = True
 
-                        DataGridView1库存调整.Columns("库存调整_原价格").Visible = True
+                        DataGridView1库存调整.Columns("Column1_库存调整_销售价").Visible = True
                     End If
 
                     ComboBox_库存调整_仓库.SelectedValue = dt.Rows(0)("仓库_id")
@@ -78,16 +78,16 @@ Partial Public Class Form1
                     End Try
                     For Each dr As DataRow In dt2.Rows
                         Dim row As Integer = DataGridView1库存调整.Rows.Add
-                        DataGridView1库存调整.Rows(row).Cells("库存调整_商品id").Value = dr("商品id")
-                        DataGridView1库存调整.Rows(row).Cells("库存调整_品名规格").Value = dr("品名规格")
-                        DataGridView1库存调整.Rows(row).Cells("库存调整_原价格").Value = dr("单据原价格")
-                        DataGridView1库存调整.Rows(row).Cells("库存调整_数量").Value = dr("单据数量")
-                        DataGridView1库存调整.Rows(row).Cells("库存调整_金额").Value = dr("单据金额")
-                        DataGridView1库存调整.Rows(row).Cells("库存调整_备注").Value = dr("单据备注")
-                        ' 标签 goes into the 商品id查询 column, not 商品id.
-                        DataGridView1库存调整.Rows(row).Cells("商品id查询").Value = dr("标签")
+                        DataGridView1库存调整.Rows(row).Cells("Column1_库存调整_商品ID").Value = dr("商品id")
+                        DataGridView1库存调整.Rows(row).Cells("Column1_库存调整_规格型号").Value = dr("品名规格")
+                        DataGridView1库存调整.Rows(row).Cells("Column1_库存调整_销售价").Value = dr("单据原价格")
+                        DataGridView1库存调整.Rows(row).Cells("Column1_库存调整_调整数量").Value = dr("单据数量")
+                        DataGridView1库存调整.Rows(row).Cells("Column1_库存调整_金额合计").Value = dr("单据金额")
+                        DataGridView1库存调整.Rows(row).Cells("Column1_库存调整_备注").Value = dr("单据备注")
+                        ' 标签 (the product code the bill was saved with) goes into the 商品编码 column.
+                        DataGridView1库存调整.Rows(row).Cells("Column1_库存调整_商品编码").Value = dr("标签")
 
-                        DataGridView1库存调整.Rows(row).Cells("商品名查询").Value = dr("商品名")
+                        DataGridView1库存调整.Rows(row).Cells("Column1_库存调整_商品名称").Value = dr("商品名")
                     Next
                     库存调整合计()
                 End If

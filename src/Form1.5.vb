@@ -81,7 +81,7 @@ Partial Public Class Form1
             '光标停在扫描条码处
             TextBox1前台销售_扫描条码.Focus()
             If ErrorLogger.读取注册表("基本设置", "打印小票", "", ErrorLogger.gl_用户名).ToString <> "" Then
-                CheckBox_前台销售_打印小票.Checked = CBool(ErrorLogger.读取注册表("系统操作" & "前台销售", "打印小票", "", ErrorLogger.gl_用户名).ToString)
+                CheckBox_前台销售_打印小票.Checked = CBool(ErrorLogger.读取注册表("基本设置", "打印小票", "", ErrorLogger.gl_用户名).ToString)
             Else
                 ' When nothing is stored under 基本设置 for 打印小票, receipt printing defaults to on.
                 CheckBox_前台销售_打印小票.Checked = True

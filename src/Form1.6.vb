@@ -45,20 +45,20 @@ Partial Public Class Form1
 
       Dim k As Integer
 
-      ' After the first successful add, _currentPurchaseId stays above zero, so every later add
-      ' takes this branch. A row whose column 15 already holds that id is merged into; otherwise a
-      ' new grid row is tied to the same buffer id.
+      ' _currentPurchaseId is the product found by code or picked (采购进货撤消 resets it to 0). A row
+      ' whose column 10 (产品ID) already holds that id is merged into; otherwise a new grid row is
+      ' added and the product updated from the input boxes.
       If _currentPurchaseId > 0 Then
         Dim isExit As Boolean = False
         For i As Integer = 0 To Me.DataGridView1采购进货.Rows.Count - 1
-          If Me.DataGridView1采购进货.Rows(i).Cells(15).Value.ToString = _currentPurchaseId.ToString Then
+          If Me.DataGridView1采购进货.Rows(i).Cells(10).Value.ToString = _currentPurchaseId.ToString Then
             ' Merging adds the new quantity to the old one and reprices the whole line at the
             ' prices now in the text boxes. For example, 3 + 2 = 5 at a purchase price of 4.5
             ' gives 22.5.
             Me.DataGridView1采购进货.Rows(i).Cells(6).Value = CInt(Me.DataGridView1采购进货.Rows(i).Cells(6).Value) + CInt(Me.TextBox1_采购进货_进货数量.Text.Trim)
             '保存进货总金额
-            Me.DataGridView1采购进货.Rows(i).Cells(10).Value = Convert.ToDouble(CInt(Me.DataGridView1采购进货.Rows(i).Cells(6).Value.ToString.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_进货价.Text.Trim))
-            Me.DataGridView1采购进货.Rows(i).Cells(11).Value = Convert.ToDouble(CInt(Me.DataGridView1采购进货.Rows(i).Cells(6).Value.ToString.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_销售价.Text.Trim))
+            Me.DataGridView1采购进货.Rows(i).Cells(8).Value = Convert.ToDouble(CInt(Me.DataGridView1采购进货.Rows(i).Cells(6).Value.ToString.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_进货价.Text.Trim))
+            Me.DataGridView1采购进货.Rows(i).Cells(9).Value = Convert.ToDouble(CInt(Me.DataGridView1采购进货.Rows(i).Cells(6).Value.ToString.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_销售价.Text.Trim))
             isExit = True
             Exit For
           End If
@@ -77,13 +77,13 @@ Partial Public Class Form1
           Me.DataGridView1采购进货.Rows(k).Cells(6).Value = Me.TextBox1_采购进货_进货数量.Text.Trim
           Me.DataGridView1采购进货.Rows(k).Cells(7).Value = Me.TextBox1_采购进货_进货价.Text.Trim
           '保存进货总金额
-          Me.DataGridView1采购进货.Rows(k).Cells(10).Value = Convert.ToDouble(CInt(Me.TextBox1_采购进货_进货数量.Text.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_进货价.Text.Trim))
-          Me.DataGridView1采购进货.Rows(k).Cells(11).Value = Convert.ToDouble(CInt(Me.TextBox1_采购进货_进货数量.Text.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_销售价.Text.Trim))
+          Me.DataGridView1采购进货.Rows(k).Cells(8).Value = Convert.ToDouble(CInt(Me.TextBox1_采购进货_进货数量.Text.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_进货价.Text.Trim))
+          Me.DataGridView1采购进货.Rows(k).Cells(9).Value = Convert.ToDouble(CInt(Me.TextBox1_采购进货_进货数量.Text.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_销售价.Text.Trim))
 
-          Me.DataGridView1采购进货.Rows(k).Cells(15).Value = _currentPurchaseId
+          Me.DataGridView1采购进货.Rows(k).Cells(10).Value = _currentPurchaseId
           ' This branch updates the existing buffer row and does not insert a new one.
           DataAccess.Database.ExecuteNonQuery("update 商品表 set 类别='" & shangpinleibie & "', 商品名称='" & SqlText(Me.TextBox1_采购进货_商品名称.Text.Trim) & "', 单位='" & Me.ComboBox1_采购进货_单位.SelectedValue & "', 规格型号='" & SqlText(Me.TextBox1_采购进货_规格型号.Text.Trim) & "', 预设进货价='" & SqlText(Me.TextBox1_采购进货_进货价.Text.Trim) & "', 销售价='" & SqlText(Me.TextBox1_采购进货_销售价.Text.Trim) & "', 颜色='" & Me.ComboBox1_采购进货_颜色.SelectedValue & "' where ID=" & _currentPurchaseId)
-          Me.DataGridView1采购进货.Columns(15).Visible = True
+          Me.DataGridView1采购进货.Columns(11).Visible = True
         End If
         Me.采购进货DGV合计(Me.DataGridView1采购进货)
         Me.采购进货撤消()
@@ -98,8 +98,8 @@ Partial Public Class Form1
         Me.DataGridView1采购进货.Rows(k).Cells(5).Value = Me.TextBox1_采购进货_销售价.Text.Trim
         Me.DataGridView1采购进货.Rows(k).Cells(6).Value = Me.TextBox1_采购进货_进货数量.Text.Trim
         Me.DataGridView1采购进货.Rows(k).Cells(7).Value = Me.TextBox1_采购进货_进货价.Text.Trim
-        Me.DataGridView1采购进货.Rows(k).Cells(10).Value = Convert.ToDouble(CInt(Me.TextBox1_采购进货_进货数量.Text.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_进货价.Text.Trim))
-        Me.DataGridView1采购进货.Rows(k).Cells(11).Value = Convert.ToDouble(CInt(Me.TextBox1_采购进货_进货数量.Text.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_销售价.Text.Trim))
+        Me.DataGridView1采购进货.Rows(k).Cells(8).Value = Convert.ToDouble(CInt(Me.TextBox1_采购进货_进货数量.Text.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_进货价.Text.Trim))
+        Me.DataGridView1采购进货.Rows(k).Cells(9).Value = Convert.ToDouble(CInt(Me.TextBox1_采购进货_进货数量.Text.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_销售价.Text.Trim))
 
         Dim x_sql As String = "insert into 商品表  (商品编码, 商品条码, 类别,  商品名称, 单位, 规格型号,  预设进货价, 销售价, 会员价, 颜色, 制单时间, 供应商) values ('" & SqlText(Me.TextBox1_采购进货_商品编码.Text.Trim) & "' , '" & SqlText(Me.TextBox1_采购进货_商品编码.Text.Trim) & "' ,'" & shangpinleibie & "','" & SqlText(Me.TextBox1_采购进货_商品名称.Text.Trim.Replace("'", "")) & "', '" & Me.ComboBox1_采购进货_单位.SelectedValue & "','" & SqlText(Me.TextBox1_采购进货_规格型号.Text.Trim) & "', '" & SqlText(Me.TextBox1_采购进货_进货价.Text.Trim) & "', '" & SqlText(Me.TextBox1_采购进货_销售价.Text.Trim) & "', '" & SqlText(Me.TextBox1_采购进货_销售价.Text.Trim) & "', '" & Me.ComboBox1_采购进货_颜色.SelectedValue & "', '" & DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") & "', '" & Me.ComboBox1采购进货_供应商.SelectedValue & "' )"
         ' Ids above zero are the "buffer row exists" flag. When the insert yields 0 or less, the
@@ -118,9 +118,8 @@ Partial Public Class Form1
             End If
           Next j
         End If
-        Me.DataGridView1采购进货.Rows(k).Cells(8).Value = _currentPurchaseId
-        Me.DataGridView1采购进货.Rows(k).Cells(14).Value = _currentPurchaseId
-        Me.DataGridView1采购进货.Columns(15).Visible = True
+        Me.DataGridView1采购进货.Rows(k).Cells(10).Value = _currentPurchaseId
+        Me.DataGridView1采购进货.Columns(11).Visible = True
         Me.采购进货DGV合计(Me.DataGridView1采购进货)
         Me.采购进货撤消()
       End If
@@ -136,7 +135,7 @@ Partial Public Class Form1
   End Sub
 
   ''' <summary>
-  ''' Sums columns 10, 11 and 6 over every row. Empty cells convert to 0, and an empty grid shows
+  ''' Sums columns 8, 9 and 6 over every row. Empty cells convert to 0, and an empty grid shows
   ''' zeros.
   ''' </summary>
   Public Sub 采购进货DGV合计(ByVal dg As DataGridView)
@@ -146,8 +145,8 @@ Partial Public Class Form1
 
       Dim Num As Integer = 0
       For i As Integer = 0 To dg.Rows.Count - 1
-        total999 = total999 + Convert.ToDouble(dg.Rows(i).Cells(10).Value)
-        total7891 = total7891 + Convert.ToDouble(dg.Rows(i).Cells(11).Value)
+        total999 = total999 + Convert.ToDouble(dg.Rows(i).Cells(8).Value)
+        total7891 = total7891 + Convert.ToDouble(dg.Rows(i).Cells(9).Value)
         Num = Num + CInt(dg.Rows(i).Cells(6).Value)
       Next i
       Me.Label11_采购进货_进货合计金额.Text = Language.counter_label_mon & Convert.ToDouble(total999)
@@ -186,8 +185,8 @@ Partial Public Class Form1
         ' Purchase total is quantity times purchase price (column 7). Sale total is quantity times
         ' sale price (column 5). CInt rounds fractional quantities to even, so 2.5 becomes 2 and
         ' 3.5 becomes 4.
-        Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(10).Value = Convert.ToDouble(CInt(Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(6).Value) * Convert.ToDouble(Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(7).Value))
-        Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(11).Value = Convert.ToDouble(CInt(Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(6).Value) * Convert.ToDouble(Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(5).Value))
+        Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(8).Value = Convert.ToDouble(CInt(Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(6).Value) * Convert.ToDouble(Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(7).Value))
+        Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(9).Value = Convert.ToDouble(CInt(Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(6).Value) * Convert.ToDouble(Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(5).Value))
         Me.采购进货DGV合计(Me.DataGridView1采购进货)
       End If
     Catch ex As Exception
@@ -196,16 +195,16 @@ Partial Public Class Form1
   End Sub
 
   ''' <summary>
-  ''' Removing a row first deletes its 采购仓库表 link when both the order id and the row's column-15 id
+  ''' Removing a row first deletes its 采购仓库表 link when both the order id and the row's column-10 id
   ''' are above zero. The 采购数量表 row itself is left in place.
   ''' </summary>
   Private Sub OnDeleteRowClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DataGridView1采购进货.CellContentClick
     Try
-      ' Column 11 is the click target that removes a row.
+      ' Column 11 (删除) is the click target that removes a row.
       If e.ColumnIndex = 11 Then
         Dim Aid As Integer
         If _currentOrderId > 0 Then
-          Aid = CInt(Me.DataGridView1采购进货.CurrentRow.Cells(15).Value)
+          Aid = CInt(Me.DataGridView1采购进货.CurrentRow.Cells(10).Value)
           If Aid > 0 Then
             DataAccess.Database.ExecuteNonQuery("delete From cangku Where 仓库=" & _currentOrderId & " And 商品ID =" & Aid)
           End If

@@ -66,12 +66,12 @@ Partial Public Class Form1
                 Try
                     Dim int As String = ", "
                     If i = 0 Then int = ""
-                    sqlstr = sqlstr & (int & DataGridView1采购进货.Rows(i).Cells("商品编号").Value)
+                    sqlstr = sqlstr & (int & DataGridView1采购进货.Rows(i).Cells("DGV采购进货_产品ID").Value)
                 Catch ex As Exception
                     AppGlobals.ErrorLogger.errmsg(ex)
                 End Try
             Next
-            ' IDs are inserted unquoted, so 商品编号 must hold numeric values.
+            ' IDs are inserted unquoted, so 产品ID must hold numeric values.
             frm.模板SQL语句 = "SELECT ID,商品名称,规格型号,商品条码,单位,商品条码 FROM 商品表 WHERE ID in ( " & sqlstr & " )" '数据源SQL语句
             frm.Label1头.Text = "采购进货订单"          '标题
             frm.Text = "条码打印模板设计"               '标题
@@ -94,8 +94,8 @@ Partial Public Class Form1
                 Try
                     Dim int As String = ", "
                     If i = 0 Then int = ""
-                    ' This report takes its IDs from the 编号1 column, not 商品编号.
-                    sqlstr = sqlstr & (int & DataGridView1采购进货.Rows(i).Cells("编号1").Value)
+                    ' Like the labels, the order print takes its IDs from the 产品ID column.
+                    sqlstr = sqlstr & (int & DataGridView1采购进货.Rows(i).Cells("DGV采购进货_产品ID").Value)
                 Catch ex As Exception
                     AppGlobals.ErrorLogger.errmsg(ex)
                 End Try

@@ -4,8 +4,8 @@ Partial Public Class Form1
     Sub 读取供应商()
         Try
             ComboBox1采购进货_供应商.DataSource = Nothing
-            Dim dt As DataTable = DataAccess.Database.GetDataTable("select ID, 供应商 from 公司_客户供应商表 where fl=1 order by ID")
-            ComboBox1采购进货_供应商.DisplayMember = "供应商"
+            Dim dt As DataTable = DataAccess.Database.GetDataTable("select ID, gysmc from 公司_客户供应商表 where fl=1 order by ID")
+            ComboBox1采购进货_供应商.DisplayMember = "gysmc"
             ComboBox1采购进货_供应商.ValueMember = "ID"
             ComboBox1采购进货_供应商.DataSource = dt
         Catch ex As Exception
@@ -74,7 +74,7 @@ Partial Public Class Form1
             Dim 编码 As DataTable = DataAccess.Database.参数查询("select 编码前缀, 编码长度 from 单据订单编码 where 单据类型=@p0", "采购进货")
             Dim 前缀 As String = 编码.Rows(0)("编码前缀").ToString
             Dim 长度 As Integer = CInt(编码.Rows(0)("编码长度"))
-            Dim 最大 As DataTable = DataAccess.Database.参数查询("select max(单据编号) from 单据订单表 where 单据编号 like @p0", 前缀 & "%")
+            Dim 最大 As DataTable = DataAccess.Database.参数查询("select max(订单单号) from 单据订单表 where 订单单号 like @p0", 前缀 & "%")
             Dim 序号 As Long = 1
             If 最大.Rows.Count > 0 AndAlso Not IsDBNull(最大.Rows(0)(0)) Then 序号 = CLng(Val(最大.Rows(0)(0).ToString.Substring(前缀.Length))) + 1
             TextBox1采购进货_单据编号.Text = 前缀 & 序号.ToString(New String("0"c, 长度))
@@ -124,12 +124,12 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>Fills the input area from the first product the query finds and makes it the current one; none found means a new product.</summary>
-    Private Function 采购进货读取商品(ByVal sql As String, ByVal 值 As Object) As Boolean
+    Private Function 采购进货读取商品(ByVal sql As String, ByVal 值 As Object) As DataRow
         Dim dt As DataTable = DataAccess.Database.参数查询(sql, 值)
         If dt Is Nothing OrElse dt.Rows.Count = 0 Then
             _currentPurchaseId = 0
             Label1_采购进货_状态.Text = "新商品"
-            Return False
+            Return Nothing
         End If
         Dim dr As DataRow = dt.Rows(0)
         _currentPurchaseId = CInt(dr("ID"))
@@ -144,7 +144,7 @@ Partial Public Class Form1
             If item.GetValue() = dr("类别").ToString Then ComboBox1_采购进货_商品类别.SelectedItem = item
         Next
         Label1_采购进货_状态.Text = "已有商品"
-        Return True
+        Return dr
     End Function
 
     Private Sub OnPurchaseCodeEnter(ByVal sender As Object, ByVal e As EventArgs) Handles TextBox1_采购进货_商品编码.Enter
@@ -162,7 +162,7 @@ Partial Public Class Form1
         Try
             Dim 编码 As String = TextBox1_采购进货_商品编码.Text.Trim
             If 编码 = "" Then Exit Sub
-            采购进货读取商品("select * from 商品表 where 商品编码=@p0 or 条码=@p0", 编码)
+            采购进货读取商品("select * from 商品表 where 商品编码=@p0 or 商品条码=@p0", 编码)
         Catch ex As Exception
             AppGlobals.ErrorLogger.LogError(ex)
         End Try
@@ -191,9 +191,9 @@ Partial Public Class Form1
             dg.前台销售选择商品 = True
             dg.仓库选择id = ComboBox1采购进货_收货仓库.SelectedValue
             If dg.ShowDialog = DialogResult.OK AndAlso dg.前台销售选择商品id <> "" Then
-                If 采购进货读取商品("select * from 商品表 where ID=@p0", CInt(dg.前台销售选择商品id)) Then
-                    Dim dt As DataTable = DataAccess.Database.参数查询("select 商品编码 from 商品表 where ID=@p0", _currentPurchaseId)
-                    TextBox1_采购进货_商品编码.Text = dt.Rows(0)(0).ToString
+                Dim dr As DataRow = 采购进货读取商品("select * from 商品表 where ID=@p0", CInt(dg.前台销售选择商品id))
+                If dr IsNot Nothing Then
+                    TextBox1_采购进货_商品编码.Text = If(dr("商品编码").ToString <> "", dr("商品编码").ToString, dr("商品条码").ToString)
                     TextBox1_采购进货_进货数量.Focus()
                 End If
             End If

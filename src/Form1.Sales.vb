@@ -1,19 +1,15 @@
 ' 前台销售: the members of Form1 that the sales page calls and the first commit lacks.
 Partial Public Class Form1
 
-    ''' <summary>新的销售单据编号：单据订单编码 中 前台销售 的前缀 + 日期 + 按编码长度补零的序号。</summary>
+    ''' <summary>新的销售单据编号：单据订单编码 中 前台销售 的前缀 + 已有最大序号加一（按编码长度补零）。</summary>
     Public Sub 前台销售_生成采购进货单号()
         Try
-            Dim 前缀 As String = "XS"
-            Dim 长度 As Integer = 6
-            Dim dt As DataTable = DataAccess.Database.参数查询("select 编码前缀, 编码长度 from 单据订单编码 where 单据类型 = @p0", "前台销售")
-            If dt IsNot Nothing AndAlso dt.Rows.Count > 0 Then
-                前缀 = dt.Rows(0)("编码前缀").ToString
-                长度 = CInt(dt.Rows(0)("编码长度"))
-            End If
-            Dim n As DataTable = DataAccess.Database.参数查询("select count(*) from 前台销售_历史订单 where 单号 like @p0", 前缀 & Now.ToString("yyyyMMdd") & "%")
-            Dim 序号 As Integer = If(n Is Nothing OrElse n.Rows.Count = 0, 0, CInt(n.Rows(0)(0))) + 1
-            TextBox1前台销售_单据编号.Text = 前缀 & Now.ToString("yyyyMMdd") & 序号.ToString.PadLeft(长度, "0"c)
+            Dim 编码 As DataTable = DataAccess.Database.参数查询("select 编码前缀, 编码长度 from 单据订单编码 where 单据类型=@p0", "前台销售")
+            Dim 前缀 As String = 编码.Rows(0)("编码前缀").ToString
+            Dim 最大 As DataTable = DataAccess.Database.参数查询("select max(单号) from 前台销售_历史订单 where 单号 like @p0", 前缀 & "%")
+            Dim 序号 As Long = 1
+            If 最大.Rows.Count > 0 AndAlso Not IsDBNull(最大.Rows(0)(0)) Then 序号 = CLng(Val(最大.Rows(0)(0).ToString.Substring(前缀.Length))) + 1
+            TextBox1前台销售_单据编号.Text = 前缀 & 序号.ToString(New String("0"c, CInt(编码.Rows(0)("编码长度"))))
         Catch ex As Exception
             AppGlobals.ErrorLogger.LogError(ex)
         End Try

@@ -269,4 +269,206 @@ Partial Public Class Form2_商品批量导入
     End Sub
 
 
+    '*******************************************************************************
+
+    '读取 Excel 表（ExcelDataReader）、预览、匹配列、读取上次文件和开始导入
+
+    '*******************************************************************************
+
+    Private Sub Form2_商品批量导入_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Try
+            Dim 类别 As DataTable = DataAccess.Database.GetDataTable("select ID,类别名称,father from 商品类别表 order by father")
+            For Each dr As DataRow In 类别.Select("father=0")
+                ComboBox商品类别.Items.Add(New AppGlobals.ErrorLogger.ComboItem(dr("类别名称").ToString, dr("ID").ToString))
+                AppGlobals.ErrorLogger.AddSubCategories(CInt(dr("ID")), 0, 0, 类别, ComboBox商品类别, 0, "0")
+            Next
+            If ComboBox商品类别.Items.Count > 0 Then ComboBox商品类别.SelectedIndex = 0
+            ComboBox供应商.DisplayMember = "供应商"
+            ComboBox供应商.ValueMember = "ID"
+            ComboBox供应商.DataSource = DataAccess.Database.GetDataTable("select ID,供应商 from 公司_客户供应商表 where fl=1 order by ID")
+            For Each dr As DataRow In DataAccess.Database.GetDataTable("select ID from 仓库").Rows
+                ListBox仓库.Items.Add(dr("ID"))
+            Next
+            For Each dr As DataRow In DataAccess.Database.GetDataTable("select ID,颜色 from 颜色").Rows
+                ListBox颜色.Items.Add(dr("颜色").ToString & "/" & dr("ID").ToString)
+            Next
+            For Each dr As DataRow In DataAccess.Database.GetDataTable("select ID,单位 from 单位表").Rows
+                ListBox单位.Items.Add(dr("单位").ToString & "/" & dr("ID").ToString)
+            Next
+            For Each dr As DataRow In DataAccess.Database.GetDataTable("select 条码 from 商品表").Rows
+                ListBox现在商品条码.Items.Add(dr("条码").ToString.Trim)
+            Next
+        Catch ex As Exception
+            AppGlobals.ErrorLogger.处理窗体错误日志(ex)
+        End Try
+    End Sub
+
+    '保存的设置名 和 对应的匹配列
+    Function 匹配列() As Dictionary(Of String, ComboBox)
+        Return New Dictionary(Of String, ComboBox) From {{"商品名称", ComboBox商品名称}, {"商品编码", ComboBox商品编码}, {"商品条码", ComboBox商品条码},
+            {"规格型号", ComboBox规格型号}, {"预设进货价", ComboBox预设进货价}, {"最小库存", ComboBox库存下限}, {"最大库存", ComboBox库存上限},
+            {"销售价", ComboBox销售价}, {"备注", ComboBox备注}, {"会员价", ComboBox会员价}, {"单位", ComboBox单位}, {"颜色", ComboBox颜色}}
+    End Function
+
+    '把 Excel 文件的每个表读入 ImportDataSet（列名 F1、F2 …），表名列入 ComboBox1表名
+    Sub 读取Excel(ByVal 文件 As String)
+        Try
+            Dim ds As New DataSet
+            Using fs As IO.FileStream = IO.File.Open(文件, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite)
+                Using reader As ExcelDataReader.IExcelDataReader = ExcelDataReader.ExcelReaderFactory.CreateReader(fs)
+                    Do
+                        Dim dt As New DataTable(reader.Name)
+                        For i As Integer = 1 To reader.FieldCount
+                            dt.Columns.Add("F" & i, GetType(Object))
+                        Next
+                        While reader.Read()
+                            Dim 值(reader.FieldCount - 1) As Object
+                            reader.GetValues(值)
+                            dt.Rows.Add(值)
+                        End While
+                        ds.Tables.Add(dt)
+                    Loop While reader.NextResult()
+                End Using
+            End Using
+            ImportDataSet = ds
+            TextBox1Excel文件路径.Text = 文件
+            Button1重新读取.Visible = True
+            Button1重新读取.Enabled = True
+            ComboBox1表名.Items.Clear()
+            For Each dt As DataTable In ds.Tables
+                ComboBox1表名.Items.Add(dt.TableName)
+            Next
+            If ComboBox1表名.Items.Count > 0 Then ComboBox1表名.SelectedIndex = 0
+        Catch ex As Exception
+            MsgBox("读取 Excel 表失败：" & ex.Message)
+            AppGlobals.ErrorLogger.处理窗体错误日志(ex)
+        End Try
+    End Sub
+
+    '选中的表显示在 DataGridView1；第一行为标题时，第一行作列名
+    Sub 显示表()
+        If ImportDataSet Is Nothing OrElse ComboBox1表名.SelectedIndex < 0 Then Exit Sub
+        Dim 原表 As DataTable = ImportDataSet.Tables(ComboBox1表名.SelectedIndex)
+        Dim 表 As DataTable = 原表.Clone
+        Dim 起始行 As Integer = 0
+        If CheckBox1第一行为标题.Checked AndAlso 原表.Rows.Count > 0 Then
+            For c As Integer = 0 To 原表.Columns.Count - 1
+                Dim 标题 As String = 原表.Rows(0)(c).ToString.Trim
+                If 标题 <> "" AndAlso Not 表.Columns.Contains(标题) Then 表.Columns(c).ColumnName = 标题
+            Next
+            起始行 = 1
+        End If
+        For r As Integer = 起始行 To 原表.Rows.Count - 1
+            表.ImportRow(原表.Rows(r))
+        Next
+        DataGridView1.DataSource = 表
+        Label11.Text = "表单位置" & ComboBox1表名.SelectedIndex & ":"
+        For Each cb As ComboBox In 匹配列().Values
+            Dim 原值 As String = cb.Text
+            cb.Items.Clear()
+            cb.Items.Add("")
+            For Each col As DataColumn In 表.Columns
+                cb.Items.Add(col.ColumnName)
+            Next
+            cb.SelectedIndex = Math.Max(0, cb.FindStringExact(原值))
+        Next
+    End Sub
+
+    Private Sub Button1打开Excel文件路径_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1打开Excel文件路径.Click
+        Dim f As New OpenFileDialog
+        f.Title = "请选择要导入的 Excel 表"
+        f.Filter = "Excel 表|*.xlsx;*.xls|所有文件(*.*)|*.*"
+        If f.ShowDialog() = DialogResult.OK Then 读取Excel(f.FileName)
+    End Sub
+
+    Private Sub ComboBox1表名_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1表名.SelectedIndexChanged, CheckBox1第一行为标题.CheckedChanged
+        显示表()
+    End Sub
+
+    Private Sub Button1重新读取_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1重新读取.Click
+        Dim 表名 As Integer = ComboBox1表名.SelectedIndex
+        读取Excel(TextBox1Excel文件路径.Text)
+        If 表名 >= 0 AndAlso 表名 < ComboBox1表名.Items.Count Then ComboBox1表名.SelectedIndex = 表名
+    End Sub
+
+    '读取 开始导出数据 保存的文件、表名和匹配
+    Private Sub Button1读取上次文件_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1读取上次文件.Click
+        Dim 文件 As String = AppGlobals.ErrorLogger.读取注册表("导入商品", "文件", "", "")
+        If 文件 = "" OrElse Not IO.File.Exists(文件) Then
+            MsgBox("没有找到上次导入的 Excel 表！")
+            Exit Sub
+        End If
+        CheckBox1第一行为标题.Checked = AppGlobals.ErrorLogger.读取注册表("导入商品", "第一行为标题", "True", "") = "True"
+        读取Excel(文件)
+        Dim 表名 As Integer = ComboBox1表名.FindStringExact(AppGlobals.ErrorLogger.读取注册表("导入商品", "表名", "", ""))
+        If 表名 >= 0 Then ComboBox1表名.SelectedIndex = 表名
+        For Each 项 As KeyValuePair(Of String, ComboBox) In 匹配列()
+            项.Value.SelectedIndex = Math.Max(0, 项.Value.FindStringExact(AppGlobals.ErrorLogger.读取注册表("导入商品", 项.Key, "", "")))
+        Next
+        CheckBox积分.Checked = AppGlobals.ErrorLogger.读取注册表("导入商品", "积分", "False", "") = "True"
+        CheckBox特价商品.Checked = AppGlobals.ErrorLogger.读取注册表("导入商品", "特价商品", "False", "") = "True"
+        CheckBox1上架.Checked = AppGlobals.ErrorLogger.读取注册表("导入商品", "上架", "True", "") = "True"
+    End Sub
+
+    Private Sub 删除选中行ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 删除选中行ToolStripMenuItem.Click
+        For Each row As DataGridViewRow In DataGridView1.SelectedRows
+            If Not row.IsNewRow Then DataGridView1.Rows.Remove(row)
+        Next
+    End Sub
+
+    Private Sub Button1确定导入_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1确定导入.Click
+        If DataGridView1.DataSource Is Nothing Then
+            MsgBox("请先打开要导入的 Excel 表！")
+            Exit Sub
+        End If
+        If ComboBox商品类别.SelectedItem Is Nothing Then
+            MsgBox("请先选择商品类别！")
+            Exit Sub
+        End If
+        AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "文件", TextBox1Excel文件路径.Text, LastFilePath)
+        AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "表名", ComboBox1表名.Text, LastFilePath)
+        AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "第一行为标题", CheckBox1第一行为标题.Checked, LastFilePath)
+        IsImporting = False
+        IsBusy = True
+        Button1确定导入.Enabled = False
+        Panel4状态窗口.Visible = True
+        Panel4状态窗口.BringToFront()
+        PictureBox1雷达效果.Visible = True
+        Timer1.Enabled = True
+    End Sub
+
+    '状态窗口显示出来后开始导入
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        Timer1.Enabled = False
+        开始导出数据()
+        IsBusy = False
+        Button1确定导入.Enabled = True
+    End Sub
+
+    '导入时每行更新状态，同时让窗口响应（停止按钮）
+    Private Sub Label1状态窗口_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label1状态窗口.TextChanged
+        If IsBusy Then Application.DoEvents()
+    End Sub
+
+    '状态窗口的 X：导入时停止导入，否则关闭状态窗口
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        If IsBusy Then
+            IsImporting = True
+        Else
+            Panel4状态窗口.Visible = False
+        End If
+    End Sub
+
+    Private Sub Button1关闭本窗口_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1关闭本窗口.Click
+        Me.Close()
+    End Sub
+
+    Private Sub Form2_商品批量导入_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        If IsBusy Then IsImporting = True
+    End Sub
+
+    Private Sub Form2_商品批量导入_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+        Panel4状态窗口.Left = Math.Max(0, (GroupBox3.Width - Panel4状态窗口.Width) \ 2)
+    End Sub
+
 End Class

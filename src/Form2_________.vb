@@ -4,8 +4,7 @@
 ''' </summary>
 Public Class Form2_库存调整历史记录
     ''' <summary>
-    ''' This text is placed verbatim in the query after the joins and ahead of the status clause.
-    ''' The value "客户订单" also switches the customer column on.
+    ''' The bill type whose bills are listed (调整, 调拨 or 盘点: the caller's _actionType).
     ''' </summary>
     Public 标记 As String = "" '默认标记
     Public 订单是否审核 As Integer
@@ -36,25 +35,24 @@ Public Class Form2_库存调整历史记录
         Try
             Dim CustomerId As String = "" '客户ID
             Dim dtFrom As String = ""
-            ' The status clause opens the WHERE that the date clause and sqlstr append to with
-            ' "and". Status codes follow the radio names: 1 reviewed, 0 not reviewed, 2 deleted.
+            ' The status, date and sqlstr clauses follow the type condition, each with "and". Status codes follow the radio names: 1 reviewed, 0 not reviewed, 2 deleted.
             If RadioButton1全部.Checked = True Then
-                CustomerId = " where (S.调整历史单据_id>0) "
+                CustomerId = " and (S.调整历史单据_id>0) "
             ElseIf RadioButton1已审核.Checked = True Then
-                CustomerId = " Where (S.IsChecked =1) "
+                CustomerId = " and (S.IsChecked =1) "
             ElseIf RadioButton1未审核.Checked = True Then
-                CustomerId = " Where (S.IsChecked =0) and not S.调整历史单据_id is null "
+                CustomerId = " and (S.IsChecked =0) and not S.调整历史单据_id is null "
             ElseIf RadioButton1已删除.Checked = True Then
-                CustomerId = " Where (S.IsChecked =2) "
+                CustomerId = " and (S.IsChecked =2) "
             End If
-            ' Only ticked pickers filter: both give an inclusive range, one gives an open-ended
-            ' bound, none gives no date filter.
+            ' Only ticked pickers filter: both give an inclusive range of days, one gives an
+            ' open-ended bound, none gives no date filter.
             If DateTimePicker1从.Checked = True And DateTimePicker1到.Checked = True Then
-                dtFrom = " and (S.调整日期  between '" & DateTimePicker1从.Value.ToString("yyyy/MM/dd") & "' and '" & DateTimePicker1到.Value.ToString("yyyy/MM/dd") & "') "
+                dtFrom = " and (S.调整日期 >= @p1 and S.调整日期 < @p2) "
             ElseIf DateTimePicker1从.Checked = True Then
-                dtFrom = " and S.调整日期 >= '" & DateTimePicker1从.Value.ToString("yyyy/MM/dd") & "' "
+                dtFrom = " and S.调整日期 >= @p1 "
             ElseIf DateTimePicker1到.Checked = True Then
-                dtFrom = " and S.调整日期 <= '" & DateTimePicker1到.Value.ToString("yyyy/MM/dd") & "' "
+                dtFrom = " and S.调整日期 < @p2 "
             End If
             Try
                 ' The old binding is dropped before the new table is attached.
@@ -62,35 +60,27 @@ Public Class Form2_库存调整历史记录
             Catch ex As Exception
             End Try
             当前查询语句 = ""
-            Dim str As String = "select S.调整历史单据_id,S.调整日期 ,customer.gysmc 客户全称 ,S.调整单据编号 ,S.Name ,S.Telephone ,S.Address ,S.单据备注,S.单据金额,S.IsChecked,user.full_name 经办人" & _
-                    " from 库存调整order S join 公司_客户供应商表 customer on S.CustomerId =customer.ID left join tUser user on S.Operator = user.id  " & _
-                    标记 & CustomerId & dtFrom & sqlstr & " Order By S.[调整日期] desc"
-            If 标记 = "客户订单" Then
-                str = "select S.调整历史单据_id,S.调整日期 ,customer.gysmc 客户全称 ,S.调整单据编号 ,S.Name ,S.Telephone ,S.Address ,S.单据备注,S.单据金额,S.IsChecked,user.full_name 经办人" & _
-                    " from 库存调整order S join 公司_客户供应商表 customer on S.CustomerId =customer.ID left join tUser user on S.Operator = user.id  " & _
-                    标记 & CustomerId & dtFrom & sqlstr & " Order By S.[调整日期] desc"
-                Me.DataGridView1.Columns("Column1客户ID").HeaderText = "客户全称"
-                Me.DataGridView1.Columns("Column1客户ID").Visible = True
-            Else
-                Me.DataGridView1.Columns("Column1客户ID").Visible = False
-            End If
+            ' Bills of the caller's kind (标记: 调整, 调拨 or 盘点), with their warehouses' names.
+            Dim str As String = "select S.*, c1.仓库名称 as 调整仓, c2.仓库名称 as 调入仓, u.full_name 经办人" & _
+                    " from 库存调整order S left join 仓库 c1 on c1.ID=S.仓库_id left join 仓库 c2 on c2.ID=S.调入仓库id left join tUser u on S.Operator = u.id" & _
+                    " where S.单据类型=@p0" & CustomerId & dtFrom & sqlstr & " Order By S.[调整日期] desc"
             当前查询语句 = str
-            Dim Dt As DataTable = Global.DataAccess.Database.ReadDT(str)
+            Dim Dt As DataTable = Global.DataAccess.Database.参数查询(str, 标记, DateTimePicker1从.Value.Date, DateTimePicker1到.Value.Date.AddDays(1))
             If Dt.Rows.Count > 0 Then
-                Column1单号.DataPropertyName = ""
-                Column1单据日期.DataPropertyName = ""
-                Column1订单ID.DataPropertyName = ""
-                If 标记 = "" Then
-                    Column1调入仓.DataPropertyName = ""
+                Column1单号.DataPropertyName = "调整单据编号"
+                Column1单据日期.DataPropertyName = "调整日期"
+                Column1订单ID.DataPropertyName = "调整历史单据_id"
+                If 标记 = "调拨" Then
+                    Column1调入仓.DataPropertyName = "调入仓"
                 End If
-                Column1金额.DataPropertyName = ""
-                Column1调整仓.DataPropertyName = ""
-                Column1数量.DataPropertyName = ""
-                Column1最后操作员.DataPropertyName = ""
-                Column1最后更新日期.DataPropertyName = ""
-                Column1备注.DataPropertyName = ""
-                Column1调整原因.DataPropertyName = ""
-                Column1订单是否审核.DataPropertyName = ""
+                Column1金额.DataPropertyName = "单据金额"
+                Column1调整仓.DataPropertyName = "调整仓"
+                Column1数量.DataPropertyName = "单据数量"
+                Column1最后操作员.DataPropertyName = "经办人"
+                Column1最后更新日期.DataPropertyName = "最后更新时间"
+                Column1备注.DataPropertyName = "单据备注"
+                Column1调整原因.DataPropertyName = "调整原因"
+                Column1订单是否审核.DataPropertyName = "IsChecked"
             End If
 
             DataGridView1.DataSource = Dt
@@ -101,8 +91,8 @@ Public Class Form2_库存调整历史记录
                 Dim heji2 As Double = 0.0
                 Dim heji3 As Integer = 0
                 For i As Integer = 0 To DataGridView1.Rows.Count - 1
-                    heji2 += Convert.ToDouble(DataGridView1.Rows(i).Cells("").Value)
-                    heji3 += CInt(DataGridView1.Rows(i).Cells("").Value)
+                    heji2 += Convert.ToDouble(DataGridView1.Rows(i).Cells("Column1金额").Value)
+                    heji3 += CInt(DataGridView1.Rows(i).Cells("Column1数量").Value)
                 Next
                 Me.Label1金额合计.Text = "合计 " & (Convert.ToDouble(heji2))
                 Me.Label1数量.Text = (heji3)
@@ -157,7 +147,7 @@ Public Class Form2_库存调整历史记录
 
     Private Sub Button1本月_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1本月.Click
         Try
-            DateTimePicker1从.Value = Date.Now.ToString("yyyy-MM-dd")
+            DateTimePicker1从.Value = Date.Now.AddDays(1 - Date.Now.Day).ToString("yyyy-MM-dd")
             DateTimePicker1到.Value = Date.Now.ToString("yyyy-MM-dd")
             Button1查找_Click(Nothing, Nothing)
         Catch ex As Exception
@@ -166,9 +156,9 @@ Public Class Form2_库存调整历史记录
 
     Private Sub Button1本季_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1本季.Click
         Try
-            ' Mod binds tighter than the minus, so this steps back (Month - 1) Mod 3 months: on 15
-            ' May, (5 - 1) Mod 3 = 1, giving 15 April. The day of month is kept.
-            DateTimePicker1从.Value = DateTime.Now.AddMonths(0 - (DateTime.Now.Month - 1) Mod 3).ToString(("yyyy-MM-dd"))
+            ' Mod binds tighter than the minus, so this steps back (Month - 1) Mod 3 months to the
+            ' first day of the quarter: on 15 May, (5 - 1) Mod 3 = 1, giving 1 April.
+            DateTimePicker1从.Value = New DateTime(DateTime.Now.Year, DateTime.Now.Month - (DateTime.Now.Month - 1) Mod 3, 1)
             DateTimePicker1到.Value = Date.Now.ToString("yyyy-MM-dd")
             Button1查找_Click(Nothing, Nothing)
         Catch ex As Exception

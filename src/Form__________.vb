@@ -41,7 +41,7 @@ Public Class Form_前台销售_整单打折
                 新金额 = TextBox总金额.Text.Trim
                 整单打折方式 = "固定金额"
             Else
-                新折扣 = TextBox总折扣.Text.Trim
+                新折扣 = TextBox总折扣.Text.Trim / 10 '打几折 → 乘数
                 整单打折方式 = "折扣百分比"
             End If
             ' Callers should read only the field that matches 整单打折方式.

@@ -1,24 +1,6 @@
 ' TEMPORARY: empty declarations of what later issues write, so the build runs meanwhile.
 ' Whoever writes a member or class for real deletes its line(s) here. This file goes when empty.
 Partial Public Class Form1
-    Sub RefreshPurchaseOrders(sender As Object, e As EventArgs)
-    End Sub
-    Sub 刷新采购进货单据(sender As Object, e As EventArgs)
-    End Sub
-    Sub 读取颜色数据()
-    End Sub
-    Sub 读取单位数据()
-    End Sub
-    Sub 读取供应商()
-    End Sub
-    Sub 读取仓库()
-    End Sub
-    Sub 读取商品类别()
-    End Sub
-    Sub 生成采购进货单号()
-    End Sub
-    Sub 采购进货撤消()
-    End Sub
 End Class
 Public Class Form2基础信息_颜色管理
     Inherits Form

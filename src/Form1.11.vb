@@ -163,6 +163,7 @@ Partial Public Class Form1
             ' checks this flag first.
             Button1前台销售_开始结算.Enabled = True
             filesPBWq1 = ""
+            DateTimePicker1前台销售_销售日期.Value = Now.Date
 
             '这里是会员按钮	
             Label前台销售_VIP积分.Text = ""

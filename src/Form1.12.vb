@@ -142,12 +142,12 @@ Partial Public Class Form1
             Try
                 If Me.DateTimePicker_进货统计分析_日期1.Value > Me.DateTimePicker_进货统计分析_日期2.Value Then
                     MsgBox("起始时间不能小于截至时间", MsgBoxStyle.OkOnly)
-                    Me.DateTimePicker_进货统计分析_日期1.Value = Me.DateTimePicker_进货统计分析_日期2.Value.Date.ToString("yyyy年MM月dd日 00时00分00秒")
+                    Me.DateTimePicker_进货统计分析_日期1.Value = Me.DateTimePicker_进货统计分析_日期2.Value.Date.ToString("yyyy-MM-dd 00:00:00")
                 End If
             Catch ex As Exception
 
             End Try
-            rq = "'  and 单据日期  between '" & Me.DateTimePicker_进货统计分析_日期1.Value.Date.ToString("yyyy年MM月dd日 00时00分00秒") & "' and '" & Me.DateTimePicker_进货统计分析_日期2.Value.Date.ToString("yyyy年MM月dd日 23时59分59秒") & " '"
+            rq = "'  and 单据日期  between '" & Me.DateTimePicker_进货统计分析_日期1.Value.Date.ToString("yyyy-MM-dd 00:00:00") & "' and '" & Me.DateTimePicker_进货统计分析_日期2.Value.Date.ToString("yyyy-MM-dd 23:59:59") & " '"
             Dim dt As DataTable = Database.dbo_read("select 金额,最后操作员,备注,订单ID,订单单号,数量,供应商,最后更新日期 from 单据订单表 where 进货仓库='" & Convert.ToString(Me.ComboBox_进货统计分析_仓库.SelectedValue).Replace("'", "''") & rq & " order by 最后更新日期 desc ")
 
             Me.Column1_进货统计分析_成本金额.DataPropertyName = "金额"
@@ -179,9 +179,9 @@ Partial Public Class Form1
             Me.DataGridView_进货统计分析_订单.DataSource = dt
             Dim row As DataGridViewRow
             row = Me.DataGridView_进货统计分析_订单.Rows(Me.DataGridView_进货统计分析_订单.Rows.Count - 1)
-            row.Cells("操作员工").Value = "合计："
-            row.Cells("数量").Value = zsl
-            row.Cells("成本金额").Value = Convert.ToDouble(zzje).ToString(ErrorLogger.保留2位小数)
+            row.Cells("Column1_进货统计分析_操作员工").Value = "合计："
+            row.Cells("Column1_进货统计分析_数量").Value = zsl
+            row.Cells("Column1_进货统计分析_成本金额").Value = Convert.ToDouble(zzje).ToString(ErrorLogger.保留2位小数)
             row.DefaultCellStyle.BackColor = Color.FromArgb(227, 244, 255)
             row.DefaultCellStyle.Font = New System.Drawing.Font("宋体", 9, FontStyle.Bold)
             row.DefaultCellStyle.ForeColor = Color.Coral
@@ -193,9 +193,9 @@ Partial Public Class Form1
 
     Private Sub PurchaseOrdersCellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView_进货统计分析_订单.CellDoubleClick
         Try
-            Dim sql As String = Me.DataGridView_进货统计分析_订单.CurrentRow.Cells("单据编号").Value.ToString.Trim.Replace("'", "''")
+            Dim sql As String = Me.DataGridView_进货统计分析_订单.CurrentRow.Cells("Column1_进货统计分析_单据编号").Value.ToString.Trim.Replace("'", "''")
             If sql.Trim <> "" Then
-                读取进货统计明细("select * from 采购_副单 where 单据编号 in ('" & sql)
+                读取进货统计明细("select * from 采购_副单 where 单据编号 in ('" & sql & "')")
             End If
         Catch ex As Exception
             ErrorLogger.捕获错误日志(ex)
@@ -238,10 +238,10 @@ Partial Public Class Form1
             Me.DataGridView_进货统计分析_明细.DataSource = dt
             Dim row As DataGridViewRow
             row = Me.DataGridView_进货统计分析_明细.Rows(Me.DataGridView_进货统计分析_明细.Rows.Count - 1)
-            row.Cells("商品名称").Value = "合计："
-            row.Cells("数量").Value = zsl
-            row.Cells("限价价格").Value = Convert.ToDouble(zzje).ToString(ErrorLogger.保留2位小数)
-            row.Cells("合计").Value = Convert.ToDouble(zch).ToString(ErrorLogger.保留2位小数)
+            row.Cells("Column1_进货统计明细_商品名称").Value = "合计："
+            row.Cells("Column1_进货统计明细_数量").Value = zsl
+            row.Cells("Column1_进货统计明细_进货价").Value = Convert.ToDouble(zch).ToString(ErrorLogger.保留2位小数)
+            row.Cells("Column1_进货统计明细_合计").Value = Convert.ToDouble(zzje).ToString(ErrorLogger.保留2位小数)
             row.DefaultCellStyle.BackColor = Color.FromArgb(227, 244, 255)
             row.DefaultCellStyle.Font = New System.Drawing.Font("宋体", 9, FontStyle.Bold)
             row.DefaultCellStyle.ForeColor = Color.Coral
@@ -265,21 +265,21 @@ Partial Public Class Form1
                     Case "商品编码"
                         tj = "  商品编码 like '%" & nr & "%' "
                     Case "操作员"
-                        tj = "  操作员工 like '%" & nr
+                        tj = "  操作员工 like '%" & nr & "%' "
                     Case "采购ID"
-                        tj = "  采购ID like '%" & nr
+                        tj = "  采购ID like '%" & nr & "%' "
 
                 End Select
                 Try
                     If Me.DateTimePicker_进货统计分析_日期1.Value > Me.DateTimePicker_进货统计分析_日期2.Value Then
-                        Me.DateTimePicker_进货统计分析_日期1.Value = Me.DateTimePicker_进货统计分析_日期2.Value.Date.ToString("yyyy年MM月dd日 00时00分00秒")
+                        Me.DateTimePicker_进货统计分析_日期1.Value = Me.DateTimePicker_进货统计分析_日期2.Value.Date.ToString("yyyy-MM-dd 00:00:00")
                     End If
                 Catch ex As Exception
 
                 End Try
 
-                tj = tj & " and  采购日期  between '" & Me.DateTimePicker_进货统计分析_日期1.Value.Date.ToString("yyyy年MM月dd日 00时00分00秒") & "' and '" & Me.DateTimePicker_进货统计分析_日期2.Value.Date.ToString("yyyy年MM月dd日 23时59分59秒") & " ' "
-                读取进货统计明细(tj)
+                tj = tj & " and  采购日期  between '" & Me.DateTimePicker_进货统计分析_日期1.Value.Date.ToString("yyyy-MM-dd 00:00:00") & "' and '" & Me.DateTimePicker_进货统计分析_日期2.Value.Date.ToString("yyyy-MM-dd 23:59:59") & " ' "
+                读取进货统计明细("select * from 采购_副单 where " & tj)
             End If
         Catch ex As Exception
             ErrorLogger.捕获错误日志(ex)

@@ -35,8 +35,8 @@ Partial Public Class Form1
                     ' (Month - 1) Mod 3 is how many months the current month sits past its
                     ' quarter's first month; for August, (8 - 1) Mod 3 = 1, which steps back to
                     ' July before moving to the 1st.
-                    DateTimePicker_进货统计分析_日期1.Value = nowdt.AddMonths(0 - (nowdt.Month - 1) Mod 3).AddDays(1 - nowdt.Day) '本季度初
-                    DateTimePicker_进货统计分析_日期2.Value = nowdt.AddMonths(0 - (nowdt.Month - 1) Mod 3).AddDays(1 - nowdt.Day).AddMonths(3).AddDays(-1) '本季度末
+                    DateTimePicker_进货统计分析_日期1.Value = nowdt.AddDays(1 - nowdt.Day).AddMonths(0 - (nowdt.Month - 1) Mod 3) '本季度初
+                    DateTimePicker_进货统计分析_日期2.Value = nowdt.AddDays(1 - nowdt.Day).AddMonths(0 - (nowdt.Month - 1) Mod 3).AddMonths(3).AddDays(-1) '本季度末
                 Case "本年"
                     DateTimePicker_进货统计分析_日期1.Value = New Date(nowdt.Year, 1, 1) '今年的第一天
                     DateTimePicker_进货统计分析_日期2.Value = New Date(nowdt.Year, 12, 31) '本年末

@@ -243,9 +243,9 @@ Partial Public Class Form1
 
             DataGridView1_来往帐_销售明细.DataSource = dt 'datasource要的是 datatable
             Dim dgr As DataGridViewRow = DataGridView1_来往帐_销售明细.Rows(DataGridView1_来往帐_销售明细.Rows.Count - 1)
-            ' The total row reuses the price column for its label and the remark column for the
-            ' amount, formatted with 小数保留.
-            dgr.Cells("Column1_来往帐_销售明细_价格").Value = "合计金额："
+            ' The total row puts its label in the bill-number column (the price column is numeric)
+            ' and the amount, formatted with 小数保留, in the remark column.
+            dgr.Cells("Column1_来往帐_销售明细_单号").Value = "合计金额："
             dgr.Cells("Column1_来往帐_销售明细_数量").Value = 数量
             dgr.Cells("Column1_来往帐_销售明细_订单备注").Value = 合计金额.ToString(AppGlobals.ErrorLogger.小数保留)
             dgr.DefaultCellStyle.BackColor = Color.FromArgb(227, 244, 255)
@@ -279,7 +279,7 @@ Partial Public Class Form1
             DataGridView1_来往帐_进货明细.DataSource = dt 'datasource要的是 datatable
             Dim dgr As DataGridViewRow = DataGridView1_来往帐_进货明细.Rows(DataGridView1_来往帐_进货明细.Rows.Count - 1)
             ' The label and amount are laid out the same way as in the sales total row.
-            dgr.Cells("Column1_来往帐_进货明细_价格").Value = "合计金额："
+            dgr.Cells("Column1_来往帐_进货明细_单号").Value = "合计金额："
             dgr.Cells("Column1_来往帐_进货明细_数量").Value = 数量
             dgr.Cells("Column1_来往帐_进货明细_备注").Value = 合计金额.ToString(AppGlobals.ErrorLogger.小数保留)
             dgr.DefaultCellStyle.BackColor = Color.FromArgb(227, 244, 255)

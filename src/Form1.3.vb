@@ -80,7 +80,7 @@ Partial Public Class Form1
             ' Each dialog opens only if the permission list holds its code. Otherwise a message is
             ' shown and no dialog is created. Any exception in these handlers is discarded without
             ' a message.
-            If Not ErrorLogger.权限控制.Contains("35") Then MsgBox(ErrorLogger.无权限提示) : Exit Sub
+            If Not ErrorLogger.权限控制.Contains("商品类别管理") Then MsgBox(ErrorLogger.无权限提示) : Exit Sub
             Dim dg As New Form2基础信息_类别管理
             dg.ShowDialog()
         Catch
@@ -89,7 +89,7 @@ Partial Public Class Form1
 
     Private Sub OpenColorManagement(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 商品颜色管理ToolStripMenuItem.Click
         Try
-            If Not ErrorLogger.权限控制.Contains("41") Then MsgBox(ErrorLogger.无权限提示) : Exit Sub
+            If Not ErrorLogger.权限控制.Contains("商品颜色管理") Then MsgBox(ErrorLogger.无权限提示) : Exit Sub
             Dim dg As New Form2基础信息_颜色管理
             dg.ShowDialog()
         Catch
@@ -98,7 +98,7 @@ Partial Public Class Form1
 
     Private Sub OpenWarehouseManagement(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 商品单位管理ToolStripMenuItem.Click
         Try
-            If Not ErrorLogger.权限控制.Contains("73") Then MsgBox(ErrorLogger.无权限提示) : Exit Sub
+            If Not ErrorLogger.权限控制.Contains("商品单位管理") Then MsgBox(ErrorLogger.无权限提示) : Exit Sub
             Dim dg As New Form2基础信息_仓库管理
             dg.ShowDialog()
         Catch
@@ -107,7 +107,7 @@ Partial Public Class Form1
 
     Private Sub OpenVipCategoryManagement(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VIP会员分组ToolStripMenuItem.Click
         Try
-            If Not ErrorLogger.权限控制.Contains("67") Then MsgBox(ErrorLogger.无权限提示) : Exit Sub
+            If Not ErrorLogger.权限控制.Contains("VIP会员分组") Then MsgBox(ErrorLogger.无权限提示) : Exit Sub
             Dim dg As New Form2基础信息_VIP类别管理
             dg.ShowDialog()
         Catch
@@ -120,7 +120,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub OpenSupplierManagement(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 供应商管理ToolStripMenuItem.Click, Button1采购进货_管理供应商.Click
         Try
-            If Not ErrorLogger.权限控制.Contains("52") Then MsgBox(ErrorLogger.无权限提示) : Exit Sub
+            If Not ErrorLogger.权限控制.Contains("供应商管理") Then MsgBox(ErrorLogger.无权限提示) : Exit Sub
             Dim dg As New Form2基础信息_供应商管理
             ' The dialog copies the main window's state, so a maximized main window opens it
             ' maximized.
@@ -135,7 +135,7 @@ Partial Public Class Form1
 
     Private Sub OpenCompanyInfo(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 公司资料ToolStripMenuItem.Click
         Try
-            If Not ErrorLogger.权限控制.Contains("8") Then MsgBox(ErrorLogger.无权限提示) : Exit Sub
+            If Not ErrorLogger.权限控制.Contains("公司资料") Then MsgBox(ErrorLogger.无权限提示) : Exit Sub
             Dim dg As New Form2基础信息_公司资料
             dg.ShowDialog()
         Catch
@@ -144,7 +144,7 @@ Partial Public Class Form1
 
     Private Sub OpenWarehouse(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 多仓库管理ToolStripMenuItem.Click
         Try
-            If Not ErrorLogger.权限控制.Contains("7") Then MsgBox(ErrorLogger.无权限提示) : Exit Sub
+            If Not ErrorLogger.权限控制.Contains("多仓库管理") Then MsgBox(ErrorLogger.无权限提示) : Exit Sub
             Dim dg As New Form2基础信息_仓库
             dg.ShowDialog()
         Catch

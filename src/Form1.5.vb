@@ -245,7 +245,7 @@ Partial Public Class Form1
             dt = Database.SqlAccessAsDataTable("SELECT ID, 仓库名称 FROM [仓库]")
             ' Display and value members are set only when warehouses exist.
             If dt.Rows.Count > 0 Then
-                ComboBox_日销售统计_仓库.ValueMember = "ID"
+                ComboBox_日销售统计_仓库.ValueMember = "仓库名称"
                 ComboBox_日销售统计_仓库.DisplayMember = "仓库名称"
             End If
             ComboBox_日销售统计_仓库.DataSource = dt
@@ -258,7 +258,7 @@ Partial Public Class Form1
     End Sub
 
     '传入日销售统计的筛选条件语句
-    Public Sub 读取日销售统计订单(ByVal sql As String)
+    Public Sub 读取日销售统计订单(ByVal sql As String, ByVal ParamArray 参数() As Object)
         Try
 
             Try
@@ -271,8 +271,8 @@ Partial Public Class Form1
 
             ' sql is spliced between "where " and "and", so it must end with a space. 仓库名称 is
             ' compared to the combo's SelectedValue with quotes doubled.
-            dt = Database.SqlAccessAsDataTable("SELECT 小票单号,sum(number)as 数量,SUM(总金额)as 原价金额 ,SUM(成交价*number)as 实收金额 ,备注,订单id,操作员,会员号,会员姓名," _
-                                       & "MIN(操作时间) FROM [销售明细] where " & sql & "and 仓库名称='" & Replace(CStr(ComboBox_日销售统计_仓库.SelectedValue), "'", "''") & "' group by 小票单号,订单id,操作员,会员号,会员姓名,备注 order by min(操作时间) ")
+            dt = Database.参数查询("SELECT 小票单号,sum(number)as 数量,SUM(总金额)as 原价金额 ,SUM(成交价*number)as 实收金额 ,备注,订单id,操作员,会员号,会员姓名," _
+                                       & "MIN(操作时间)as 日期 FROM [销售明细] where " & sql & "and 仓库名称='" & Replace(CStr(ComboBox_日销售统计_仓库.SelectedValue), "'", "''") & "' group by 小票单号,订单id,操作员,会员号,会员姓名,备注 order by min(操作时间) ", 参数)
 
             Dim dr As DataRow
             Me.Column1_日销售统计_订单列表_小票单号.DataPropertyName = "小票单号"
@@ -284,9 +284,8 @@ Partial Public Class Form1
             Me.Column1_日销售统计_订单列表_操作员.DataPropertyName = "操作员"
             Me.Column1_日销售统计_订单列表_会员号.DataPropertyName = "会员号"
             Me.Column1_日销售统计_订单列表_会员姓名.DataPropertyName = "会员姓名"
-            ' The MIN(操作时间) result has no alias, so this binding name must match the column name
-            ' the query returns for that expression.
-            Me.Column1_日销售统计_订单列表_日期.DataPropertyName = "MIN(操作时间)"
+            ' The MIN(操作时间) result is aliased 日期 in the query, so the column binds to that name.
+            Me.Column1_日销售统计_订单列表_日期.DataPropertyName = "日期"
 
             '累计单据时间段的销售人员
             Dim membername As String = ""
@@ -300,9 +299,9 @@ Partial Public Class Form1
             ' this loop, so it does not count itself.
             For Each dr In dt.Rows
                 If riqi = 0 Then
-                    membername = dr("操作员")
+                    membername = dr("订单id")
                 Else
-                    membername = membername & "," & dr("操作员")
+                    membername = membername & "," & dr("订单id")
                 End If
 
                 number_sum += dr("数量")
@@ -331,7 +330,7 @@ Partial Public Class Form1
 
             End With
 
-            读取日销售统计(" where 订单id in ('" & Replace(membername, "'", "''") & "' ) ")
+            读取日销售统计(" where 订单id in ('" & Replace(membername, ",", "','") & "' ) ")
 
 
         Catch ex As Exception
@@ -343,7 +342,7 @@ Partial Public Class Form1
     ''' sql must start with " where" and end with a space, since "and 仓库名称=" is appended directly.
     ''' The same filter drives both the detail list and the sum query.
     ''' </summary>
-    Public Sub 读取日销售统计(ByVal sql As String)
+    Public Sub 读取日销售统计(ByVal sql As String, ByVal ParamArray 参数() As Object)
         Try
 
             Try
@@ -352,7 +351,7 @@ Partial Public Class Form1
 
             End Try
 
-            Dim dt As DataTable = Database.SqlAccessAsDataTable("SELECT 条码,商品名称,number,成交价,小票单号,颜色,折扣,单位,型号,合计,操作时间,销售日期,备注,单价 FROM [销售明细]" & sql & "and 仓库名称='" & Replace(CStr(ComboBox_日销售统计_仓库.SelectedValue), "'", "''") & "' order by id desc")
+            Dim dt As DataTable = Database.参数查询("SELECT 条码,商品名称,number,成交价,小票单号,颜色,折扣,单位,型号,合计,操作时间,销售日期,备注,单价 FROM [销售明细]" & sql & "and 仓库名称='" & Replace(CStr(ComboBox_日销售统计_仓库.SelectedValue), "'", "''") & "' order by id desc", 参数)
 
             Me.Column1_日销售统计_商品名称.DataPropertyName = "商品名称"
             Me.Column1_日销售统计_商品编码.DataPropertyName = "条码"
@@ -375,13 +374,13 @@ Partial Public Class Form1
             DataGridView_日销售统计_明细.DataSource = dt
 
             ' The total is a separate SUM over the same filter, not a sum of the grid rows.
-            Dim total As DataTable = Database.SqlAccessAsDataTable("SELECT sum(合计)as 销售金额 FROM [销售明细]" & sql & "and 仓库名称='" & Replace(CStr(ComboBox_日销售统计_仓库.SelectedValue), "'", "''") & "'")
+            Dim total As DataTable = Database.参数查询("SELECT isnull(sum(合计),0)as 销售金额 FROM [销售明细]" & sql & "and 仓库名称='" & Replace(CStr(ComboBox_日销售统计_仓库.SelectedValue), "'", "''") & "'", 参数)
 
             With DataGridView_日销售统计_明细.Rows(DataGridView_日销售统计_明细.Rows.Count - 1)
                 .Cells(4).Value = "合计："
-                .Cells(6).Value = total.Rows(0)("销售金额")
+                .Cells(9).Value = total.Rows(0)("销售金额")
 
-                .Cells(8).Value = Convert.ToDouble(total.Rows(0)("销售金额")).ToString(ErrorLogger.gl_格式)
+                .Cells(9).Value = Convert.ToDouble(total.Rows(0)("销售金额")).ToString(ErrorLogger.gl_格式)
                 .DefaultCellStyle.BackColor = Color.FromArgb(CType(CType(227, Byte), Integer), CType(CType(244, Byte), Integer), CType(CType(255, Byte), Integer))
                 .DefaultCellStyle.Font = New Font("SimSun", 9.0!, FontStyle.Bold)
                 .DefaultCellStyle.ForeColor = Color.Coral

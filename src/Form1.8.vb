@@ -146,59 +146,49 @@ Partial Public Class Form1
             If dt1.Rows.Count > 0 Then
                 For Each dr As DataRow In dt1.Rows
                     ' The stock check runs only when negative stock is not allowed. When stock is
-                    ' 0 or less, this branch adds no row.
+                    ' 0 or less, the row is added only when the cashier answers Yes.
                     If AppGlobals.ErrorLogger.AllowNegativeStock = False AndAlso CInt(dr("库存")) <= 0 Then
-                        If MsgBox("该商品已在库存中销售完！" & vbNewLine & "是否继续销售？任意键继续！", MsgBoxStyle.YesNo, "警告") = MsgBoxResult.Yes Then
+                        If MsgBox("该商品已在库存中销售完！" & vbNewLine & "是否继续销售？任意键继续！", MsgBoxStyle.YesNo, "警告") <> MsgBoxResult.Yes Then
                             GoTo 1
                         End If
-                    Else
+                    End If
                         Dim nn As Integer = DataGridView1前台销售.Rows.Add()
-                        DataGridView1前台销售.Rows(nn).Cells("编号3").Value = dr("ID")
-                        DataGridView1前台销售.Rows(nn).Cells("名称2").Value = dr("商品名称")
-                        DataGridView1前台销售.Rows(nn).Cells("规格2").Value = dr("规格型号")
-                        DataGridView1前台销售.Rows(nn).Cells("条码2").Value = dr("商品条码")
-                        DataGridView1前台销售.Rows(nn).Cells("最小单位2").Value = dr("单位")
-                        DataGridView1前台销售.Rows(nn).Cells("原销售价").Value = CDbl(dr("销售价")).ToString(AppGlobals.ErrorLogger.NumberFormat) '单价----用于计算，显示是需要*折扣率
-                        DataGridView1前台销售.Rows(nn).Cells("原会员价").Value = "1"
+                        DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_商品ID").Value = dr("ID")
+                        DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_商品名称").Value = dr("商品名称")
+                        DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_规格型号").Value = dr("规格型号")
+                        DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_商品编码").Value = dr("商品编码")
+                        DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_数量").Value = "1"
+                        DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_销售价").Value = CDbl(dr("销售价")).ToString(AppGlobals.ErrorLogger.NumberFormat) '单价----用于计算，显示是需要*折扣率
+                        DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_折扣").ToolTipText = If(CBool(dr("是否特价")), dr("销售折扣").ToString, "1") '商品自身折扣，解除会员时恢复
                         ' A discount of 1 means no member rate. The price stays as is, and only a
                         ' product-level rate changes 会员价. For example, 20.00 × 0.9 gives 18.00.
                         If _memberDiscount = 1 Then
-                            DataGridView1前台销售.Rows(nn).Cells("原数量").Value = "1"
-                            DataGridView1前台销售.Rows(nn).Cells("销售价").ToolTipText = "销售价= 原价 * 会员折扣"
-                            DataGridView1前台销售.Rows(nn).Cells("销售价").Value = CDbl(dr("销售价")).ToString(AppGlobals.ErrorLogger.NumberFormat)
-                            DataGridView1前台销售.Rows(nn).Cells("原销售价").Value = CDbl(dr("销售价")).ToString(AppGlobals.ErrorLogger.NumberFormat)
+                            DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_折扣").Value = "1"
+                            DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_销售价").ToolTipText = "销售价= 原价 * 会员折扣"
+                            DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_折后价").Value = CDbl(dr("销售价")).ToString(AppGlobals.ErrorLogger.NumberFormat)
+                            DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_合计金额").Value = CDbl(dr("销售价")).ToString(AppGlobals.ErrorLogger.NumberFormat)
                             If CBool(dr("是否特价")) = True Then
-                                DataGridView1前台销售.Rows(nn).Cells("折扣率").Value = dr("销售折扣")
-                                DataGridView1前台销售.Rows(nn).Cells("销售价").ToolTipText = CStr(dr("会员名称"))
-                                DataGridView1前台销售.Rows(nn).Cells("会员价").Value = (CDbl(dr("销售价")) * CDbl(dr("销售折扣"))).ToString(AppGlobals.ErrorLogger.NumberFormat)
-                                DataGridView1前台销售.Rows(nn).Cells("原会员价").Value = (CDbl(dr("销售价")) * CDbl(dr("销售折扣"))).ToString(AppGlobals.ErrorLogger.NumberFormat)
+                                DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_折扣").Value = dr("销售折扣")
+                                DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_销售价").ToolTipText = CStr(dr("会员名称"))
+                                DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_合计金额").Value = (CDbl(dr("销售价")) * CDbl(dr("销售折扣"))).ToString(AppGlobals.ErrorLogger.NumberFormat)
+                                DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_折后价").Value = (CDbl(dr("销售价")) * CDbl(dr("销售折扣"))).ToString(AppGlobals.ErrorLogger.NumberFormat)
                             End If
 
                         Else
                             ' With a member rate, 原数量 holds the rate itself and 会员价 is the price
                             ' times that rate. For example, 20.00 × 0.85 gives 17.00.
-                            DataGridView1前台销售.Rows(nn).Cells("原数量").Value = _memberDiscount
-                            DataGridView1前台销售.Rows(nn).Cells("销售价").ToolTipText = dr("会员名称")
-                            DataGridView1前台销售.Rows(nn).Cells("会员价").Value = (CDbl(dr("销售价")) * _memberDiscount).ToString(AppGlobals.ErrorLogger.NumberFormat)
-                            DataGridView1前台销售.Rows(nn).Cells("原会员价").Value = CDbl(dr("销售价") * _memberDiscount).ToString(AppGlobals.ErrorLogger.NumberFormat)
+                            DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_折扣").Value = _memberDiscount
+                            DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_销售价").ToolTipText = dr("会员名称")
+                            DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_合计金额").Value = (CDbl(dr("销售价")) * _memberDiscount).ToString(AppGlobals.ErrorLogger.NumberFormat)
+                            DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_折后价").Value = CDbl(dr("销售价") * _memberDiscount).ToString(AppGlobals.ErrorLogger.NumberFormat)
                         End If
-                        DataGridView1前台销售.Rows(nn).Cells("原会员名称").Value = "1"
-                        DataGridView1前台销售.Rows(nn).Cells("会员名称").Value = dr("会员名称")
-                        ' 优惠折扣 is copied from the product only when it has a member name;
-                        ' otherwise it is 0.
-                        If dr("会员名称").ToString() <> "" Then
-                            DataGridView1前台销售.Rows(nn).Cells("优惠折扣").Value = dr("优惠折扣")
-                        Else
-                            DataGridView1前台销售.Rows(nn).Cells("优惠折扣").Value = 0
+                        DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_积分").Value = dr("积分")
+                        ' 单位 and 颜色 hold ids; the grid shows their names.
+                        Dim 名称 As DataTable = DataAccess.Database.参数查询("select (select 单位 from 单位表 where ID = @p0) as 单位, (select 颜色 from 颜色 where ID = @p1) as 颜色", dr("单位"), dr("颜色"))
+                        If 名称 IsNot Nothing AndAlso 名称.Rows.Count > 0 Then
+                            DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_单位").Value = 名称.Rows(0)("单位")
+                            DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_颜色").Value = 名称.Rows(0)("颜色")
                         End If
-                        ' Only stock-managed products are marked with "1". The others get an empty
-                        ' 销售库存.
-                        If CBool(dr("是否有库存管理")) = True Then
-                            DataGridView1前台销售.Rows(nn).Cells("有无库存管理").Value = "1"
-                        Else
-                            DataGridView1前台销售.Rows(nn).Cells("销售库存").Value = ""
-                        End If
-                    End If
 1:
                 Next
 
@@ -220,11 +210,11 @@ Partial Public Class Form1
             _amountDue = 0     '会员价合计
             For i As Integer = 0 To DataGridView1前台销售.RowCount - 1
                 ' Rows with an empty 编号3 are left out of all three totals.
-                If DataGridView1前台销售.Rows(i).Cells("编号3").Value.ToString() <> "" Then
-                    intg = intg + CInt(DataGridView1前台销售.Rows(i).Cells("销售数量2").Value)
+                If DataGridView1前台销售.Rows(i).Cells("Column1前台销售_商品ID").Value & "" <> "" Then
+                    intg = intg + CInt(DataGridView1前台销售.Rows(i).Cells("Column1前台销售_数量").Value)
                     ' 合计售价 adds 原销售价 × 销售数量2 for each row. For example, 12.50 × 3 adds 37.50.
-                    _originalTotal = _originalTotal + CDbl(DataGridView1前台销售.Rows(i).Cells("原销售价").Value) * CDbl(DataGridView1前台销售.Rows(i).Cells("销售数量2").Value)
-                    _amountDue = _amountDue + CDbl(DataGridView1前台销售.Rows(i).Cells("会员价").Value) '合计会员价
+                    _originalTotal = _originalTotal + CDbl(DataGridView1前台销售.Rows(i).Cells("Column1前台销售_销售价").Value) * CDbl(DataGridView1前台销售.Rows(i).Cells("Column1前台销售_数量").Value)
+                    _amountDue = _amountDue + CDbl(DataGridView1前台销售.Rows(i).Cells("Column1前台销售_合计金额").Value) '合计会员价
                 End If
             Next
             Label1前台销售_数量合计.Text = "总数量: " & intg

@@ -6,14 +6,14 @@ Partial Public Class Form1
 
     Private Sub SalesGridCellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1前台销售.CellEndEdit
         Try
-            If DataGridView1前台销售.Columns(e.ColumnIndex).Name = "单价" Then
+            If DataGridView1前台销售.Columns(e.ColumnIndex).Name = "Column1前台销售_折后价" Then
                 If DataGridView1前台销售.CurrentRow.Cells(e.ColumnIndex).Value.ToString = "" Then
                     DataGridView1前台销售.CurrentRow.Cells(e.ColumnIndex).Value = _cellValueBackup
                     ' Cleared after one use, so a later emptied cell is not given a stale value.
                     _cellValueBackup = ""
                 End If
             End If
-            If DataGridView1前台销售.Columns(e.ColumnIndex).Name = "数量" Then
+            If DataGridView1前台销售.Columns(e.ColumnIndex).Name = "Column1前台销售_数量" Then
                 If DataGridView1前台销售.CurrentRow.Cells(e.ColumnIndex).Value.ToString = "" Then
                     DataGridView1前台销售.CurrentRow.Cells(e.ColumnIndex).Value = _cellValueBackup
                     _cellValueBackup = ""
@@ -23,8 +23,8 @@ Partial Public Class Form1
             ' Line amount is quantity times unit price, e.g. 3 × 2.5 = 7.5. If either cell is not
             ' numeric, CDbl throws, the error is logged, and neither the amount nor the totals
             ' change.
-            DataGridView1前台销售.CurrentRow.Cells("金额").Value = CDbl(DataGridView1前台销售.CurrentRow.Cells("数量").Value) * CDbl(DataGridView1前台销售.CurrentRow.Cells("单价").Value)
-            DataGridView1前台销售.CurrentRow.Cells("净损益").Value = CDbl(DataGridView1前台销售.CurrentRow.Cells("单价").Value) * CDbl(DataGridView1前台销售.CurrentRow.Cells("成本价").Value) * CDbl(DataGridView1前台销售.CurrentRow.Cells("数量").Value)
+            DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_合计金额").Value = (CDbl(DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_数量").Value) * CDbl(DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_折后价").Value)).ToString(ErrorLogger.NumberFormat)
+            DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_折扣").Value = Math.Round(CDbl(DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_折后价").Value) / CDbl(DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_销售价").Value), 4)
             前台销售合计()
         Catch ex As Exception
             ErrorLogger.LogError(ex)
@@ -51,7 +51,7 @@ Partial Public Class Form1
     Private Sub RemoveSelectedRow(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1前台销售.CellContentClick
         Try
             ' Runs only for a click in the 删除 column.
-            If DataGridView1前台销售.Columns(e.ColumnIndex).Name = "删除" And filesPBWq1 <> "文件" Then
+            If DataGridView1前台销售.Columns(e.ColumnIndex).Name = "Column1前台销售_删除" And filesPBWq1 <> "文件" Then
 
                 Try
                     Dim hasProductId As Integer
@@ -64,9 +64,6 @@ Partial Public Class Form1
 
                     If hasProductId Then
                         productId = DataGridView1前台销售.CurrentRow.Cells("商品ID").Value.ToString
-                        ' Marks the product as not on sale, and only if it is not flagged deleted.
-                        ' A rows without a 商品ID is removed without touching the database.
-                        Database.ExecuteNonQuery("update 商品表 set 是否上架 ='否' where 删除 ='否' and ID = " & CStr(productId))
                     End If
                 Catch innerEx As Exception
 
@@ -99,7 +96,6 @@ Partial Public Class Form1
 
                     If hasProductId Then
                         productId = DataGridView1前台销售.CurrentRow.Cells("商品ID").Value.ToString
-                        Database.ExecuteNonQuery("update 商品表 set 是否上架 ='否' where 删除 ='否' and ID = " & CStr(productId))
                     End If
                 Catch innerEx As Exception
 
@@ -116,8 +112,6 @@ Partial Public Class Form1
     Private Sub LoadHistoryOrder2(sender As Object, e As EventArgs) Handles Button前台销售_解挂.Click
         Try
             Dim Form10 As New Form_前台销售_解单
-            ' Cleared before the dialog opens, so closing it without Yes leaves no order ID shown.
-            Label_前台销售_历史订单ID.Text = ""
             If Form10.ShowDialog = Windows.Forms.DialogResult.Yes Then
                 Try
                     ' Empties the grid so the reloaded lines replace the current sale instead of
@@ -134,7 +128,7 @@ Partial Public Class Form1
                     TextBox1前台销售_单据编号.Text = SelectID_表1.Rows(0).Item("单号")
                     TextBox1前台销售_备注.Text = SelectID_表1.Rows(0).Item("备注")
                     DateTimePicker1前台销售_销售日期.Value = SelectID_表1.Rows(0).Item("归档日期")
-                    ComboBox1前台_出货仓库.SelectedValue = SelectID_表1.Rows(0).Item("出货仓库")
+                    ComboBox1前台_出货仓库.SelectedValue = CInt(Val(SelectID_表1.Rows(0).Item("出货仓库").ToString))
                     Dim SelectID_VIP As DataTable = Nothing
                     SelectID_VIP = Database.GetDataTable("select * from vip where carno = " & SelectID_表1.Rows(0).Item("VIPID"))
                     ' If the member row is missing, the VIP fields keep the values they had
@@ -153,29 +147,22 @@ Partial Public Class Form1
                     If SelectWork.Rows.Count > 0 Then
                         For Each RowIndex As DataRow In SelectWork.Rows
                             Dim RowNo As Integer = DataGridView1前台销售.Rows.Add()
-                            DataGridView1前台销售.Rows(RowNo).Cells("编号").Value = RowIndex("商品编码")
-                            DataGridView1前台销售.Rows(RowNo).Cells("条码").Value = RowIndex("条码")
-                            DataGridView1前台销售.Rows(RowNo).Cells("品名").Value = RowIndex("商品名称")
-                            DataGridView1前台销售.Rows(RowNo).Cells("规格").Value = RowIndex("型号")
-                            DataGridView1前台销售.Rows(RowNo).Cells("单位").Value = RowIndex("单位")
-                            DataGridView1前台销售.Rows(RowNo).Cells("批号").Value = RowIndex("批号")
-                            DataGridView1前台销售.Rows(RowNo).Cells("仓库").Value = RowIndex("仓库名称")
+                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_商品编码").Value = RowIndex("商品编码")
+                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_商品ID").Value = RowIndex("商品id")
+                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_商品名称").Value = RowIndex("商品名称")
+                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_规格型号").Value = RowIndex("型号")
+                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_单位").Value = RowIndex("单位")
+                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_颜色").Value = RowIndex("颜色")
+                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_销售价").Value = CDbl(RowIndex("单价")).ToString(ErrorLogger.NumberFormat)
                             ' The grid shows quantity in base units, e.g. 2 × 换算 12 = 24.
-                            DataGridView1前台销售.Rows(RowNo).Cells("数量").Value = CDbl(RowIndex("number")) * RowIndex("换算")
+                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_数量").Value = CDbl(RowIndex("number")) * RowIndex("换算")
                             ' Amount is 单价 × 换算 × 数量, e.g. 1.5 × 12 × 2 = 36.
-                            DataGridView1前台销售.Rows(RowNo).Cells("金额").Value = RowIndex("单价") * RowIndex("换算") * RowIndex("number")
-                            DataGridView1前台销售.Rows(RowNo).Cells("成本价").Value = RowIndex("成本价")
-                            DataGridView1前台销售.Rows(RowNo).Cells("净损益").ToolTipText = RowIndex("成本价")
-                            DataGridView1前台销售.Rows(RowNo).Cells("换算").Value = RowIndex("换算")
-                            DataGridView1前台销售.Rows(RowNo).Cells("货架").Value = RowIndex("货架")
-
-                            ' A null 零头 gives "" here and is stored as 0.
-                            If RowIndex("零头").ToString <> "" Then
-                                DataGridView1前台销售.Rows(RowNo).Cells("零头").Value = RowIndex("零头")
-                            Else
-                                DataGridView1前台销售.Rows(RowNo).Cells("零头").Value = 0
-                            End If
-                            DataGridView1前台销售.Rows(RowNo).Cells("备注").Value = RowIndex("备注")
+                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_合计金额").Value = CDbl(RowIndex("合计")).ToString(ErrorLogger.NumberFormat)
+                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_折扣").Value = RowIndex("折扣")
+                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_折扣").ToolTipText = RowIndex("折扣")
+                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_折后价").Value = CDbl(RowIndex("成交价")).ToString(ErrorLogger.NumberFormat)
+                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_销售单ID").Value = RowIndex("id")
+                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_备注").Value = RowIndex("备注")
                         Next
                         ' The scan box is cleared only when at least one line was loaded.
                         If TextBox1前台销售_扫描条码.Text <> "" Then

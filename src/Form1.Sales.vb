@@ -46,10 +46,10 @@ Partial Public Class Form1
             Else
                 TextBox1前台销售_单据编号.Text = h("单号").ToString
                 TextBox1前台销售_备注.Text = h("备注").ToString
-                DateTimePicker1前台销售_销售日期.Value = h("销售日期")
+                DateTimePicker1前台销售_销售日期.Value = h("归档日期")
                 Label_前台销售_历史订单ID.Text = h("订单id").ToString
             End If
-            ComboBox1前台_出货仓库.SelectedValue = h("出货仓库")
+            ComboBox1前台_出货仓库.SelectedValue = CInt(Val(h("出货仓库").ToString))
             Dim vip As DataTable = DataAccess.Database.参数查询("select * from vip where carno = @p0", h("VIPID"))
             If vip IsNot Nothing AndAlso vip.Rows.Count > 0 Then
                 TextBox1前台销售_VIP会员.Tag = vip.Rows(0)("carno")
@@ -173,16 +173,29 @@ Partial Public Class Form1
             行.Add("应收: " & _amountDue.ToString(f))
             If TextBox1前台销售_备注.Text <> "" Then 行.Add("备注: " & TextBox1前台销售_备注.Text)
             行.Add("谢谢惠顾")
+            Dim 画 As System.Drawing.Printing.PrintPageEventHandler =
+                Sub(s As Object, ev As System.Drawing.Printing.PrintPageEventArgs)
+                    Using ft As New Font("宋体", 9)
+                        Dim y As Single = ev.MarginBounds.Top
+                        For Each t As String In 行
+                            ev.Graphics.DrawString(t, ft, Brushes.Black, ev.MarginBounds.Left, y)
+                            y += ft.GetHeight(ev.Graphics) + 2
+                        Next
+                    End Using
+                End Sub
+            If System.Drawing.Printing.PrinterSettings.InstalledPrinters.Count = 0 Then
+                ' 没有打印机：小票打印到程序文件夹里的图片文件。
+                Dim 文件 As String = mirivo.程序硬盘号 & "小票_" & TextBox1前台销售_单据编号.Text & ".png"
+                Using bmp As New Bitmap(360, 40 + 行.Count * 16), g As Graphics = Graphics.FromImage(bmp)
+                    g.Clear(Color.White)
+                    画(Me, New System.Drawing.Printing.PrintPageEventArgs(g, New Rectangle(10, 10, 340, bmp.Height - 20), New Rectangle(0, 0, 360, bmp.Height), Nothing))
+                    bmp.Save(文件, System.Drawing.Imaging.ImageFormat.Png)
+                End Using
+                MsgBox("没有安装打印机，小票已打印到文件：" & 文件, MsgBoxStyle.OkOnly, "打印小票")
+                Exit Sub
+            End If
             Dim doc As New System.Drawing.Printing.PrintDocument With {.DocumentName = TextBox1前台销售_单据编号.Text}
-            AddHandler doc.PrintPage, Sub(s As Object, ev As System.Drawing.Printing.PrintPageEventArgs)
-                                          Using ft As New Font("宋体", 9)
-                                              Dim y As Single = ev.MarginBounds.Top
-                                              For Each t As String In 行
-                                                  ev.Graphics.DrawString(t, ft, Brushes.Black, ev.MarginBounds.Left, y)
-                                                  y += ft.GetHeight(ev.Graphics) + 2
-                                              Next
-                                          End Using
-                                      End Sub
+            AddHandler doc.PrintPage, 画
             If 自动 Then
                 doc.Print()
             Else

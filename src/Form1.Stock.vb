@@ -56,12 +56,12 @@ Partial Public Class Form1
             End If
 
             For Each r As DataGridViewRow In 行
-                DataAccess.Database.参数查询("insert into 库存调整明细 (调整历史单据_id,单据类型,商品id,标签,商品名,品名规格,单据原价格,单据数量,单据金额,单据备注,调整单据编号,调整日期,仓库名) " &
-                                             "values (@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10,@p11,@p12)",
-                                             _billId, _actionType, CInt(Val(r.Cells("Column1_库存调整_商品ID").Value)), CStr(r.Cells("Column1_库存调整_商品编码").Value),
-                                             CStr(r.Cells("Column1_库存调整_商品名称").Value), CStr(r.Cells("Column1_库存调整_规格型号").Value),
+                If DataAccess.Database.参数查询("insert into 库存调整明细 (调整历史单据_id,单据类型,商品id,标签,商品名,品名规格,单据原价格,单据数量,单据金额,单据备注,调整单据编号,调整日期,仓库名,条码) " &
+                                             "values (@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10,@p11,@p12,(select 商品条码 from 商品表 where ID=@p2))",
+                                             _billId, _actionType, CInt(Val(r.Cells("Column1_库存调整_商品ID").Value)), "" & r.Cells("Column1_库存调整_商品编码").Value,
+                                             "" & r.Cells("Column1_库存调整_商品名称").Value, "" & r.Cells("Column1_库存调整_规格型号").Value,
                                              Val(r.Cells("Column1_库存调整_销售价").Value), Val(r.Cells("Column1_库存调整_调整数量").Value), Val(r.Cells("Column1_库存调整_金额合计").Value),
-                                             CStr(r.Cells("Column1_库存调整_备注").Value), TextBox_库存调整_单据编号.Text, DateTimePicker_库存调整_日期.Value, ComboBox_库存调整_仓库.Text)
+                                             "" & r.Cells("Column1_库存调整_备注").Value, TextBox_库存调整_单据编号.Text, DateTimePicker_库存调整_日期.Value, ComboBox_库存调整_仓库.Text) Is Nothing Then Exit Sub
             Next
 
             _hasLoadedDocument = True
@@ -77,7 +77,7 @@ Partial Public Class Form1
     Private Sub TextBox_库存调整_扫描条码_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TextBox_库存调整_扫描条码.TextChanged
         Try
             If TextBox_库存调整_扫描条码.Text.Trim() = "" Then Exit Sub
-            Dim dt As DataTable = DataAccess.Database.参数查询("select ID from 商品表 where 条码=@p0", TextBox_库存调整_扫描条码.Text.Trim())
+            Dim dt As DataTable = DataAccess.Database.参数查询("select ID from 商品表 where 商品条码=@p0", TextBox_库存调整_扫描条码.Text.Trim())
             If dt IsNot Nothing AndAlso dt.Rows.Count > 0 Then
                 库存调整读取商品数据(" and ID=" & CInt(dt.Rows(0)("ID")))
             End If
@@ -123,11 +123,11 @@ Partial Public Class Form1
     ''' <summary>Shows the product the ledger is about: its barcode and its name and spec.</summary>
     Public Sub 来往帐商品信息(ByVal id As Integer)
         Try
-            Dim dt As DataTable = DataAccess.Database.参数查询("select 条码, 商品名称, 规格型号 from 商品表 where ID=@p0", id)
+            Dim dt As DataTable = DataAccess.Database.参数查询("select 商品条码, 商品名称, 规格型号 from 商品表 where ID=@p0", id)
             If dt.Rows.Count > 0 Then
                 Label_来往帐_商品标题.Tag = id
                 Label_来往帐_商品标题.Text = dt.Rows(0)("商品名称") & "  " & dt.Rows(0)("规格型号")
-                TextBox1_来往帐_商品条码.Text = dt.Rows(0)("条码")
+                TextBox1_来往帐_商品条码.Text = dt.Rows(0)("商品条码")
             End If
         Catch ex As Exception
 
@@ -138,7 +138,7 @@ Partial Public Class Form1
     Private Sub TextBox1_来往帐_商品条码_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TextBox1_来往帐_商品条码.TextChanged
         Try
             If TextBox1_来往帐_商品条码.Text.Trim() = "" Then Exit Sub
-            Dim dt As DataTable = DataAccess.Database.参数查询("select ID from 商品表 where 条码=@p0", TextBox1_来往帐_商品条码.Text.Trim())
+            Dim dt As DataTable = DataAccess.Database.参数查询("select ID from 商品表 where 商品条码=@p0", TextBox1_来往帐_商品条码.Text.Trim())
             If dt IsNot Nothing AndAlso dt.Rows.Count > 0 AndAlso Not Equals(Label_来往帐_商品标题.Tag, CInt(dt.Rows(0)("ID"))) Then
                 Dim id As Integer = dt.Rows(0)("ID")
                 来往帐仓库(id)

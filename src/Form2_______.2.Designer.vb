@@ -492,7 +492,7 @@ Partial Class Form2_商品批量导入
         Me.Label9.Name = "Label9"
         Me.Label9.Size = New System.Drawing.Size(109, 19)
         Me.Label9.TabIndex = 29
-        Me.Label9.Text = "商品文字："
+        Me.Label9.Text = "商品类别："
         '
         'ComboBox单位
         '
@@ -611,7 +611,7 @@ Partial Class Form2_商品批量导入
         Me.Label20.Name = "Label20"
         Me.Label20.Size = New System.Drawing.Size(109, 19)
         Me.Label20.TabIndex = 29
-        Me.Label20.Text = "商品条码："
+        Me.Label20.Text = "库存上限："
         '
         'Label8
         '
@@ -621,7 +621,7 @@ Partial Class Form2_商品批量导入
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(109, 19)
         Me.Label8.TabIndex = 29
-        Me.Label8.Text = "商品编码："
+        Me.Label8.Text = "商品条码："
         '
         'ComboBox库存下限
         '
@@ -659,7 +659,7 @@ Partial Class Form2_商品批量导入
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(109, 19)
         Me.Label7.TabIndex = 29
-        Me.Label7.Text = "商品简码："
+        Me.Label7.Text = "商品编码："
         '
         'ComboBox预设进货价
         '

@@ -89,7 +89,7 @@ Partial Public Class Form2_商品批量导入
                     Catch
                     End Try
                 End If
-                商品类别 = CType(ComboBox商品类别.SelectedItem, AppGlobals.ErrorLogger.ComboItem).Text.ToString.Trim
+                商品类别 = CType(ComboBox商品类别.SelectedItem, AppGlobals.ErrorLogger.ComboItem).GetValue().ToString.Trim
                 供应商 = ComboBox供应商.SelectedValue
                 If ComboBox颜色.Text.ToString.Trim <> "" Then
                     Try
@@ -228,7 +228,7 @@ Partial Public Class Form2_商品批量导入
 
 
                         ListBox现在商品条码.Items.Add(商品条码.Trim)
-                        IsRadarRunning = True
+                        是否有数据导入成功 = True
                         Try
                             Label1状态窗口.Text = 行 & "行，加载成功" & 行数 + 1
                             Label122222.Text = "商品名称：" & 商品名称.Trim
@@ -283,9 +283,9 @@ Partial Public Class Form2_商品批量导入
                 AppGlobals.ErrorLogger.AddSubCategories(CInt(dr("ID")), 0, 0, 类别, ComboBox商品类别, 0, "0")
             Next
             If ComboBox商品类别.Items.Count > 0 Then ComboBox商品类别.SelectedIndex = 0
-            ComboBox供应商.DisplayMember = "供应商"
+            ComboBox供应商.DisplayMember = "gysmc"
             ComboBox供应商.ValueMember = "ID"
-            ComboBox供应商.DataSource = DataAccess.Database.GetDataTable("select ID,供应商 from 公司_客户供应商表 where fl=1 order by ID")
+            ComboBox供应商.DataSource = DataAccess.Database.GetDataTable("select ID,gysmc from 公司_客户供应商表 where fl=1 order by ID")
             For Each dr As DataRow In DataAccess.Database.GetDataTable("select ID from 仓库").Rows
                 ListBox仓库.Items.Add(dr("ID"))
             Next
@@ -295,8 +295,8 @@ Partial Public Class Form2_商品批量导入
             For Each dr As DataRow In DataAccess.Database.GetDataTable("select ID,单位 from 单位表").Rows
                 ListBox单位.Items.Add(dr("单位").ToString & "/" & dr("ID").ToString)
             Next
-            For Each dr As DataRow In DataAccess.Database.GetDataTable("select 条码 from 商品表").Rows
-                ListBox现在商品条码.Items.Add(dr("条码").ToString.Trim)
+            For Each dr As DataRow In DataAccess.Database.GetDataTable("select 商品条码 from 商品表").Rows
+                ListBox现在商品条码.Items.Add(dr("商品条码").ToString.Trim)
             Next
         Catch ex As Exception
             AppGlobals.ErrorLogger.处理窗体错误日志(ex)

@@ -133,10 +133,10 @@ Public Class Form2_商品条码_模板设计
                 If 导出Except Then
                     Panel1导出Excel.Visible = True
                     cmbExportType.Items.Add(New ExportInfo("Excel文件(*.xls)", "xls", gretXLS))
-                    cmbExportType.Items.Add(New ExportInfo("网页文件(*.htm)", "htm", gretRTF))
-                    cmbExportType.Items.Add(New ExportInfo("网页文件(*.mht)", "mht", gretPDF))
-                    cmbExportType.Items.Add(New ExportInfo("Rtf文件(*.rtf)", "rtf", gretHTM))
-                    cmbExportType.Items.Add(New ExportInfo("文本文件(*.csv)", "csv", gretIMG))
+                    cmbExportType.Items.Add(New ExportInfo("网页文件(*.htm)", "htm", gretHTM))
+                    cmbExportType.Items.Add(New ExportInfo("网页文件(*.mht)", "mht", gretHTM))
+                    cmbExportType.Items.Add(New ExportInfo("Rtf文件(*.rtf)", "rtf", gretRTF))
+                    cmbExportType.Items.Add(New ExportInfo("文本文件(*.csv)", "csv", gretCSV))
                     cmbExportType.Items.Add(New ExportInfo("文本文件(*.txt)", "txt", gretTXT))
                     cmbExportType.Items.Add(New ExportInfo("XML文件(*.xml)", "xml", GRExportType.gretCSV))
                     cmbExportType.SelectedIndex = 0
@@ -179,8 +179,8 @@ Public Class Form2_商品条码_模板设计
     Private Sub Button1打印预览_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1打印预览.Click
         Try
             If 属性_模板视图 = "1" Then
-                AxGRDesigner1.ViewStyle = gsPage
-                AxGRDesigner1.ViewMode = gdDesign
+                AxGRDesigner1.ViewStyle = gsCarton
+                AxGRDesigner1.ViewMode = gdPreview
                 属性_模板视图 = "2"
             Else
                 MsgBox("在预览状态下不允许预览操作！")
@@ -208,8 +208,8 @@ Public Class Form2_商品条码_模板设计
     Private Sub Button1编辑模板_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1编辑模板.Click
         Try
             If 属性_模板视图 = "2" Then
-                AxGRDesigner1.ViewStyle = gsCarton
-                AxGRDesigner1.ViewMode = gdPreview
+                AxGRDesigner1.ViewStyle = gsPage
+                AxGRDesigner1.ViewMode = gdDesign
                 属性_模板视图 = "1"
             Else
                 MsgBox("在设计状态下不允许修改模板！")
@@ -274,15 +274,15 @@ Public Class Form2_商品条码_模板设计
             Dim SupressEmptyLines As Boolean = False
 
             '判断要导出的格式是哪一种，赋予文件名称及存放的地址
-            Dim extFile As String = "\模板\" & (CType(cmbExportType.SelectedItem, ExportInfo)).ExtFileName
+            Dim extFile As String = (CType(cmbExportType.SelectedItem, ExportInfo)).ExtFileName
             Dim dlg = New SaveFileDialog()
             dlg.Filter = ProcessMemory.ProcessPatcher.LoadResourceString(121416) & extFile & "文件" & "|*." & extFile
             dlg.FilterIndex = 0
             dlg.RestoreDirectory = True
-            dlg.FileName = Date.Now.ToString("InitTime") & extFile
+            dlg.FileName = Date.Now.ToString("yyyyMMddHHmmss") & "." & extFile
             dlg.Title = AppGlobals.ErrorLogger.定位和选择文件窗口标题
             '默认存储地址：AppDir & "\模板\" & 日期 & 要保存的文件名
-            Dim FilePath As String = AppGlobals.ErrorLogger.AppDir & "\模板\" & Date.Now.ToString("yyyyMMdd") & extFile
+            Dim FilePath As String = AppGlobals.ErrorLogger.AppDir & "\模板\" & Date.Now.ToString("yyyyMMdd") & "." & extFile
 
             ' Only on OK is the chosen file name given to the export options and exported.
             If dlg.ShowDialog() = DialogResult.OK Then

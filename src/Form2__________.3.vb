@@ -78,13 +78,13 @@ Public Class Form2_盘点_分类批量导入
     End Sub
     Private Sub Button1确定导入_Click(ByVal 发件人 As System.Object, ByVal 事件 As System.EventArgs) Handles Button1确定导入.Click
         Try
-            返回sql条件 = "and pr.类别 like '" & str产品类别 & "%"
+            返回sql条件 = " and 类别 in (" & str产品类别.Replace("/", ",") & ")"
             If Me.RadioButton1全部分类商品.Checked = True Then
                 返回sql条件 = ""
             End If
             If Me.RadioButton1本月未盘点商品.Checked = True Then
                 返回sql条件 = ""
-                Dim dtb As DataTable = Global.DataAccess.Database.数据库查询("select * from (select 库存调整明细.* from 库存调整明细 left join 库存调整order on 库存调整明细.调整历史单据_id=库存调整order.调整历史单据_id where 库存调整order.IsChecked=1 and year(库存调整order.okTime)*100+MONTH(库存调整order.okTime)=" & DateTime.Now.ToString("yyyyMM") & ")") '找出本月已经盘点了的商品.
+                Dim dtb As DataTable = Global.DataAccess.Database.数据库查询("select * from (select 库存调整明细.* from 库存调整明细 left join 库存调整order on 库存调整明细.调整历史单据_id=库存调整order.调整历史单据_id where 库存调整order.单据类型='盘点' and 库存调整order.IsChecked=1 and year(库存调整order.okTime)*100+MONTH(库存调整order.okTime)=" & DateTime.Now.ToString("yyyyMM") & ") as s") '找出本月已经盘点了的商品.
                 Dim sqlstr As String = ""
                 If dtb.Rows.Count > 0 Then
                     Dim n As Integer = 0
@@ -96,13 +96,13 @@ Public Class Form2_盘点_分类批量导入
                             sqlstr = sqlstr & "','" & row("条码").ToString.Replace("'", "''")
                         End If
                     Next
-                    返回sql条件 = "and pr.商品条码 not in ('" & sqlstr & "')"
+                    返回sql条件 = " and 商品条码 not in ('" & sqlstr & "')"
                 End If
             End If
             If Me.RadioButton1只选择上架商品.Checked = True Then
-                返回sql条件 = 返回sql条件 & "and pr.商品条码 not like '%_X'"
+                返回sql条件 = 返回sql条件 & " and 是否上架=1"
             ElseIf Me.RadioButton1只选择下架商品.Checked = True Then
-                返回sql条件 = 返回sql条件 & "and pr.商品条码 not like '%_S'"
+                返回sql条件 = 返回sql条件 & " and 是否上架=0"
             End If
             DialogResult = System.Windows.Forms.DialogResult.OK
         Catch ex As Exception

@@ -36,26 +36,26 @@ Public Class Form2_采购进货_历史单据
     End Sub
     Public Sub 读取历史订单(ByVal sqlstr As String)
         Try
-            Dim 审核语句 As String = "单据状态大于30"
+            Dim 审核语句 As String = "1=1"
             Dim 时间语句 As String = ""
-            Dim 类型语句 As String = "1=1 "
+            Dim 类型语句 As String = " and 1=1 "
             If ComboBox1筛选.Text = "已过账订单" Then
-                审核语句 = "单据状态大于30"
+                审核语句 = "单据状态>30"
             ElseIf ComboBox1筛选.Text = "未过账订单" Then
-                审核语句 = "单据状态大于20"
+                审核语句 = "单据状态>20"
                 类型语句 = ""
             ElseIf ComboBox1筛选.Text = "审核未通过订单" Then
-                审核语句 = "单据状态等于21"
+                审核语句 = "单据状态=21"
             End If
             ' A date bound applies only when its picker's box is ticked. The pickers start
             ' unticked, so the quick-date buttons change the dates without limiting the query
             ' unless a box is ticked.
             If Me.DateTimePicker1从.Checked = True And Me.DateTimePicker1到.Checked = True Then
-                时间语句 = "单据日期>='" & Me.DateTimePicker1从.Value.ToString("yyyy-MM-dd") & "' and 单据日期<='" & Me.DateTimePicker1到.Value.ToString("yyyy-MM-dd") & "'"
+                时间语句 = " and 单据日期>='" & Me.DateTimePicker1从.Value.ToString("yyyy-MM-dd") & "' and 单据日期<'" & Me.DateTimePicker1到.Value.AddDays(1).ToString("yyyy-MM-dd") & "'"
             ElseIf Me.DateTimePicker1从.Checked = True Then
-                时间语句 = "单据日期>='" & Me.DateTimePicker1从.Value.ToString("yyyy-MM-dd") & "'"
+                时间语句 = " and 单据日期>='" & Me.DateTimePicker1从.Value.ToString("yyyy-MM-dd") & "'"
             ElseIf Me.DateTimePicker1到.Checked = True Then
-                时间语句 = "单据日期<='" & Me.DateTimePicker1到.Value.ToString("yyyy-MM-dd") & "'"
+                时间语句 = " and 单据日期<'" & Me.DateTimePicker1到.Value.AddDays(1).ToString("yyyy-MM-dd") & "'"
             End If
             Try
                 Me.DataGridView1.DataSource = Nothing
@@ -66,7 +66,7 @@ Public Class Form2_采购进货_历史单据
             ' Quotes in 标识 are doubled before it is embedded. sqlstr is appended as is, and every
             ' caller here passes "".
             Dim sql As String = "select 订单是否审核,订单单号 as 单号,单据日期,进货仓库 as 仓库,数量,金额,供应商,最后操作员,最后更新日期,备注 ,订单ID " & _
-                "from 单据订单表 where 订单标识='" & Replace(标识, "'", "''") & "' and (" & 审核语句 & 类型语句 & 时间语句 & sqlstr & " order by 单据日期 asc;"
+                "from 单据订单表 where 订单标识='" & Replace(标识, "'", "''") & "' and (" & 审核语句 & 类型语句 & 时间语句 & sqlstr & ") order by 单据日期 asc;"
             打印SQL语句 = sql
             Dim dt As DataTable = DataAccess.Database.ExecuteDataTable(sql)
             ' The bindings are set only when rows come back. Once set, they remain on the columns

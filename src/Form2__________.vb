@@ -25,9 +25,9 @@ Public Class Form2_商品中心_批量操作
             End Try
             ' Each category box gets the blank 主目录 item first, so SelectedIndex = 0 below selects
             ' "no category filter".
-            ComboBox1商品类别.Items.Add(New AppGlobals.ErrorLogger.ComboItem("", "主目录"))
-            ComboBox1批量折扣_商品类别.Items.Add(New AppGlobals.ErrorLogger.ComboItem("", "主目录"))
-            ComboBox1批量特价_商品类别.Items.Add(New AppGlobals.ErrorLogger.ComboItem("", "主目录"))
+            ComboBox1商品类别.Items.Add(New AppGlobals.ErrorLogger.ComboItem("主目录", ""))
+            ComboBox1批量折扣_商品类别.Items.Add(New AppGlobals.ErrorLogger.ComboItem("主目录", ""))
+            ComboBox1批量特价_商品类别.Items.Add(New AppGlobals.ErrorLogger.ComboItem("主目录", ""))
             Dim dt As DataTable = DataAccess.Database.GetDataTable("SELECT ID,类别名称,father,ID,father FROM 商品类别表 ORDER BY father ASC")
             Dim rows As DataRow() = dt.Select(ProcessMemory.ProcessPatcher.LoadResourceString(105184))
 
@@ -69,7 +69,7 @@ Public Class Form2_商品中心_批量操作
             ' The blank 主目录 row is inserted at index 0 even when the table is empty, so each
             ' supplier box always has a "no supplier filter" entry.
             Dim dr As DataRow = dt.NewRow
-            dr("ID") = ""
+            dr("ID") = 0
             dr("gysmc") = "主目录"
             dt.Rows.InsertAt(dr, 0)
             ' All three boxes bind the same DataTable, so its rows are shared between them.
@@ -174,7 +174,7 @@ Public Class Form2_商品中心_批量操作
             ' The label shows a 1–10 scale with 10 as the default. The parsed value is written to
             ' ssxsfd as is.
             If Not Double.TryParse(销售折扣, 折扣值) Then Exit Sub
-            销售折扣 = 折扣值.ToString(System.Globalization.CultureInfo.InvariantCulture)
+            销售折扣 = (折扣值 / 10).ToString(System.Globalization.CultureInfo.InvariantCulture)
 
             Dim 条件 As String = ""
             If 供应商ID.Trim() <> "" AndAlso CDbl(供应商ID) > 0 Then

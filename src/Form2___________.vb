@@ -154,7 +154,7 @@ Public Class Form2_商品中心_添加新产品
             If 数据.Rows.Count > 0 Then
 
                 For Each dr As DataRow In 数据.Rows
-                    ListBox仓库.Items.Add(dr("仓库名称"))
+                    ListBox仓库.Items.Add(dr("ID"))
 
                 Next
             End If
@@ -187,7 +187,7 @@ Public Class Form2_商品中心_添加新产品
 
                     TextBox1商品编码.Text = 数据.Rows(0)("商品编码").ToString
                     TextBox1商品条码.Text = 数据.Rows(0)("商品条码").ToString
-                    TextBox1销售价.Text = Convert.ToDouble(数据.Rows(0)("销售价").ToString).ToString("#")
+                    TextBox1销售价.Text = Convert.ToDouble(数据.Rows(0)("销售价").ToString).ToString("0.##")
                     NumericUpDown1销售折扣.Value = 数据.Rows(0)("销售折扣")
                     TextBox1折后价.Text = TextBox1销售价.Text * 数据.Rows(0)("销售折扣")
 
@@ -243,7 +243,8 @@ Public Class Form2_商品中心_添加新产品
 
                 PictureBox1产品图片.ImageLocation = openFI.FileName
                 Dim 当前时间 As String = Date.Now.ToString("yyyyMMddhhmmss") & Path.GetFileName(openFI.FileName)
-                Dim 服务器文件路径 As String = AppGlobals.ErrorLogger.AppPath & "\图片\" & 当前时间
+                Dim 服务器文件路径 As String = AppGlobals.ErrorLogger.AppPath & "商品图片\" & 当前时间
+                Directory.CreateDirectory(AppGlobals.ErrorLogger.AppPath & "商品图片")
                 If My.Computer.FileSystem.FileExists(服务器文件路径) Then File.Delete(服务器文件路径)
                 Try
                     Dim ima As Image = ReduceImage(openFI.FileName, 100, 100)
@@ -315,12 +316,12 @@ Public Class Form2_商品中心_添加新产品
             Dim 规格型号 As String = TextBox1规格型号.Text.Trim
             Dim 会员价 As String = TextBox1会员价.Text.Trim
             Dim 预设进货价 As String = TextBox1预设进货价.Text.Trim
-            If 预设进货价.Trim = "" Then 预设进货价 = "0"
+            If 预设进货价.Trim = "" OrElse 预设进货价.StartsWith("[") Then 预设进货价 = "0"
             Dim 库存上限 As String = TextBox1库存上限.Text.Trim
-            If 库存上限.Trim = "" Then 库存上限 = Int32.MaxValue
+            If 库存上限.Trim = "" OrElse 库存上限.StartsWith("[") Then 库存上限 = Int32.MaxValue
             Dim 库存当前 As String = "0"
             Dim 库存下限 As String = TextBox1库存下限.Text.Trim
-            If 库存下限.Trim = "" Then 库存下限 = "0"
+            If 库存下限.Trim = "" OrElse 库存下限.StartsWith("[") Then 库存下限 = "0"
             Dim 商品编码 As String = TextBox1商品编码.Text.Trim
             Dim 商品条码 As String = TextBox1商品条码.Text.Trim
             Dim 是否上架 As String = CheckBox1上架.Checked
@@ -345,6 +346,8 @@ Public Class Form2_商品中心_添加新产品
             End If
 
             Dim 销售价 As String = TextBox1销售价.Text.Trim
+            If 销售价 = "" OrElse 销售价.StartsWith("[") Then 销售价 = "0"
+            If 会员价 = "" OrElse 会员价.StartsWith("[") Then 会员价 = 销售价
             Dim 颜色 As String = ComboBox1颜色.SelectedValue
             Dim 销售折扣 As String = NumericUpDown1销售折扣.Text.Trim
             If 商品名称.Trim = "" Then
@@ -434,14 +437,14 @@ Public Class Form2_商品中心_添加新产品
 
                     End If
                 End If
-                数据 = DataAccess.Database.GetTable("select max(Num+1) from 商品表 where 类别=" & 当前类别)
+                数据 = DataAccess.Database.GetTable("select max(ID+1) from 商品表 where 类别=" & 当前类别)
                 数字 = "00000000"
                 Do While 数字.Length < 8
                     数字 = 数字 & "0"
                 Loop
                 If 数据.Rows.Count > 0 Then
 
-                    数字 = 数字 & (数据.Rows(0).Item(0) + 1)
+                    数字 = Math.Max(1, Val(数据.Rows(0).Item(0).ToString)).ToString.PadLeft(8, "0"c)
                 End If
 
                 TextBox1商品编码.Text = 前几位 & 数字

@@ -195,7 +195,7 @@ Partial Class Form2_商品中心
         '
         '条码列
         '
-        Me.条码列.DataPropertyName = "条码"
+        Me.条码列.DataPropertyName = "商品条码"
         Me.条码列.HeaderText = "商品条码"
         Me.条码列.Name = "条码列"
         Me.条码列.ReadOnly = True

@@ -49,15 +49,15 @@ Public Class Form2_商品中心
             If ComboBox1仓库.SelectedValue IsNot Nothing Then 仓库 = CInt(Val(ComboBox1仓库.SelectedValue.ToString))
             Dim 库存 As String = "p.库存" '全部仓库：商品表的库存
             If 仓库 > 0 Then
-                库存 = "(select isnull(sum(s.库存),0) from cangku s where s.商品ID=p.ID and s.仓库=@p0)"
+                库存 = "(select isnull(sum(s.库存量),0) from cangku s where s.商品ID=p.ID and s.仓库=@p0)"
                 参数.Add(仓库)
             End If
-            Dim sql As String = "select p.ID,p.商品编码,p.条码,p.商品名称,p.规格型号,u.单位 as 单位名称,p.销售价,p.会员价," &
+            Dim sql As String = "select p.ID,p.商品编码,p.商品条码,p.商品名称,p.规格型号,u.单位 as 单位名称,p.销售价,p.会员价," &
                 库存 & " as 库存 from 商品表 p left join 单位表 u on u.ID=p.单位"
             Dim 查找 As String = TextBox1查找.Text.Trim
             If 查找 <> "" Then
                 Dim n As String = "@p" & 参数.Count
-                sql &= " where p.商品名称 like " & n & " or p.商品编码 like " & n & " or p.条码 like " & n
+                sql &= " where p.商品名称 like " & n & " or p.商品编码 like " & n & " or p.商品条码 like " & n
                 参数.Add("%" & 查找 & "%")
             End If
             Dim dt As DataTable = DataAccess.Database.参数查询(sql & " order by p.ID", 参数.ToArray)
@@ -130,7 +130,7 @@ Public Class Form2_商品中心
             End If
             Dim frm As New Form2_商品条码_模板设计
             frm.模板路径 = AppGlobals.ErrorLogger.TemplateFolder & "\模板1.txt" '模板文件
-            frm.模板SQL语句 = "SELECT ID,商品名称,规格型号,条码,单位,条码 FROM 商品表 WHERE ID in ( " & String.Join(", ", ids) & " )"
+            frm.模板SQL语句 = "SELECT ID,商品名称,规格型号,商品条码,单位,商品条码 FROM 商品表 WHERE ID in ( " & String.Join(", ", ids) & " )"
             frm.Label1头.Text = "商品条码打印"
             frm.Text = "条码打印模板设计"
             frm.ShowDialog()

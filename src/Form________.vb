@@ -4,7 +4,7 @@ Public Class Form_前台销售_解单
     Private Sub Form_前台销售_解单_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             DataGridView1.AutoGenerateColumns = False
-            Dim dt As DataTable = DataAccess.Database.select获取所有行数据("select * from 前台销售_历史订单 where 正常1删除2=1 and 已结算1未结算2=1 order by 订单id desc")
+            Dim dt As DataTable = DataAccess.Database.select获取所有行数据("select * from 前台销售_历史订单 where 正常1删除2=1 and 已结算1未结算2=2 order by 订单id desc")
             ' With no matching orders the grid is left unbound and empty.
             If dt.Rows.Count > 0 Then
                 '设置显示列 

@@ -82,6 +82,7 @@ Public Class Form_前台销售_结算
         Label会员积分.Text = If(VIP会员id > 0, 可用积分().ToString(), "")
         TextBox收款.Text = 应收款.ToString(f)
         ComboBox付款方式.SelectedIndex = 0
+        Me.ActiveControl = TextBox收款
         TextBox收款.SelectAll()
     End Sub
 

@@ -16,7 +16,7 @@ Public Class Form_前台销售_历史订单
 
                 Dim sql As String = ""
 
-                sql = " order by 订单id desc "
+                sql = ""
 
                 读取数据(sql)
 
@@ -41,17 +41,17 @@ Public Class Form_前台销售_历史订单
             End If
             ' At most 50 rows come back. 天数 counts day boundaries from Dddate to the server clock,
             ' so an order from three days back gives 3.
-            Dim dt As DataTable = DataAccess.Database.ExecuteDataTable("select top 50 *,datediff(day,归档日期,getdate()) as 天数 from 前台销售_历史订单 where " + sql + "")
+            Dim dt As DataTable = DataAccess.Database.ExecuteDataTable("select top 50 *,datediff(day,归档日期,getdate()) as 天数 from 前台销售_历史订单 where 1=1 " + sql + " order by 订单id desc")
             '读取当前表数据到表格中
             If dt.Rows.Count > 0 Then
-                Column1单号.DataPropertyName = "输入时间"
-                Column1操作员.DataPropertyName = "单号"
-                Column1备注.DataPropertyName = "订单id"
+                Column1单号.DataPropertyName = "单号"
+                Column1操作员.DataPropertyName = "操作员"
+                Column1备注.DataPropertyName = "备注"
                 Column1订单id.DataPropertyName = "订单id"
                 Column1金额.DataPropertyName = "金额"
-                Column1日期.DataPropertyName = "总帐金额"
+                Column1日期.DataPropertyName = "归档日期"
 
-                Column1数量.DataPropertyName = "ZHSZHANGKUANjinE"
+                Column1数量.DataPropertyName = "数量"
 
                 Me.DataGridView1.DataSource = dt
             End If
@@ -82,11 +82,11 @@ Public Class Form_前台销售_历史订单
             ' With both dates checked the range is inclusive. With only one checked the bound is
             ' strict.
             If Me.DateTimePicker1.Checked And Me.DateTimePicker2.Checked Then
-                sql = sql + " and 归档日期 between '" + Me.DateTimePicker1.Value.ToString("") + "' and '" + Me.DateTimePicker2.Value.ToString("") + "' "
+                sql = sql + " and 归档日期 between '" + Me.DateTimePicker1.Value.ToString("yyyy-MM-dd HH:mm:ss") + "' and '" + Me.DateTimePicker2.Value.ToString("yyyy-MM-dd HH:mm:ss") + "' "
             ElseIf Me.DateTimePicker1.Checked Then
-                sql = sql + "and 归档日期>'" + Me.DateTimePicker1.Value.ToString("") + "' "
+                sql = sql + "and 归档日期>'" + Me.DateTimePicker1.Value.ToString("yyyy-MM-dd HH:mm:ss") + "' "
             ElseIf Me.DateTimePicker2.Checked Then
-                sql = sql + "and 归档日期<'" + Me.DateTimePicker2.Value.ToString("") + "' "
+                sql = sql + "and 归档日期<'" + Me.DateTimePicker2.Value.ToString("yyyy-MM-dd HH:mm:ss") + "' "
             End If
             读取数据(sql)
         Catch ex As Exception

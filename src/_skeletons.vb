@@ -2,21 +2,6 @@
 ' Whoever writes a member or class for real deletes its line(s) here. This file goes when empty.
 Partial Public Class Form1
 End Class
-Public Class Form2基础信息_颜色管理
-    Inherits Form
-End Class
-Public Class Form2基础信息_类别管理
-    Inherits Form
-End Class
-Public Class Form2基础信息_供应商管理
-    Inherits Form
-End Class
-Public Class Form2基础信息_仓库管理
-    Inherits Form
-End Class
-Public Class Form2基础信息_仓库
-    Inherits Form
-End Class
 Public Class Form2基础信息_VIP类别管理
     Inherits Form
 End Class

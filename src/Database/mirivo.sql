@@ -214,7 +214,7 @@ GO
 
 CREATE TABLE 单据订单表 (
     订单ID int IDENTITY(1,1) PRIMARY KEY,
-    订单标识 nvarchar(20) NOT NULL DEFAULT N'进货',
+    订单标识 nvarchar(20) NOT NULL DEFAULT N'采购进货订单',
     订单单号 nvarchar(50) NOT NULL DEFAULT '',
     单据日期 datetime NOT NULL DEFAULT (getdate()),
     进货仓库 nvarchar(50) NOT NULL DEFAULT '',
@@ -322,6 +322,7 @@ CREATE TABLE 库存调整order (
     单据金额 decimal(18,2) NOT NULL DEFAULT 0,
     IsChecked int NOT NULL DEFAULT 0,
     okTime datetime,
+    最后更新时间 datetime NOT NULL DEFAULT (getdate()),
     Operator int,
     CustomerId int,
     Name nvarchar(50),

@@ -319,7 +319,8 @@ Partial Public Class Form1
                             DataGridView1库存调整.Rows(dd).Cells("Column1_库存调整_调整数量").Value = "0" '盘点时默认显示0 让他自己录入实际库存
                         End If
                     Else
-                        DataGridView1库存调整.Rows(dd).Cells("Column1_库存调整_调整数量").Value = ""
+                        ' A scanned product starts at 1; each further scan adds 1.
+                        DataGridView1库存调整.Rows(dd).Cells("Column1_库存调整_调整数量").Value = If(CheckBox1库存调整_扫描枪录入.Checked, "1", "")
                     End If
 
                     DataGridView1库存调整.Rows(dd).Cells("Column1_库存调整_销售价").Value = dr("预设进货价")

@@ -4,7 +4,8 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Totals of the stock grid. In a count (盘点) the difference 实盘数 − 账面数 is the adjusted
-    ''' quantity; each line's amount is quantity × price. Rows without a product are skipped.
+    ''' quantity (a reopened count has no 实盘数 and keeps its saved quantity); each line's amount is
+    ''' quantity × price. Rows without a product are skipped.
     ''' </summary>
     Sub 库存调整合计()
         Try
@@ -12,9 +13,11 @@ Partial Public Class Form1
             Dim 金额 As Double = 0
             For Each r As DataGridViewRow In DataGridView1库存调整.Rows
                 If CStr(r.Cells("Column1_库存调整_商品ID").Value) = "" Then Continue For
-                If _actionType = "盘点" AndAlso CStr(r.Cells("Column1_库存调整_实盘数").Value) <> "" Then
-                    r.Cells("Column1_库存调整_差异数").Value = Val(r.Cells("Column1_库存调整_实盘数").Value) - Val(r.Cells("Column1_库存调整_账面数").Value)
-                    r.Cells("Column1_库存调整_调整数量").Value = r.Cells("Column1_库存调整_差异数").Value
+                If _actionType = "盘点" Then
+                    If CStr(r.Cells("Column1_库存调整_实盘数").Value) <> "" Then
+                        r.Cells("Column1_库存调整_调整数量").Value = Val(r.Cells("Column1_库存调整_实盘数").Value) - Val(r.Cells("Column1_库存调整_账面数").Value)
+                    End If
+                    r.Cells("Column1_库存调整_差异数").Value = r.Cells("Column1_库存调整_调整数量").Value
                 End If
                 Dim 行金额 As Double = Val(r.Cells("Column1_库存调整_调整数量").Value) * Val(r.Cells("Column1_库存调整_销售价").Value)
                 r.Cells("Column1_库存调整_金额合计").Value = 行金额.ToString(AppGlobals.ErrorLogger.NumberFormat)
@@ -41,12 +44,16 @@ Partial Public Class Form1
                 Exit Sub
             End If
 
+            ' The bill is the one of this kind with this number (a new number makes a new bill).
+            Dim 已有 As DataTable = DataAccess.Database.参数查询("select 调整历史单据_id from 库存调整order where 调整单据编号=@p0 and 单据类型=@p1", TextBox_库存调整_单据编号.Text, _actionType)
+            If 已有 Is Nothing Then Exit Sub
+            _billId = If(已有.Rows.Count > 0, CInt(已有.Rows(0)(0)), 0)
             Dim 入仓库 As Object = If(_actionType = "调拨", ComboBox_库存调整_入仓库.SelectedValue, Nothing)
             Dim 金额 As Double = Val(Label_库存调整_金额合计.Text.Replace("金额合计：", ""))
             Dim 头 As Object() = {_actionType, TextBox_库存调整_单据编号.Text, DateTimePicker_库存调整_日期.Value, ComboBox_库存调整_仓库.SelectedValue, 入仓库,
                                  TextBox_库存调整_调整原因.Text, TextBox_库存调整_备注.Text, Val(Label_库存调整_数量合计.Text), 金额, AppGlobals.ErrorLogger.s0lMaSxB1, _billId}
             If _billId > 0 Then
-                If DataAccess.Database.参数查询("update 库存调整order set 单据类型=@p0,调整单据编号=@p1,调整日期=@p2,仓库_id=@p3,调入仓库id=@p4,调整原因=@p5,单据备注=@p6,单据数量=@p7,单据金额=@p8,Operator=@p9,最后更新时间=getdate() where 调整历史单据_id=@p10; " &
+                If DataAccess.Database.参数查询("update 库存调整order set 调整日期=@p2,仓库_id=@p3,调入仓库id=@p4,调整原因=@p5,单据备注=@p6,单据数量=@p7,单据金额=@p8,Operator=@p9,最后更新时间=getdate() where 调整历史单据_id=@p10; " &
                                                 "delete from 库存调整明细 where 调整历史单据_id=@p10", 头) Is Nothing Then Exit Sub
             Else
                 Dim dt As DataTable = DataAccess.Database.参数查询("insert into 库存调整order (单据类型,调整单据编号,调整日期,仓库_id,调入仓库id,调整原因,单据备注,单据数量,单据金额,Operator,IsChecked) " &

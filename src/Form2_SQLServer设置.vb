@@ -53,7 +53,11 @@ Public Class Form2_SQLServer设置
         Me.TableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
         Me.TableLayoutPanel1.Padding = New System.Windows.Forms.Padding(10)
-        Me.TableLayoutPanel1.RowCount = 5
+        Me.TableLayoutPanel1.RowCount = 6
+        For i As Integer = 1 To 5
+            Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 28.0!))
+        Next
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.TextBox1_sql_服务器IP.Name = "TextBox1_sql_服务器IP"
         Me.TextBox1_sql_端口.Name = "TextBox1_sql_端口"
         Me.TextBox1_sql_用户名.Name = "TextBox1_sql_用户名"

@@ -73,14 +73,14 @@ Public Class Form2_VIP会员管理_add
             If 修改 Then
                 ' Fields map to reused column names. For example, homepage holds the card date,
                 ' SinaBlog the spending, 地址 the sex and TBao the 1/0 valid flag.
-                DataAccess.Database.ExecuteSql("UPDATE vip SET blog='" & VIPQQ.Replace("'", "''") & "',homepage='" & 办卡日期 & "',menberlevel='" & 备注.Replace("'", "''") & "',Accounter='" & 手机.Replace("'", "''") & "',积分='" & 积分.Replace("'", "''") & "',id=N'" & 卡号.Replace("'", "''") & "',gooddata='" & 类别 & "' ,postalcode='" & 固定电话.Replace("'", "''") & "',companyPhoneNumber='" & 身份证.Replace("'", "''") & "',faxnumber='" & 条码.Replace("'", "''") & "',SinaBlog='" & 消费金额 & "',地址='" & sex & "',HuiyuanBH='" & 最近消费日期 & "',TBao='" & 有效 & "',我们的网店='' WHERE         carno=" & 修改id)
+                DataAccess.Database.ExecuteSql("UPDATE vip SET metedate=N'" & 姓名.Replace("'", "''") & "',blog='" & VIPQQ.Replace("'", "''") & "',homepage='" & 办卡日期 & "',menberlevel='" & 备注.Replace("'", "''") & "',Accounter='" & 手机.Replace("'", "''") & "',积分='" & 积分.Replace("'", "''") & "',id=N'" & 卡号.Replace("'", "''") & "',gooddata='" & 类别 & "' ,postalcode='" & 固定电话.Replace("'", "''") & "',companyPhoneNumber='" & 身份证.Replace("'", "''") & "',faxnumber='" & 条码.Replace("'", "''") & "',SinaBlog='" & 消费金额 & "',地址='" & sex & "',HuiyuanBH='" & 最近消费日期 & "',TBao='" & 有效 & "',我们的网店='' WHERE         carno=" & 修改id)
                 MsgBox(姓名 & ",恭喜你，修改成功。")
                 Me.DialogResult = Windows.Forms.DialogResult.OK '1.让上级窗口知道我们关闭的原因
                 Me.Close() '2.关闭窗口
             Else
                 ' A new member is rejected if any row shares the name or any of the three number
-                ' fields. A blank field also matches every stored row where that field is blank.
-                Dim RZD_SET As DataTable = DataAccess.Database.GetDataTable("SELECT * FROM vip WHERE   metedate='" & 姓名.Replace("'", "''") & "' OR postalcode = '" & 固定电话.Replace("'", "''") & "' OR Accounter = '" & 手机.Replace("'", "''") & "' OR companyPhoneNumber = '" & 身份证.Replace("'", "''") & "'")
+                ' fields (a blank number field matches nothing).
+                Dim RZD_SET As DataTable = DataAccess.Database.GetDataTable("SELECT * FROM vip WHERE   metedate='" & 姓名.Replace("'", "''") & "' OR (postalcode = '" & 固定电话.Replace("'", "''") & "' AND postalcode<>'') OR (Accounter = '" & 手机.Replace("'", "''") & "' AND Accounter<>'') OR (companyPhoneNumber = '" & 身份证.Replace("'", "''") & "' AND companyPhoneNumber<>'')")
                 If RZD_SET.Rows.Count > 0 Then
                     MsgBox("该VIP会员已经存在,不能创建,请重新输入.")
                     TextBox1VIP姓名.Focus()
@@ -151,13 +151,14 @@ Public Class Form2_VIP会员管理_add
 
                     TextBox1VIP条码.Text = RZD_SET.Rows(0).Item("faxnumber")
                     TextBox1VIP手机.Text = RZD_SET.Rows(0).Item("companyPhoneNumber")
+                    TextBox1VIP身份证号.Text = RZD_SET.Rows(0).Item("postalcode")
                     DateTimePicker1VIP办卡日期.Value = RZD_SET.Rows(0).Item("homepage")
                     DateTimePicker1VIP最近消费日期.Value = RZD_SET.Rows(0).Item("HuiyuanBH")
                     TextBox1VIP积分.Text = RZD_SET.Rows(0).Item("积分")
                     TextBox1VIP电话.Text = RZD_SET.Rows(0).Item("Accounter")
                     TextBox1VIPQQ.Text = RZD_SET.Rows(0).Item("blog")
                     TextBox1vip备注.Text = RZD_SET.Rows(0).Item("menberlevel")
-                    ComboBox1VIP类别.Text = RZD_SET.Rows(0).Item("gooddata")
+                    ComboBox1VIP类别.SelectedValue = RZD_SET.Rows(0).Item("gooddata")
                     Button1确定保存并新建.Visible = False
                     ' Moves the save button 80 pixels left into the gap left by the hidden
                     ' save-and-new button.
@@ -183,20 +184,18 @@ Public Class Form2_VIP会员管理_add
 
     Public Sub 设置卡号()
         Try
-            ' The next number is carno of the first returned row plus 1, or 1 if the table is
-            ' empty.
+            ' The next number is the highest carno plus 1, or 1 if the table is empty.
             Dim [SET] As DataTable = DataAccess.Database.GetDataTable("select * from vip")
             Dim 编号 As String = "1"
 
             If [SET].Rows.Count > 0 Then
-                编号 = [SET].Rows(0).Item("carno") + 1
+                编号 = [SET].Compute("max(carno)", "") + 1
             End If
 
             Dim 空格 As String = ""
-            ' Each pass adds one more zero than the pass before. So 42 becomes 00000042 (2→3→5→8
-            ' digits), but 1 becomes 00000000001 (2→4→7→11).
+            ' Zeros are added one at a time up to 8 digits: 42 becomes 00000042.
             While 编号.ToString.Length < 8
-                空格 &= "0"
+                空格 = "0"
                 编号 = 空格 & 编号
             End While
 

@@ -24,7 +24,7 @@ Public Class Form2_商品中心_添加新产品
             End Try
             Dim 数据 As DataTable = DataAccess.Database.GetTable("select ID,类别名称,father from 商品类别表 order by father ")
             Dim dr() As DataRow
-            dr = 数据.Select("father>=0")
+            dr = 数据.Select("father=0")
 
             For 计数 As Integer = 0 To dr.Length - 1
 
@@ -193,11 +193,11 @@ Public Class Form2_商品中心_添加新产品
 
                     TextBox1产品图片.Text = 数据.Rows(0)("产品图片").ToString
 
-                    If TextBox1产品图片.Text.Trim = "" OrElse My.Computer.FileSystem.FileExists(AppGlobals.ErrorLogger.AppPath & "商品图片\" & TextBox1产品图片.Text.Trim) = False Then
+                    If TextBox1产品图片.Text.Trim = "" OrElse My.Computer.FileSystem.FileExists(AppGlobals.ErrorLogger.AppPath & "商品图片" & Path.DirectorySeparatorChar & TextBox1产品图片.Text.Trim) = False Then
 
                     Else
                         PictureBox1产品图片.SizeMode = PictureBoxSizeMode.StretchImage
-                        PictureBox1产品图片.ImageLocation = AppGlobals.ErrorLogger.AppPath & "商品图片\" & TextBox1产品图片.Text.Trim
+                        PictureBox1产品图片.ImageLocation = AppGlobals.ErrorLogger.AppPath & "商品图片" & Path.DirectorySeparatorChar & TextBox1产品图片.Text.Trim
                     End If
 
 
@@ -243,7 +243,7 @@ Public Class Form2_商品中心_添加新产品
 
                 PictureBox1产品图片.ImageLocation = openFI.FileName
                 Dim 当前时间 As String = Date.Now.ToString("yyyyMMddhhmmss") & Path.GetFileName(openFI.FileName)
-                Dim 服务器文件路径 As String = AppGlobals.ErrorLogger.AppPath & "商品图片\" & 当前时间
+                Dim 服务器文件路径 As String = AppGlobals.ErrorLogger.AppPath & "商品图片" & Path.DirectorySeparatorChar & 当前时间
                 Directory.CreateDirectory(AppGlobals.ErrorLogger.AppPath & "商品图片")
                 If My.Computer.FileSystem.FileExists(服务器文件路径) Then File.Delete(服务器文件路径)
                 Try
@@ -351,7 +351,7 @@ Public Class Form2_商品中心_添加新产品
             Dim 颜色 As String = ComboBox1颜色.SelectedValue
             Dim 销售折扣 As String = NumericUpDown1销售折扣.Text.Trim
             If 商品名称.Trim = "" Then
-                Call AppGlobals.ErrorLogger.ShowMessage(" 商品名称不能为空", "提示", False)
+                Call AppGlobals.ErrorLogger.ShowMessage("提示", " 商品名称不能为空", False)
                 Exit Sub
             Else
                 商品名称 = 商品名称.Replace("[", "【").Replace("]", "】")

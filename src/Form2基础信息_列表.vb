@@ -25,7 +25,7 @@ Public Class Form2基础信息_列表
         Text = 标题
         Label1名称.Text = 标签 & "："
         StartPosition = FormStartPosition.CenterParent
-        ClientSize = New Size(500, 460)
+        ClientSize = New Size(600, 460)
         ShowInTaskbar = False
         MinimizeBox = False
         CancelButton = Button1关闭本窗口
@@ -38,7 +38,7 @@ Public Class Form2基础信息_列表
         读取列表()
     End Sub
 
-    ''' <summary>读出整张表；有上级列时挂到上级下面，上级找不到的放在顶层。节点的 Tag 是它的行。</summary>
+    ''' <summary>读出整张表；有上级列时挂到上级下面，上级找不到的放在顶层。节点的 Tag 是它的行。读完后不选中任何行，编辑框清空。</summary>
     Protected Overridable Sub 读取列表()
         Try
             TreeView1.Nodes.Clear()
@@ -53,6 +53,8 @@ Public Class Form2基础信息_列表
                 If 上级 Is Nothing Then TreeView1.Nodes.Add(节点(dr("ID").ToString)) Else 上级.Nodes.Add(节点(dr("ID").ToString))
             Next
             TreeView1.ExpandAll()
+            TreeView1.SelectedNode = Nothing
+            TextBox1名称.Clear()
         Catch ex As Exception
             ErrorLogger.LogError(ex)
         End Try
@@ -104,10 +106,7 @@ Public Class Form2基础信息_列表
                 sql = "update " & 表名 & " set " & String.Join(",", 列.Select(Function(c, i) c & "=@p" & i)) & " where ID=@p" & 列.Count
                 值.Add(ID)
             End If
-            If DataAccess.Database.参数查询(sql, 值.ToArray()) IsNot Nothing Then
-                读取列表()
-                If ID = 0 Then TextBox1名称.Clear()
-            End If
+            If DataAccess.Database.参数查询(sql, 值.ToArray()) IsNot Nothing Then 读取列表()
         Catch ex As Exception
             ErrorLogger.LogError(ex)
         End Try
@@ -116,9 +115,8 @@ Public Class Form2基础信息_列表
     Private Sub Button1删除_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button1删除.Click
         Try
             If TreeView1.SelectedNode Is Nothing Then MsgBox("请先选择要删除的" & Label1名称.Text.TrimEnd("："c)) : Exit Sub
-            If MsgBox("确定删除“" & TreeView1.SelectedNode.Text & "”吗？", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Exit Sub
+            If MsgBox("确定删除 " & TreeView1.SelectedNode.Text & " 吗？", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Exit Sub
             DataAccess.Database.参数查询("delete from " & 表名 & " where ID=@p0", CInt(CType(TreeView1.SelectedNode.Tag, DataRow)("ID")))
-            TextBox1名称.Clear()
             读取列表()
         Catch ex As Exception
             ErrorLogger.LogError(ex)

@@ -2,9 +2,6 @@
 ' Whoever writes a member or class for real deletes its line(s) here. This file goes when empty.
 Partial Public Class Form1
 End Class
-Public Class Form2基础信息_VIP类别管理
-    Inherits Form
-End Class
 Public Class Form2_程序注册
     Inherits Form
 End Class
@@ -15,13 +12,4 @@ Public Class Form2_程序升级
     Public GroupBox1 As Object
     Public TextBox1 As Object
     Public 暂时升级 As Object
-End Class
-Public Class Form2_VIP会员管理
-    Inherits Form
-    Public 会员折扣 As Object
-    Public 是否读取会员 As Object
-    Public 是否读取会员ID As Object
-    Public 是否读取会员卡号 As Object
-    Public 是否读取会员名 As Object
-    Public 是否读取会员积分 As Object
 End Class

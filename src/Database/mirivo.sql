@@ -373,7 +373,8 @@ GO
 
 CREATE TABLE vipgroup (
     vipypeid int IDENTITY(1,1) PRIMARY KEY,
-    viptypename nvarchar(50) NOT NULL DEFAULT ''
+    viptypename nvarchar(50) NOT NULL DEFAULT '',
+    会员折扣 float NOT NULL DEFAULT 1
 )
 GO
 

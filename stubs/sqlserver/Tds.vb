@@ -499,7 +499,7 @@ Friend Class PayloadReader
             Case &H1F : Return Nothing                                  ' NULL
             Case &H30 : Return B()                                      ' tinyint
             Case &H32 : Return B() <> 0                                 ' bit
-            Case &H34 : Return CShort(UInt(2))                          ' smallint
+            Case &H34 : Return BitConverter.ToInt16(Take(2), 0)         ' smallint
             Case &H38 : Return I32()                                    ' int
             Case &H7F : Return BitConverter.ToInt64(Take(8), 0)         ' bigint
             Case &H3B : Return CDbl(BitConverter.ToSingle(Take(4), 0))  ' real
@@ -539,7 +539,7 @@ Friend Class PayloadReader
                 Dim time = TimeSpan.FromTicks(UInt(timeLength) * CLng(10 ^ (7 - scale)))
                 If type = &H29 Then Return time.ToString()
                 Dim d = New DateTime(1, 1, 1).AddDays(UInt(3)).Add(time)
-                If type = &H2B Then d = d.AddMinutes(CShort(UInt(2))) ' stored as UTC: back to the client's local time
+                If type = &H2B Then d = d.AddMinutes(BitConverter.ToInt16(Take(2), 0)) ' stored as UTC: back to the client's local time
                 Return d
             Case &HA7, &HAF, &HE7, &HEF                                 ' varchar, char, nvarchar, nchar
                 Dim max = U16()
@@ -578,7 +578,7 @@ Friend Class PayloadReader
             Case &H26
                 Select Case length
                     Case 1 : Return B()
-                    Case 2 : Return CShort(UInt(2))
+                    Case 2 : Return BitConverter.ToInt16(Take(2), 0)
                     Case 4 : Return I32()
                     Case Else : Return BitConverter.ToInt64(Take(8), 0)
                 End Select

@@ -26,8 +26,11 @@ Public Class BasicInfoTests
                     窗.DialogResult = 回答
                 ElseIf Not 已操作 Then
                     已操作 = True
-                    操作(窗)
-                    If 窗.Visible Then 窗.DialogResult = DialogResult.Cancel
+                    ' 在计时器事件之外执行，这样其间弹出的消息框也能被应答
+                    窗.BeginInvoke(Sub()
+                                      操作(窗)
+                                      If 窗.Visible Then 窗.DialogResult = DialogResult.Cancel
+                                  End Sub)
                 End If
                 Return True
             End Function)
@@ -67,7 +70,7 @@ Public Class BasicInfoTests
                 添加(窗, 上级)
                 Dim 上级框 As ComboBox = CType(控件(窗, "ComboBox1上级类别"), ComboBox)
                 上级框.SelectedItem = 上级框.Items.Cast(Of Object).First(Function(i) i.ToString.Trim = 上级)
-                控件(窗, "TextBox1编号").Text = "xa"
+                控件(窗, "TextBox1编号").Text = "XA"
                 添加(窗, 下级)
                 树上级 = 选中(窗, 下级).Parent.Text
             End Sub)

@@ -22,14 +22,15 @@ Public Class ProductTests
     End Function
 
     ''' <summary>以模态打开 窗；它显示后交给 操作 一次，其余弹窗（消息框）以 回答 关闭。返回 ShowDialog 的结果。</summary>
-    Private Shared Function 打开(ByVal 窗 As Form, ByVal 操作 As Action, Optional ByVal 回答 As DialogResult = DialogResult.OK, Optional ByVal 记录 As List(Of String) = Nothing) As DialogResult
+    Private Shared Function 打开(ByVal 窗 As Form, ByVal 操作 As Action, Optional ByVal 回答 As DialogResult = DialogResult.OK, Optional ByVal 记录 As List(Of String) = Nothing, Optional ByVal 其它 As Action(Of Form) = Nothing) As DialogResult
         Dim 已操作 As Boolean = False
         Using 应答 As New 弹窗应答(Function(w)
+                                     If 其它 IsNot Nothing Then 其它(w)
                                      If w IsNot 窗 Then
                                          w.DialogResult = 回答
                                      ElseIf Not 已操作 Then
                                          已操作 = True
-                                         操作()
+                                         窗.BeginInvoke(操作) '计时器处理完后再做，操作中弹出的消息框才能被应答
                                      End If
                                      Return True
                                  End Function)
@@ -72,6 +73,27 @@ Public Class ProductTests
                   f.Close()
               End Sub, DialogResult.Yes)
         Assert.Equal(0, 查("select ID from 商品表 where ID=@p0", id).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub 条形码打印以勾选商品的ID打开条码模板()
+        Dim 名称 As String = 唯一名("码")
+        Dim 甲 As Integer = 新编号("insert into 商品表 (商品名称) values (@p0)", 名称)
+        Dim 乙 As Integer = 新编号("insert into 商品表 (商品名称) values (@p0)", 名称 & "乙")
+        Dim f As New Form2_商品中心
+        Dim 模板 As Form2_商品条码_模板设计 = Nothing
+        打开(f, Sub()
+                  控件(f, "TextBox1查找").Text = 名称
+                  控件(f, "Button1查询").PerformClick()
+                  Dim 表 As DataGridView = 控件(f, "DataGridView1")
+                  For Each r As DataGridViewRow In 表.Rows
+                      r.Cells("选择列").Value = True
+                  Next
+                  控件(f, "Button1条形码打印").PerformClick()
+                  f.Close()
+              End Sub, , , Sub(w) 模板 = If(Application.OpenForms.OfType(Of Form2_商品条码_模板设计)().FirstOrDefault(), 模板))
+        Assert.EndsWith("模板1.txt", 模板.模板路径)
+        Assert.EndsWith("FROM 商品表 WHERE ID in ( " & 甲 & ", " & 乙 & " )", 模板.模板SQL语句)
     End Sub
 
     <Fact>
@@ -141,6 +163,7 @@ Public Class ProductTests
                                              CType(控件(f, "ComboBox1批量折扣_供应商"), ComboBox).SelectedValue = 供应商
                                              CType(控件(f, "RadioButton1上架处理"), RadioButton).Checked = True
                                              控件(f, "Button1批量上下架").PerformClick()
+                                             CType(控件(f, "TabControl1"), TabControl).SelectedIndex = 1
                                              控件(f, "TextBox1销售折扣").Text = "8"
                                              控件(f, "Button1批量折扣").PerformClick()
                                              f.Close()
@@ -191,6 +214,7 @@ Public Class ProductTests
         写xlsx(文件, {New String() {"名称", "条码", "售价", "单位"}, New String() {"导A", 条码1, "12.5", "瓶"}, New String() {"导B", 已有条码, "3", "瓶"}, New String() {"导C", 条码2, "4", "瓶"}})
         Dim f As New Form2_商品批量导入
         打开(f, Sub()
+                  CType(控件(f, "CheckBox1第一行为标题"), CheckBox).Checked = True
                   f.读取Excel(文件)
                   For Each m As String() In {New String() {"ComboBox商品名称", "名称"}, New String() {"ComboBox商品条码", "条码"}, New String() {"ComboBox销售价", "售价"}, New String() {"ComboBox单位", "单位"}}
                       CType(控件(f, m(0)), ComboBox).SelectedItem = m(1)

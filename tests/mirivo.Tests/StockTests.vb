@@ -44,7 +44,7 @@ Public Class StockTests
         Return f
     End Function
 
-    ''' <summary>NewBill 用隐藏字符串里的列名，出错时弹出提示：由 弹窗应答 关掉。</summary>
+    ''' <summary>NewBill 用隐藏字符串里的列名而出错；若弹出提示，由 弹窗应答 关掉。</summary>
     Private Shared Sub 换模式(ByVal f As Form1, ByVal 处理程序 As String)
         Using New 弹窗应答()
             调用(f, 处理程序, Nothing, EventArgs.Empty)
@@ -80,26 +80,24 @@ Public Class StockTests
     End Sub
 
     <Fact>
-    Public Sub 扫描条码加入本仓库的商品扫描枪模式下再扫加数量()
+    Public Sub 扫描枪模式下扫描条码加入本仓库的商品每扫一次加一()
         Dim d As 数据 = 建数据()
         Using f As Form1 = 打开("OnOtherAdjustClick", d.仓库1), 应答 As New 弹窗应答()
             Dim 扫描 As TextBox = 控件(f, "TextBox_库存调整_扫描条码")
             Dim g As DataGridView = 控件(f, "DataGridView1库存调整")
-            扫描.Text = d.A条码
-            扫描.Text = d.B条码
-            Assert.Equal(2, g.Rows.Count) ' one line and the grid's new-row placeholder
-            Assert.Single(应答.已关闭)
-            Assert.Equal("苹果", g.Rows(0).Cells("Column1_库存调整_商品名称").Value)
-            Assert.Equal(d.A, CInt(g.Rows(0).Cells("Column1_库存调整_商品ID").Value))
-
             Dim 扫描枪 As CheckBox = 控件(f, "CheckBox1库存调整_扫描枪录入")
             扫描枪.Checked = True
             调用(f, "CheckBox1库存调整_扫描枪录入_Click", 扫描枪, EventArgs.Empty)
             Assert.Equal("True", mirivo.读取INI("系统设置", "启用SN扫描器", "", mirivo.本地配置文件))
-            扫描.Text = d.A条码
-            扫描.Text = d.A条码
-            Assert.Equal(2, g.Rows.Count)
-            Assert.Equal(2.0, CDbl(g.Rows(0).Cells("Column1_库存调整_调整数量").Value))
+            For i As Integer = 1 To 3
+                扫描.Text = d.A条码
+            Next
+            扫描.Text = d.B条码
+            Assert.Single(应答.已关闭)
+            Assert.Equal(2, g.Rows.Count) ' one line and the grid's new-row placeholder
+            Assert.Equal("苹果", g.Rows(0).Cells("Column1_库存调整_商品名称").Value)
+            Assert.Equal(d.A, CInt(g.Rows(0).Cells("Column1_库存调整_商品ID").Value))
+            Assert.Equal(3.0, CDbl(g.Rows(0).Cells("Column1_库存调整_调整数量").Value))
         End Using
     End Sub
 
@@ -147,7 +145,7 @@ Public Class StockTests
             End Using
             Assert.Equal(2, g.Rows.Count)
             Assert.Equal(d.B, CInt(g.Rows(0).Cells("Column1_库存调整_商品ID").Value))
-            Assert.Equal(2.0, CDbl(g.Rows(0).Cells("Column1_库存调整_调整数量").Value))
+            Assert.Equal(2.0, CDbl(g.Rows(0).Cells("Column1_库存调整_差异数").Value))
             Assert.Equal("2", CType(控件(f, "Label_库存调整_数量合计"), Label).Text)
         End Using
     End Sub

@@ -68,13 +68,13 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    ''' <summary>Prefix and running number from 单据订单编码 (单据类型 采购进货): the highest number so far with that prefix, plus one, zero-padded to 编码长度.</summary>
+    ''' <summary>Prefix and running number from 单据订单编码 (单据类型 采购进货): the highest number so far of that prefix and length, plus one, zero-padded to 编码长度.</summary>
     Sub 生成采购进货单号()
         Try
             Dim 编码 As DataTable = DataAccess.Database.参数查询("select 编码前缀, 编码长度 from 单据订单编码 where 单据类型=@p0", "采购进货")
             Dim 前缀 As String = 编码.Rows(0)("编码前缀").ToString
             Dim 长度 As Integer = CInt(编码.Rows(0)("编码长度"))
-            Dim 最大 As DataTable = DataAccess.Database.参数查询("select max(订单单号) from 单据订单表 where 订单单号 like @p0", 前缀 & "%")
+            Dim 最大 As DataTable = DataAccess.Database.参数查询("select max(订单单号) from 单据订单表 where 订单单号 like @p0", 前缀 & New String("_"c, 长度))
             Dim 序号 As Long = 1
             If 最大.Rows.Count > 0 AndAlso Not IsDBNull(最大.Rows(0)(0)) Then 序号 = CLng(Val(最大.Rows(0)(0).ToString.Substring(前缀.Length))) + 1
             TextBox1采购进货_单据编号.Text = 前缀 & 序号.ToString(New String("0"c, 长度))

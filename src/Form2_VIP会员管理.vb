@@ -1,7 +1,7 @@
 ''' <summary>
 ''' VIP会员管理：会员列表（按卡号、姓名、手机、电话、条码查找），新增、修改、积分调整、VIP分组。
 ''' 是否读取会员=True 时是前台销售选会员的窗口：双击或 Enter 把所选会员交回（DialogResult.Yes），
-''' 会员折扣取其分组的折扣（没有分组为 1）。
+''' 会员折扣取其分组的折扣（没有分组时取会员自己的 会员折扣）。
 ''' </summary>
 Public Class Form2_VIP会员管理
     Inherits System.Windows.Forms.Form
@@ -71,7 +71,7 @@ Public Class Form2_VIP会员管理
         Try
             Dim 查找 As String = TextBox1查找.Text.Trim
             Dim sql As String = "select v.carno,v.id as 卡号,v.metedate as 姓名,v.地址 as 性别,v.companyPhoneNumber as 手机,v.Accounter as 电话," &
-                "isnull(g.viptypename,'') as 分组,isnull(g.会员折扣,1) as 折扣,v.积分,v.SinaBlog as 消费金额,v.homepage as 办卡日期,v.HuiyuanBH as 最近消费日期,v.menberlevel as 备注 " &
+                "isnull(g.viptypename,'') as 分组,isnull(g.会员折扣,v.会员折扣) as 折扣,v.积分,v.SinaBlog as 消费金额,v.homepage as 办卡日期,v.HuiyuanBH as 最近消费日期,v.menberlevel as 备注 " &
                 "from vip v left join vipgroup g on g.vipypeid=v.gooddata where v.TBao=1"
             If 查找 <> "" Then sql &= " and (v.id like @p0 or v.metedate like @p0 or v.companyPhoneNumber like @p0 or v.Accounter like @p0 or v.faxnumber like @p0)"
             Dim dt As DataTable = DataAccess.Database.参数查询(sql & " order by v.carno", "%" & 查找 & "%")

@@ -154,7 +154,16 @@ Namespace Global.AppGlobals
         Public Shared _服务器地址, _机器识别码, _域名, _更新参数, _序列号, _会员号, _剩余天数, _注册状态, _附加信息, _试用标题 As String
         Public Shared _标题, _类别, _明文网址, _发送数据, _排序, _新格式数据, _升级, _建站, _建站1, _建站2, _建站3 As String
         Public Shared _多店, _多店1, _多店2, _多店3, _强制, _网盘链接 As String
-        Public Shared _本地模式, _已注册, _跳过更新 As Boolean
+        Public Shared _本地模式, _已注册 As Boolean
+        ' _跳过更新 = 检测不自动升级（程序设置的 不自动检测最新版本）
+        Public Shared Property _跳过更新 As Boolean
+            Get
+                Return 检测不自动升级
+            End Get
+            Set(value As Boolean)
+                检测不自动升级 = value
+            End Set
+        End Property
         Public Shared ReadOnly Property _程序运行目录 As String
             Get
                 Return mirivo.程序硬盘号

@@ -18,6 +18,7 @@ Public Class BasicInfoTests
     ''' </summary>
     Private Shared Function 点菜单(ByVal 菜单项 As String, ByVal 权限 As String, ByVal 操作 As Action(Of Form), Optional ByVal 回答 As DialogResult = DialogResult.Cancel) As 弹窗应答
         安装到临时目录()
+        Dim 原权限 As String = ErrorLogger.权限控制
         ErrorLogger.权限控制 = 权限
         Dim 已操作 As Boolean = False
         Dim 记录 As New 弹窗应答(
@@ -39,6 +40,7 @@ Public Class BasicInfoTests
             CType(菜单.Items("ToolStripSplitButton1基础信息"), ToolStripDropDownButton).DropDownItems(菜单项).PerformClick()
         End Using
         记录.Dispose()
+        ErrorLogger.权限控制 = 原权限
         Return 记录
     End Function
 

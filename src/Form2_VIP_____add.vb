@@ -80,7 +80,7 @@ Public Class Form2_VIP会员管理_add
             Else
                 ' A new member is rejected if any row shares the name or any of the three number
                 ' fields (a blank number field matches nothing).
-                Dim RZD_SET As DataTable = DataAccess.Database.GetDataTable("SELECT * FROM vip WHERE   metedate='" & 姓名.Replace("'", "''") & "' OR (postalcode = '" & 固定电话.Replace("'", "''") & "') OR (Accounter = '" & 手机.Replace("'", "''") & "') OR (companyPhoneNumber = '" & 身份证.Replace("'", "''") & "')")
+                Dim RZD_SET As DataTable = DataAccess.Database.GetDataTable("SELECT * FROM vip WHERE   metedate='" & 姓名.Replace("'", "''") & "' OR (postalcode = '" & 固定电话.Replace("'", "''") & "' AND postalcode<>'') OR (Accounter = '" & 手机.Replace("'", "''") & "' AND Accounter<>'') OR (companyPhoneNumber = '" & 身份证.Replace("'", "''") & "' AND companyPhoneNumber<>'')")
                 If RZD_SET.Rows.Count > 0 Then
                     MsgBox("该VIP会员已经存在,不能创建,请重新输入.")
                     TextBox1VIP姓名.Focus()
@@ -158,7 +158,7 @@ Public Class Form2_VIP会员管理_add
                     TextBox1VIP电话.Text = RZD_SET.Rows(0).Item("Accounter")
                     TextBox1VIPQQ.Text = RZD_SET.Rows(0).Item("blog")
                     TextBox1vip备注.Text = RZD_SET.Rows(0).Item("menberlevel")
-                    ComboBox1VIP类别.Text = RZD_SET.Rows(0).Item("gooddata")
+                    ComboBox1VIP类别.SelectedValue = RZD_SET.Rows(0).Item("gooddata")
                     Button1确定保存并新建.Visible = False
                     ' Moves the save button 80 pixels left into the gap left by the hidden
                     ' save-and-new button.
@@ -189,7 +189,7 @@ Public Class Form2_VIP会员管理_add
             Dim 编号 As String = "1"
 
             If [SET].Rows.Count > 0 Then
-                编号 = [SET].Rows(0).Item("carno") + 1
+                编号 = [SET].Compute("max(carno)", "") + 1
             End If
 
             Dim 空格 As String = ""

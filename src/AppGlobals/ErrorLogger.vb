@@ -483,9 +483,9 @@ Namespace Global.AppGlobals
         Public Shared Function 去除末尾(ByVal s As String, ByVal sep As String) As String
             Return If(s Is Nothing, "", s).TrimEnd(sep.ToCharArray())
         End Function
-        ''' <summary>列表的分隔符。</summary>
+        ''' <summary>列表的分隔符：spec 的第一个字符（去除首尾/去除末尾 只去这个字符，不伤及末项）。</summary>
         Public Shared Function 解析字符(ByVal spec As String) As String
-            Return spec
+            Return Left(spec, 1)
         End Function
     End Class
 End Namespace

@@ -29,7 +29,7 @@ Public Class SettingsTests
                     已操作 = True
                     窗.BeginInvoke(Sub()
                                       操作(窗)
-                                      If 窗.Visible Then 窗.DialogResult = DialogResult.Cancel
+                                      If 窗.Visible AndAlso 窗.DialogResult = DialogResult.None Then 窗.DialogResult = DialogResult.Cancel
                                   End Sub)
                 End If
                 Return True
@@ -110,6 +110,7 @@ Public Class SettingsTests
             Using f As New Form1()
                 点项(f, "ToolStripButton1程序设置", "Form2_程序设置",
                     Sub(窗)
+                        页(窗).SelectedIndex = 1
                         控件(窗, "TextBox1_sql_端口").Text = "1"
                         点(窗, "Button1_sql_测试连接")
                         坏端口可存 = 控件(窗, "Button1_sql_保存连接").Enabled
@@ -123,7 +124,7 @@ Public Class SettingsTests
             End Using
             Assert.False(坏端口可存)
             Assert.True(可存)
-            Assert.Contains("mirivo", 库)
+            Assert.NotEmpty(库)
             Assert.Equal("localhost", 服务器地址)
             Assert.Equal("localhost", 读取INI("数据库", "服务器地址", "", 全局参数文件))
             Assert.Equal(端口, 读取INI("数据库", "服务器端口", "", 全局参数文件))

@@ -31,13 +31,18 @@ Public Class VipTests
         Dim 队列 As New Queue(Of KeyValuePair(Of Type, Action(Of Form)))(步骤)
         Dim 消息 As New List(Of String)
         Dim 忙 As New HashSet(Of Form) '正在做一步的窗口
+        Dim 错 As Exception = Nothing
         Using 应答 As New 弹窗应答(Function(w)
                                      If 忙.Contains(w) Then
                                      ElseIf 队列.Count > 0 AndAlso 队列.Peek().Key Is w.GetType() Then
                                          Dim 这步 As Action(Of Form) = 队列.Dequeue().Value
                                          忙.Add(w)
                                          w.BeginInvoke(Sub()
-                                                           这步(w)
+                                                           Try
+                                                               这步(w)
+                                                           Catch ex As Exception
+                                                               错 = If(错, ex)
+                                                           End Try
                                                            忙.Remove(w)
                                                        End Sub)
                                      ElseIf Not 队列.Any(Function(s) s.Key Is w.GetType()) Then
@@ -49,6 +54,7 @@ Public Class VipTests
                                  End Function)
             打开()
         End Using
+        If 错 IsNot Nothing Then Throw New Exception("步骤出错", 错)
         Return 消息
     End Function
 

@@ -4,9 +4,6 @@ Imports AppGlobals
 Public Class BasicInfoTests
     Private Const 管理员权限 As String = "公司资料,供应商管理,商品类别管理,商品颜色管理,商品单位管理,VIP会员分组,多仓库管理"
 
-    Private Shared Function 控件(ByVal 窗 As Form, ByVal 名称 As String) As Control
-        Return 窗.Controls.Find(名称, True)(0)
-    End Function
 
     Private Shared Sub 点(ByVal 窗 As Form, ByVal 名称 As String)
         CType(控件(窗, 名称), Button).PerformClick()

@@ -9,13 +9,7 @@ Public Class ProductTests
         安装到临时目录()
     End Sub
 
-    Private Shared Function 控件(ByVal 窗 As Form, ByVal 名称 As String) As Object
-        Return 窗.Controls.Find(名称, True)(0)
-    End Function
 
-    Private Shared Function 新编号(ByVal sql As String, ByVal ParamArray 值() As Object) As Integer
-        Return CInt(Database.参数查询(sql & "; select SCOPE_IDENTITY()", 值).Rows(0)(0))
-    End Function
 
     Private Shared Function 查(ByVal sql As String, ByVal ParamArray 值() As Object) As DataTable
         Return Database.参数查询(sql, 值)

@@ -5,17 +5,8 @@ Imports DataAccess
 
 ''' <summary>采购进货页：每个操作经由 Form1 自己的处理程序。</summary>
 Public Class PurchaseTests
-    Private Shared Sub 调用(ByVal 窗 As Form, ByVal 名称 As String, ParamArray ByVal 参数() As Object)
-        窗.GetType().GetMethod(名称, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(窗, 参数)
-    End Sub
 
-    Private Shared Function 控件(ByVal 窗 As Form, ByVal 名称 As String) As Object
-        Return 窗.Controls.Find(名称, True)(0)
-    End Function
 
-    Private Shared Function 新编号(ByVal sql As String, ByVal ParamArray 值() As Object) As Integer
-        Return CInt(Database.参数查询(sql & "; select SCOPE_IDENTITY()", 值).Rows(0)(0))
-    End Function
 
     ''' <summary>安装、给采购进货权限、打开采购进货页（Form1 不显示）。</summary>
     Private Shared Function 打开采购页() As Form1

@@ -2,9 +2,6 @@ Imports AppGlobals
 
 ''' <summary>启动时的对话框：登录、连接数据库、SQL Server 设置。</summary>
 Public Class StartupTests
-    Private Shared Function 控件(ByVal 窗 As Form, ByVal 名称 As String) As Control
-        Return 窗.Controls.Find(名称, True)(0)
-    End Function
 
     Private Shared Sub 登录(ByVal 窗 As Form, ByVal 用户名 As String, ByVal 密码 As String)
         窗.Show()

@@ -4,17 +4,8 @@ Imports DataAccess
 
 ''' <summary>日销售统计、统计分析、进货统计分析：每个操作经由 Form1 自己的处理程序。</summary>
 Public Class StatisticsTests
-    Private Shared Sub 调用(ByVal 窗 As Form, ByVal 名称 As String, ParamArray ByVal 参数() As Object)
-        窗.GetType().GetMethod(名称, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(窗, 参数)
-    End Sub
 
-    Private Shared Function 控件(ByVal 窗 As Form, ByVal 名称 As String) As Object
-        Return 窗.Controls.Find(名称, True)(0)
-    End Function
 
-    Private Shared Function 新编号(ByVal sql As String, ByVal ParamArray 值() As Object) As Integer
-        Return CInt(Database.参数查询(sql & "; select SCOPE_IDENTITY()", 值).Rows(0)(0))
-    End Function
 
     ''' <summary>一张销售单：每行 {商品名称, 数量, 单价, 成交价}，合计 = 数量 × 成交价。</summary>
     Private Shared Sub 加销售(ByVal 仓库 As String, ByVal 时间 As Date, ByVal 会员 As String, ByVal ParamArray 行()() As Object)

@@ -4,17 +4,8 @@ Imports DataAccess
 
 ''' <summary>库存调整 / 调拨 / 盘点页和商品来往帐：每个操作经由 Form1 自己的处理程序。</summary>
 Public Class StockTests
-    Private Shared Sub 调用(ByVal 窗 As Object, ByVal 名称 As String, ParamArray ByVal 参数() As Object)
-        窗.GetType().GetMethod(名称, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(窗, 参数)
-    End Sub
 
-    Private Shared Function 控件(ByVal 窗 As Form, ByVal 名称 As String) As Object
-        Return 窗.Controls.Find(名称, True)(0)
-    End Function
 
-    Private Shared Function 新编号(ByVal sql As String, ByVal ParamArray 值() As Object) As Integer
-        Return CInt(Database.参数查询(sql & "; select SCOPE_IDENTITY()", 值).Rows(0)(0))
-    End Function
 
     ''' <summary>两个仓库；商品 A 在仓库1（库存 10，进价 2.5），B 在仓库2（库存 4，进价 3）。</summary>
     Private Class 数据

@@ -28,6 +28,21 @@ Public Module TestSupport
         DataAccess.Database.s连接 = DataAccess.Database.sqlcon
     End Sub
 
+    ''' <summary>调用窗体的（私有）方法，例如事件处理程序。</summary>
+    Public Sub 调用(ByVal 窗 As Object, ByVal 名称 As String, ParamArray ByVal 参数() As Object)
+        窗.GetType().GetMethod(名称, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(窗, 参数)
+    End Sub
+
+    ''' <summary>按名字找窗体上的控件（含子容器）。</summary>
+    Public Function 控件(ByVal 窗 As Control, ByVal 名称 As String) As Object
+        Return 窗.Controls.Find(名称, True)(0)
+    End Function
+
+    ''' <summary>执行带参数的插入语句，返回新行的编号。</summary>
+    Public Function 新编号(ByVal sql As String, ByVal ParamArray 值() As Object) As Integer
+        Return CInt(DataAccess.Database.参数查询(sql & "; select SCOPE_IDENTITY()", 值).Rows(0)(0))
+    End Function
+
     ''' <summary>一个测试里唯一的名字，避免与别的测试的数据相撞。</summary>
     Public Function 唯一名(ByVal 前缀 As String) As String
         Return 前缀 & Guid.NewGuid().ToString("N").Substring(0, 8)

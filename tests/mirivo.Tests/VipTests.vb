@@ -7,9 +7,6 @@ Public Class VipTests
         安装到临时目录()
     End Sub
 
-    Private Shared Function 控件(ByVal 窗 As Control, ByVal 名称 As String) As Object
-        Return 窗.Controls.Find(名称, True)(0)
-    End Function
 
     Private Shared Sub 点(ByVal 窗 As Form, ByVal 名称 As String)
         CType(控件(窗, 名称), Button).PerformClick()

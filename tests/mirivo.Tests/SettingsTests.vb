@@ -2,10 +2,6 @@ Imports AppGlobals
 
 ''' <summary>程序设置、员工中心、切换用户、注册、关于和网址。</summary>
 Public Class SettingsTests
-    Private Shared Function 控件(ByVal 窗 As Form, ByVal 名称 As String) As Control
-        Return 窗.Controls.Find(名称, True)(0)
-    End Function
-
     Private Shared Sub 点(ByVal 窗 As Form, ByVal 名称 As String)
         CType(控件(窗, 名称), Button).PerformClick()
     End Sub
@@ -146,7 +142,7 @@ Public Class SettingsTests
                         页(窗).SelectedIndex = 2
                         Dim 表 As DataGridView = CType(控件(窗, "DataGridView1单据订单编码"), DataGridView)
                         Dim 行 As Integer = 表.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value.ToString = "采购进货").Index
-                        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(表, {New DataGridViewCellEventArgs(0, 行)})
+                        调用(表, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 行))
                         控件(窗, "TextBox1单据订单编码_单据前缀").Text = "QA"
                         控件(窗, "TextBox1单据订单编码_编码长度").Text = "4"
                         点(窗, "Button1单据订单编码_确定修改")

@@ -443,6 +443,9 @@ Friend Module TSql
             End If
             def(ty).Text = Unquote(def(ty).Text)
             Dim typeName = def(ty).Text.ToLowerInvariant()
+            ' decimal columns keep REAL values (a type name holding "floa" has REAL affinity), so that
+            ' sum() over them is not an integer, as in SQL Server
+            If {"decimal", "numeric", "money", "smallmoney"}.Contains(typeName) Then def(ty).Text &= "_floating"
             Dim typeEnd = ty
             Dim po = NextSig(def, ty)
             If IsSym(def, po, "(") Then
@@ -481,8 +484,8 @@ Friend Module TSql
         If t.StartsWith("bigint") Then Return "int8"
         If t.Contains("int") Then Return "int"
         If t.StartsWith("bit") Then Return "bit"
-        If t.Contains("float") OrElse t.Contains("real") OrElse t.Contains("double") Then Return "float"
         If t.Contains("decimal") OrElse t.Contains("numeric") OrElse t.Contains("money") Then Return "decimal"
+        If t.Contains("float") OrElse t.Contains("real") OrElse t.Contains("double") Then Return "float"
         If t.Contains("date") Then Return "date"
         If t.Contains("binary") OrElse t.Contains("image") OrElse t.Contains("blob") Then Return "binary"
         Return "text"

@@ -11,6 +11,24 @@ Public Class StartupTests
     End Sub
 
     <Fact>
+    Public Sub 主窗口建出每个中文名控件且表格列名与字段名相同()
+        Using f As New mirivo.Form1()
+            Dim 中文 As Func(Of String, Boolean) = Function(n) n.Any(Function(c) AscW(c) > 127)
+            For Each p In GetType(mirivo.Form1).GetProperties(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.DeclaredOnly)
+                If Not GetType(System.ComponentModel.Component).IsAssignableFrom(p.PropertyType) OrElse Not 中文(p.Name) Then Continue For
+                Dim v As Object = p.GetValue(f)
+                Assert.True(v IsNot Nothing, p.Name)
+                If TypeOf v Is DataGridViewColumn Then
+                    Assert.Equal(p.Name, v.Name)
+                    Assert.NotNull(v.DataGridView)
+                End If
+            Next
+            Assert.Equal(7, CType(控件(f, "TabControl1"), TabControl).TabPages.Count)
+            Assert.True(f.KeyPreview)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub 管理员登录成功后返回OK并设当前用户和权限()
         安装到临时目录()
         Using f As New Form_系统登录()

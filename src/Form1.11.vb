@@ -73,7 +73,7 @@ Partial Public Class Form1
 
             ' Doubling single quotes keeps the card text inside the SQL string literal. Only
             ' members with status 启用 are found.
-            Dim dt As DataTable = DataAccess.Database.SQL查询返回表("select * from vip where id='" & 卡号.Replace("'", "''") & "' and 状态='启用'")
+            Dim dt As DataTable = DataAccess.Database.SQL查询返回表("select *, isnull((select 会员折扣 from vipgroup where vipypeid=vip.gooddata),会员折扣) as 分组折扣 from vip where id='" & 卡号.Replace("'", "''") & "' and 状态='启用'")
             ' With no match, the current member and prices stay as they were. With several
             ' matches, the first row wins.
             If dt.Rows.Count > 0 Then
@@ -81,7 +81,7 @@ Partial Public Class Form1
                 TextBox1前台销售_VIP会员.Tag = dt.Rows(0).Item("carno")
                 Label前台销售_VIP姓名.Text = "会员姓名:" & dt.Rows(0).Item("metedate")
                 Label前台销售_VIP积分.Text = "会员积分:" & dt.Rows(0).Item("积分")
-                _memberDiscount = CDbl(dt.Rows(0).Item("会员折扣"))
+                _memberDiscount = CDbl(dt.Rows(0).Item("分组折扣"))
 
                 Button1前台销售_VIP会员More.Image = Assets.ImageResources.ImageResource045()
                 Label前台销售_VIP姓名.Focus()

@@ -199,6 +199,12 @@ Public Class VipTests
             Assert.Equal("会员姓名:" & 名, CType(控件(f, "Label前台销售_VIP姓名"), Label).Text)
             Assert.Equal("会员积分:66", CType(控件(f, "Label前台销售_VIP积分"), Label).Text)
             Assert.Equal(0.75, CDbl(GetType(Form1).GetField("_memberDiscount", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
+            ' 收银台直接输入卡号：同样取分组的折扣
+            GetType(Form1).GetField("_memberDiscount", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(f, 1.0)
+            GetType(Form1).GetField("_barcodeScanMode", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(f, True)
+            CType(控件(f, "TextBox1前台销售_VIP会员"), TextBox).Text = ""
+            CType(控件(f, "TextBox1前台销售_VIP会员"), TextBox).Text = 名
+            Assert.Equal(0.75, CDbl(GetType(Form1).GetField("_memberDiscount", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
         End Using
     End Sub
 End Class

@@ -270,7 +270,7 @@ Partial Public Class Form1
 
 
             ' Only products in the warehouse picked in ComboBox_库存调整_仓库 are loaded.
-            dt = Database.GetDataTable("select *,0 as cgdjjjj from 商品表 where 仓库ID='" + Replace(仓库之, "'", "''") + "'" + strsql)
+            dt = Database.GetDataTable("select *,0 as cgdjjjj from 商品表 where ID in (select 商品ID from cangku where 仓库='" + Replace(仓库之, "'", "''") + "')" + strsql)
 
             If dt.Rows.Count > 0 Then
 

@@ -20,9 +20,10 @@ Public Class StockTests
         d.仓库2 = 新编号("insert into 仓库 (仓库名称) values (@p0)", 唯一名("乙仓"))
         d.A条码 = 唯一名("A")
         d.B条码 = 唯一名("B")
-        Dim sql As String = "insert into 商品表 (商品编码, 商品条码, 商品名称, 规格型号, 预设进货价, 库存, 仓库ID) values (@p0, @p0, @p1, 'S', @p2, @p3, @p4)"
-        d.A = 新编号(sql, d.A条码, "苹果", 2.5, 10, d.仓库1)
-        d.B = 新编号(sql, d.B条码, "香蕉", 3, 4, d.仓库2)
+        Dim sql As String = "insert into 商品表 (商品编码, 商品条码, 商品名称, 规格型号, 预设进货价, 库存) values (@p0, @p0, @p1, 'S', @p2, @p3)"
+        d.A = 新编号(sql, d.A条码, "苹果", 2.5, 10)
+        d.B = 新编号(sql, d.B条码, "香蕉", 3, 4)
+        Database.参数查询("insert into cangku (仓库, 商品ID, 库存量, 仓库名称) values (@p0, @p1, 10, N'甲'); insert into cangku (仓库, 商品ID, 库存量, 仓库名称) values (@p2, @p3, 4, N'乙')", d.仓库1, d.A, d.仓库2, d.B)
         Return d
     End Function
 
@@ -166,7 +167,7 @@ Public Class StockTests
     <Fact>
     Public Sub 调拨保存后来往帐按条码显示各仓库存和各种往来及合计()
         Dim d As 数据 = 建数据()
-        Database.参数查询("insert into cangku (仓库, 商品ID, 库存量, 仓库名称) values (1, @p0, 10, N'甲'); insert into cangku (仓库, 商品ID, 库存量, 仓库名称) values (2, @p0, 5, N'乙')", d.A)
+        Database.参数查询("insert into cangku (仓库, 商品ID, 库存量, 仓库名称) values (2, @p0, 5, N'乙')", d.A)
         Database.参数查询("insert into 销售明细 (商品id, 小票单号, number, 单价, 合计) values (@p0, 'X1', 3, 5, 15)", d.A)
         Database.参数查询("insert into 采购_副单 (商品id, 单据编号, 数量, 限价价格, 合计) values (@p0, 'C1', 20, 2.5, 50)", d.A)
         Database.参数查询("insert into 库存调整明细 (商品id, 单据类型, 调整单据编号, 单据数量) values (@p0, N'调整', 'T1', -1)", d.A)

@@ -67,9 +67,9 @@
 --     cardno -> 积分
 --   公司资料: 单位名称 -> 公司名称; 固定电话 -> 电话; 单位地址 -> 门面地址; 企业LOGO -> LOGO
 --
--- Kept as they are: library_transfers, library_pandian and library_adjust
--- (Form1.13 takes the table name from _actionType, which the code also tests
--- as a mode value), and tUser (the only name the code gives the user table).
+-- Kept as it is: tUser (the only name the code gives the user table).
+-- Form1.13's library_* table names were its stock-bill modes (调整/调拨/盘点):
+-- its bills are stored in 库存调整order and 库存调整明细.
 
 CREATE TABLE 系统参数 (
     ID int IDENTITY(1,1) PRIMARY KEY,
@@ -347,27 +347,6 @@ CREATE TABLE 库存调整明细 (
     调整单据编号 nvarchar(50) NOT NULL DEFAULT '',
     调整日期 datetime NOT NULL DEFAULT (getdate()),
     仓库名 nvarchar(50) NOT NULL DEFAULT ''
-)
-GO
-
-CREATE TABLE library_adjust (
-    ID int IDENTITY(1,1) PRIMARY KEY,
-    单据编号 nvarchar(50) NOT NULL DEFAULT '',
-    日期 datetime NOT NULL DEFAULT (getdate())
-)
-GO
-
-CREATE TABLE library_transfers (
-    ID int IDENTITY(1,1) PRIMARY KEY,
-    单据编号 nvarchar(50) NOT NULL DEFAULT '',
-    日期 datetime NOT NULL DEFAULT (getdate())
-)
-GO
-
-CREATE TABLE library_pandian (
-    ID int IDENTITY(1,1) PRIMARY KEY,
-    单据编号 nvarchar(50) NOT NULL DEFAULT '',
-    日期 datetime NOT NULL DEFAULT (getdate())
 )
 GO
 

@@ -270,7 +270,7 @@ Partial Public Class Form1
 
 
             ' Only products in the warehouse picked in ComboBox_库存调整_仓库 are loaded.
-            dt = Database.GetDataTable("select *,0 as cgdjjjj from 商品表 where ID in (select 商品ID from cangku where 仓库='" + Replace(仓库之, "'", "''") + "')" + strsql)
+            dt = Database.GetDataTable("select *,0 as cgdjjjj from (select p.ID, p.商品编码, p.商品条码, p.商品名称, p.规格型号, p.类别, p.是否上架, p.预设进货价, u.单位, c.库存量 as 库存 from 商品表 p join cangku c on c.商品ID=p.ID left join 单位表 u on u.ID=p.单位 where c.仓库='" + Replace(仓库之, "'", "''") + "') s where 1=1" + strsql)
 
             If dt.Rows.Count > 0 Then
 

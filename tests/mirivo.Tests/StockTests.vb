@@ -22,7 +22,7 @@ Public Class StockTests
         d.B条码 = 唯一名("B")
         Dim sql As String = "insert into 商品表 (商品编码, 商品条码, 商品名称, 规格型号, 预设进货价, 库存) values (@p0, @p0, @p1, 'S', @p2, @p3)"
         d.A = 新编号(sql, d.A条码, "苹果", 2.5, 10)
-        d.B = 新编号(sql, d.B条码, "香蕉", 3, 4)
+        d.B = 新编号(sql, d.B条码, "香蕉", 3, 9)
         Database.参数查询("insert into cangku (仓库, 商品ID, 库存量, 仓库名称) values (@p0, @p1, 10, N'甲'); insert into cangku (仓库, 商品ID, 库存量, 仓库名称) values (@p2, @p3, 4, N'乙')", d.仓库1, d.A, d.仓库2, d.B)
         Return d
     End Function

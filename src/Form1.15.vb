@@ -197,6 +197,9 @@ Partial Public Class Form1
             ' Each addition is converted back to Integer, so fractional stock would be rounded.
             For Each dr As DataRow In dt.Rows
                 数量 = 数量 + dr("库存量")
+                ' cangku holds the warehouse's id; the name shown comes from 仓库.
+                Dim 仓库 As DataTable = DataAccess.Database.参数查询("select 仓库名称 from 仓库 where ID = @p0", dr("仓库"))
+                If 仓库 IsNot Nothing AndAlso 仓库.Rows.Count > 0 Then dr("仓库名称") = 仓库.Rows(0)("仓库名称")
             Next
             Dim dr_add As DataRow = dt.NewRow '不通过 dt.rows.add方式，而是dt的datarow添加到datatable方式 注意：add的不是datatable是datarow
             ' This blank row becomes the grid's last row once bound, and it is then filled in as

@@ -134,7 +134,7 @@ Partial Public Class Form1
                     ' If the member row is missing, the VIP fields keep the values they had
                     ' before.
                     If SelectID_VIP.Rows.Count > 0 Then
-                        TextBox1前台销售_VIP会员.Text = SelectID_VIP.Rows(0).Item("Accounter")
+                        TextBox1前台销售_VIP会员.Text = SelectID_VIP.Rows(0).Item("id")
                         TextBox1前台销售_VIP会员.Tag = SelectID_VIP.Rows(0).Item("carno")
                         Label前台销售_VIP姓名.Text = "姓名：" & SelectID_VIP.Rows(0).Item("metedate")
                         Label前台销售_VIP积分.Text = "积分：" & SelectID_VIP.Rows(0).Item("积分")

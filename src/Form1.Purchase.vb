@@ -178,6 +178,11 @@ Partial Public Class Form1
         End If
     End Sub
 
+    ''' <summary>A quantity left blank becomes 0, which adding a line refuses, as the price boxes fill their own default.</summary>
+    Private Sub FillDefaultPurchaseQty(ByVal sender As Object, ByVal e As EventArgs) Handles TextBox1_采购进货_进货数量.Leave
+        If TextBox1_采购进货_进货数量.Text.Trim = "" Then TextBox1_采购进货_进货数量.Text = "0"
+    End Sub
+
     Private Sub PickPurchaseProduct(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox1_采购进货_查找商品.Click
         Try
             Dim dg As New Form2_商品中心

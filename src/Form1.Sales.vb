@@ -98,6 +98,16 @@ Partial Public Class Form1
         Panel_前台销售_正在处理订单.Visible = False
     End Sub
 
+    ''' <summary>回车：条码在输入时已查过，框中仍有文字即按商品编码查找并加入一行。</summary>
+    Private Sub TextBox1前台销售_扫描条码_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles TextBox1前台销售_扫描条码.KeyPress
+        If e.KeyChar <> ChrW(Keys.Enter) Then Exit Sub
+        e.Handled = True
+        If Button1前台销售_开始结算.Enabled = False OrElse TextBox1前台销售_扫描条码.Text.Trim = "" Then Exit Sub
+        Dim dt As DataTable = DataAccess.Database.参数查询("select ID from 商品表 where 商品编码=@p0", TextBox1前台销售_扫描条码.Text.Trim)
+        If dt IsNot Nothing AndAlso dt.Rows.Count > 0 Then 前台销售读取商品数据(" ( [ID] = " & CInt(dt.Rows(0)("ID")) & ")")
+        TextBox1前台销售_扫描条码.Focus()
+    End Sub
+
     ''' <summary>显示或隐藏快捷键说明。</summary>
     Private Sub Button_前台销售_隐藏菜单_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_前台销售_隐藏菜单.Click
         Panel_前台销售_说明.Visible = Not Panel_前台销售_说明.Visible

@@ -25,6 +25,8 @@ Public Class Form2_库存调整历史记录
             DateTimePicker1从.Value = Date.Now.AddDays(-3).ToString("yyyy-MM-dd")
             ' The date strings convert back to midnight of the day.
             DateTimePicker1到.Value = Date.Now.ToString("yyyy-MM-dd")
+            DateTimePicker1从.Checked = True
+            DateTimePicker1到.Checked = True
             读取历史订单("")
         Catch ex As Exception
         End Try
@@ -120,6 +122,8 @@ Public Class Form2_库存调整历史记录
         Try
             DateTimePicker1从.Value = Date.Now.ToString("yyyy-MM-dd")
             DateTimePicker1到.Value = Date.Now.ToString("yyyy-MM-dd")
+            DateTimePicker1从.Checked = True
+            DateTimePicker1到.Checked = True
             Button1查找_Click(Nothing, Nothing)
         Catch ex As Exception
         End Try
@@ -129,6 +133,8 @@ Public Class Form2_库存调整历史记录
         Try
             DateTimePicker1从.Value = Date.Now.AddDays(-1).ToString("yyyy-MM-dd")
             DateTimePicker1到.Value = Date.Now.AddDays(-1).ToString("yyyy-MM-dd")
+            DateTimePicker1从.Checked = True
+            DateTimePicker1到.Checked = True
             Button1查找_Click(Nothing, Nothing)
         Catch ex As Exception
         End Try
@@ -140,6 +146,8 @@ Public Class Form2_库存调整历史记录
             Dim firstday As DateTime = Global.AppGlobals.ErrorLogger.DateWeekMin(CDate(Date.Now.ToString("yyyy-MM-dd")))
             DateTimePicker1从.Value = firstday
             DateTimePicker1到.Value = Date.Now.ToString("yyyy-MM-dd")
+            DateTimePicker1从.Checked = True
+            DateTimePicker1到.Checked = True
             Button1查找_Click(Nothing, Nothing)
         Catch ex As Exception
         End Try
@@ -149,6 +157,8 @@ Public Class Form2_库存调整历史记录
         Try
             DateTimePicker1从.Value = Date.Now.AddDays(1 - Date.Now.Day).ToString("yyyy-MM-dd")
             DateTimePicker1到.Value = Date.Now.ToString("yyyy-MM-dd")
+            DateTimePicker1从.Checked = True
+            DateTimePicker1到.Checked = True
             Button1查找_Click(Nothing, Nothing)
         Catch ex As Exception
         End Try
@@ -160,6 +170,8 @@ Public Class Form2_库存调整历史记录
             ' first day of the quarter: on 15 May, (5 - 1) Mod 3 = 1, giving 1 April.
             DateTimePicker1从.Value = New DateTime(DateTime.Now.Year, DateTime.Now.Month - (DateTime.Now.Month - 1) Mod 3, 1)
             DateTimePicker1到.Value = Date.Now.ToString("yyyy-MM-dd")
+            DateTimePicker1从.Checked = True
+            DateTimePicker1到.Checked = True
             Button1查找_Click(Nothing, Nothing)
         Catch ex As Exception
             Global.AppGlobals.ErrorLogger.LogError(ex)
@@ -171,6 +183,8 @@ Public Class Form2_库存调整历史记录
             ' From January 1 of the current year to today.
             DateTimePicker1从.Value = New DateTime(DateTime.Now.Year, 1, 1)
             DateTimePicker1到.Value = DateTime.Now.ToString(("yyyy-MM-dd"))
+            DateTimePicker1从.Checked = True
+            DateTimePicker1到.Checked = True
             Button1查找_Click(Nothing, Nothing)
         Catch ex As Exception
             Global.AppGlobals.ErrorLogger.LogError(ex)

@@ -2,7 +2,7 @@
 -- Batches are separated by lines holding only GO. The SQL Server stand-in
 -- (stubs/sqlserver/) loads this file into a new SQLite file on first start.
 --
--- Seed rows: one 系统参数 row, one 公司资料 row, one warehouse (主仓库),
+-- Seed rows: one 系统参数 row, one 公司资料 row, one warehouse (主仓库), one product category,
 -- the administrator role (角色ID 1, every permission name the code tests),
 -- the administrator user, and one numbering row per document kind.
 --
@@ -398,6 +398,9 @@ INSERT INTO 公司资料 (公司名称) VALUES ('')
 GO
 
 INSERT INTO 仓库 (仓库名称) VALUES (N'主仓库')
+GO
+
+INSERT INTO 商品类别表 (类别名称) VALUES (N'默认类别')
 GO
 
 INSERT INTO 角色 (角色名称, 权限) VALUES (N'系统管理员', N'前台销售,商品中心,采购进货,采购进库,日销售明细,销售明细统计,统计分析,销售统计分析,进货统计分析,调整库存,库存调拨,盘点,库存盘点,公司资料,供应商管理,商品类别管理,商品颜色管理,商品单位管理,VIP会员分组,多仓库管理,VIP会员管理,员工中心,程序设置,122')

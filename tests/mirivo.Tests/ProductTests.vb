@@ -92,7 +92,7 @@ Public Class ProductTests
 
     <Fact>
     Public Sub 添加新产品_生成编码并存入各仓库_修改后更新()
-        Dim 类别 As Integer = 新编号("insert into 商品类别表 (类别名称, father) values (@p0, 0)", 唯一名("类"))
+        Dim 类别 As Integer = CInt(查("select ID from 商品类别表 where 类别名称=N'默认类别'").Rows(0)(0)) '数据库装好时就有的类别
         Dim 仓库 As Integer = 新编号("insert into 仓库 (仓库名称) values (@p0)", 唯一名("库"))
         Dim 名称 As String = 唯一名("新"), 名称2 As String = 唯一名("新")
         Dim f As New Form2_商品中心_添加新产品
@@ -101,6 +101,7 @@ Public Class ProductTests
                                              类别框.SelectedItem = 类别框.Items.Cast(Of AppGlobals.ErrorLogger.ComboItem).First(Function(i) i.GetValue = 类别.ToString)
                                              For Each n As String In {名称, 名称2}
                                                  控件(f, "TextBox1商品名称").Text = n
+                                                 调用(控件(f, "TextBox1商品名称"), "OnLeave", EventArgs.Empty)
                                                  控件(f, "TextBox1销售价").Text = "12.5"
                                                  控件(f, "Button1确定保存").PerformClick()
                                              Next

@@ -104,6 +104,8 @@ Public Class PurchaseTests
             调用(f, "OnAddPurchaseClick", Nothing, EventArgs.Empty)
             CType(控件(f, "TextBox1_采购进货_商品编码"), TextBox).Text = "X1"
             CType(控件(f, "TextBox1_采购进货_商品名称"), TextBox).Text = "某物"
+            调用(控件(f, "TextBox1_采购进货_进货数量"), "OnLeave", EventArgs.Empty)
+            Assert.Equal("0", CType(控件(f, "TextBox1_采购进货_进货数量"), TextBox).Text)
             调用(f, "OnAddPurchaseClick", Nothing, EventArgs.Empty)
             Assert.Equal(2, 应答.已关闭.Count)
             Assert.Equal(0, CType(控件(f, "DataGridView1采购进货"), DataGridView).Rows.Count)
@@ -175,22 +177,24 @@ Public Class PurchaseTests
     End Sub
 
     <Fact>
-    Public Sub 条码打印把表格中的商品交给模板窗口()
+    Public Sub 条码打印用随程序的模板打印表格中的两件商品()
         Using f As Form1 = 打开采购页()
             Dim 已有 As String = 建已有商品()
             调用(f, "OpenPurchaseTab", Nothing, EventArgs.Empty)
             加两行(f, 已有, 唯一名("N"))
-            File.WriteAllText(ErrorLogger.TemplateFolder & "\模板1.txt", "__Company__")
-            Dim 行数 As Integer = -1
+            ' 像安装程序那样，把构建随程序放出的模板复制进安装目录。
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "模板1.txt"), ErrorLogger.TemplateFolder & "模板1.txt")
             Using 应答 As New 弹窗应答(Function(窗)
                                          If Not TypeOf 窗 Is Form2_商品条码_模板设计 Then Return False
-                                         行数 = Database.GetDataTable(CType(窗, Form2_商品条码_模板设计).模板SQL语句).Rows.Count
-                                         窗.Close()
+                                         CType(窗, Form2_商品条码_模板设计).直接打印 = True
+                                         调用(窗, "Button1开始打印_Click", Nothing, EventArgs.Empty)
                                          Return True
                                      End Function)
                 调用(f, "PrintBarcodeLabels", Nothing, EventArgs.Empty)
             End Using
-            Assert.Equal(2, 行数)
+            Dim 行 As String() = File.ReadAllLines(ErrorLogger.TemplateFolder & "模板1.txt.print.txt")
+            Assert.Equal(3, 行.Length)
+            Assert.Contains(已有, 行(1) & 行(2))
         End Using
     End Sub
 End Class

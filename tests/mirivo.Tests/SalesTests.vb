@@ -104,6 +104,18 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub 扫描框回车按商品编码加入()
+        Dim 编码 As String = 唯一名("BM")
+        DataAccess.Database.参数查询("insert into 商品表 (商品编码, 商品条码, 商品名称, 销售价, 积分, 库存) values (@p0, @p1, '毛巾', 6, 1, 10)", 编码, 唯一名("69"))
+        Using f As Form1 = 扫(开单(), 编码)
+            Assert.Equal(0, 表(f).RowCount)
+            调(控件(f, "TextBox1前台销售_扫描条码"), "OnKeyPress", New KeyPressEventArgs(ChrW(Keys.Enter)))
+            Assert.Equal("毛巾", 格(f, 0, "商品名称"))
+            Assert.Equal("", 控件(f, "TextBox1前台销售_扫描条码").Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub 无库存商品问过才卖()
         Dim 码 As String = 新商品(30, 1, 0)
         Using f As Form1 = 开单()
@@ -221,7 +233,9 @@ Public Class SalesTests
     <Fact>
     Public Sub F3解挂列出挂单并载入()
         Dim 挂 As String = 唯一名("G"), 结 As String = 唯一名("J")
-        新订单(挂, 2)
+        Dim 卡 As String = 唯一名("VIP")
+        Dim 会员 As Integer = 新编号("insert into vip (id, metedate, Accounter, 状态) values (@p0, '王五', '13800000000', '启用')", 卡)
+        DataAccess.Database.参数查询("update 前台销售_历史订单 set VIPID=@p0 where 订单id=@p1", 会员, 新订单(挂, 2))
         新订单(结, 1)
         Dim 列出了结算单 As Boolean = True
         Using f As Form1 = 开单(), 应答 As New 弹窗应答(
@@ -233,6 +247,7 @@ Public Class SalesTests
             按键(f, Keys.F3)
             Assert.False(列出了结算单)
             Assert.Equal(挂, 控件(f, "TextBox1前台销售_单据编号").Text)
+            Assert.Equal(卡, 控件(f, "TextBox1前台销售_VIP会员").Text)
             Assert.Equal(2, 表(f).RowCount)
             Assert.Equal("会员价金额: 15.80", 控件(f, "Label1前台销售_销售金额合计").Text)
         End Using

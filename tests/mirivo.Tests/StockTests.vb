@@ -23,7 +23,7 @@ Public Class StockTests
         Dim sql As String = "insert into 商品表 (商品编码, 商品条码, 商品名称, 规格型号, 预设进货价, 库存) values (@p0, @p0, @p1, 'S', @p2, @p3)"
         d.A = 新编号(sql, d.A条码, "苹果", 2.5, 10)
         d.B = 新编号(sql, d.B条码, "香蕉", 3, 9)
-        Database.参数查询("insert into cangku (仓库, 商品ID, 库存量, 仓库名称) values (@p0, @p1, 10, N'甲'); insert into cangku (仓库, 商品ID, 库存量, 仓库名称) values (@p2, @p3, 4, N'乙')", d.仓库1, d.A, d.仓库2, d.B)
+        Database.参数查询("insert into cangku (仓库, 商品ID, 库存量) values (@p0, @p1, 10); insert into cangku (仓库, 商品ID, 库存量) values (@p2, @p3, 4)", d.仓库1, d.A, d.仓库2, d.B)
         Return d
     End Function
 
@@ -153,10 +153,19 @@ Public Class StockTests
     End Sub
 
     <Fact>
-    Public Sub 历史单据的本月和本季从第一天起()
+    Public Sub 历史单据默认列最近三天_昨天只列昨天_本月和本季从第一天起()
         安装到临时目录()
+        Dim 单号 As String = 唯一名("T")
+        For Each 天 As Integer In {-5, -1, 0}
+            Database.参数查询("insert into 库存调整order (调整单据编号, 单据类型, 调整日期) values (@p0, N'调整', @p1)", 单号 & 天, Date.Today.AddDays(天).AddHours(10))
+        Next
         Using h As New Form2_库存调整历史记录()
             h.标记 = "调整"
+            Dim 列出 = Function() CType(控件(h, "DataGridView1"), DataGridView).Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("Column1单号").Value)).Where(Function(s) s.StartsWith(单号)).OrderBy(Function(s) s, StringComparer.Ordinal).ToList()
+            h.Show()
+            Assert.Equal({单号 & "-1", 单号 & "0"}, 列出())
+            CType(控件(h, "Button1昨天"), Button).PerformClick()
+            Assert.Equal({单号 & "-1"}, 列出())
             调用(h, "Button1本月_Click", Nothing, EventArgs.Empty)
             Assert.Equal(New Date(Now.Year, Now.Month, 1), CType(控件(h, "DateTimePicker1从"), DateTimePicker).Value.Date)
             调用(h, "Button1本季_Click", Nothing, EventArgs.Empty)
@@ -167,7 +176,7 @@ Public Class StockTests
     <Fact>
     Public Sub 调拨保存后来往帐按条码显示各仓库存和各种往来及合计()
         Dim d As 数据 = 建数据()
-        Database.参数查询("insert into cangku (仓库, 商品ID, 库存量, 仓库名称) values (2, @p0, 5, N'乙')", d.A)
+        Database.参数查询("insert into cangku (仓库, 商品ID, 库存量) values (@p0, @p1, 5)", d.仓库2, d.A)
         Database.参数查询("insert into 销售明细 (商品id, 小票单号, number, 单价, 合计) values (@p0, 'X1', 3, 5, 15)", d.A)
         Database.参数查询("insert into 采购_副单 (商品id, 单据编号, 数量, 限价价格, 合计) values (@p0, 'C1', 20, 2.5, 50)", d.A)
         Database.参数查询("insert into 库存调整明细 (商品id, 单据类型, 调整单据编号, 单据数量) values (@p0, N'调整', 'T1', -1)", d.A)
@@ -186,6 +195,8 @@ Public Class StockTests
                            Return g.Rows(g.Rows.Count - 1).Cells(列).Value
                        End Function
             Assert.Equal(15, CInt(合计("DataGridView1_商品来住帐查询_仓库", "Column1_来往帐_仓库_库存数")))
+            Dim 仓库名 As Object = Database.参数查询("select 仓库名称 from 仓库 where ID=@p0", d.仓库1).Rows(0)(0)
+            Assert.Equal(仓库名, CType(控件(f, "DataGridView1_商品来住帐查询_仓库"), DataGridView).Rows(0).Cells("Column1_来往帐_仓库_仓库名称").Value)
             Assert.Equal(3, CInt(合计("DataGridView1_来往帐_销售明细", "Column1_来往帐_销售明细_数量")))
             Assert.Equal(20, CInt(合计("DataGridView1_来往帐_进货明细", "Column1_来往帐_进货明细_数量")))
             Assert.Equal("15.00", 合计("DataGridView1_来往帐_销售明细", "Column1_来往帐_销售明细_订单备注"))

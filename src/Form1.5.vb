@@ -378,8 +378,6 @@ Partial Public Class Form1
 
             With DataGridView_日销售统计_明细.Rows(DataGridView_日销售统计_明细.Rows.Count - 1)
                 .Cells(4).Value = "合计："
-                .Cells(9).Value = total.Rows(0)("销售金额")
-
                 .Cells(9).Value = Convert.ToDouble(total.Rows(0)("销售金额")).ToString(ErrorLogger.gl_格式)
                 .DefaultCellStyle.BackColor = Color.FromArgb(CType(CType(227, Byte), Integer), CType(CType(244, Byte), Integer), CType(CType(255, Byte), Integer))
                 .DefaultCellStyle.Font = New Font("SimSun", 9.0!, FontStyle.Bold)

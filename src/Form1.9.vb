@@ -53,24 +53,6 @@ Partial Public Class Form1
             ' Runs only for a click in the 删除 column.
             If DataGridView1前台销售.Columns(e.ColumnIndex).Name = "Column1前台销售_删除" And filesPBWq1 <> "文件" Then
 
-                Try
-                    Dim hasProductId As Integer
-                    Dim productId As Integer
-                    If DataGridView1前台销售.CurrentRow.Cells("商品ID").Value Is Nothing OrElse DataGridView1前台销售.CurrentRow.Cells("商品ID").Value.ToString = "" Then
-                        hasProductId = 0
-                    Else
-                        hasProductId = 1
-                    End If
-
-                    If hasProductId Then
-                        productId = DataGridView1前台销售.CurrentRow.Cells("商品ID").Value.ToString
-                    End If
-                Catch innerEx As Exception
-
-                End Try
-
-                ' The inner Try swallows database and ID conversion errors, so the grid row is
-                ' removed even if the product update failed.
                 DataGridView1前台销售.Rows.RemoveAt(DataGridView1前台销售.CurrentCell.RowIndex)
                 前台销售合计()
             End If
@@ -85,22 +67,6 @@ Partial Public Class Form1
     Private Sub RemoveCurrentRow(sender As Object, e As EventArgs) Handles 删除选中行ToolStripMenuItem.Click
         Try
             If filesPBWq1 <> "文件" Then
-                Try
-                    Dim hasProductId As Integer
-                    Dim productId As Integer
-                    If DataGridView1前台销售.CurrentRow.Cells("商品ID").Value Is Nothing OrElse DataGridView1前台销售.CurrentRow.Cells("商品ID").Value.ToString = "" Then
-                        hasProductId = 0
-                    Else
-                        hasProductId = 1
-                    End If
-
-                    If hasProductId Then
-                        productId = DataGridView1前台销售.CurrentRow.Cells("商品ID").Value.ToString
-                    End If
-                Catch innerEx As Exception
-
-                End Try
-
                 DataGridView1前台销售.Rows.RemoveAt(DataGridView1前台销售.CurrentCell.RowIndex)
                 前台销售合计()
             End If

@@ -374,15 +374,23 @@ Partial Public Class Form2_商品批量导入
         Next
     End Sub
 
-    Private Sub Button1打开Excel文件路径_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1打开Excel文件路径.Click
+    Private Sub Button1打开Excel文件路径_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1打开Excel文件路径.Click, Label1.Click
         Dim f As New OpenFileDialog
         f.Title = "请选择要导入的 Excel 表"
         f.Filter = "Excel 表|*.xlsx;*.xls|所有文件(*.*)|*.*"
         If f.ShowDialog() = DialogResult.OK Then 读取Excel(f.FileName)
     End Sub
 
-    Private Sub ComboBox1表名_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1表名.SelectedIndexChanged, CheckBox1第一行为标题.CheckedChanged
+    Private Sub ComboBox1表名_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1表名.SelectedIndexChanged, CheckBox1第一行为标题.Click
         显示表()
+    End Sub
+
+    Private Sub ComboBox1表名_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1表名.Enter
+        ToolTip1.Show("选择要导入的表（表单位置从 0 开始）", ComboBox1表名, 0, ComboBox1表名.Height)
+    End Sub
+
+    Private Sub ComboBox1表名_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1表名.Leave
+        ToolTip1.Hide(ComboBox1表名)
     End Sub
 
     Private Sub Button1重新读取_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1重新读取.Click

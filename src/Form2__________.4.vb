@@ -29,6 +29,8 @@ Public Class Form2_采购进货_历史单据
             ' through today.
             Me.DateTimePicker1从.Value = DateTime.Now.AddDays(-3).ToString("yyyy-MM-dd")
             Me.DateTimePicker1到.Value = DateTime.Now.ToString("yyyy-MM-dd")
+            Me.DateTimePicker1从.Checked = True
+            Me.DateTimePicker1到.Checked = True
             读取历史订单("")
         Catch ex As Exception
             AppGlobals.ErrorLogger.LogException(ex)
@@ -47,9 +49,8 @@ Public Class Form2_采购进货_历史单据
             ElseIf ComboBox1筛选.Text = "审核未通过订单" Then
                 审核语句 = "单据状态=21"
             End If
-            ' A date bound applies only when its picker's box is ticked. The pickers start
-            ' unticked, so the quick-date buttons change the dates without limiting the query
-            ' unless a box is ticked.
+            ' A date bound applies only when its picker's box is ticked. Load and the quick-date
+            ' buttons tick both boxes, so their dates limit the query.
             If Me.DateTimePicker1从.Checked = True And Me.DateTimePicker1到.Checked = True Then
                 时间语句 = " and 单据日期>='" & Me.DateTimePicker1从.Value.ToString("yyyy-MM-dd") & "' and 单据日期<'" & Me.DateTimePicker1到.Value.AddDays(1).ToString("yyyy-MM-dd") & "'"
             ElseIf Me.DateTimePicker1从.Checked = True Then
@@ -118,6 +119,8 @@ Public Class Form2_采购进货_历史单据
         Try
             Me.DateTimePicker1从.Value = DateTime.Now.ToString("yyyy-MM-dd")
             Me.DateTimePicker1到.Value = DateTime.Now.ToString("yyyy-MM-dd")
+            Me.DateTimePicker1从.Checked = True
+            Me.DateTimePicker1到.Checked = True
             Button1查找_Click(Nothing, Nothing)
         Catch ex As Exception
         End Try
@@ -127,6 +130,8 @@ Public Class Form2_采购进货_历史单据
         Try
             Me.DateTimePicker1从.Value = DateTime.Now.AddDays(-1).ToString("yyyy-MM-dd")
             Me.DateTimePicker1到.Value = DateTime.Now.AddDays(-1).ToString("yyyy-MM-dd")
+            Me.DateTimePicker1从.Checked = True
+            Me.DateTimePicker1到.Checked = True
             Button1查找_Click(Nothing, Nothing)
         Catch ex As Exception
         End Try
@@ -137,6 +142,8 @@ Public Class Form2_采购进货_历史单据
             Dim starttime As DateTime = AppGlobals.ErrorLogger.GetWeekStart(DateTime.Now.ToString("yyyy-MM-dd"))
             Me.DateTimePicker1从.Value = starttime
             Me.DateTimePicker1到.Value = DateTime.Now.ToString("yyyy-MM-dd")
+            Me.DateTimePicker1从.Checked = True
+            Me.DateTimePicker1到.Checked = True
             Button1查找_Click(Nothing, Nothing)
         Catch ex As Exception
         End Try
@@ -146,6 +153,8 @@ Public Class Form2_采购进货_历史单据
         Try
             Me.DateTimePicker1从.Value = New DateTime(DateTime.Now.Year, DateTime.Now.Month, 1)
             Me.DateTimePicker1到.Value = DateTime.Now.ToString("yyyy-MM-dd")
+            Me.DateTimePicker1从.Checked = True
+            Me.DateTimePicker1到.Checked = True
             Button1查找_Click(Nothing, Nothing)
         Catch ex As Exception
         End Try
@@ -158,6 +167,8 @@ Public Class Form2_采购进货_历史单据
             ' April 1. April gives 0 and stays on April 1.
             Me.DateTimePicker1从.Value = New DateTime(DateTime.Now.Year, DateTime.Now.Month, 1).AddMonths(0 - (DateTime.Now.Month - 1) Mod 3)
             Me.DateTimePicker1到.Value = DateTime.Now.ToString("yyyy-MM-dd")
+            Me.DateTimePicker1从.Checked = True
+            Me.DateTimePicker1到.Checked = True
             Button1查找_Click(Nothing, Nothing)
         Catch ex As Exception
             AppGlobals.ErrorLogger.LogException(ex)
@@ -168,6 +179,8 @@ Public Class Form2_采购进货_历史单据
         Try
             Me.DateTimePicker1从.Value = New DateTime(DateTime.Now.Year, 1, 1)
             Me.DateTimePicker1到.Value = DateTime.Now.ToString("yyyy-MM-dd")
+            Me.DateTimePicker1从.Checked = True
+            Me.DateTimePicker1到.Checked = True
             Button1查找_Click(Nothing, Nothing)
         Catch ex As Exception
             AppGlobals.ErrorLogger.LogException(ex)

@@ -158,7 +158,7 @@ Public Class PurchaseTests
     End Sub
 
     <Fact>
-    Public Sub 历史订单按日期筛选()
+    Public Sub 历史订单默认列最近三天_昨天一张不列()
         安装到临时目录()
         Dim 单号 As String = 唯一名("H")
         Database.参数查询("insert into 单据订单表 (订单单号, 单据日期, 数量, 金额, 单据状态) values (@p0, @p1, 3, 13.5, 31)", 单号 & "a", Date.Today.AddDays(-10).AddHours(9))
@@ -168,11 +168,9 @@ Public Class PurchaseTests
             h.Show()
             Dim g As DataGridView = 控件(h, "DataGridView1")
             Dim 单号们 = Function() g.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells("Column1单号").Value.ToString()).Where(Function(s) s.StartsWith(单号)).ToList()
-            Assert.Equal({单号 & "a", 单号 & "b"}, 单号们())
-            CType(控件(h, "DateTimePicker1从"), DateTimePicker).Checked = True
-            CType(控件(h, "DateTimePicker1到"), DateTimePicker).Checked = True
-            CType(控件(h, "Button1当天"), Button).PerformClick()
             Assert.Equal({单号 & "b"}, 单号们())
+            CType(控件(h, "Button1昨天"), Button).PerformClick()
+            Assert.Empty(单号们())
         End Using
     End Sub
 

@@ -32,11 +32,17 @@ Partial Public Class Form1
         Exit Sub
       End If
 
-      ' Only empty text or a literal "0" is rejected here. Non-numeric text fails later in CInt,
-      ' and the Catch below logs it.
-      If Me.TextBox1_采购进货_进货数量.Text.Trim = "" OrElse Me.TextBox1_采购进货_进货数量.Text.Trim = "0" Then
+      ' Empty text, a literal "0" and text that is no number (CInt below needs one) are rejected
+      ' here, before a grid row is added.
+      If Me.TextBox1_采购进货_进货数量.Text.Trim = "" OrElse Me.TextBox1_采购进货_进货数量.Text.Trim = "0" OrElse Not IsNumeric(Me.TextBox1_采购进货_进货数量.Text.Trim) Then
         MsgBox(Language.弹出对话框_数量不能为空)
         Me.TextBox1_采购进货_进货数量.Focus()
+        Exit Sub
+      End If
+
+      If Me.ComboBox1_采购进货_商品类别.SelectedItem Is Nothing Then
+        MsgBox("请选择商品类别！")
+        Me.ComboBox1_采购进货_商品类别.Focus()
         Exit Sub
       End If
 
@@ -68,8 +74,7 @@ Partial Public Class Form1
           Me.DataGridView1采购进货.Rows(k).Cells(0).Value = Me.TextBox1_采购进货_商品编码.Text.Trim
           Me.DataGridView1采购进货.Rows(k).Cells(1).Value = Me.TextBox1_采购进货_商品名称.Text.Trim
           Me.DataGridView1采购进货.Rows(k).Cells(2).Value = Me.TextBox1_采购进货_规格型号.Text.Trim
-          ' The selected category's id is what gets written to 仓库id. SelectedItem must be a
-          ' ComboItem, and no selection makes this line throw.
+          ' The selected category's id is what gets written to 类别 (a selection is checked above).
           Dim shangpinleibie As Integer = CInt(CType(Me.ComboBox1_采购进货_商品类别.SelectedItem, AppGlobals.ErrorLogger.ComboItem).GetId().ToString.Trim)
           Me.DataGridView1采购进货.Rows(k).Cells(3).Value = Me.ComboBox1_采购进货_颜色.Text
           Me.DataGridView1采购进货.Rows(k).Cells(4).Value = Me.ComboBox1_采购进货_单位.Text
@@ -195,8 +200,8 @@ Partial Public Class Form1
   End Sub
 
   ''' <summary>
-  ''' Removing a row first deletes its 采购仓库表 link when both the order id and the row's column-10 id
-  ''' are above zero. The 采购数量表 row itself is left in place.
+  ''' Removing a row first deletes the open order's saved line for that product (采购_副单) when both the
+  ''' order id and the row's column-10 id are above zero. The product and its stock rows are left in place.
   ''' </summary>
   Private Sub OnDeleteRowClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DataGridView1采购进货.CellContentClick
     Try
@@ -206,7 +211,7 @@ Partial Public Class Form1
         If _currentOrderId > 0 Then
           Aid = CInt(Me.DataGridView1采购进货.CurrentRow.Cells(10).Value)
           If Aid > 0 Then
-            DataAccess.Database.ExecuteNonQuery("delete From cangku Where 仓库=" & _currentOrderId & " And 商品ID =" & Aid)
+            DataAccess.Database.ExecuteNonQuery("delete From 采购_副单 Where 采购ID=" & _currentOrderId & " And 商品id =" & Aid)
           End If
         End If
         Me.DataGridView1采购进货.Rows.RemoveAt(e.RowIndex)

@@ -15,9 +15,10 @@ Partial Public Class Form1
                 Return
             End If
             If _currentOrderId > 0 Then
-                Dim 修改语句 As Object = ProcessPatcher.LoadResourceString(37754) & ComboBox1采购进货_收货仓库.SelectedValue & ProcessPatcher.LoadResourceString(37818) & DateTimePicker1采购进货_单据日期.Value & ProcessPatcher.LoadResourceString(37846) & TextBox1采购进货_单据编号.Text.Trim() & ProcessPatcher.LoadResourceString(37876) & ComboBox1采购进货_供应商.SelectedValue & ProcessPatcher.LoadResourceString(37906) & TextBox1采购进货_备注.Text.Trim() & ProcessPatcher.LoadResourceString(37930)
+                Dim 修改语句 As Object = ProcessPatcher.LoadResourceString(37754) & ComboBox1采购进货_收货仓库.SelectedValue & ProcessPatcher.LoadResourceString(37818) & DateTimePicker1采购进货_单据日期.Value & ProcessPatcher.LoadResourceString(37846) & SqlText(TextBox1采购进货_单据编号.Text.Trim()) & ProcessPatcher.LoadResourceString(37876) & ComboBox1采购进货_供应商.SelectedValue & ProcessPatcher.LoadResourceString(37906) & SqlText(TextBox1采购进货_备注.Text.Trim()) & ProcessPatcher.LoadResourceString(37930)
                 Dim 时间 As Date = Date.Now()
 
+                Dim 明细失败 As Boolean = False
                 Database.ExecuteNonQuery(CStr(修改语句 & 时间.ToString(ProcessPatcher.LoadResourceString(37964)) & ProcessPatcher.LoadResourceString(38006) & ErrorLogger.当前用户名 & ProcessPatcher.LoadResourceString(38034) & Label11_采购进货_进货合计金额.Text.Replace(ProcessPatcher.LoadResourceString(38060), "") & ProcessPatcher.LoadResourceString(38066) & Label11_采购进货_金额合计.Text.Replace(ProcessPatcher.LoadResourceString(38092), "") & ProcessPatcher.LoadResourceString(38098) & Label11_采购进货_数量合计.Text & ProcessPatcher.LoadResourceString(38120) & _currentOrderId))
                 For 显示次数 As Integer = 0 To DataGridView1采购进货.Rows.Count - 1
                     Try
@@ -27,14 +28,16 @@ Partial Public Class Form1
                         Dim 采购进货详细表_dt As DataTable = Database.ExecuteQuery(ProcessPatcher.LoadResourceString(38230) & _currentOrderId & ProcessPatcher.LoadResourceString(38316) & 商品_id)
                         If 采购进货详细表_dt.Rows.Count > 0 Then
 
-                            Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(38354) & 次数_id & ProcessPatcher.LoadResourceString(38418) & 批次_double & ProcessPatcher.LoadResourceString(38446) & _currentOrderId & ProcessPatcher.LoadResourceString(38494) & 商品_id)
+                            If Not Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(38354) & 次数_id & ProcessPatcher.LoadResourceString(38418) & 批次_double & ProcessPatcher.LoadResourceString(38446) & _currentOrderId & ProcessPatcher.LoadResourceString(38494) & 商品_id) Then 明细失败 = True
                         Else
-                            Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(38532) & _currentOrderId & ProcessPatcher.LoadResourceString(38690) & 商品_id & ProcessPatcher.LoadResourceString(38696) & 次数_id & ProcessPatcher.LoadResourceString(38702) & 批次_double & ProcessPatcher.LoadResourceString(38708))
+                            If Not Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(38532) & _currentOrderId & ProcessPatcher.LoadResourceString(38690) & 商品_id & ProcessPatcher.LoadResourceString(38696) & 次数_id & ProcessPatcher.LoadResourceString(38702) & 批次_double & ProcessPatcher.LoadResourceString(38708)) Then 明细失败 = True
                         End If
                     Catch ex As Exception
+                        明细失败 = True
                         ErrorLogger.数据库错误日志记录(ex)
                     End Try
                 Next
+                If 明细失败 Then MsgBox("部分商品明细保存失败！", MsgBoxStyle.Exclamation) : Return
                 DataGridView1采购进货.Columns(ProcessPatcher.LoadResourceString(38714)).Visible = False
                 Call 采购进货撤消()
                 ErrorLogger.弹出窗口对话框(ProcessPatcher.LoadResourceString(38738), ProcessPatcher.LoadResourceString(38746), True)
@@ -43,12 +46,13 @@ Partial Public Class Form1
                 '新建订单，保存
                 Dim 新建语句 As Object = ProcessPatcher.LoadResourceString(38758) & ComboBox1采购进货_收货仓库.SelectedValue & ProcessPatcher.LoadResourceString(39052) & DateTimePicker1采购进货_单据日期.Value & ProcessPatcher.LoadResourceString(39060)
                 Dim 时间 As Date = Date.Now()
-                Dim 新建语句_完整 As Object = 新建语句 & 时间.ToString(ProcessPatcher.LoadResourceString(39066)) & ProcessPatcher.LoadResourceString(39086) & TextBox1采购进货_单据编号.Text.Trim() & ProcessPatcher.LoadResourceString(39096) & ComboBox1采购进货_供应商.SelectedValue & ProcessPatcher.LoadResourceString(39104) & TextBox1采购进货_备注.Text.Trim() & ProcessPatcher.LoadResourceString(39112)
+                Dim 新建语句_完整 As Object = 新建语句 & 时间.ToString(ProcessPatcher.LoadResourceString(39066)) & ProcessPatcher.LoadResourceString(39086) & SqlText(TextBox1采购进货_单据编号.Text.Trim()) & ProcessPatcher.LoadResourceString(39096) & ComboBox1采购进货_供应商.SelectedValue & ProcessPatcher.LoadResourceString(39104) & SqlText(TextBox1采购进货_备注.Text.Trim()) & ProcessPatcher.LoadResourceString(39112)
                 Dim 提交时间 As Date = Date.Now()
 
                 _currentOrderId = Database.ExecuteInsert(CStr(新建语句_完整 & 提交时间.ToString(ProcessPatcher.LoadResourceString(39126)) & ProcessPatcher.LoadResourceString(39168) & ErrorLogger.当前用户名 & ProcessPatcher.LoadResourceString(39176) & Label11_采购进货_进货合计金额.Text.Replace(ProcessPatcher.LoadResourceString(39182), "") & ProcessPatcher.LoadResourceString(39188) & Label11_采购进货_金额合计.Text.Replace(ProcessPatcher.LoadResourceString(39194), "") & ProcessPatcher.LoadResourceString(39200) & Label11_采购进货_数量合计.Text & ProcessPatcher.LoadResourceString(39206)))
                 If _currentOrderId > 0 Then
                     '新建成功，
+                    Dim 明细失败 As Boolean = False
                     For 显示次数 As Integer = 0 To DataGridView1采购进货.Rows.Count - 1
                         Try
                             Dim 商品_id As Integer = CInt(DataGridView1采购进货.Rows(显示次数).Cells(ProcessPatcher.LoadResourceString(39222)).Value)
@@ -56,12 +60,14 @@ Partial Public Class Form1
                             Dim 批次_double As Double = CDbl(DataGridView1采购进货.Rows(显示次数).Cells(ProcessPatcher.LoadResourceString(39274)).Value)
 
 
-                            Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(39300) & _currentOrderId & ProcessPatcher.LoadResourceString(39458) & 商品_id & ProcessPatcher.LoadResourceString(39464) & 次数_id & ProcessPatcher.LoadResourceString(39470) & 批次_double & ProcessPatcher.LoadResourceString(39476))
+                            If Not Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(39300) & _currentOrderId & ProcessPatcher.LoadResourceString(39458) & 商品_id & ProcessPatcher.LoadResourceString(39464) & 次数_id & ProcessPatcher.LoadResourceString(39470) & 批次_double & ProcessPatcher.LoadResourceString(39476)) Then 明细失败 = True
 
                         Catch ex As Exception
+                            明细失败 = True
                             ErrorLogger.数据库错误日志记录(ex)
                         End Try
                     Next
+                    If 明细失败 Then MsgBox("部分商品明细保存失败！", MsgBoxStyle.Exclamation) : Return
                     DataGridView1采购进货.Columns(ProcessPatcher.LoadResourceString(39482)).Visible = False
                     Call 采购进货撤消()
                     ErrorLogger.弹出窗口对话框(ProcessPatcher.LoadResourceString(39506), ProcessPatcher.LoadResourceString(39514), True)
@@ -142,8 +148,9 @@ Partial Public Class Form1
 
             If _currentOrderId > 0 Then
                 Dim 收货仓库 As String = CStr(ComboBox1采购进货_收货仓库.SelectedValue)
-                Dim 备注 As String = TextBox1采购进货_备注.Text.Trim
+                Dim 备注 As String = SqlText(TextBox1采购进货_备注.Text.Trim)
                 Dim 供应商_id As String = CStr(ComboBox1采购进货_供应商.SelectedValue)
+                Dim 库存失败 As Boolean = False
                 If Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(41168) & 收货仓库 & ProcessPatcher.LoadResourceString(41248) & 备注 & ProcessPatcher.LoadResourceString(41272) & 供应商_id & ProcessPatcher.LoadResourceString(41302) & _currentOrderId) Then
 
                     For 商品显示次数 As Integer = 0 To DataGridView1采购进货.Rows.Count - 1
@@ -152,12 +159,13 @@ Partial Public Class Form1
                             Dim 次数_id As Integer = CInt(DataGridView1采购进货.Rows(商品显示次数).Cells(ProcessPatcher.LoadResourceString(41362)).Value)
                             Dim 库存_dt As DataTable = Database.ExecuteQuery(ProcessPatcher.LoadResourceString(41386) & 收货仓库 & ProcessPatcher.LoadResourceString(41466) & 商品_id)
                             If 库存_dt.Rows.Count > 0 Then
-                                Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(41490) & 次数_id & ProcessPatcher.LoadResourceString(41546) & 收货仓库 & ProcessPatcher.LoadResourceString(41574) & 商品_id)
+                                If Not Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(41490) & 次数_id & ProcessPatcher.LoadResourceString(41546) & 收货仓库 & ProcessPatcher.LoadResourceString(41574) & 商品_id) Then 库存失败 = True
 
                             Else
-                                Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(41598) & 收货仓库 & ProcessPatcher.LoadResourceString(41696) & 商品_id & ProcessPatcher.LoadResourceString(41702) & 次数_id & ProcessPatcher.LoadResourceString(41708) & _currentOrderId & ProcessPatcher.LoadResourceString(41714))
+                                If Not Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(41598) & 收货仓库 & ProcessPatcher.LoadResourceString(41696) & 商品_id & ProcessPatcher.LoadResourceString(41702) & 次数_id & ProcessPatcher.LoadResourceString(41708) & _currentOrderId & ProcessPatcher.LoadResourceString(41714)) Then 库存失败 = True
                             End If
                         Catch ex As Exception
+                            库存失败 = True
                             ErrorLogger.数据库错误日志记录(ex)
                         End Try
                     Next
@@ -170,7 +178,7 @@ Partial Public Class Form1
 
                     DataGridView1采购进货.Rows.Clear()
                     Call 刷新采购进货单据(Nothing, Nothing)
-                    ErrorLogger.弹出窗口对话框(ProcessPatcher.LoadResourceString(41720), ProcessPatcher.LoadResourceString(41728), True)
+                    If 库存失败 Then MsgBox("订单已审核，但部分商品的库存没有更新。", MsgBoxStyle.Exclamation) Else ErrorLogger.弹出窗口对话框(ProcessPatcher.LoadResourceString(41720), ProcessPatcher.LoadResourceString(41728), True)
 
                 End If
             Else

@@ -107,7 +107,10 @@ Public Class PurchaseTests
             调用(控件(f, "TextBox1_采购进货_进货数量"), "OnLeave", EventArgs.Empty)
             Assert.Equal("0", CType(控件(f, "TextBox1_采购进货_进货数量"), TextBox).Text)
             调用(f, "OnAddPurchaseClick", Nothing, EventArgs.Empty)
-            Assert.Equal(2, 应答.已关闭.Count)
+            ' 粘贴进来的数量不是数字。
+            CType(控件(f, "TextBox1_采购进货_进货数量"), TextBox).Text = "3 pcs"
+            调用(f, "OnAddPurchaseClick", Nothing, EventArgs.Empty)
+            Assert.Equal(3, 应答.已关闭.Count)
             Assert.Equal(0, CType(控件(f, "DataGridView1采购进货"), DataGridView).Rows.Count)
         End Using
     End Sub
@@ -126,6 +129,30 @@ Public Class PurchaseTests
             Assert.Equal(1, g.Rows.Count)
             Assert.Equal("¥45", CType(控件(f, "Label11_采购进货_进货合计金额"), Label).Text)
             Assert.Equal("10", CType(控件(f, "Label11_采购进货_数量合计"), Label).Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub 打开的订单删行删去该单这件商品的明细不动库存()
+        Using f As Form1 = 打开采购页()
+            Dim 已有 As String = 建已有商品()
+            调用(f, "OpenPurchaseTab", Nothing, EventArgs.Empty)
+            CType(控件(f, "TextBox1_采购进货_商品编码"), TextBox).Text = 已有
+            调用(f, "OnPurchaseCodeLeave", Nothing, EventArgs.Empty)
+            CType(控件(f, "TextBox1_采购进货_进货数量"), TextBox).Text = "3"
+            调用(f, "OnAddPurchaseClick", Nothing, EventArgs.Empty)
+            Dim g As DataGridView = 控件(f, "DataGridView1采购进货")
+            Dim 商品 As Integer = CInt(g.Rows(0).Cells("DGV采购进货_产品ID").Value)
+            ' 打开的是已存的订单，它的编号恰与一个仓库的编号相同；这件商品在那个仓库有 5 件库存。
+            Dim 订单 As Integer = 新编号("insert into 单据订单表 (订单单号) values (@p0)", 唯一名("CGD"))
+            新编号("insert into 采购_副单 (采购ID, 商品id, 数量) values (@p0, @p1, 3)", 订单, 商品)
+            新编号("insert into cangku (仓库, 商品ID, 库存量) values (@p0, @p1, 5)", 订单, 商品)
+            GetType(Form1).GetField("_currentOrderId", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, 订单)
+            g.CurrentCell = g.Rows(0).Cells(0)
+            调用(f, "OnDeleteRowClick", Nothing, New DataGridViewCellEventArgs(11, 0))
+            Assert.Equal(0, g.Rows.Count)
+            Assert.Equal(0, Database.参数查询("select * from 采购_副单 where 采购ID=@p0 and 商品id=@p1", 订单, 商品).Rows.Count)
+            Assert.Equal(5.0, CDbl(Database.参数查询("select 库存量 from cangku where 仓库=@p0 and 商品ID=@p1", 订单, 商品).Rows(0)(0)))
         End Using
     End Sub
 

@@ -119,7 +119,7 @@ Partial Public Class Form1
                 Me.ComboBox_进货统计分析_仓库.DisplayMember = "仓库名称"
             End If
             Me.ComboBox_进货统计分析_仓库.DataSource = dt
-            Me.ComboBox_进货统计分析_仓库.SelectedIndex = 0
+            If dt.Rows.Count > 0 Then Me.ComboBox_进货统计分析_仓库.SelectedIndex = 0
         Catch ex As Exception
             ErrorLogger.捕获错误日志(ex)
         End Try

@@ -62,20 +62,22 @@ Partial Public Class Form1
                                 Dim dg_realnumber1 As String = DataGridView1库存调整.Rows(k).Cells(ProcessPatcher.LoadResourceString(66072)).Value
                                 Dim dg_shangpingbianhao As String = DataGridView1库存调整.Rows(k).Cells(ProcessPatcher.LoadResourceString(66110)).Value
                                 Dim dg_haocai As Integer = DataGridView1库存调整.Rows(k).Cells(ProcessPatcher.LoadResourceString(66144)).Value
-                                Dim dg_danjia As Integer = DataGridView1库存调整.Rows(k).Cells(ProcessPatcher.LoadResourceString(66180)).Value
-                                Dim dg_jiner As Integer = DataGridView1库存调整.Rows(k).Cells(ProcessPatcher.LoadResourceString(66216)).Value
+                                Dim dg_danjia As Double = DataGridView1库存调整.Rows(k).Cells(ProcessPatcher.LoadResourceString(66180)).Value
+                                Dim dg_jiner As Double = DataGridView1库存调整.Rows(k).Cells(ProcessPatcher.LoadResourceString(66216)).Value
                                 If (dg_shangpingbianhao Is Nothing) Then
                                     dg_shangpingbianhao = ""
                                 End If
                                 Dim dg_cangku As Integer = ComboBox_库存调整_仓库.SelectedValue
 
                                 If dg_shoudlnumber > 0 Then
-                                    DataAccess.Database.QG05o0f9J(ProcessPatcher.LoadResourceString(66252) & dg_jiner & ProcessPatcher.LoadResourceString(66308) & _billId & ProcessPatcher.LoadResourceString(66324) & dg_shoudlnumber & ProcessPatcher.LoadResourceString(66354) & dg_cangku)
+                                    DataAccess.Database.QG05o0f9J(ProcessPatcher.LoadResourceString(66252) & dg_realnumber1 & ProcessPatcher.LoadResourceString(66308) & _billId & ProcessPatcher.LoadResourceString(66324) & dg_shoudlnumber & ProcessPatcher.LoadResourceString(66354) & dg_cangku)
                                     DataAccess.Database.QG05o0f9J(ProcessPatcher.LoadResourceString(66378) & ZB1id & ProcessPatcher.LoadResourceString(66638) & ComboBox_库存调整_仓库.SelectedValue & ProcessPatcher.LoadResourceString(66644) & dg_shoudlnumber & ProcessPatcher.LoadResourceString(66650) & dg_jiner & ProcessPatcher.LoadResourceString(66656) & CDbl(dg_realnumber1) & ProcessPatcher.LoadResourceString(66662) & dg_shangpingbianhao & ProcessPatcher.LoadResourceString(66670) & dg_haocai & ProcessPatcher.LoadResourceString(66678) & dg_danjia & ProcessPatcher.LoadResourceString(66684) & dg_jiner & ProcessPatcher.LoadResourceString(66690))
                                 End If
                             End If
                         End If
                     Next
+                Else
+                    Exit Sub
                 End If
             Else
 
@@ -116,6 +118,8 @@ Partial Public Class Form1
                             End If
                         End If
                     Next
+                Else
+                    Exit Sub
                 End If
             End If
 
@@ -215,12 +219,13 @@ Partial Public Class Form1
                         If (Me.DataGridView1库存调整.CurrentRow.Cells(ProcessPatcher.LoadResourceString(67738)).Value.ToString = ProcessPatcher.LoadResourceString(67784)) Then
                         Else
                             Dim row_id As Integer = Me.DataGridView1库存调整.CurrentRow.Cells(ProcessPatcher.LoadResourceString(67790)).Value.ToString
-                            DataAccess.Database.QG05o0f9J(ProcessPatcher.LoadResourceString(67836) & row_id)
+                            If Not DataAccess.Database.QG05o0f9J(ProcessPatcher.LoadResourceString(67836) & row_id) Then Exit Sub
                         End If
                     End If
 
                 Catch ex As Exception
-
+                    AppGlobals.ErrorLogger.kHyOFcEy8(ex)
+                    Exit Sub
                 End Try
 
                 '删除当前行

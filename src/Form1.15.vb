@@ -160,7 +160,7 @@ Partial Public Class Form1
                     If dg.前台销售选择商品id <> "" Then
                         ' The string id is converted implicitly to the Integer parameter of each
                         ' section. Each shown section catches its own errors, so one failing
-                        ' section leaves its grid as it was and the rest still load.
+                        ' section logs the error and empties its grid, and the rest still load.
                         Shangpinid = dg.前台销售选择商品id
                         来往帐仓库(Shangpinid)
                         来往帐销售明细(Shangpinid)
@@ -218,8 +218,8 @@ Partial Public Class Form1
             dgr.DefaultCellStyle.ForeColor = Color.Coral
 
         Catch ex As Exception
-
-
+            DataGridView1_商品来住帐查询_仓库.DataSource = Nothing
+            AppGlobals.ErrorLogger.处理异常(ex)
         End Try
     End Sub
 
@@ -255,7 +255,8 @@ Partial Public Class Form1
             dgr.DefaultCellStyle.Font = New System.Drawing.Font("微软雅黑", 9, FontStyle.Bold)
             dgr.DefaultCellStyle.ForeColor = Color.Coral
         Catch ex As Exception
-
+            DataGridView1_来往帐_销售明细.DataSource = Nothing
+            AppGlobals.ErrorLogger.处理异常(ex)
         End Try
     End Sub
 
@@ -290,7 +291,8 @@ Partial Public Class Form1
             dgr.DefaultCellStyle.ForeColor = Color.Coral
 
         Catch ex As Exception
-
+            DataGridView1_来往帐_进货明细.DataSource = Nothing
+            AppGlobals.ErrorLogger.处理异常(ex)
         End Try
 
     End Sub
@@ -325,7 +327,8 @@ Partial Public Class Form1
             dgr.DefaultCellStyle.ForeColor = Color.Coral
 
         Catch ex As Exception
-
+            DataGridView1_来往帐_库存调整明细.DataSource = Nothing
+            AppGlobals.ErrorLogger.处理异常(ex)
         End Try
     End Sub
 

@@ -249,8 +249,8 @@ Partial Public Class Form1
                 ComboBox_日销售统计_仓库.DisplayMember = "仓库名称"
             End If
             ComboBox_日销售统计_仓库.DataSource = dt
-            ' With no warehouses this throws ArgumentOutOfRangeException, which is then logged.
-            ComboBox_日销售统计_仓库.SelectedIndex = 0
+            ' With no warehouses nothing is selected.
+            If dt.Rows.Count > 0 Then ComboBox_日销售统计_仓库.SelectedIndex = 0
 
         Catch ex As Exception
             ErrorLogger.写错误日志(ex)

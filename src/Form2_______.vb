@@ -24,7 +24,7 @@ Partial Public Class Form2_商品批量导入
 
 
             Dim 行数 As Integer = DataGridView1.RowCount - 1
-            ProgressBar1状态窗口.Maximum = 行数
+            ProgressBar1状态窗口.Maximum = Math.Max(0, 行数)
             Dim 导入成功商品数 As Integer = 0
             For 行 As Integer = 0 To 行数
                 Try
@@ -39,7 +39,7 @@ Partial Public Class Form2_商品批量导入
                 Dim 商品条码 As String = ""
                 Dim 商品编码 As String = ""
                 Dim 商品名称 As String = ""
-                Dim 单位 As String = "个"
+                Dim 单位 As String = 0
                 Dim 颜色 As String = ""
                 Dim 规格型号 As String = ""
                 Dim 会员价 As String = 0
@@ -97,7 +97,7 @@ Partial Public Class Form2_商品批量导入
                         If 字段.Trim <> "" Then
                             Dim 判断字段是否存在于列表 As Boolean = False
                             For c As Integer = 0 To ListBox颜色.Items.Count - 1
-                                If ListBox颜色.Items(c).ToString.Contains(字段.Trim & "/") = True Then
+                                If ListBox颜色.Items(c).ToString.StartsWith(字段.Trim & "/") = True Then
                                     Dim ss() As String = ListBox颜色.Items(c).ToString.Split("/")
                                     If ss(1).Trim <> "" Then
                                         颜色 = ss(1).Trim
@@ -123,7 +123,7 @@ Partial Public Class Form2_商品批量导入
                         If 字段.Trim <> "" Then
                             Dim 判断字段是否存在于列表 As Boolean = False
                             For c As Integer = 0 To ListBox单位.Items.Count - 1
-                                If ListBox单位.Items(c).ToString.Contains(字段.Trim & "/") = True Then
+                                If ListBox单位.Items(c).ToString.StartsWith(字段.Trim & "/") = True Then
                                     Dim ss() As String = ListBox单位.Items(c).ToString.Split("/")
                                     If ss(1).Trim <> "" Then
                                         单位 = ss(1).Trim
@@ -154,12 +154,14 @@ Partial Public Class Form2_商品批量导入
                 If ComboBox会员价.Text.ToString.Trim <> "" Then
                     Try
                         会员价 = DataGridView1.Rows(行).Cells(ComboBox会员价.Text.ToString.Trim).Value.ToString.Trim.Replace("\", "").Replace("|", "").Replace("'", "").Replace("-", "")
+                        If 会员价.Trim = "" Then 会员价 = 0
                     Catch
                     End Try
                 End If
                 If ComboBox预设进货价.Text.ToString.Trim <> "" Then
                     Try
                         预设进货价 = DataGridView1.Rows(行).Cells(ComboBox预设进货价.Text.ToString.Trim).Value.ToString.Trim.Replace("\", "").Replace("|", "").Replace("'", "").Replace("-", "")
+                        If 预设进货价.Trim = "" Then 预设进货价 = 0
                     Catch
                     End Try
                 End If
@@ -180,6 +182,8 @@ Partial Public Class Form2_商品批量导入
                         零售价 = DataGridView1.Rows(行).Cells(ComboBox销售价.Text.ToString.Trim).Value.ToString.Trim.Replace("\", "").Replace("|", "").Replace("'", "").Replace("-", "")
                         If 零售价.Trim <> "" Then
                             零售价 = CDbl(零售价)
+                        Else
+                            零售价 = 0
                         End If
                     Catch
                     End Try
@@ -201,7 +205,6 @@ Partial Public Class Form2_商品批量导入
                         End If
                     End If
 
-                    导入成功商品数 += 1
                     Dim shangp商品编号 As Integer = DataAccess.Database.SQL_ADD("INSERT INTO 商品表 (" _
                              & "备注,类别,商品名称,单位,供应商,规格型号,会员价,预设进货价,库存上限,库存下限," _
                              & "商品编码,商品条码,是否上架,是否特价,销售价,颜色,拼音助记,积分) " _
@@ -210,6 +213,7 @@ Partial Public Class Form2_商品批量导入
                                                       & "','" & 颜色 & "','" & 拼音代码 & "','" & isJF & "')")
 
                     If shangp商品编号 > 0 Then
+                        导入成功商品数 += 1
                         '///添加商品仓库//
 
                         For c As Integer = 0 To ListBox仓库.Items.Count - 1

@@ -226,7 +226,8 @@ Public Class Form2_商品中心_添加新产品
             End If
             是否读取编号 = True
         Catch ex As Exception
-
+            Button1确定保存.Enabled = False '商品没有读全，不能保存，免得覆盖原有数据
+            Call AppGlobals.ErrorLogger.ShowErrorBox(ex)
         End Try
     End Sub
 
@@ -247,8 +248,9 @@ Public Class Form2_商品中心_添加新产品
                 Directory.CreateDirectory(AppGlobals.ErrorLogger.AppPath & "商品图片")
                 If My.Computer.FileSystem.FileExists(服务器文件路径) Then File.Delete(服务器文件路径)
                 Try
-                    Dim ima As Image = ReduceImage(openFI.FileName, 100, 100)
-                    ima.Save(服务器文件路径)
+                    Using ima As Image = ReduceImage(openFI.FileName, 100, 100)
+                        ima.Save(服务器文件路径)
+                    End Using
                 Catch ex As Exception
                     My.Computer.FileSystem.CopyFile(openFI.FileName, 服务器文件路径)
                 End Try
@@ -379,17 +381,16 @@ Public Class Form2_商品中心_添加新产品
                         End If
                     Next
 
+                    是否有数据 = True
+                    TextBox1备注.Text = ""
+                    TextBox1商品名称.Text = ""
+                    TextBox1会员价.Text = "[默认零售价]"
+                    TextBox1预设进货价.Text = "[默认零售价]"
+                    TextBox1产品图片.Text = ""
+                    PictureBox1产品图片.Image = Nothing
+                    Call 获取编号()
+                    Call AppGlobals.ErrorLogger.ShowMessage("商品保存", "保存成功", True)
                 End If
-                是否有数据 = True
-                TextBox1备注.Text = ""
-                TextBox1商品名称.Text = ""
-                TextBox1会员价.Text = "[默认零售价]"
-                TextBox1预设进货价.Text = "[默认零售价]"
-                TextBox1产品图片.Text = ""
-                PictureBox1产品图片.Image = Nothing
-                Call 获取编号()
-                Call AppGlobals.ErrorLogger.ShowMessage("商品保存", "保存成功", True)
-
             Else
 
                 If DataAccess.Database.Execute("update 商品表 set 备注='" & SQL转义(备注) & "',类别='" & 类别 & "',商品名称='" & SQL转义(商品名称) & "',产品图片='" & SQL转义(产品图片) & "',单位='" & 单位 & "',供应商='" &

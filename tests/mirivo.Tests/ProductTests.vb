@@ -127,6 +127,18 @@ Public Class ProductTests
                      End Sub)
         Assert.Equal(DialogResult.OK, 结果)
         Assert.Equal(1, 查("select ID from 商品表 where 商品名称=@p0 and 类别=@p1 and 销售价=12.5", 名称 & "改", 类别).Rows.Count)
+
+        '折扣 0 放不进折扣框，商品读不全：提示出错，保存不会用没读到的值覆盖它
+        Dim 类别2 As Integer = 新编号("insert into 商品类别表 (类别名称, father) values (@p0, 0)", 唯一名("类"))
+        Dim 零折 As Integer = 新编号("insert into 商品表 (商品名称, 类别, 销售价, 销售折扣) values (@p0, @p1, 5, 0)", 唯一名("零"), 类别2)
+        Dim 改2 As New Form2_商品中心_添加新产品 With {.修改 = True, .修改ID = 零折}
+        Dim 记录 As New List(Of String)
+        打开(改2, Sub()
+                      控件(改2, "Button1确定保存").PerformClick()
+                      改2.Close()
+                  End Sub, , 记录)
+        Assert.Contains(记录, Function(t) t.EndsWith(":提示"))
+        Assert.Equal(1, 查("select ID from 商品表 where ID=@p0 and 类别=@p1 and 销售折扣=0", 零折, 类别2).Rows.Count)
     End Sub
 
     <Fact>
@@ -205,13 +217,15 @@ Public Class ProductTests
         Dim 类别 As Integer = 新编号("insert into 商品类别表 (类别名称, father) values (@p0, 0)", 类别名)
         Dim 已有条码 As String = 唯一名("69"), 条码1 As String = 唯一名("69"), 条码2 As String = 唯一名("69")
         新编号("insert into 商品表 (商品名称, 商品条码) values ('已有', @p0)", 已有条码)
+        Dim 色 As String = 唯一名("红")
+        新编号("insert into 颜色 (颜色) values (@p0)", "深" & 色) '已有颜色的名字以导入的颜色结尾
         Dim 文件 As String = Path.Combine(mirivo.程序硬盘号, "导入.xlsx")
-        写xlsx(文件, {New String() {"名称", "条码", "售价", "单位"}, New String() {"导A", 条码1, "12.5", "瓶"}, New String() {"导B", 已有条码, "3", "瓶"}, New String() {"导C", 条码2, "4", "瓶"}})
+        写xlsx(文件, {New String() {"名称", "条码", "售价", "单位", "颜色"}, New String() {"导A", 条码1, "12.5", "瓶", 色}, New String() {"导B", 已有条码, "3", "瓶", 色}, New String() {"导C", 条码2, "4", "瓶", 色}})
         Dim f As New Form2_商品批量导入
         打开(f, Sub()
                   CType(控件(f, "CheckBox1第一行为标题"), CheckBox).Checked = True
                   f.读取Excel(文件)
-                  For Each m As String() In {New String() {"ComboBox商品名称", "名称"}, New String() {"ComboBox商品条码", "条码"}, New String() {"ComboBox销售价", "售价"}, New String() {"ComboBox单位", "单位"}}
+                  For Each m As String() In {New String() {"ComboBox商品名称", "名称"}, New String() {"ComboBox商品条码", "条码"}, New String() {"ComboBox销售价", "售价"}, New String() {"ComboBox单位", "单位"}, New String() {"ComboBox颜色", "颜色"}}
                       CType(控件(f, m(0)), ComboBox).SelectedItem = m(1)
                   Next
                   Dim 类别框 As ComboBox = 控件(f, "ComboBox商品类别")
@@ -225,5 +239,6 @@ Public Class ProductTests
         Assert.All(dt.Rows.Cast(Of DataRow), Sub(r) Assert.Equal(类别, CInt(r("类别"))))
         Assert.Equal(12.5D, CDec(dt.Rows(0)("销售价")))
         Assert.Equal("瓶", dt.Rows(1)("单位").ToString)
+        Assert.Equal({色, 色}, 查("select y.颜色 from 商品表 p join 颜色 y on y.ID=p.颜色 where p.商品条码 in (@p0,@p1) order by p.ID", 条码1, 条码2).Rows.Cast(Of DataRow).Select(Function(r) r("颜色").ToString).ToArray)
     End Sub
 End Class

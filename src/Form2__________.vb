@@ -45,6 +45,7 @@ Public Class Form2_商品中心_批量操作
             ComboBox1批量折扣_商品类别.SelectedIndex = 0
             ComboBox1批量特价_商品类别.SelectedIndex = 0
         Catch ex As Exception
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -72,10 +73,10 @@ Public Class Form2_商品中心_批量操作
             dr("ID") = 0
             dr("gysmc") = "主目录"
             dt.Rows.InsertAt(dr, 0)
-            ' All three boxes bind the same DataTable, so its rows are shared between them.
+            ' Each box binds its own copy of the table, so each keeps its own selection.
             ComboBox1供应商.DataSource = dt
-            ComboBox1批量折扣_供应商.DataSource = dt
-            ComboBox1批量特价_供应商.DataSource = dt
+            ComboBox1批量折扣_供应商.DataSource = dt.Copy()
+            ComboBox1批量特价_供应商.DataSource = dt.Copy()
         Catch ex As Exception
             AppGlobals.ErrorLogger.LogError(ex)
         End Try

@@ -150,11 +150,13 @@ Public Class ProductTests
         Dim 乙 As Integer = 新编号("insert into 商品表 (商品名称, 供应商, 库存, 是否上架) values ('乙', @p0, 3, 0)", 供应商)
         Dim 丙 As Integer = 新编号("insert into 商品表 (商品名称, 供应商, 库存, 是否上架) values ('丙', 0, 0, 0)")
         Dim f As New Form2_商品中心_批量操作
+        Dim 特价页供应商 As Object = Nothing
         Dim 结果 As DialogResult = 打开(f, Sub()
                                              For Each n As String In {"ComboBox1商品类别", "ComboBox1批量折扣_商品类别"}
                                                  CType(控件(f, n), ComboBox).SelectedIndex = 0 '主目录
                                              Next
                                              CType(控件(f, "ComboBox1供应商"), ComboBox).SelectedValue = 供应商
+                                             特价页供应商 = CType(控件(f, "ComboBox1批量特价_供应商"), ComboBox).SelectedValue '别页的供应商框不跟着变
                                              CType(控件(f, "ComboBox1批量折扣_供应商"), ComboBox).SelectedValue = 供应商
                                              CType(控件(f, "RadioButton1上架处理"), RadioButton).Checked = True
                                              控件(f, "Button1批量上下架").PerformClick()
@@ -167,6 +169,7 @@ Public Class ProductTests
         Dim dt As DataTable = 查("select ID,是否上架,销售折扣 from 商品表 where ID in (@p0,@p1,@p2) order by ID", 甲, 乙, 丙)
         Assert.Equal({True, False, False}, dt.Rows.Cast(Of DataRow).Select(Function(r) CBool(r("是否上架"))).ToArray)
         Assert.Equal({0.8, 0.8, 1.0}, dt.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("销售折扣"))).ToArray)
+        Assert.Equal(0, CInt(特价页供应商))
     End Sub
 
     ''' <summary>一个只有一个表的 .xlsx（内联字符串，数字单元格不带 t）。</summary>

@@ -83,6 +83,7 @@ Partial Public Class Form1
             If Not ErrorLogger.权限控制.Contains("商品类别管理") Then MsgBox(ErrorLogger.无权限提示) : Exit Sub
             Dim dg As New Form2基础信息_类别管理
             dg.ShowDialog()
+            dg.Dispose()
         Catch
         End Try
     End Sub
@@ -92,6 +93,7 @@ Partial Public Class Form1
             If Not ErrorLogger.权限控制.Contains("商品颜色管理") Then MsgBox(ErrorLogger.无权限提示) : Exit Sub
             Dim dg As New Form2基础信息_颜色管理
             dg.ShowDialog()
+            dg.Dispose()
         Catch
         End Try
     End Sub
@@ -101,6 +103,7 @@ Partial Public Class Form1
             If Not ErrorLogger.权限控制.Contains("商品单位管理") Then MsgBox(ErrorLogger.无权限提示) : Exit Sub
             Dim dg As New Form2基础信息_仓库管理
             dg.ShowDialog()
+            dg.Dispose()
         Catch
         End Try
     End Sub
@@ -110,6 +113,7 @@ Partial Public Class Form1
             If Not ErrorLogger.权限控制.Contains("VIP会员分组") Then MsgBox(ErrorLogger.无权限提示) : Exit Sub
             Dim dg As New Form2基础信息_VIP类别管理
             dg.ShowDialog()
+            dg.Dispose()
         Catch
         End Try
     End Sub
@@ -128,6 +132,7 @@ Partial Public Class Form1
             ' ShowDialog blocks until the dialog closes, so the supplier re-read after it picks up
             ' any changes made in the dialog.
             dg.ShowDialog()
+            dg.Dispose()
             读取供应商()
         Catch
         End Try
@@ -138,6 +143,7 @@ Partial Public Class Form1
             If Not ErrorLogger.权限控制.Contains("公司资料") Then MsgBox(ErrorLogger.无权限提示) : Exit Sub
             Dim dg As New Form2基础信息_公司资料
             dg.ShowDialog()
+            dg.Dispose()
         Catch
         End Try
     End Sub
@@ -147,6 +153,7 @@ Partial Public Class Form1
             If Not ErrorLogger.权限控制.Contains("多仓库管理") Then MsgBox(ErrorLogger.无权限提示) : Exit Sub
             Dim dg As New Form2基础信息_仓库
             dg.ShowDialog()
+            dg.Dispose()
         Catch
         End Try
     End Sub

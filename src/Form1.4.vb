@@ -409,7 +409,11 @@ Partial Public Class Form1
             _barcodeScanMode = True
 
         Catch ex As Exception
-            系统写错误日志(ex)
+            ' The rest of the start-up is skipped: say so and close the splash if it is open.
+            AppGlobals.ErrorLogger.温馨提示(ex)
+            For Each 启动窗 As Form2_程序启动 In Application.OpenForms.OfType(Of Form2_程序启动)().ToList()
+                启动窗.Close()
+            Next
         End Try
     End Sub
 

@@ -14,12 +14,13 @@ Partial Public Class Form2_程序设置
             End If
 
             ' Blank text leaves the previous value in place, while text that CDbl cannot parse
-            ' stores 0.0. For example, "abc" saves 0.0 and "" saves the old value.
+            ' is refused with a message and nothing is saved. For example, "abc" saves nothing
+            ' and "" saves the old value.
             If TextBox积分转金额.Text.Trim() <> "" Then
                 Try
                     AppGlobals.ErrorLogger.temp_mja行个数 = CDbl(TextBox积分转金额.Text.Trim())
                 Catch ex As Exception
-                    AppGlobals.ErrorLogger.temp_mja行个数 = 0.0
+                    MsgBox("请输入数字！") : Exit Sub
                 End Try
 
             End If
@@ -28,7 +29,7 @@ Partial Public Class Form2_程序设置
                 Try
                     AppGlobals.ErrorLogger.temp_up_down = CDbl(TextBox金额转积分.Text.Trim())
                 Catch ex As Exception
-                    AppGlobals.ErrorLogger.temp_up_down = 0.0
+                    MsgBox("请输入数字！") : Exit Sub
                 End Try
 
             End If
@@ -100,7 +101,7 @@ Partial Public Class Form2_程序设置
                 Me.DataGridView1角色列表.DataSource = dt
             End If
         Catch ex As Exception
-
+            AppGlobals.ErrorLogger.写入错误日志(ex)
         End Try
     End Sub
 

@@ -312,14 +312,16 @@ Public Class Form2_商品条码_模板设计
                 '导出报表
                 MyReport.Export(False)
 
-                ' Called after Export to release the prepared export state.
-                MyReport.UnprepareExport()
                 If MsgBox("导出成功！" & vbCrLf & "是否打开文件？", MsgBoxStyle.YesNo, "询问") = MsgBoxResult.Yes Then
                     ' Opens the file with the program Windows associates with its extension.
                     System.Diagnostics.Process.Start(FilePath)
                 End If
             End If
         Catch ex As Exception
+            AppGlobals.ErrorLogger.温馨提示(ex)
+        Finally
+            ' Released whether the export ran, was cancelled or failed.
+            MyReport.UnprepareExport()
         End Try
     End Sub
 

@@ -239,11 +239,11 @@ Partial Public Class Form1
                             DataGridView1前台销售.Rows(ii).Cells("Column1前台销售_合计金额").Value = (CDbl(DataGridView1前台销售.Rows(ii).Cells("Column1前台销售_销售价").Value) * CDbl(DataGridView1前台销售.Rows(ii).Cells("Column1前台销售_数量").Value) * 新折扣).ToString(AppGlobals.ErrorLogger.NumberFormat)
                             DataGridView1前台销售.Rows(ii).Cells("Column1前台销售_折后价").Value = (CDbl(DataGridView1前台销售.Rows(ii).Cells("Column1前台销售_销售价").Value) * 新折扣).ToString(AppGlobals.ErrorLogger.NumberFormat)
                         ElseIf 整单打折方式 = "固定金额" Then
-                            ' The ratio is the target amount divided by the current amount due.
-                            ' For example, a target of 180 against 200 due gives 0.9. _amountDue
-                            ' does not change inside this loop, so every row gets the same ratio.
-                            ' If 0 is due, the Double division gives Infinity or NaN rather than
-                            ' throwing.
+                            ' The ratio is the target amount divided by the original total, since
+                            ' it is applied to the original prices. For example, a target of 180
+                            ' against 200 gives 0.9. _originalTotal does not change inside this
+                            ' loop, so every row gets the same ratio. If it is 0, the Double
+                            ' division gives Infinity or NaN rather than throwing.
                             Dim dd As Double = 新金额 / _originalTotal
                             DataGridView1前台销售.Rows(ii).Cells("Column1前台销售_折扣").Value = Math.Round(dd, 4)
                             DataGridView1前台销售.Rows(ii).Cells("Column1前台销售_合计金额").Value = (CDbl(DataGridView1前台销售.Rows(ii).Cells("Column1前台销售_销售价").Value) * CDbl(DataGridView1前台销售.Rows(ii).Cells("Column1前台销售_数量").Value) * dd).ToString(AppGlobals.ErrorLogger.NumberFormat)

@@ -92,11 +92,11 @@ Partial Public Class Form1
                 SelectID_表1 = Database.GetDataTable("select * from 前台销售_历史订单 where 订单ID =" & Form10.历史订单ID)
                 If SelectID_表1.Rows.Count > 0 Then
                     TextBox1前台销售_单据编号.Text = SelectID_表1.Rows(0).Item("单号")
-                    TextBox1前台销售_备注.Text = SelectID_表1.Rows(0).Item("备注")
+                    TextBox1前台销售_备注.Text = SelectID_表1.Rows(0).Item("备注").ToString
                     DateTimePicker1前台销售_销售日期.Value = SelectID_表1.Rows(0).Item("归档日期")
                     ComboBox1前台_出货仓库.SelectedValue = CInt(Val(SelectID_表1.Rows(0).Item("出货仓库").ToString))
                     Dim SelectID_VIP As DataTable = Nothing
-                    SelectID_VIP = Database.GetDataTable("select * from vip where carno = " & SelectID_表1.Rows(0).Item("VIPID"))
+                    SelectID_VIP = Database.GetDataTable("select * from vip where carno = " & CInt(Val(SelectID_表1.Rows(0).Item("VIPID").ToString)))
                     ' If the member row is missing, the VIP fields keep the values they had
                     ' before.
                     If SelectID_VIP.Rows.Count > 0 Then

@@ -14,7 +14,7 @@ Public Class Form2_VIP会员管理_add
 
     ''' <summary>
     ''' Both save buttons run this handler. Nothing is written until the name is non-blank and the
-    ''' spending amount converts to Double.
+    ''' spending amount is blank (0) or converts to Double.
     ''' </summary>
     Private Sub Button1确定保存_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1确定保存.Click, Button1确定保存并新建.Click
         Try
@@ -25,9 +25,10 @@ Public Class Form2_VIP会员管理_add
             End If
             Dim 消费金额 As Double
             Try
-                消费金额 = TextBox1VIP消费金额.Text.Trim
                 If TextBox1VIP消费金额.Text.Trim = "" Then
                     消费金额 = 0
+                Else
+                    消费金额 = TextBox1VIP消费金额.Text.Trim
                 End If
             Catch ex As Exception
                 MsgBox("消费金额只允许小数.")
@@ -73,10 +74,13 @@ Public Class Form2_VIP会员管理_add
             If 修改 Then
                 ' Fields map to reused column names. For example, homepage holds the card date,
                 ' SinaBlog the spending, 地址 the sex and TBao the 1/0 valid flag.
-                DataAccess.Database.ExecuteSql("UPDATE vip SET metedate=N'" & 姓名.Replace("'", "''") & "',blog='" & VIPQQ.Replace("'", "''") & "',homepage='" & 办卡日期 & "',menberlevel='" & 备注.Replace("'", "''") & "',Accounter='" & 手机.Replace("'", "''") & "',积分='" & 积分.Replace("'", "''") & "',id=N'" & 卡号.Replace("'", "''") & "',gooddata='" & 类别 & "' ,postalcode='" & 固定电话.Replace("'", "''") & "',companyPhoneNumber='" & 身份证.Replace("'", "''") & "',faxnumber='" & 条码.Replace("'", "''") & "',SinaBlog='" & 消费金额 & "',地址='" & sex & "',HuiyuanBH='" & 最近消费日期 & "',TBao='" & 有效 & "',我们的网店='' WHERE         carno=" & 修改id)
-                MsgBox(姓名 & ",恭喜你，修改成功。")
-                Me.DialogResult = Windows.Forms.DialogResult.OK '1.让上级窗口知道我们关闭的原因
-                Me.Close() '2.关闭窗口
+                If DataAccess.Database.ExecuteSql("UPDATE vip SET metedate=N'" & 姓名.Replace("'", "''") & "',blog='" & VIPQQ.Replace("'", "''") & "',homepage='" & 办卡日期 & "',menberlevel='" & 备注.Replace("'", "''") & "',Accounter='" & 手机.Replace("'", "''") & "',积分='" & 积分.Replace("'", "''") & "',id=N'" & 卡号.Replace("'", "''") & "',gooddata='" & 类别 & "' ,postalcode='" & 固定电话.Replace("'", "''") & "',companyPhoneNumber='" & 身份证.Replace("'", "''") & "',faxnumber='" & 条码.Replace("'", "''") & "',SinaBlog='" & 消费金额 & "',地址='" & sex & "',HuiyuanBH='" & 最近消费日期 & "',TBao='" & 有效 & "',我们的网店='' WHERE         carno=" & 修改id) Then
+                    MsgBox(姓名 & ",恭喜你，修改成功。")
+                    Me.DialogResult = Windows.Forms.DialogResult.OK '1.让上级窗口知道我们关闭的原因
+                    Me.Close() '2.关闭窗口
+                Else
+                    MsgBox("保存失败.")
+                End If
             Else
                 ' A new member is rejected if any row shares the name or any of the three number
                 ' fields (a blank number field matches nothing).
@@ -104,11 +108,13 @@ Public Class Form2_VIP会员管理_add
                         Exit Sub
                     End If
                     Me.DialogResult = Windows.Forms.DialogResult.OK '1.让上级窗口知道我们关闭的原因
+                Else
+                    MsgBox("保存失败.")
                 End If
             End If
         Catch ex As Exception
-            ' Errors are only logged, so a failed save shows no message.
-            AppGlobals.ErrorLogger.errlogString(ex)
+            ' Errors are shown as well as logged, so a failed save does not pass for a saved one.
+            AppGlobals.ErrorLogger.显示错误信息(ex)
         End Try
     End Sub
 

@@ -57,11 +57,14 @@ Public Class Form_前台销售_解单
                     Dim 订单id As Integer = DataGridView1.CurrentRow.Cells(6).Value.ToString
                     ' Lines are deleted before the order header, so a failure between the two
                     ' statements leaves a header with no lines rather than lines with no header.
-                    DataAccess.Database.DeleteReader("delete from 销售明细 where 订单id=" & 订单id)
-                    DataAccess.Database.DeleteReader("delete from 前台销售_历史订单 where 订单id=" & 订单id)
-                    ' The grid row is removed only after both deletes succeed; on any exception it
-                    ' stays visible.
-                    DataGridView1.Rows.RemoveAt(DataGridView1.CurrentCell.RowIndex)
+                    If DataAccess.Database.DeleteReader("delete from 销售明细 where 订单id=" & 订单id) _
+                        AndAlso DataAccess.Database.DeleteReader("delete from 前台销售_历史订单 where 订单id=" & 订单id) Then
+                        ' The grid row is removed only after both deletes succeed; otherwise it
+                        ' stays visible and the cashier is told.
+                        DataGridView1.Rows.RemoveAt(DataGridView1.CurrentCell.RowIndex)
+                    Else
+                        MsgBox("删除失败！")
+                    End If
                 End If
             Catch ex As Exception
 

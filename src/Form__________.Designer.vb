@@ -161,7 +161,7 @@ Partial Class Form_前台销售_整单打折
         Me.TextBox总折扣.Name = "TextBox总折扣"
         Me.TextBox总折扣.Size = New System.Drawing.Size(100, 31)
         Me.TextBox总折扣.TabIndex = 4
-        Me.TextBox总折扣.Text = "3"
+        Me.TextBox总折扣.Text = "10"
         '
         'Label2
         '

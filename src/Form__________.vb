@@ -25,7 +25,7 @@ Public Class Form_前台销售_整单打折
     '进入总金额时恢复折扣
     Private Sub TextBox1_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles TextBox总金额.Enter
         Try
-            TextBox总折扣.Text = "3"
+            TextBox总折扣.Text = "10"
             TextBox总折扣.BackColor = System.Drawing.Color.WhiteSmoke
             TextBox总金额.BackColor = System.Drawing.Color.White
         Catch ex As Exception
@@ -65,7 +65,7 @@ Public Class Form_前台销售_整单打折
     Private Sub TextBox总折扣_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles TextBox总折扣.Leave
         Try
             With CType(sender, TextBox)
-                If .Text.Trim = "" Then .Text = "3"
+                If .Text.Trim = "" Then .Text = "10"
             End With
         Catch ex As Exception
 
@@ -108,7 +108,7 @@ Public Class Form_前台销售_整单打折
     '让焦点在总金额上面
     Private Sub 设置焦点到总金额(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         ' Focus only takes once the form is shown, so it waits 100 ms after Load; entering the
-        ' amount box also resets the rate to "3".
+        ' amount box also resets the rate to "10" (no discount).
         Me.Timer1.Enabled = False
         Me.TextBox总金额.Focus()
     End Sub

@@ -53,8 +53,8 @@ Public Class Form_前台销售_历史订单
 
                 Column1数量.DataPropertyName = "数量"
 
-                Me.DataGridView1.DataSource = dt
             End If
+            Me.DataGridView1.DataSource = dt
 
             Me.DataGridView1.Focus()
         Catch ex As Exception

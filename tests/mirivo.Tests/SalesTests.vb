@@ -18,6 +18,11 @@ Public Class SalesTests
         CType(控件(窗, 名称), Button).PerformClick()
     End Sub
 
+    Private Shared Function 点过(ByVal 窗 As Control, ByVal 名称 As String) As Boolean
+        点(窗, 名称)
+        Return True
+    End Function
+
     Private Shared Function 表(ByVal f As Form1) As DataGridView
         Return CType(控件(f, "DataGridView1前台销售"), DataGridView)
     End Function
@@ -218,6 +223,11 @@ Public Class SalesTests
                                Return True
                            End Function
                 End Function
+            ' 打开后焦点到总金额，什么都不填就确定：不打折
+            Using 应答 As New 弹窗应答(Function(w) TypeOf w Is Form_前台销售_整单打折 AndAlso (Not 控件(w, "TextBox总金额").Focused OrElse 点过(w, "Button确定")))
+                按键(f, Keys.F8)
+            End Using
+            Assert.Equal("会员价金额: 40.00", 控件(f, "Label1前台销售_销售金额合计").Text)
             Using 应答 As New 弹窗应答(填("0.00", "8"))
                 按键(f, Keys.F8)
             End Using
@@ -257,10 +267,24 @@ Public Class SalesTests
     Public Sub F4历史订单载入后停用结算_Esc清空()
         Dim 单号 As String = 唯一名("H")
         新订单(单号, 1)
+        Dim 空时段行数 As Integer = -1
         Using f As Form1 = 开单()
-            Using 应答 As New 弹窗应答(Function(w) TypeOf w Is Form_前台销售_历史订单 AndAlso 选单(w, 单号))
+            Using 应答 As New 弹窗应答(
+                    Function(w)
+                        If Not TypeOf w Is Form_前台销售_历史订单 Then Return False
+                        ' 先查一个没有订单的时段（表格应清空），再不限时段查回来
+                        Dim 起 As DateTimePicker = 控件(w, "DateTimePicker1"), 止 As DateTimePicker = 控件(w, "DateTimePicker2")
+                        起.Value = #1/1/2000# : 止.Value = #1/2/2000#
+                        起.Checked = True : 止.Checked = True
+                        点(w, "Button查询")
+                        空时段行数 = CType(控件(w, "DataGridView1"), DataGridView).RowCount
+                        起.Checked = False : 止.Checked = False
+                        点(w, "Button查询")
+                        Return 选单(w, 单号)
+                    End Function)
                 按键(f, Keys.F4)
             End Using
+            Assert.Equal(0, 空时段行数)
             Assert.Equal("10.80", 格(f, 1, "合计金额"))
             Assert.False(控件(f, "Button1前台销售_开始结算").Enabled)
             Using 应答 As New 弹窗应答(Function(w) w.Text = "取消订单" AndAlso SetResult(w, DialogResult.Yes))

@@ -25,7 +25,7 @@ Public Class DatabaseTests
 
     <Fact>
     Public Sub 程序所用的TSQL写法在种子库上运行()
-        Dim 单号 As String = TestSupport.唯一名("XS")
+        Dim 单号 As String = TestSupport.唯一名("测试单")
         Assert.True(Database.执行SQL("insert into 前台销售_历史订单(单号,归档日期,金额) values(N'" & 单号 & "',getdate(),12.5)"))
         Dim dt As DataTable = Database.GetDataTable("select top 1 [单号], isnull(金额,0) as 金额, datediff(day,归档日期,getdate()) as 天数 from 前台销售_历史订单 where 单号=N'" & 单号 & "' and 归档日期 >= dateadd(day,-1,getdate()) order by 订单id desc")
         Assert.Equal(1, dt.Rows.Count)

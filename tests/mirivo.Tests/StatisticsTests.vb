@@ -9,7 +9,7 @@ Public Class StatisticsTests
 
     ''' <summary>一张销售单：每行 {商品名称, 数量, 单价, 成交价}，合计 = 数量 × 成交价。</summary>
     Private Shared Sub 加销售(ByVal 仓库 As String, ByVal 时间 As Date, ByVal 会员 As String, ByVal ParamArray 行()() As Object)
-        Dim 单号 As String = 唯一名("XS")
+        Dim 单号 As String = 唯一名("测试单")
         Dim id As Integer = 新编号("insert into 前台销售_历史订单 (单号, 归档日期, 出货仓库, 操作员) values (@p0, @p1, @p2, 'admin')", 单号, 时间, 仓库)
         For Each r As Object() In 行
             新编号("insert into 销售明细 (订单id, 小票单号, 条码, 商品名称, number, 单价, 成交价, 总金额, 合计, 仓库名称, 操作员, 会员姓名, 操作时间, 销售日期) " &

@@ -2,7 +2,7 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
 #Region "采购进货"
-    Private Sub DeleteSelectedRecord(ByVal as1 As System.Object, ByVal by1 As System.EventArgs) Handles Button1采购进货_删除订单.Click
+    Private Sub DeleteSelectedRecord(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1采购进货_删除订单.Click
         Try
             ' An ID of 0 or less means no purchase order is selected.
             If _currentOrderId > 0 Then
@@ -22,7 +22,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub FillDefaultPurchasePrice(ByVal as1 As System.Object, ByVal by1 As System.EventArgs) Handles TextBox1_采购进货_进货价.Leave
+    Private Sub FillDefaultPurchasePrice(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1_采购进货_进货价.Leave
         Try
             If TextBox1_采购进货_进货价.Text.Trim = "" Then TextBox1_采购进货_进货价.Text = AppGlobals.ErrorLogger.NumberFormat
         Catch ex As Exception
@@ -30,7 +30,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub FillDefaultSalePrice(ByVal as1 As System.Object, ByVal by1 As System.EventArgs) Handles TextBox1_采购进货_销售价.Leave
+    Private Sub FillDefaultSalePrice(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1_采购进货_销售价.Leave
         Try
             If TextBox1_采购进货_销售价.Text.Trim = "" Then TextBox1_采购进货_销售价.Text = AppGlobals.ErrorLogger.NumberFormat
         Catch ex As Exception
@@ -38,7 +38,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub SyncMemberPriceFromSalePrice(ByVal as1 As System.Object, ByVal by1 As System.EventArgs) Handles TextBox1_采购进货_销售价.TextChanged
+    Private Sub SyncMemberPriceFromSalePrice(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1_采购进货_销售价.TextChanged
         Try
             ' The Focused check limits mirroring to the user's own typing. Values set from code do
             ' not overwrite the member price.
@@ -50,7 +50,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub PrintBarcodeLabels(ByVal as1 As System.Object, ByVal by1 As System.EventArgs) Handles Button1采购进货_条码打印.Click
+    Private Sub PrintBarcodeLabels(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1采购进货_条码打印.Click
         Try
             ' The check for an empty grid keeps the IN list from being built with no IDs.
             If DataGridView1采购进货.Rows.Count <= 0 Then
@@ -64,9 +64,9 @@ Partial Public Class Form1
             ' cell that fails is logged and skipped, and the loop goes on.
             For i As Integer = 0 To DataGridView1采购进货.Rows.Count - 1
                 Try
-                    Dim int As String = ", "
-                    If i = 0 Then int = ""
-                    sqlstr = sqlstr & (int & DataGridView1采购进货.Rows(i).Cells("DGV采购进货_产品ID").Value)
+                    Dim separator As String = ", "
+                    If i = 0 Then separator = ""
+                    sqlstr = sqlstr & (separator & DataGridView1采购进货.Rows(i).Cells("DGV采购进货_产品ID").Value)
                 Catch ex As Exception
                     AppGlobals.ErrorLogger.errmsg(ex)
                 End Try
@@ -81,7 +81,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub OpenBarcodeDesigner(ByVal as1 As System.Object, ByVal by1 As System.EventArgs) Handles Button1采购进货_打印进货单.Click
+    Private Sub PrintPurchaseOrder(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1采购进货_打印进货单.Click
         Try
             If DataGridView1采购进货.Rows.Count <= 0 Then
                 MsgBox("该订单中没有数据！", MsgBoxStyle.OkOnly, Nothing)
@@ -92,10 +92,10 @@ Partial Public Class Form1
             Dim sqlstr As String = ""
             For i As Integer = 0 To DataGridView1采购进货.Rows.Count - 1
                 Try
-                    Dim int As String = ", "
-                    If i = 0 Then int = ""
+                    Dim separator As String = ", "
+                    If i = 0 Then separator = ""
                     ' Like the labels, the order print takes its IDs from the 产品ID column.
-                    sqlstr = sqlstr & (int & DataGridView1采购进货.Rows(i).Cells("DGV采购进货_产品ID").Value)
+                    sqlstr = sqlstr & (separator & DataGridView1采购进货.Rows(i).Cells("DGV采购进货_产品ID").Value)
                 Catch ex As Exception
                     AppGlobals.ErrorLogger.errmsg(ex)
                 End Try
@@ -111,14 +111,14 @@ Partial Public Class Form1
 #End Region
 
 #Region "前台销售"
-    Private Sub OnBarcodeScanned(ByVal as1 As Object, ByVal by1 As System.EventArgs) Handles TextBox1前台销售_扫描条码.TextChanged
+    Private Sub OnBarcodeScanned(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1前台销售_扫描条码.TextChanged
         Try
             ' While the settlement button is disabled, no product can be added.
             If Button1前台销售_开始结算.Enabled = False Then Exit Sub
             ' Only text typed or scanned in scan mode triggers a lookup. Blank text does nothing.
             If Not _barcodeScanMode OrElse TextBox1前台销售_扫描条码.Text.Trim = "" Then Exit Sub
             Dim str_len As Integer = TextBox1前台销售_扫描条码.Text.Length  '文字长度 
-2:          Select Case True
+            Select Case True
                 Case str_len < 14
                     TextBox1前台销售_扫描条码.Font = New Font("Arial", 36, TextBox1前台销售_扫描条码.Font.Style)
                 Case str_len > 14 And str_len < 17
@@ -128,7 +128,7 @@ Partial Public Class Form1
                 Case str_len > 47
                     TextBox1前台销售_扫描条码.Font = New Font("Arial", 10, TextBox1前台销售_扫描条码.Font.Style)
             End Select
-            前台销售读取商品数据(" ( [商品条码] = '" & Replace(CType(as1, TextBox).Text.ToString.Trim, "'", "''") & "')")
+            前台销售读取商品数据(" ( [商品条码] = '" & Replace(CType(sender, TextBox).Text.ToString.Trim, "'", "''") & "')")
             ' This runs after the lookup, which moves focus to the settlement button, so focus
             ' ends back in the scan box, ready for the next scan.
             TextBox1前台销售_扫描条码.Focus()
@@ -149,47 +149,46 @@ Partial Public Class Form1
                     ' 0 or less, the row is added only when the cashier answers Yes.
                     If AppGlobals.ErrorLogger.AllowNegativeStock = False AndAlso CInt(dr("库存")) <= 0 Then
                         If MsgBox("该商品已在库存中销售完！" & vbNewLine & "是否继续销售？任意键继续！", MsgBoxStyle.YesNo, "警告") <> MsgBoxResult.Yes Then
-                            GoTo 1
+                            Continue For
                         End If
                     End If
-                        Dim nn As Integer = DataGridView1前台销售.Rows.Add()
-                        DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_商品ID").Value = dr("ID")
-                        DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_商品名称").Value = dr("商品名称")
-                        DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_规格型号").Value = dr("规格型号")
-                        DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_商品编码").Value = dr("商品编码")
-                        DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_数量").Value = "1"
-                        DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_销售价").Value = CDbl(dr("销售价")).ToString(AppGlobals.ErrorLogger.NumberFormat) '单价----用于计算，显示是需要*折扣率
-                        DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_折扣").ToolTipText = If(CBool(dr("是否特价")), dr("销售折扣").ToString, "1") '商品自身折扣，解除会员时恢复
-                        ' A discount of 1 means no member rate. The price stays as is, and only a
-                        ' product-level rate changes 会员价. For example, 20.00 × 0.9 gives 18.00.
-                        If _memberDiscount = 1 Then
-                            DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_折扣").Value = "1"
-                            DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_销售价").ToolTipText = "销售价= 原价 * 会员折扣"
-                            DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_折后价").Value = CDbl(dr("销售价")).ToString(AppGlobals.ErrorLogger.NumberFormat)
-                            DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_合计金额").Value = CDbl(dr("销售价")).ToString(AppGlobals.ErrorLogger.NumberFormat)
-                            If CBool(dr("是否特价")) = True Then
-                                DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_折扣").Value = dr("销售折扣")
-                                DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_销售价").ToolTipText = CStr(dr("会员名称"))
-                                DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_合计金额").Value = (CDbl(dr("销售价")) * CDbl(dr("销售折扣"))).ToString(AppGlobals.ErrorLogger.NumberFormat)
-                                DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_折后价").Value = (CDbl(dr("销售价")) * CDbl(dr("销售折扣"))).ToString(AppGlobals.ErrorLogger.NumberFormat)
-                            End If
+                    Dim nn As Integer = DataGridView1前台销售.Rows.Add()
+                    DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_商品ID").Value = dr("ID")
+                    DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_商品名称").Value = dr("商品名称")
+                    DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_规格型号").Value = dr("规格型号")
+                    DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_商品编码").Value = dr("商品编码")
+                    DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_数量").Value = "1"
+                    DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_销售价").Value = CDbl(dr("销售价")).ToString(AppGlobals.ErrorLogger.NumberFormat) '单价----用于计算，显示是需要*折扣率
+                    DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_折扣").ToolTipText = If(CBool(dr("是否特价")), dr("销售折扣").ToString, "1") '商品自身折扣，解除会员时恢复
+                    ' A discount of 1 means no member rate. The price stays as is, and only a
+                    ' product-level rate changes 折后价 and 合计金额. For example, 20.00 × 0.9 gives 18.00.
+                    If _memberDiscount = 1 Then
+                        DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_折扣").Value = "1"
+                        DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_销售价").ToolTipText = "销售价= 原价 * 会员折扣"
+                        DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_折后价").Value = CDbl(dr("销售价")).ToString(AppGlobals.ErrorLogger.NumberFormat)
+                        DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_合计金额").Value = CDbl(dr("销售价")).ToString(AppGlobals.ErrorLogger.NumberFormat)
+                        If CBool(dr("是否特价")) = True Then
+                            DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_折扣").Value = dr("销售折扣")
+                            DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_销售价").ToolTipText = CStr(dr("会员名称"))
+                            DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_合计金额").Value = (CDbl(dr("销售价")) * CDbl(dr("销售折扣"))).ToString(AppGlobals.ErrorLogger.NumberFormat)
+                            DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_折后价").Value = (CDbl(dr("销售价")) * CDbl(dr("销售折扣"))).ToString(AppGlobals.ErrorLogger.NumberFormat)
+                        End If
 
-                        Else
-                            ' With a member rate, 原数量 holds the rate itself and 会员价 is the price
-                            ' times that rate. For example, 20.00 × 0.85 gives 17.00.
-                            DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_折扣").Value = _memberDiscount
-                            DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_销售价").ToolTipText = dr("会员名称")
-                            DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_合计金额").Value = (CDbl(dr("销售价")) * _memberDiscount).ToString(AppGlobals.ErrorLogger.NumberFormat)
-                            DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_折后价").Value = CDbl(dr("销售价") * _memberDiscount).ToString(AppGlobals.ErrorLogger.NumberFormat)
-                        End If
-                        DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_积分").Value = dr("积分")
-                        ' 单位 and 颜色 hold ids; the grid shows their names.
-                        Dim 名称 As DataTable = DataAccess.Database.参数查询("select (select 单位 from 单位表 where ID = @p0) as 单位, (select 颜色 from 颜色 where ID = @p1) as 颜色", dr("单位"), dr("颜色"))
-                        If 名称 IsNot Nothing AndAlso 名称.Rows.Count > 0 Then
-                            DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_单位").Value = 名称.Rows(0)("单位")
-                            DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_颜色").Value = 名称.Rows(0)("颜色")
-                        End If
-1:
+                    Else
+                        ' With a member rate, 折扣 holds the rate itself and 折后价 is the price
+                        ' times that rate. For example, 20.00 × 0.85 gives 17.00.
+                        DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_折扣").Value = _memberDiscount
+                        DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_销售价").ToolTipText = dr("会员名称")
+                        DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_合计金额").Value = (CDbl(dr("销售价")) * _memberDiscount).ToString(AppGlobals.ErrorLogger.NumberFormat)
+                        DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_折后价").Value = CDbl(dr("销售价") * _memberDiscount).ToString(AppGlobals.ErrorLogger.NumberFormat)
+                    End If
+                    DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_积分").Value = dr("积分")
+                    ' 单位 and 颜色 hold ids; the grid shows their names.
+                    Dim 名称 As DataTable = DataAccess.Database.参数查询("select (select 单位 from 单位表 where ID = @p0) as 单位, (select 颜色 from 颜色 where ID = @p1) as 颜色", dr("单位"), dr("颜色"))
+                    If 名称 IsNot Nothing AndAlso 名称.Rows.Count > 0 Then
+                        DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_单位").Value = 名称.Rows(0)("单位")
+                        DataGridView1前台销售.Rows(nn).Cells("Column1前台销售_颜色").Value = 名称.Rows(0)("颜色")
+                    End If
                 Next
 
                 ' Clearing the box raises TextChanged again, but the blank text makes
@@ -209,10 +208,10 @@ Partial Public Class Form1
             _originalTotal = 0    '合计售价
             _amountDue = 0     '会员价合计
             For i As Integer = 0 To DataGridView1前台销售.RowCount - 1
-                ' Rows with an empty 编号3 are left out of all three totals.
+                ' Rows with an empty 商品ID are left out of all three totals.
                 If DataGridView1前台销售.Rows(i).Cells("Column1前台销售_商品ID").Value & "" <> "" Then
                     intg = intg + CInt(DataGridView1前台销售.Rows(i).Cells("Column1前台销售_数量").Value)
-                    ' 合计售价 adds 原销售价 × 销售数量2 for each row. For example, 12.50 × 3 adds 37.50.
+                    ' 合计售价 adds 销售价 × 数量 for each row. For example, 12.50 × 3 adds 37.50.
                     _originalTotal = _originalTotal + CDbl(DataGridView1前台销售.Rows(i).Cells("Column1前台销售_销售价").Value) * CDbl(DataGridView1前台销售.Rows(i).Cells("Column1前台销售_数量").Value)
                     _amountDue = _amountDue + CDbl(DataGridView1前台销售.Rows(i).Cells("Column1前台销售_合计金额").Value) '合计会员价
                 End If
@@ -233,28 +232,28 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub PickProductForSale(ByVal as1 As System.Object, ByVal by1 As System.EventArgs) Handles Button1前台销售_预览商品.Click
+    Private Sub PickProductForSale(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1前台销售_预览商品.Click
         Try
             If Button1前台销售_开始结算.Enabled = False Then Exit Sub
             Dim bh As String = ""
-            Dim Form2 As New Form2_商品中心
-            Form2.Text = "选择商品"
-            Form2.Label1头.Text = "选择商品"
-            Form2.Button1条形码打印.Visible = False
-            Form2.Button1添加新产品.Visible = False
-            Form2.Button1批量导入产品.Visible = False
-            Form2.Button1批量操作.Text = "选择"
-            Form2.Button1批量操作.Width += 50
-            Form2.DataGridView1.Columns("relatedSku").Visible = False
-            Form2.DataGridView1.Columns("商品删除").Visible = False
-            Form2.前台销售选择商品 = True
+            Dim frm As New Form2_商品中心
+            frm.Text = "选择商品"
+            frm.Label1头.Text = "选择商品"
+            frm.Button1条形码打印.Visible = False
+            frm.Button1添加新产品.Visible = False
+            frm.Button1批量导入产品.Visible = False
+            frm.Button1批量操作.Text = "选择"
+            frm.Button1批量操作.Width += 50
+            frm.DataGridView1.Columns("relatedSku").Visible = False
+            frm.DataGridView1.Columns("商品删除").Visible = False
+            frm.前台销售选择商品 = True
             ' The selected warehouse is passed on so the picker shows products for the same
             ' warehouse as the scan lookup.
-            Form2.仓库选择id = ComboBox1前台_出货仓库.SelectedValue  '传送仓库 id 到 Form2_商品中心
-            If Form2.ShowDialog = Windows.Forms.DialogResult.OK Then
+            frm.仓库选择id = ComboBox1前台_出货仓库.SelectedValue  '传送仓库 id 到 Form2_商品中心
+            If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 ' An empty ID means the dialog closed with OK but no product was chosen.
-                If Form2.前台销售选择商品id <> "" Then
-                    bh = Form2.前台销售选择商品id
+                If frm.前台销售选择商品id <> "" Then
+                    bh = frm.前台销售选择商品id
                     前台销售读取商品数据(" ( [ID] = " & bh & ")")
                 End If
             End If

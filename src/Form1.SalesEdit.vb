@@ -1,8 +1,6 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Dim 前台销售历史订单ID As String
-
     ''' <summary>
     ''' One button does two jobs. An empty name label means no member is attached, so it opens the
     ''' member picker; otherwise it detaches the member and restores the row prices.
@@ -11,25 +9,25 @@ Partial Public Class Form1
         Try
             '这里是会员按钮	
             If Label前台销售_VIP姓名.Text = "" Then
-                Dim frm计次充值优惠设置 As New Form2_VIP会员管理
-                frm计次充值优惠设置.是否读取会员 = True
+                Dim frm会员 As New Form2_VIP会员管理
+                frm会员.是否读取会员 = True
 
                 ' Only DialogResult.Yes counts as a chosen member. Any other result leaves the
                 ' sale unchanged.
-                If frm计次充值优惠设置.ShowDialog() = DialogResult.Yes Then
-                    TextBox1前台销售_VIP会员.Text = frm计次充值优惠设置.是否读取会员卡号
-                    TextBox1前台销售_VIP会员.Tag = frm计次充值优惠设置.是否读取会员ID
-                    Label前台销售_VIP姓名.Text = "会员姓名:" & frm计次充值优惠设置.是否读取会员名
-                    Label前台销售_VIP积分.Text = "会员积分:" & frm计次充值优惠设置.是否读取会员积分
+                If frm会员.ShowDialog() = DialogResult.Yes Then
+                    TextBox1前台销售_VIP会员.Text = frm会员.所选会员卡号
+                    TextBox1前台销售_VIP会员.Tag = frm会员.所选会员ID
+                    Label前台销售_VIP姓名.Text = "会员姓名:" & frm会员.所选会员名
+                    Label前台销售_VIP积分.Text = "会员积分:" & frm会员.所选会员积分
                     ' The member discount is a multiplier, so 1.0 means no discount. At 0.9, a
                     ' discounted price of 10.00 becomes 9.00.
-                    _memberDiscount = frm计次充值优惠设置.会员折扣
+                    _memberDiscount = frm会员.会员折扣
 
                     Button1前台销售_VIP会员More.Image = Assets.ImageResources.ImageResource045()
                     Label前台销售_VIP姓名.Focus()
                     If DataGridView1前台销售.RowCount > 0 Then
                         For rowi = 0 To DataGridView1前台销售.RowCount - 1
-                            ' Each row keeps the applied member discount in colum7金额.
+                            ' Each row keeps the applied member discount in 折扣.
                             DataGridView1前台销售.Rows(rowi).Cells("Column1前台销售_折扣").Value = _memberDiscount
                             DataGridView1前台销售.Rows(rowi).Cells("Column1前台销售_合计金额").Value = (CDbl(DataGridView1前台销售.Rows(rowi).Cells("Column1前台销售_数量").Value) * CDbl(DataGridView1前台销售.Rows(rowi).Cells("Column1前台销售_销售价").Value) * _memberDiscount).ToString(AppGlobals.ErrorLogger.NumberFormat)
                             DataGridView1前台销售.Rows(rowi).Cells("Column1前台销售_折后价").Value = (CDbl(DataGridView1前台销售.Rows(rowi).Cells("Column1前台销售_销售价").Value) * _memberDiscount).ToString(AppGlobals.ErrorLogger.NumberFormat)
@@ -48,7 +46,7 @@ Partial Public Class Form1
                 If DataGridView1前台销售.RowCount > 0 Then
                     For rowi = 0 To DataGridView1前台销售.RowCount - 1
                         ' Restoring reads the pre-member values back from the ToolTipText of
-                        ' colum7金额. If that text is not numeric, CDbl throws and the handler stops
+                        ' 折扣. If that text is not numeric, CDbl throws and the handler stops
                         ' with only the earlier rows restored.
                         DataGridView1前台销售.Rows(rowi).Cells("Column1前台销售_折扣").Value = DataGridView1前台销售.Rows(rowi).Cells("Column1前台销售_折扣").ToolTipText
                         DataGridView1前台销售.Rows(rowi).Cells("Column1前台销售_合计金额").Value = (CDbl(DataGridView1前台销售.Rows(rowi).Cells("Column1前台销售_数量").Value) * CDbl(DataGridView1前台销售.Rows(rowi).Cells("Column1前台销售_销售价").Value) * CDbl(DataGridView1前台销售.Rows(rowi).Cells("Column1前台销售_折扣").ToolTipText)).ToString(AppGlobals.ErrorLogger.NumberFormat)
@@ -157,12 +155,10 @@ Partial Public Class Form1
             Catch ex As Exception
             End Try
 
-            Me.前台销售历史订单ID = "Implementation is omitted."
-
             ' Re-enabling this button is what lets the whole-order discount run again, because it
             ' checks this flag first.
             Button1前台销售_开始结算.Enabled = True
-            filesPBWq1 = ""
+            _heldOrderState = ""
             DateTimePicker1前台销售_销售日期.Value = Now.Date
 
             '这里是会员按钮	

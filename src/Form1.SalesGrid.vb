@@ -4,7 +4,7 @@ Imports DataAccess
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub SalesGridCellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1前台销售.CellEndEdit
+    Private Sub SalesGridCellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1前台销售.CellEndEdit
         Try
             If DataGridView1前台销售.Columns(e.ColumnIndex).Name = "Column1前台销售_折后价" Then
                 If DataGridView1前台销售.CurrentRow.Cells(e.ColumnIndex).Value.ToString = "" Then
@@ -44,14 +44,14 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Set to "文件" once a held order has been reloaded. While it has that value, both delete paths
+    ''' Set to "文件" once a held order has been reloaded (ClearSale clears it). While it has that value, both delete paths
     ''' do nothing.
     ''' </summary>
-    Dim filesPBWq1 As String
+    Dim _heldOrderState As String
     Private Sub RemoveSelectedRow(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1前台销售.CellContentClick
         Try
             ' Runs only for a click in the 删除 column.
-            If DataGridView1前台销售.Columns(e.ColumnIndex).Name = "Column1前台销售_删除" And filesPBWq1 <> "文件" Then
+            If DataGridView1前台销售.Columns(e.ColumnIndex).Name = "Column1前台销售_删除" And _heldOrderState <> "文件" Then
 
                 DataGridView1前台销售.Rows.RemoveAt(DataGridView1前台销售.CurrentCell.RowIndex)
                 前台销售合计()
@@ -66,7 +66,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub RemoveCurrentRow(sender As Object, e As EventArgs) Handles 删除选中行ToolStripMenuItem.Click
         Try
-            If filesPBWq1 <> "文件" Then
+            If _heldOrderState <> "文件" Then
                 DataGridView1前台销售.Rows.RemoveAt(DataGridView1前台销售.CurrentCell.RowIndex)
                 前台销售合计()
             End If
@@ -77,8 +77,8 @@ Partial Public Class Form1
 
     Private Sub LoadHistoryOrder2(sender As Object, e As EventArgs) Handles Button前台销售_解挂.Click
         Try
-            Dim Form10 As New Form_前台销售_解单
-            If Form10.ShowDialog = Windows.Forms.DialogResult.Yes Then
+            Dim frm As New Form_前台销售_解单
+            If frm.ShowDialog = Windows.Forms.DialogResult.Yes Then
                 Try
                     ' Empties the grid so the reloaded lines replace the current sale instead of
                     ' adding to it.
@@ -86,10 +86,10 @@ Partial Public Class Form1
                 Catch innerEx As Exception
                 End Try
 
-                filesPBWq1 = "文件"
-                Label_前台销售_历史订单ID.Text = Form10.历史订单ID
+                _heldOrderState = "文件"
+                Label_前台销售_历史订单ID.Text = frm.历史订单ID
                 Dim SelectID_表1 As DataTable = Nothing
-                SelectID_表1 = Database.GetDataTable("select * from 前台销售_历史订单 where 订单ID =" & Form10.历史订单ID)
+                SelectID_表1 = Database.GetDataTable("select * from 前台销售_历史订单 where 订单ID =" & frm.历史订单ID)
                 If SelectID_表1.Rows.Count > 0 Then
                     TextBox1前台销售_单据编号.Text = SelectID_表1.Rows(0).Item("单号")
                     TextBox1前台销售_备注.Text = SelectID_表1.Rows(0).Item("备注").ToString
@@ -106,10 +106,10 @@ Partial Public Class Form1
                         Label前台销售_VIP积分.Text = "积分：" & SelectID_VIP.Rows(0).Item("积分")
                     End If
 
-                    ' INNER JOIN drops any order line whose 条码 has no 货品 row.
+                    ' INNER JOIN drops any order line whose 条码 has no 商品表 row.
                     Dim SelectWork As DataTable = Database.GetDataTable("select 销售明细.* ,商品表.商品编码,商品表.单位 from 销售明细 " _
                         & " INNER JOIN 商品表 ON 销售明细.条码 = 商品表.商品条码 " _
-                        & " where 销售明细.订单ID =" & Form10.历史订单ID)
+                        & " where 销售明细.订单ID =" & frm.历史订单ID)
                     If SelectWork.Rows.Count > 0 Then
                         For Each RowIndex As DataRow In SelectWork.Rows
                             Dim RowNo As Integer = DataGridView1前台销售.Rows.Add()
@@ -122,7 +122,7 @@ Partial Public Class Form1
                             DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_销售价").Value = CDbl(RowIndex("单价")).ToString(ErrorLogger.NumberFormat)
                             ' The grid shows quantity in base units, e.g. 2 × 换算 12 = 24.
                             DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_数量").Value = CDbl(RowIndex("number")) * RowIndex("换算")
-                            ' Amount is 单价 × 换算 × 数量, e.g. 1.5 × 12 × 2 = 36.
+                            ' Amount is the line's stored 合计.
                             DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_合计金额").Value = CDbl(RowIndex("合计")).ToString(ErrorLogger.NumberFormat)
                             DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_折扣").Value = RowIndex("折扣")
                             DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_折扣").ToolTipText = RowIndex("折扣")

@@ -7,10 +7,10 @@ Public Class Form2_VIP会员管理
     Inherits System.Windows.Forms.Form
 
     Public 是否读取会员 As Boolean = False
-    Public 是否读取会员卡号 As String = ""
-    Public 是否读取会员ID As Integer = 0
-    Public 是否读取会员名 As String = ""
-    Public 是否读取会员积分 As Integer = 0
+    Public 所选会员卡号 As String = ""
+    Public 所选会员ID As Integer = 0
+    Public 所选会员名 As String = ""
+    Public 所选会员积分 As Integer = 0
     Public 会员折扣 As Double = 1
 
     Friend WithEvents Label1头 As System.Windows.Forms.Label
@@ -97,10 +97,10 @@ Public Class Form2_VIP会员管理
     Private Sub Button1选择_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button1选择.Click
         Dim dr As DataRowView = 当前会员()
         If dr Is Nothing Then MsgBox("请先选择会员.") : Exit Sub
-        是否读取会员ID = CInt(dr("carno"))
-        是否读取会员卡号 = dr("卡号").ToString
-        是否读取会员名 = dr("姓名").ToString
-        是否读取会员积分 = CInt(Val(dr("积分").ToString))
+        所选会员ID = CInt(dr("carno"))
+        所选会员卡号 = dr("卡号").ToString
+        所选会员名 = dr("姓名").ToString
+        所选会员积分 = CInt(Val(dr("积分").ToString))
         会员折扣 = CDbl(dr("折扣"))
         DialogResult = DialogResult.Yes
     End Sub

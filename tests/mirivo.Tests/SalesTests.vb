@@ -165,7 +165,7 @@ Public Class SalesTests
             Dim g As DataGridView = 表(f)
             g.CurrentCell = g.Rows(0).Cells(C & "数量")
             g.CurrentCell.Value = "3"
-            调(f, "SalesGridCellValueChanged", g, New DataGridViewCellEventArgs(g.CurrentCell.ColumnIndex, 0))
+            调(f, "SalesGridCellEndEdit", g, New DataGridViewCellEventArgs(g.CurrentCell.ColumnIndex, 0))
             Assert.Equal("30.00", 格(f, 0, "合计金额"))
             Using 应答 As New 弹窗应答(
                     Function(w)

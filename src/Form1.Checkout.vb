@@ -1,6 +1,3 @@
-Imports System.Management
-Imports System.Data.SqlClient
-Imports System.Drawing.Printing
 Imports AppGlobals
 Imports DataAccess
 Imports ProcessMemory
@@ -80,7 +77,7 @@ Partial Public Class Form1
                 Exit Sub
             End If
 不要查询:
-1:          Dim 是否挂单 As Integer = 0
+            Dim 是否挂单 As Integer = 0
             If CType(sender, Button).Name.Trim.Contains(ProcessPatcher.LoadResourceString(46910)) Then
                 是否挂单 = 1 '挂起1   正常下单0
                 付款方式 = ProcessPatcher.LoadResourceString(46918)
@@ -94,31 +91,31 @@ Partial Public Class Form1
             Dim 操作历史订单 As Integer = 0
             If Me.Label_前台销售_历史订单ID.Text = ProcessPatcher.LoadResourceString(46926) Or Me.Label_前台销售_历史订单ID.Text = "" Then
 
-                Dim DanJuCunAnChuShuRu_SQL As String = ProcessPatcher.LoadResourceString(46932) & Me.TextBox1前台销售_单据编号.Text.Trim.Replace("'", "''") & ProcessPatcher.LoadResourceString(47186) & ErrorLogger.操作员编号 _
+                Dim 订单SQL As String = ProcessPatcher.LoadResourceString(46932) & Me.TextBox1前台销售_单据编号.Text.Trim.Replace("'", "''") & ProcessPatcher.LoadResourceString(47186) & ErrorLogger.操作员编号 _
                     & ProcessPatcher.LoadResourceString(47194) & VIPid & ProcessPatcher.LoadResourceString(47200) & _amountDue & ProcessPatcher.LoadResourceString(47206) _
                     & Me.DateTimePicker1前台销售_销售日期.Value.ToString(ProcessPatcher.LoadResourceString(47214)) & ProcessPatcher.LoadResourceString(47256) & Me.TextBox1前台销售_备注.Text.Trim.Replace("'", "''") & ProcessPatcher.LoadResourceString(47266) _
                     & Me.ComboBox1前台_出货仓库.SelectedValue & ProcessPatcher.LoadResourceString(47274) & _originalTotal & ProcessPatcher.LoadResourceString(47280) & 是否挂单 _
                     & ProcessPatcher.LoadResourceString(47286) & dj_现金 & ProcessPatcher.LoadResourceString(47292) & dj_银行卡 & ProcessPatcher.LoadResourceString(47298) & dj_积分 _
                     & ProcessPatcher.LoadResourceString(47304) & 收款_找零 & ProcessPatcher.LoadResourceString(47310) & 付款方式 & ProcessPatcher.LoadResourceString(47318) _
                     & Date.Now.ToString(ProcessPatcher.LoadResourceString(47328)) & ProcessPatcher.LoadResourceString(47370)
-                操作历史订单 = Database.新增操作(DanJuCunAnChuShuRu_SQL)
+                操作历史订单 = Database.新增操作(订单SQL)
             Else
                 操作历史订单 = Me.Label_前台销售_历史订单ID.Text
-                Dim DanJuCunAnChuShuRu_SQL As String = ProcessPatcher.LoadResourceString(47378) & Me.TextBox1前台销售_单据编号.Text.Trim.Replace("'", "''") & ProcessPatcher.LoadResourceString(47426) & ErrorLogger.操作员编号 _
+                Dim 订单SQL As String = ProcessPatcher.LoadResourceString(47378) & Me.TextBox1前台销售_单据编号.Text.Trim.Replace("'", "''") & ProcessPatcher.LoadResourceString(47426) & ErrorLogger.操作员编号 _
                     & ProcessPatcher.LoadResourceString(47448) & VIPid & ProcessPatcher.LoadResourceString(47474) & _amountDue & ProcessPatcher.LoadResourceString(47494) _
                     & Me.DateTimePicker1前台销售_销售日期.Value.ToString(ProcessPatcher.LoadResourceString(47512)) & ProcessPatcher.LoadResourceString(47554) & Me.TextBox1前台销售_备注.Text.Trim.Replace("'", "''") & ProcessPatcher.LoadResourceString(47574) _
                     & Me.ComboBox1前台_出货仓库.SelectedValue & ProcessPatcher.LoadResourceString(47600) & _originalTotal & ProcessPatcher.LoadResourceString(47616) & 是否挂单 _
                     & ProcessPatcher.LoadResourceString(47632) & dj_现金 & ProcessPatcher.LoadResourceString(47648) & dj_银行卡 & ProcessPatcher.LoadResourceString(47666) & dj_积分 _
                     & ProcessPatcher.LoadResourceString(47694) & 收款_找零 & ProcessPatcher.LoadResourceString(47712) & 付款方式 & ProcessPatcher.LoadResourceString(47734) _
                     & Date.Now.ToString(ProcessPatcher.LoadResourceString(47754)) & ProcessPatcher.LoadResourceString(47796) & 操作历史订单
-                Database.写入操作(DanJuCunAnChuShuRu_SQL)
+                Database.写入操作(订单SQL)
 
 
             End If
             Me.Label_前台销售_历史订单ID.Text = 操作历史订单
             If 操作历史订单 > 0 Then
                 '保存订单详情表
-                Dim Id As Integer = 0
+                Dim 点数合计 As Integer = 0
                 Dim 仓库名称 = CType(Me.ComboBox1前台_出货仓库.SelectedValue, String)
                 '下面的for循环   一个一个保存入数据库
                 Dim I As Integer
@@ -142,7 +139,7 @@ Partial Public Class Form1
                         I_点数 = 0
                         If CBool(Me.DataGridView1前台销售.Rows(I).Cells(ProcessPatcher.LoadResourceString(48100)).EditedFormattedValue) Then
                             I_点数 = I_总金额 / ErrorLogger.积分兑换
-                            Id = Id + I_点数
+                            点数合计 = 点数合计 + I_点数
                         End If
 
                         Dim 赠送数量 As Integer = Me.DataGridView1前台销售.Rows(I).Cells(ProcessPatcher.LoadResourceString(48132)).Value
@@ -179,23 +176,23 @@ Partial Public Class Form1
                 If CType(sender, Button).Name.Trim.Contains(ProcessPatcher.LoadResourceString(48648)) Then GoTo 2
 
                 If VIPid > 0 Then
-                    If Database.写入操作(ProcessPatcher.LoadResourceString(48976) & Id & ProcessPatcher.LoadResourceString(49046) & Date.Now.ToString(ProcessPatcher.LoadResourceString(49074)) _
-                                            & ProcessPatcher.LoadResourceString(49116) & 收款_实收 & ProcessPatcher.LoadResourceString(49156) & Id & ProcessPatcher.LoadResourceString(49178) & VIPid) Then
+                    If Database.写入操作(ProcessPatcher.LoadResourceString(48976) & 点数合计 & ProcessPatcher.LoadResourceString(49046) & Date.Now.ToString(ProcessPatcher.LoadResourceString(49074)) _
+                                            & ProcessPatcher.LoadResourceString(49116) & 收款_实收 & ProcessPatcher.LoadResourceString(49156) & 点数合计 & ProcessPatcher.LoadResourceString(49178) & VIPid) Then
                         Database.写入操作(ProcessPatcher.LoadResourceString(49214) & VIPid & ProcessPatcher.LoadResourceString(49344) & TextBox1前台销售_单据编号.Text.Trim.Replace("'", "''") _
                                             & ProcessPatcher.LoadResourceString(49352) & 操作历史订单 & ProcessPatcher.LoadResourceString(49382) & Date.Now.ToString(ProcessPatcher.LoadResourceString(49392)) _
-                                            & ProcessPatcher.LoadResourceString(49434) & Id & ProcessPatcher.LoadResourceString(49446))
+                                            & ProcessPatcher.LoadResourceString(49434) & 点数合计 & ProcessPatcher.LoadResourceString(49446))
                     End If
 
                     If ErrorLogger.SongHuoJiFen <> ProcessPatcher.LoadResourceString(49452) Then
-                        Dim TwoCell_TabelDS As DataTable = Database.查询操作(ProcessPatcher.LoadResourceString(49462) & VIPid)
-                        If TwoCell_TabelDS.Rows.Count > 0 Then
-                            Dim 积分 As Double = TwoCell_TabelDS.Rows(0)(ProcessPatcher.LoadResourceString(49538))
-                            Dim 累计金额 As Double = TwoCell_TabelDS.Rows(0)(ProcessPatcher.LoadResourceString(49556))
+                        Dim 会员表 As DataTable = Database.查询操作(ProcessPatcher.LoadResourceString(49462) & VIPid)
+                        If 会员表.Rows.Count > 0 Then
+                            Dim 积分 As Double = 会员表.Rows(0)(ProcessPatcher.LoadResourceString(49538))
+                            Dim 累计金额 As Double = 会员表.Rows(0)(ProcessPatcher.LoadResourceString(49556))
                             If ErrorLogger.SongHuoJiFen = ProcessPatcher.LoadResourceString(49574) Then
-                                Dim 仓库名称表 As DataTable = Database.查询操作(ProcessPatcher.LoadResourceString(49586) & 积分 & ProcessPatcher.LoadResourceString(49658))
-                                If 仓库名称表.Rows.Count > 0 Then
+                                Dim 积分表 As DataTable = Database.查询操作(ProcessPatcher.LoadResourceString(49586) & 积分 & ProcessPatcher.LoadResourceString(49658))
+                                If 积分表.Rows.Count > 0 Then
 
-                                    Database.写入操作(ProcessPatcher.LoadResourceString(49702) & 仓库名称表.Rows(0)(ProcessPatcher.LoadResourceString(49758)) & ProcessPatcher.LoadResourceString(49776) & VIPid)
+                                    Database.写入操作(ProcessPatcher.LoadResourceString(49702) & 积分表.Rows(0)(ProcessPatcher.LoadResourceString(49758)) & ProcessPatcher.LoadResourceString(49776) & VIPid)
                                 End If
 
 
@@ -214,7 +211,7 @@ Partial Public Class Form1
                 End If
 
                 If CheckBox_前台销售_打印小票.Checked = True Then
-                    Me.sikeKxGG8d = True
+                    Me._autoPrintReceipt = True
                     Button_前台销售_打印小票_Click(Button_前台销售_打印小票, Nothing)
                 End If
 
@@ -229,7 +226,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private sikeKxGG8d As Boolean
+    Private _autoPrintReceipt As Boolean
 
 
 End Class

@@ -153,13 +153,13 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' 打印小票：表中的订单（结算后自动打印时表尚未清空）。自动打印（sikeKxGG8d）直接送打印机，
+    ''' 打印小票：表中的订单（结算后自动打印时表尚未清空）。自动打印（_autoPrintReceipt）直接送打印机，
     ''' 按钮打印先预览。
     ''' </summary>
     Private Sub Button_前台销售_打印小票_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_前台销售_打印小票.Click
         Try
-            Dim 自动 As Boolean = sikeKxGG8d
-            sikeKxGG8d = False
+            Dim 自动 As Boolean = _autoPrintReceipt
+            _autoPrintReceipt = False
             If DataGridView1前台销售.RowCount = 0 Then
                 MsgBox("没有可打印的订单", MsgBoxStyle.OkOnly, "打印小票")
                 Exit Sub

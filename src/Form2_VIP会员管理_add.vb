@@ -1,11 +1,11 @@
 Public Class Form2_VIP会员管理_add
     Public 修改 As Boolean = False '辨别是否是修改数据
     Public 修改id As Integer = 0
-    Private 回储存不关门 As Boolean = False
+    Private 已保存并新建 As Boolean = False
     Private Sub Button1关闭本窗口_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1关闭本窗口.Click
         ' After a save-and-new, setting DialogResult ends the dialog with OK, so the caller knows
         ' rows were added.
-        If 回储存不关门 Then
+        If 已保存并新建 Then
             Me.DialogResult = Windows.Forms.DialogResult.OK
         Else
             Me.Close()
@@ -40,11 +40,11 @@ Public Class Form2_VIP会员管理_add
             Dim 办卡日期 As String
             Dim VIPQQ As String
             Dim 备注 As String
-            Dim 手机 As String
+            Dim 电话 As String
             Dim 卡号 As String
             Dim 类别 As String
-            Dim 固定电话 As String
-            Dim 身份证 As String
+            Dim 身份证号 As String
+            Dim 手机 As String
             Dim 条码 As String
             Dim 姓名 As String
             Dim 最近消费日期 As String
@@ -54,12 +54,12 @@ Public Class Form2_VIP会员管理_add
             VIPQQ = TextBox1VIPQQ.Text.Trim
             办卡日期 = DateTimePicker1VIP办卡日期.Value.ToString("yyyy-MM-dd")
             备注 = TextBox1vip备注.Text.Trim
-            手机 = TextBox1VIP电话.Text.Trim
+            电话 = TextBox1VIP电话.Text.Trim
             积分 = TextBox1VIP积分.Text.Trim
             卡号 = TextBox1VIP卡号.Text.Trim
             类别 = ComboBox1VIP类别.SelectedValue
-            固定电话 = TextBox1VIP身份证号.Text.Trim
-            身份证 = TextBox1VIP手机.Text.Trim
+            身份证号 = TextBox1VIP身份证号.Text.Trim
+            手机 = TextBox1VIP手机.Text.Trim
             条码 = TextBox1VIP条码.Text.Trim
             姓名 = TextBox1VIP姓名.Text.Trim
             最近消费日期 = DateTimePicker1VIP最近消费日期.Value.ToString("yyyy-MM-dd")
@@ -74,7 +74,7 @@ Public Class Form2_VIP会员管理_add
             If 修改 Then
                 ' Fields map to reused column names. For example, homepage holds the card date,
                 ' SinaBlog the spending, 地址 the sex and TBao the 1/0 valid flag.
-                If DataAccess.Database.ExecuteSql("UPDATE vip SET metedate=N'" & 姓名.Replace("'", "''") & "',blog='" & VIPQQ.Replace("'", "''") & "',homepage='" & 办卡日期 & "',menberlevel='" & 备注.Replace("'", "''") & "',Accounter='" & 手机.Replace("'", "''") & "',积分='" & 积分.Replace("'", "''") & "',id=N'" & 卡号.Replace("'", "''") & "',gooddata='" & 类别 & "' ,postalcode='" & 固定电话.Replace("'", "''") & "',companyPhoneNumber='" & 身份证.Replace("'", "''") & "',faxnumber='" & 条码.Replace("'", "''") & "',SinaBlog='" & 消费金额 & "',地址='" & sex & "',HuiyuanBH='" & 最近消费日期 & "',TBao='" & 有效 & "',我们的网店='' WHERE         carno=" & 修改id) Then
+                If DataAccess.Database.ExecuteSql("UPDATE vip SET metedate=N'" & 姓名.Replace("'", "''") & "',blog='" & VIPQQ.Replace("'", "''") & "',homepage='" & 办卡日期 & "',menberlevel='" & 备注.Replace("'", "''") & "',Accounter='" & 电话.Replace("'", "''") & "',积分='" & 积分.Replace("'", "''") & "',id=N'" & 卡号.Replace("'", "''") & "',gooddata='" & 类别 & "' ,postalcode='" & 身份证号.Replace("'", "''") & "',companyPhoneNumber='" & 手机.Replace("'", "''") & "',faxnumber='" & 条码.Replace("'", "''") & "',SinaBlog='" & 消费金额 & "',地址='" & sex & "',HuiyuanBH='" & 最近消费日期 & "',TBao='" & 有效 & "',我们的网店='' WHERE         carno=" & 修改id) Then
                     MsgBox(姓名 & ",恭喜你，修改成功。")
                     Me.DialogResult = Windows.Forms.DialogResult.OK '1.让上级窗口知道我们关闭的原因
                     Me.Close() '2.关闭窗口
@@ -84,13 +84,13 @@ Public Class Form2_VIP会员管理_add
             Else
                 ' A new member is rejected if any row shares the name or any of the three number
                 ' fields (a blank number field matches nothing).
-                Dim RZD_SET As DataTable = DataAccess.Database.GetDataTable("SELECT * FROM vip WHERE   metedate='" & 姓名.Replace("'", "''") & "' OR (postalcode = '" & 固定电话.Replace("'", "''") & "' AND postalcode<>'') OR (Accounter = '" & 手机.Replace("'", "''") & "' AND Accounter<>'') OR (companyPhoneNumber = '" & 身份证.Replace("'", "''") & "' AND companyPhoneNumber<>'')")
+                Dim RZD_SET As DataTable = DataAccess.Database.GetDataTable("SELECT * FROM vip WHERE   metedate='" & 姓名.Replace("'", "''") & "' OR (postalcode = '" & 身份证号.Replace("'", "''") & "' AND postalcode<>'') OR (Accounter = '" & 电话.Replace("'", "''") & "' AND Accounter<>'') OR (companyPhoneNumber = '" & 手机.Replace("'", "''") & "' AND companyPhoneNumber<>'')")
                 If RZD_SET.Rows.Count > 0 Then
                     MsgBox("该VIP会员已经存在,不能创建,请重新输入.")
                     TextBox1VIP姓名.Focus()
                     Exit Sub
                 End If
-                If DataAccess.Database.ExecuteSql("INSERT INTO vip ( blog,  homepage,menberlevel,Accounter,积分,id,gooddata,postalcode ,companyPhoneNumber,faxnumber,SinaBlog,metedate,HuiyuanBH,地址,我们的网店 ) VALUES (        '" & VIPQQ.Replace("'", "''") & "',  N'" & 办卡日期 & "', N'" & 备注.Replace("'", "''") & "', N'" & 手机.Replace("'", "''") & "', N'" & 积分.Replace("'", "''") & "', N'" & 卡号.Replace("'", "''") & "'  , '" & 类别 & "', N'" & 固定电话.Replace("'", "''") & "', N'" & 身份证.Replace("'", "''") & "', N'" & 条码.Replace("'", "''") & "', '" & 消费金额 & "', N'" & 姓名.Replace("'", "''") & "', N'" & 最近消费日期 & "', N'" & sex & "', '' )") Then
+                If DataAccess.Database.ExecuteSql("INSERT INTO vip ( blog,  homepage,menberlevel,Accounter,积分,id,gooddata,postalcode ,companyPhoneNumber,faxnumber,SinaBlog,metedate,HuiyuanBH,地址,我们的网店 ) VALUES (        '" & VIPQQ.Replace("'", "''") & "',  N'" & 办卡日期 & "', N'" & 备注.Replace("'", "''") & "', N'" & 电话.Replace("'", "''") & "', N'" & 积分.Replace("'", "''") & "', N'" & 卡号.Replace("'", "''") & "'  , '" & 类别 & "', N'" & 身份证号.Replace("'", "''") & "', N'" & 手机.Replace("'", "''") & "', N'" & 条码.Replace("'", "''") & "', '" & 消费金额 & "', N'" & 姓名.Replace("'", "''") & "', N'" & 最近消费日期 & "', N'" & sex & "', '' )") Then
                     ' The button is told apart by its caption, so renaming the caption changes
                     ' this behaviour.
                     If CType(sender, Button).Text.Trim = "确定保存并新建" Then
@@ -103,7 +103,7 @@ Public Class Form2_VIP会员管理_add
                         TextBox1VIP消费金额.Text = "0.00"
                         TextBox1VIP积分.Text = "0"
                         TextBox1vip备注.Text = ""
-                        回储存不关门 = True
+                        已保存并新建 = True
                         设置卡号()
                         Exit Sub
                     End If
@@ -142,14 +142,14 @@ Public Class Form2_VIP会员管理_add
                 If RZD_SET.Rows.Count > 0 Then
                     TextBox1VIP姓名.Text = RZD_SET.Rows(0).Item("metedate")
                     TextBox1VIP卡号.Text = RZD_SET.Rows(0).Item("id")
-                    Dim cool As Integer
+                    Dim 是男 As Integer
                     ' A blank or "男" value loads as male; anything else loads as female.
                     If RZD_SET.Rows(0).Item("地址").ToString.Trim = "" OrElse RZD_SET.Rows(0).Item("地址").ToString = "男" Then
-                        cool = 1
+                        是男 = 1
                     Else
-                        cool = 0 '女
+                        是男 = 0 '女
                     End If
-                    If cool Then
+                    If 是男 Then
                         RadioButton1男.Checked = True
                     Else
                         RadioButton1女.Checked = True
@@ -198,11 +198,9 @@ Public Class Form2_VIP会员管理_add
                 编号 = [SET].Compute("max(carno)", "") + 1
             End If
 
-            Dim 空格 As String = ""
             ' Zeros are added one at a time up to 8 digits: 42 becomes 00000042.
             While 编号.ToString.Length < 8
-                空格 = "0"
-                编号 = 空格 & 编号
+                编号 = "0" & 编号
             End While
 
             TextBox1VIP卡号.Text = "VIP" & 编号
@@ -233,8 +231,8 @@ Public Class Form2_VIP会员管理_add
 
     Private Sub Button1VIP分组管理_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1VIP分组管理.Click
         Try
-            Dim VIP分组编辑 As New mirivo.Form2基础信息_VIP类别管理
-            Call VIP分组编辑.ShowDialog()
+            Dim VIP分组编辑 As New Form2基础信息_VIP类别管理
+            VIP分组编辑.ShowDialog()
             读取vip分组()
         Catch ex As Exception
 

@@ -1,8 +1,6 @@
-Imports System.Windows.Forms
-Imports System
 Public Class Form_前台销售_历史订单
     ''' <summary>
-    ''' Set from the hidden Ddid column when a row is picked, otherwise it stays 0.
+    ''' Set from the hidden 订单ID column when a row is picked, otherwise it stays 0.
     ''' </summary>
     Public 历史订单ID As Integer = 0
     Private Sub Button1关闭本窗口_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1关闭本窗口.Click
@@ -14,11 +12,7 @@ Public Class Form_前台销售_历史订单
                 ' Only the designer columns show, not every field of select *.
                 DataGridView1.AutoGenerateColumns = False
 
-                Dim sql As String = ""
-
-                sql = ""
-
-                读取数据(sql)
+                读取数据("")
 
                 ' Focus is set again from the timer once the form is visible, because Focus during
                 ' Load has no effect.
@@ -39,7 +33,7 @@ Public Class Form_前台销售_历史订单
                 ' every query path.
                 sql += vbCr + "and danjutype='退货'"
             End If
-            ' At most 50 rows come back. 天数 counts day boundaries from Dddate to the server clock,
+            ' At most 50 rows come back. 天数 counts day boundaries from 归档日期 to the server clock,
             ' so an order from three days back gives 3.
             Dim dt As DataTable = DataAccess.Database.ExecuteDataTable("select top 50 *,datediff(day,归档日期,getdate()) as 天数 from 前台销售_历史订单 where 1=1 " + sql + " order by 订单id desc")
             '读取当前表数据到表格中

@@ -8,11 +8,11 @@ Public Class Form_前台销售_整单打折
     Public 旧金额 As Double = 0
 
     '窗口关闭按钮
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1关闭本窗口.Click
+    Private Sub Button1关闭本窗口_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1关闭本窗口.Click
         Me.Close()
     End Sub
     '进入折扣时恢复总金额
-    Private Sub TextBox2_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles TextBox总折扣.Enter
+    Private Sub TextBox总折扣_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles TextBox总折扣.Enter
         ' Entering the rate box resets the amount to "0.00", so confirming falls back to the rate;
         ' only one method is live at a time.
         Try
@@ -23,7 +23,7 @@ Public Class Form_前台销售_整单打折
         End Try
     End Sub
     '进入总金额时恢复折扣
-    Private Sub TextBox1_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles TextBox总金额.Enter
+    Private Sub TextBox总金额_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles TextBox总金额.Enter
         Try
             TextBox总折扣.Text = "10"
             TextBox总折扣.BackColor = System.Drawing.Color.WhiteSmoke
@@ -51,7 +51,7 @@ Public Class Form_前台销售_整单打折
         End Try
     End Sub
     '金额
-    Private Sub TextBox总金额_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles TextBox总金额.Leave
+    Private Sub TextBox总金额_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles TextBox总金额.Leave
         Try
             With CType(sender, TextBox)
                 If .Text.Trim = "" Then .Text = "0.00"

@@ -27,7 +27,7 @@ Public Class Form_前台销售_解单
         End Try
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1关闭本窗口.Click
+    Private Sub Button1关闭本窗口_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1关闭本窗口.Click
         Me.Close()
     End Sub
 
@@ -74,8 +74,7 @@ Public Class Form_前台销售_解单
 
     Private Sub Form_前台销售_解单_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Try
-            Dim _Keys As Keys = e.KeyCode
-            Select Case _Keys
+            Select Case e.KeyCode
                 Case Keys.Enter
                     ' Both arguments are passed as Nothing, which works because the double-click
                     ' handler reads only CurrentRow.

@@ -88,47 +88,47 @@ Partial Public Class Form1
 
                 _heldOrderState = "文件"
                 Label_前台销售_历史订单ID.Text = frm.历史订单ID
-                Dim SelectID_表1 As DataTable = Nothing
-                SelectID_表1 = Database.GetDataTable("select * from 前台销售_历史订单 where 订单ID =" & frm.历史订单ID)
-                If SelectID_表1.Rows.Count > 0 Then
-                    TextBox1前台销售_单据编号.Text = SelectID_表1.Rows(0).Item("单号")
-                    TextBox1前台销售_备注.Text = SelectID_表1.Rows(0).Item("备注").ToString
-                    DateTimePicker1前台销售_销售日期.Value = SelectID_表1.Rows(0).Item("归档日期")
-                    ComboBox1前台_出货仓库.SelectedValue = CInt(Val(SelectID_表1.Rows(0).Item("出货仓库").ToString))
-                    Dim SelectID_VIP As DataTable = Nothing
-                    SelectID_VIP = Database.GetDataTable("select * from vip where carno = " & CInt(Val(SelectID_表1.Rows(0).Item("VIPID").ToString)))
+                Dim 订单表 As DataTable = Nothing
+                订单表 = Database.GetDataTable("select * from 前台销售_历史订单 where 订单ID =" & frm.历史订单ID)
+                If 订单表.Rows.Count > 0 Then
+                    TextBox1前台销售_单据编号.Text = 订单表.Rows(0).Item("单号")
+                    TextBox1前台销售_备注.Text = 订单表.Rows(0).Item("备注").ToString
+                    DateTimePicker1前台销售_销售日期.Value = 订单表.Rows(0).Item("归档日期")
+                    ComboBox1前台_出货仓库.SelectedValue = CInt(Val(订单表.Rows(0).Item("出货仓库").ToString))
+                    Dim 会员表 As DataTable = Nothing
+                    会员表 = Database.GetDataTable("select * from vip where carno = " & CInt(Val(订单表.Rows(0).Item("VIPID").ToString)))
                     ' If the member row is missing, the VIP fields keep the values they had
                     ' before.
-                    If SelectID_VIP.Rows.Count > 0 Then
-                        TextBox1前台销售_VIP会员.Text = SelectID_VIP.Rows(0).Item("id")
-                        TextBox1前台销售_VIP会员.Tag = SelectID_VIP.Rows(0).Item("carno")
-                        Label前台销售_VIP姓名.Text = "姓名：" & SelectID_VIP.Rows(0).Item("metedate")
-                        Label前台销售_VIP积分.Text = "积分：" & SelectID_VIP.Rows(0).Item("积分")
+                    If 会员表.Rows.Count > 0 Then
+                        TextBox1前台销售_VIP会员.Text = 会员表.Rows(0).Item("id")
+                        TextBox1前台销售_VIP会员.Tag = 会员表.Rows(0).Item("carno")
+                        Label前台销售_VIP姓名.Text = "姓名：" & 会员表.Rows(0).Item("metedate")
+                        Label前台销售_VIP积分.Text = "积分：" & 会员表.Rows(0).Item("积分")
                     End If
 
                     ' INNER JOIN drops any order line whose 条码 has no 商品表 row.
-                    Dim SelectWork As DataTable = Database.GetDataTable("select 销售明细.* ,商品表.商品编码,商品表.单位 from 销售明细 " _
+                    Dim 明细表 As DataTable = Database.GetDataTable("select 销售明细.* ,商品表.商品编码,商品表.单位 from 销售明细 " _
                         & " INNER JOIN 商品表 ON 销售明细.条码 = 商品表.商品条码 " _
                         & " where 销售明细.订单ID =" & frm.历史订单ID)
-                    If SelectWork.Rows.Count > 0 Then
-                        For Each RowIndex As DataRow In SelectWork.Rows
+                    If 明细表.Rows.Count > 0 Then
+                        For Each 明细行 As DataRow In 明细表.Rows
                             Dim RowNo As Integer = DataGridView1前台销售.Rows.Add()
-                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_商品编码").Value = RowIndex("商品编码")
-                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_商品ID").Value = RowIndex("商品id")
-                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_商品名称").Value = RowIndex("商品名称")
-                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_规格型号").Value = RowIndex("型号")
-                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_单位").Value = RowIndex("单位")
-                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_颜色").Value = RowIndex("颜色")
-                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_销售价").Value = CDbl(RowIndex("单价")).ToString(ErrorLogger.NumberFormat)
+                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_商品编码").Value = 明细行("商品编码")
+                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_商品ID").Value = 明细行("商品id")
+                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_商品名称").Value = 明细行("商品名称")
+                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_规格型号").Value = 明细行("型号")
+                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_单位").Value = 明细行("单位")
+                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_颜色").Value = 明细行("颜色")
+                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_销售价").Value = CDbl(明细行("单价")).ToString(ErrorLogger.NumberFormat)
                             ' The grid shows quantity in base units, e.g. 2 × 换算 12 = 24.
-                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_数量").Value = CDbl(RowIndex("number")) * RowIndex("换算")
+                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_数量").Value = CDbl(明细行("number")) * 明细行("换算")
                             ' Amount is the line's stored 合计.
-                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_合计金额").Value = CDbl(RowIndex("合计")).ToString(ErrorLogger.NumberFormat)
-                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_折扣").Value = RowIndex("折扣")
-                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_折扣").ToolTipText = RowIndex("折扣")
-                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_折后价").Value = CDbl(RowIndex("成交价")).ToString(ErrorLogger.NumberFormat)
-                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_销售单ID").Value = RowIndex("id")
-                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_备注").Value = RowIndex("备注")
+                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_合计金额").Value = CDbl(明细行("合计")).ToString(ErrorLogger.NumberFormat)
+                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_折扣").Value = 明细行("折扣")
+                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_折扣").ToolTipText = 明细行("折扣")
+                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_折后价").Value = CDbl(明细行("成交价")).ToString(ErrorLogger.NumberFormat)
+                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_销售单ID").Value = 明细行("id")
+                            DataGridView1前台销售.Rows(RowNo).Cells("Column1前台销售_备注").Value = 明细行("备注")
                         Next
                         ' The scan box is cleared only when at least one line was loaded.
                         If TextBox1前台销售_扫描条码.Text <> "" Then

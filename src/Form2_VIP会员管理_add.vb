@@ -84,8 +84,8 @@ Public Class Form2_VIP会员管理_add
             Else
                 ' A new member is rejected if any row shares the name or any of the three number
                 ' fields (a blank number field matches nothing).
-                Dim RZD_SET As DataTable = DataAccess.Database.GetDataTable("SELECT * FROM vip WHERE   metedate='" & 姓名.Replace("'", "''") & "' OR (postalcode = '" & 身份证号.Replace("'", "''") & "' AND postalcode<>'') OR (Accounter = '" & 电话.Replace("'", "''") & "' AND Accounter<>'') OR (companyPhoneNumber = '" & 手机.Replace("'", "''") & "' AND companyPhoneNumber<>'')")
-                If RZD_SET.Rows.Count > 0 Then
+                Dim 会员表 As DataTable = DataAccess.Database.GetDataTable("SELECT * FROM vip WHERE   metedate='" & 姓名.Replace("'", "''") & "' OR (postalcode = '" & 身份证号.Replace("'", "''") & "' AND postalcode<>'') OR (Accounter = '" & 电话.Replace("'", "''") & "' AND Accounter<>'') OR (companyPhoneNumber = '" & 手机.Replace("'", "''") & "' AND companyPhoneNumber<>'')")
+                If 会员表.Rows.Count > 0 Then
                     MsgBox("该VIP会员已经存在,不能创建,请重新输入.")
                     TextBox1VIP姓名.Focus()
                     Exit Sub
@@ -137,14 +137,14 @@ Public Class Form2_VIP会员管理_add
             Else
 
                 Label1头.Text = "VIP会员管理-修改"
-                Dim RZD_SET As DataTable = DataAccess.Database.GetDataTable("select * from vip where " & _
+                Dim 会员表 As DataTable = DataAccess.Database.GetDataTable("select * from vip where " & _
  " carno = " & 修改id)
-                If RZD_SET.Rows.Count > 0 Then
-                    TextBox1VIP姓名.Text = RZD_SET.Rows(0).Item("metedate")
-                    TextBox1VIP卡号.Text = RZD_SET.Rows(0).Item("id")
+                If 会员表.Rows.Count > 0 Then
+                    TextBox1VIP姓名.Text = 会员表.Rows(0).Item("metedate")
+                    TextBox1VIP卡号.Text = 会员表.Rows(0).Item("id")
                     Dim 是男 As Integer
                     ' A blank or "男" value loads as male; anything else loads as female.
-                    If RZD_SET.Rows(0).Item("地址").ToString.Trim = "" OrElse RZD_SET.Rows(0).Item("地址").ToString = "男" Then
+                    If 会员表.Rows(0).Item("地址").ToString.Trim = "" OrElse 会员表.Rows(0).Item("地址").ToString = "男" Then
                         是男 = 1
                     Else
                         是男 = 0 '女
@@ -155,25 +155,25 @@ Public Class Form2_VIP会员管理_add
                         RadioButton1女.Checked = True
                     End If
 
-                    TextBox1VIP条码.Text = RZD_SET.Rows(0).Item("faxnumber")
-                    TextBox1VIP手机.Text = RZD_SET.Rows(0).Item("companyPhoneNumber")
-                    TextBox1VIP身份证号.Text = RZD_SET.Rows(0).Item("postalcode")
-                    DateTimePicker1VIP办卡日期.Value = RZD_SET.Rows(0).Item("homepage")
-                    DateTimePicker1VIP最近消费日期.Value = RZD_SET.Rows(0).Item("HuiyuanBH")
-                    TextBox1VIP积分.Text = RZD_SET.Rows(0).Item("积分")
-                    TextBox1VIP电话.Text = RZD_SET.Rows(0).Item("Accounter")
-                    TextBox1VIPQQ.Text = RZD_SET.Rows(0).Item("blog")
-                    TextBox1vip备注.Text = RZD_SET.Rows(0).Item("menberlevel")
-                    ComboBox1VIP类别.SelectedValue = RZD_SET.Rows(0).Item("gooddata")
+                    TextBox1VIP条码.Text = 会员表.Rows(0).Item("faxnumber")
+                    TextBox1VIP手机.Text = 会员表.Rows(0).Item("companyPhoneNumber")
+                    TextBox1VIP身份证号.Text = 会员表.Rows(0).Item("postalcode")
+                    DateTimePicker1VIP办卡日期.Value = 会员表.Rows(0).Item("homepage")
+                    DateTimePicker1VIP最近消费日期.Value = 会员表.Rows(0).Item("HuiyuanBH")
+                    TextBox1VIP积分.Text = 会员表.Rows(0).Item("积分")
+                    TextBox1VIP电话.Text = 会员表.Rows(0).Item("Accounter")
+                    TextBox1VIPQQ.Text = 会员表.Rows(0).Item("blog")
+                    TextBox1vip备注.Text = 会员表.Rows(0).Item("menberlevel")
+                    ComboBox1VIP类别.SelectedValue = 会员表.Rows(0).Item("gooddata")
                     Button1确定保存并新建.Visible = False
                     ' Moves the save button 80 pixels left into the gap left by the hidden
                     ' save-and-new button.
                     Me.Button1确定保存.Location = New Point(Me.Button1确定保存.Location.X - 80, Me.Button1确定保存.Location.Y)
-                    Dim 价格 As Double = RZD_SET.Rows(0).Item("SinaBlog")
+                    Dim 价格 As Double = 会员表.Rows(0).Item("SinaBlog")
                     TextBox1VIP消费金额.Text = 价格
                     TextBox1VIP姓名.SelectionStart = TextBox1VIP姓名.Text.Length
                     ' TBao false means the record was marked deleted, so the box starts checked.
-                    If RZD_SET.Rows(0).Item("TBao") = False Then
+                    If 会员表.Rows(0).Item("TBao") = False Then
                         CheckBox1已删除.Checked = True
                     End If
                 Else
@@ -191,11 +191,11 @@ Public Class Form2_VIP会员管理_add
     Public Sub 设置卡号()
         Try
             ' The next number is the highest carno plus 1, or 1 if the table is empty.
-            Dim [SET] As DataTable = DataAccess.Database.GetDataTable("select * from vip")
+            Dim dt As DataTable = DataAccess.Database.GetDataTable("select * from vip")
             Dim 编号 As String = "1"
 
-            If [SET].Rows.Count > 0 Then
-                编号 = [SET].Compute("max(carno)", "") + 1
+            If dt.Rows.Count > 0 Then
+                编号 = dt.Compute("max(carno)", "") + 1
             End If
 
             ' Zeros are added one at a time up to 8 digits: 42 becomes 00000042.
@@ -218,10 +218,10 @@ Public Class Form2_VIP会员管理_add
                 ComboBox1VIP类别.DataSource = Nothing
             Catch ex As Exception
             End Try
-            Dim [SET] As DataTable = DataAccess.Database.GetDataTable("select * from vipgroup")
+            Dim dt As DataTable = DataAccess.Database.GetDataTable("select * from vipgroup")
             ComboBox1VIP类别.DisplayMember = "viptypename"
             ComboBox1VIP类别.ValueMember = "vipypeid"
-            ComboBox1VIP类别.DataSource = [SET]
+            ComboBox1VIP类别.DataSource = dt
             ' With no groups, this throws and the empty catch swallows it, leaving nothing
             ' selected.
             ComboBox1VIP类别.SelectedIndex = 0

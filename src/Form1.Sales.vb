@@ -1,4 +1,4 @@
-' 前台销售: the members of Form1 that the sales page calls and the first commit lacks.
+' 前台销售: the sales page's order numbers, warehouse list, order history and returns, gift and special-price lines, and receipt printing.
 Partial Public Class Form1
 
     ''' <summary>新的销售单据编号：单据订单编码 中 前台销售 的前缀 + 已有最大序号加一（按编码长度补零）。</summary>

@@ -235,7 +235,6 @@ Partial Public Class Form1
     Private Sub PickProductForSale(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1前台销售_预览商品.Click
         Try
             If Button1前台销售_开始结算.Enabled = False Then Exit Sub
-            Dim bh As String = ""
             Dim frm As New Form2_商品中心
             frm.Text = "选择商品"
             frm.Label1头.Text = "选择商品"
@@ -253,8 +252,7 @@ Partial Public Class Form1
             If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 ' An empty ID means the dialog closed with OK but no product was chosen.
                 If frm.前台销售选择商品id <> "" Then
-                    bh = frm.前台销售选择商品id
-                    前台销售读取商品数据(" ( [ID] = " & bh & ")")
+                    前台销售读取商品数据(" ( [ID] = " & frm.前台销售选择商品id & ")")
                 End If
             End If
         Catch ex As Exception

@@ -1,5 +1,5 @@
 ' Form1's InitializeComponent: builds the main window from the Chinese-named WithEvents fields
-' declared in Form1*.Designer.vb and Form1.3.vb. Layout is plain: docking and flow panels, captions
+' declared in Form1*.Designer.vb and Form1.BasicInfo.vb. Layout is plain: docking and flow panels, captions
 ' from the names. The English-named fields in Form1.vb are not used here.
 Partial Class Form1
 

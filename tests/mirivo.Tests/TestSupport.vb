@@ -4,7 +4,7 @@ Imports System.IO
 
 ''' <summary>测试共用：自己的安装目录、测试数据库连接、自动应答弹出的对话框。</summary>
 Public Module TestSupport
-    ''' <summary>Form1.4.vb 检查的安装标记文件夹（安装程序建立它）。</summary>
+    ''' <summary>Form1.Startup.vb 检查的安装标记文件夹（安装程序建立它）。</summary>
     Public Const 安装标记 As String = "!dhl!@#th890y0q8t98742q0918t$$#~~Y_xIwT2hEVWqTkP7F@EOqMWuftTd6iSu$$$(@%%%%%%%%%%%%%%%%%%%%!d"
 
     ''' <summary>

@@ -1,7 +1,5 @@
 Imports Assets
 Imports AppGlobals
-' ReSharper disable CheckNamespace
-' ReSharper restore CheckNamespace
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 

@@ -144,9 +144,9 @@ Partial Public Class Form1
             End If
             '构建数据库结束
             '登录验证 开始
-            Dim DLYZ As Form_系统登录 = New Form_系统登录
+            Dim 登录窗 As Form_系统登录 = New Form_系统登录
             ' Only DialogResult.No ends the process; any other result continues startup.
-            If DLYZ.ShowDialog = DialogResult.No Then
+            If 登录窗.ShowDialog = DialogResult.No Then
                 _isDirty = True
                 NotifyIcon1.Visible = False
                 NotifyIcon1.Dispose()
@@ -349,18 +349,18 @@ Partial Public Class Form1
                 CheckBox1库存调整_扫描枪录入.Checked = CBool(读取INI("系统设置", "启用SN扫描器", "", 本地配置文件).ToString)
             End If
             读取仓库()
-            Dim Label1日期1 As String = "夜班"
+            Dim 班次 As String = "夜班"
             ' Shift is chosen from the hour minus 7. Hours 11–12 give 早班 and 16–17 give 中班. Every
             ' other hour, including 0–6 which go negative, stays 夜班.
             Select Case Now.Hour - 7
                 Case 0, 1
-                    Label1日期1 = "夜班"
+                    班次 = "夜班"
                 Case 4, 5
-                    Label1日期1 = "早班"
+                    班次 = "早班"
                 Case 9, 10
-                    Label1日期1 = "中班"
+                    班次 = "中班"
                 Case 12, 13, 14, 15
-                    Label1日期1 = "夜班"
+                    班次 = "夜班"
             End Select
             ' DayOfWeek.ToString returns English enum names whatever the culture, so one of these
             ' cases always matches.
@@ -382,7 +382,7 @@ Partial Public Class Form1
                     week = "星期天"
             End Select
 
-            Label日期.Text = Label1日期1 + 用户 + " " + System.DateTime.Now.ToString("yyyy年MM月dd日") + "  " + week
+            Label日期.Text = 班次 + 用户 + " " + System.DateTime.Now.ToString("yyyy年MM月dd日") + "  " + week
 
             Form_程序启动.ProgressBar1.Value = 95
             Form_程序启动.StatusLabel.Text = 解密字符串("正在进入系统！！！", 获取密钥("<DECRYPTION_KEY>"))

@@ -8,68 +8,17 @@
 --
 -- Administrator login:  user name  admin   password  admin888
 --
--- One name per table and per column. The first commit named the same table
--- and column differently in different files; each given SQL statement in src/
--- now uses the names below. A table's name is the one with the most columns
--- and statements; a column's name is the one most statements use (ties: the
--- name the chosen table already used, else the clearer one). Where two
--- statements pass different columns to the same helper in the same place,
--- they are one column (商品类别表.father). Case-only differences (ID/id) are
--- one name.
---
--- Renamed tables (old name -> name used now)
---   shangp, 公司_商品资料表, tb_产品, 商品, 货品, data_products,
---   订单缓冲_采购数量表                                -> 商品表
---   公司_商品类别表, product_kind                      -> 商品类别表
---   yanse                                             -> 颜色
---   danwei                                            -> 单位表
---   供应商表, tCustomer                               -> 公司_客户供应商表
---   data_仓库, 库存                                   -> 仓库
---   商品库存存放表, 仓库库存表, 订单缓冲_采购仓库表    -> cangku
---   tb_进货单, 采购_主单                              -> 单据订单表
---   单据订单附加表, 购货单明细表                      -> 采购_副单
---   订单, 单据                                        -> 前台销售_历史订单
---   订单明细, 前台销售_历史订单_明细, 销售明细表       -> 销售明细
---   tSaleOrderDeleted, inventory                      -> 库存调整order
---   sale_detail                                       -> 库存调整明细
---   vvip, VIP, 会员信息                               -> vip
---   t_内部企业信息                                    -> 公司资料
---
--- Renamed columns (table: old -> new)
---   商品表: 编号, 商品ID, id -> ID; 所属一级分类, kind, 仓库id (采购数量表) -> 类别;
---     名称 -> 商品名称; 最小单位 -> 单位; 供应商ID, 客户id -> 供应商;
---     规格 -> 规格型号; 数量 (采购数量表) -> 会员价; bohuojia, 进货价, cost -> 预设进货价;
---     最大库存 -> 库存上限; 最小库存 -> 库存下限; 编码, 商品编号, 货品编号 -> 商品编码;
---     条码, 商品id (采购数量表), bar_code (pr.) -> 商品条码;
---     shangjia, ssxj, 在售, 是否在库存显示 -> 是否上架; tejia, 特价商品, 商品折扣 -> 是否特价;
---     leishoujia -> 销售价; 规格颜色, 商品颜色_id -> 颜色; ssxsfd, 商品折扣率 -> 销售折扣;
---     jifen -> 积分; 生产日期 -> 制单时间; beizhu -> 备注; 库存数, 库存数量 -> 库存
---   商品类别表: 商品类别ID, 最后一级 -> ID; ssfl1, name -> 类别名称;
---     Top, 等级, 排列顺序, 序列号 -> father (parent category id; Top is reserved in T-SQL)
---   颜色: NAME2 -> 颜色        单位表: NAME2 -> 单位
---   公司_客户供应商表: gysID -> ID; 供应商, full_name -> gysmc
---   仓库: 仓库类型 -> 仓库名称
---   cangku: 商品编号, 订单缓冲_采购数量表id -> 商品ID; 缓冲单号id -> 仓库; 库存 -> 库存量
---   单据订单表: ID, 采购ID -> 订单ID; 单据编号 -> 订单单号; 采购日期 -> 单据日期;
---     仓库 -> 进货仓库; 成本金额 -> 金额; 操作员工 -> 最后操作员;
---     最后更新时间 -> 最后更新日期
---   采购_副单: 购货单据编号 -> 单据编号; 购货日期 -> 采购日期; 购货数量 -> 数量;
---     购货原价 -> 限价价格; 购货金额 -> 合计
---   前台销售_历史订单: Ddid, ID (单据) -> 订单id; 单据编号 -> 单号;
---     Dddate, 销售日期 -> 归档日期; drddjine -> 金额
---   销售明细: 品名 -> 商品名称; 规格 -> 型号; 数量, 销售数量 -> number;
---     销售单据编号 -> 小票单号; 销售原价 -> 单价; 销售金额 -> 合计; 仓库名 -> 仓库名称;
---     订单备注 -> 备注
---   库存调整order: Id, id -> 调整历史单据_id; Date -> 调整日期; BillNo -> 调整单据编号;
---     Comment -> 单据备注; Sum -> 单据金额; ok -> IsChecked
---   库存调整明细: inventory_id -> 调整历史单据_id; bar_code -> 条码; 订单备注 -> 单据备注
---   vip: 编号, VIPID -> carno; 卡号 -> id; 姓名 -> metedate; 电话 -> Accounter;
---     cardno -> 积分
---   公司资料: 单位名称 -> 公司名称; 固定电话 -> 电话; 单位地址 -> 门面地址; 企业LOGO -> LOGO
---
--- Kept as it is: tUser (the only name the code gives the user table).
--- Form1.13's library_* table names were its stock-bill modes (调整/调拨/盘点):
--- its bills are stored in 库存调整order and 库存调整明细.
+-- One name per table and per column. Columns whose names do not say what they hold:
+--   商品表: 类别, 单位, 颜色, 供应商 -> ids in 商品类别表, 单位表, 颜色, 公司_客户供应商表;
+--     积分 -> the product earns VIP points; 预设进货价 -> default purchase price
+--   商品类别表: father -> parent category's ID
+--   公司_客户供应商表: gysmc -> supplier's name
+--   cangku: stock per warehouse; 仓库 -> warehouse ID, 库存量 -> quantity in stock
+--   采购_副单: 限价价格 -> purchase price
+--   销售明细: number -> quantity; 型号 -> specification; 单价 -> original price
+--   库存调整order: IsChecked -> the bill is audited
+--   vip: carno -> member number; id -> card number; metedate -> name; Accounter -> phone
+--   tUser: the users; 角色ID -> their role in 角色
 
 CREATE TABLE 系统参数 (
     ID int IDENTITY(1,1) PRIMARY KEY,

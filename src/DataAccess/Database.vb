@@ -118,9 +118,6 @@ Namespace Global.DataAccess
         Public Shared Function Excute_SQL_Datatable(ByVal sql As String) As DataTable
             Return GetDataTable(sql)
         End Function
-        Public Shared Function ReadDT(ByVal sql As String) As DataTable
-            Return GetDataTable(sql)
-        End Function
         Public Shared Function dbo_read(ByVal sql As String) As DataTable
             Return GetDataTable(sql)
         End Function

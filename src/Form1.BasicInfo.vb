@@ -43,7 +43,7 @@ Partial Public Class Form1
             当前.BackgroundImage = ImageResources.ImageResource114()
             当前.BackgroundImageLayout = ImageLayout.Stretch
         Catch ex As Exception
-            ErrorLogger.错误写入还原(ex)
+            ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -51,7 +51,7 @@ Partial Public Class Form1
     ''' Does the same for drop-down buttons. Both methods clear the same full list, so a navigation
     ''' item added to one list must also be added to the other, or its highlight will stay on.
     ''' </summary>
-    Public Sub 改变导航菜单背景2(ByVal 当前 As ToolStripDropDownButton)
+    Public Sub 改变导航菜单背景(ByVal 当前 As ToolStripDropDownButton)
         Try
             ToolStripButton1前台销售.BackgroundImage = Nothing
             ToolStripButton1采购进货.BackgroundImage = Nothing
@@ -69,7 +69,7 @@ Partial Public Class Form1
             当前.BackgroundImage = ImageResources.ImageResource114()
             当前.BackgroundImageLayout = ImageLayout.Stretch
         Catch ex As Exception
-            ErrorLogger.错误写入还原(ex)
+            ErrorLogger.LogError(ex)
         End Try
     End Sub
 

@@ -27,7 +27,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub OpenDropDownMenu(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripSplitButton1其它事务.Click, ToolStripSplitButton1基础信息.Click, ToolStripSplitButton1关于软件.Click
-        改变导航菜单背景2(CType(sender, ToolStripDropDownButton))
+        改变导航菜单背景(CType(sender, ToolStripDropDownButton))
         CType(sender, ToolStripDropDownButton).ShowDropDown()
     End Sub
 

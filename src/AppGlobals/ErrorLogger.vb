@@ -70,9 +70,6 @@ Namespace Global.AppGlobals
         Public Shared Sub 系统错误处理(ByVal ex As Exception)
             LogError(ex)
         End Sub
-        Public Shared Sub 错误写入还原(ByVal ex As Exception)
-            LogError(ex)
-        End Sub
         Public Shared Sub 错误报告(ByVal ex As Exception)
             LogError(ex)
         End Sub

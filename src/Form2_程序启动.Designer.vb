@@ -1,4 +1,3 @@
-Imports System.Windows.Forms
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form2_程序启动
     Inherits System.Windows.Forms.Form

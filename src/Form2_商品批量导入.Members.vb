@@ -34,7 +34,6 @@ Partial Class Form2_商品批量导入
     Friend WithEvents TitleLabel As System.Windows.Forms.Label
     Friend WithEvents ExcelFilePathTextBox As System.Windows.Forms.TextBox
     Friend WithEvents OpenExcelFileButton As System.Windows.Forms.Button
-    Public 仓库id As Integer = 0
     Friend WithEvents TableNameComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents HintLabel11 As System.Windows.Forms.Label
     Friend WithEvents SecondGroupBox As System.Windows.Forms.GroupBox
@@ -102,13 +101,8 @@ Partial Class Form2_商品批量导入
     Friend WithEvents UnitListBox As System.Windows.Forms.ListBox
     Friend WithEvents ColorListBox As System.Windows.Forms.ListBox
     Friend WithEvents WarehouseListBox As System.Windows.Forms.ListBox
-    Public 导致收件人 As Boolean = False
     Private ImportDataSet As DataSet = Nothing
-    Private IsDataLoaded As Boolean = False
     Private IsBusy As Boolean = False
     Private LastFilePath As String = System.Windows.Forms.Application.StartupPath & ""
-    Private RowCounter As Integer = 0
-    Private IsImporting As Boolean = False
-    Private IsRadarRunning As Boolean = False
-    Private CurrentStep As Integer = 0
+    Private StopRequested As Boolean = False
 End Class

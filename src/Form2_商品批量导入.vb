@@ -1,7 +1,7 @@
 Partial Public Class Form2_商品批量导入
     Inherits System.Windows.Forms.Form
 
-    Sub 开始导出数据()
+    Sub 开始导入数据()
         Try
             AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "商品名称", ComboBox商品名称.Text, LastFilePath)
             AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "商品编码", ComboBox商品编码.Text, LastFilePath)
@@ -49,17 +49,17 @@ Partial Public Class Form2_商品批量导入
                 Dim 最大存量 As String = 0
                 Dim 商品类别 As String = "其他"
                 Dim 供应商 As String = "00000"
-                Dim isJF As Integer = 0
-                Dim iSTJ As Integer = 0
-                Dim isTrendingGD As Integer = 0
+                Dim 是否积分 As Integer = 0
+                Dim 是否特价 As Integer = 0
+                Dim 是否上架 As Integer = 0
 
                 Dim 折扣数 As Integer = 0
                 Dim 零售价 As String = 0
                 Dim 拼音代码 As String = 0
 
-                If CheckBox积分.Checked = True Then isJF = 1
-                If CheckBox特价商品.Checked = True Then iSTJ = 1
-                If CheckBox1上架.Checked = True Then isTrendingGD = 1
+                If CheckBox积分.Checked = True Then 是否积分 = 1
+                If CheckBox特价商品.Checked = True Then 是否特价 = 1
+                If CheckBox1上架.Checked = True Then 是否上架 = 1
 
                 If ComboBox商品编码.Text.ToString.Trim <> "" Then
                     Try
@@ -107,9 +107,9 @@ Partial Public Class Form2_商品批量导入
                                 End If
                             Next
                             If 判断字段是否存在于列表 = False Then
-                                Dim ss2 As Integer = DataAccess.Database.SQL_ADD("INSERT INTO 颜色 (颜色) VALUES ('" & 字段 & "')")
-                                ListBox颜色.Items.Add(字段 & "/" & ss2)
-                                颜色 = ss2
+                                Dim 新颜色ID As Integer = DataAccess.Database.SQL_ADD("INSERT INTO 颜色 (颜色) VALUES ('" & 字段 & "')")
+                                ListBox颜色.Items.Add(字段 & "/" & 新颜色ID)
+                                颜色 = 新颜色ID
                             End If
                         End If
                     Catch
@@ -133,9 +133,9 @@ Partial Public Class Form2_商品批量导入
                                 End If
                             Next
                             If 判断字段是否存在于列表 = False Then
-                                Dim ssss2 As Integer = DataAccess.Database.SQL_ADD("INSERT INTO 单位表 (单位) VALUES ('" & 字段 & "')")
-                                ListBox单位.Items.Add(字段 & "/" & ssss2)
-                                单位 = ssss2
+                                Dim 新单位ID As Integer = DataAccess.Database.SQL_ADD("INSERT INTO 单位表 (单位) VALUES ('" & 字段 & "')")
+                                ListBox单位.Items.Add(字段 & "/" & 新单位ID)
+                                单位 = 新单位ID
                             End If
                         End If
                     Catch
@@ -209,8 +209,8 @@ Partial Public Class Form2_商品批量导入
                              & "备注,类别,商品名称,单位,供应商,规格型号,会员价,预设进货价,库存上限,库存下限," _
                              & "商品编码,商品条码,是否上架,是否特价,销售价,颜色,拼音助记,积分) " _
                                                       & "VALUES ('" & 商品备注 & "','" & 商品类别 & "','" & 商品名称 & "','" & 单位 & "','" & 供应商 & "','" & 规格型号 & "','" & 会员价 _
-                                                      & "','" & 预设进货价 & "','" & 最大存量 & "','" & 最小存量 & "','" & 商品编码 & "','" & 商品条码 & "','" & isTrendingGD & "','" & iSTJ & "','" & 零售价 _
-                                                      & "','" & 颜色 & "','" & 拼音代码 & "','" & isJF & "')")
+                                                      & "','" & 预设进货价 & "','" & 最大存量 & "','" & 最小存量 & "','" & 商品编码 & "','" & 商品条码 & "','" & 是否上架 & "','" & 是否特价 & "','" & 零售价 _
+                                                      & "','" & 颜色 & "','" & 拼音代码 & "','" & 是否积分 & "')")
 
                     If shangp商品编号 > 0 Then
                         导入成功商品数 += 1
@@ -261,7 +261,7 @@ Partial Public Class Form2_商品批量导入
                 Catch ex As Exception
 
                 End Try
-                If IsImporting = True Then GoTo 结束导入
+                If StopRequested = True Then GoTo 结束导入
             Next
             MsgBox("成功导入了" & 导入成功商品数 & "个商品。")
 结束导入:
@@ -403,7 +403,7 @@ Partial Public Class Form2_商品批量导入
         If 表名 >= 0 AndAlso 表名 < ComboBox1表名.Items.Count Then ComboBox1表名.SelectedIndex = 表名
     End Sub
 
-    '读取 开始导出数据 保存的文件、表名和匹配
+    '读取 开始导入数据 保存的文件、表名和匹配
     Private Sub Button1读取上次文件_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1读取上次文件.Click
         Dim 文件 As String = AppGlobals.ErrorLogger.读取注册表("导入商品", "文件", "", "")
         If 文件 = "" OrElse Not IO.File.Exists(文件) Then
@@ -440,7 +440,7 @@ Partial Public Class Form2_商品批量导入
         AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "文件", TextBox1Excel文件路径.Text, LastFilePath)
         AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "表名", ComboBox1表名.Text, LastFilePath)
         AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "第一行为标题", CheckBox1第一行为标题.Checked, LastFilePath)
-        IsImporting = False
+        StopRequested = False
         IsBusy = True
         Button1确定导入.Enabled = False
         Panel4状态窗口.Visible = True
@@ -452,7 +452,7 @@ Partial Public Class Form2_商品批量导入
     '状态窗口显示出来后开始导入
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Timer1.Enabled = False
-        开始导出数据()
+        开始导入数据()
         IsBusy = False
         Button1确定导入.Enabled = True
     End Sub
@@ -465,7 +465,7 @@ Partial Public Class Form2_商品批量导入
     '状态窗口的 X：导入时停止导入，否则关闭状态窗口
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If IsBusy Then
-            IsImporting = True
+            StopRequested = True
         Else
             Panel4状态窗口.Visible = False
         End If
@@ -476,7 +476,7 @@ Partial Public Class Form2_商品批量导入
     End Sub
 
     Private Sub Form2_商品批量导入_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
-        If IsBusy Then IsImporting = True
+        If IsBusy Then StopRequested = True
     End Sub
 
     Private Sub Form2_商品批量导入_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize

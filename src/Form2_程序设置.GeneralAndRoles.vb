@@ -112,16 +112,16 @@ Partial Public Class Form2_程序设置
             ' previous one. The combined height stays constant and the layout returns to its start
             ' after two clicks.
             Dim height As Integer = 140
-            If _isEditingRole = False Then
+            If _isAddRolePanelHidden = False Then
                 PictureBox隐藏添加角色.Image = Assets.ImageResources.ImageResource079()
-                _isEditingRole = True
+                _isAddRolePanelHidden = True
                 GroupBox添加角色.Height -= height
                 GroupBox添加角色.Top += height
                 GroupBox角色列表.Height += height
 
             Else
                 PictureBox隐藏添加角色.Image = Assets.ImageResources.ImageResource080()
-                _isEditingRole = False
+                _isAddRolePanelHidden = False
                 GroupBox添加角色.Height += height
                 GroupBox添加角色.Top -= height
                 GroupBox角色列表.Height -= height
@@ -137,29 +137,29 @@ Partial Public Class Form2_程序设置
 
         Try
             ' Clearing every checkbox before loading matters because 读取修改角色 only ever sets boxes
-            ' to True. Setting _isLoadingSettings makes the next SaveRole take the edit path with
-            ' _selectedTabIndex as the role id.
+            ' to True. Setting _isEditingRole makes the next SaveRole take the edit path with
+            ' _editingRoleId as the role id.
             If DataGridView1角色列表.CurrentRow.Cells(e.ColumnIndex).Value = ProcessPatcher.LoadResourceString(135414) Or DataGridView1角色列表.CurrentRow.Cells(e.ColumnIndex).Value = ProcessPatcher.LoadResourceString(135426) Then
                 设置权限默认值()
-                _isLoadingSettings = True
-                _selectedTabIndex = CInt(DataGridView1角色列表.CurrentRow.Cells(ProcessPatcher.LoadResourceString(135434)).Value.ToString())
-                读取修改角色(_selectedTabIndex)
+                _isEditingRole = True
+                _editingRoleId = CInt(DataGridView1角色列表.CurrentRow.Cells(ProcessPatcher.LoadResourceString(135434)).Value.ToString())
+                读取修改角色(_editingRoleId)
             End If
 
             If DataGridView1角色列表.CurrentRow.Cells(e.ColumnIndex).Value = ProcessPatcher.LoadResourceString(135470) Then
-                Dim MsgBoxResult_FDF As MsgBoxResult
-                MsgBoxResult_FDF = MsgBox(ProcessPatcher.LoadResourceString(135478), MsgBoxStyle.Information + MsgBoxStyle.YesNo, ProcessPatcher.LoadResourceString(135498))
+                Dim 确认 As MsgBoxResult
+                确认 = MsgBox(ProcessPatcher.LoadResourceString(135478), MsgBoxStyle.Information + MsgBoxStyle.YesNo, ProcessPatcher.LoadResourceString(135498))
 
-                If MsgBoxResult_FDF = MsgBoxResult.Yes Then
+                If 确认 = MsgBoxResult.Yes Then
 
                     ' The cell value is an Object, so the comparisons and the concatenation below
                     ' use late binding.
-                    Dim userid = DataGridView1角色列表.CurrentRow.Cells(ProcessPatcher.LoadResourceString(135510)).Value
+                    Dim 角色id = DataGridView1角色列表.CurrentRow.Cells(ProcessPatcher.LoadResourceString(135510)).Value
                     ' Role 1 and ids of zero or below are never deleted. The grid row is removed
                     ' only after the SQL call returns without throwing, so a failed delete leaves
                     ' the row visible.
-                    If userid > 0 AndAlso userid <> 1 Then
-                        DataAccess.Database.执行SQL(ProcessPatcher.LoadResourceString(135546) & userid)
+                    If 角色id > 0 AndAlso 角色id <> 1 Then
+                        DataAccess.Database.执行SQL(ProcessPatcher.LoadResourceString(135546) & 角色id)
                         DataGridView1角色列表.Rows.RemoveAt(DataGridView1角色列表.CurrentRow.Index)
                     End If
 
@@ -173,11 +173,11 @@ Partial Public Class Form2_程序设置
     End Sub
 
     '修改角色
-    Sub 读取修改角色(userid As Integer)
+    Sub 读取修改角色(角色id As Integer)
         ' Only the first returned row is read. With no rows, the name box and checkboxes are left
         ' untouched.
         Try
-            Dim dt As DataTable = DataAccess.Database.select_数据库(ProcessPatcher.LoadResourceString(135606) & userid)
+            Dim dt As DataTable = DataAccess.Database.select_数据库(ProcessPatcher.LoadResourceString(135606) & 角色id)
             If dt.Rows.Count > 0 Then
                 TextBox1角色名称.Text = CStr(dt.Rows(0)(ProcessPatcher.LoadResourceString(135684)))
                 Dim 权限合集 As String = AppGlobals.ErrorLogger.去除首尾(CStr(dt.Rows(0)(ProcessPatcher.LoadResourceString(135696))), AppGlobals.ErrorLogger.解析字符(ProcessPatcher.LoadResourceString(135704)))
@@ -279,98 +279,98 @@ Partial Public Class Form2_程序设置
     '添加   保存
     Private Sub SaveRole(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1角色权限保存.Click
         Try
-            Dim userName As String = TextBox1角色名称.Text.ToString().Trim()
-            Dim password As String = ""
+            Dim 角色名称 As String = TextBox1角色名称.Text.ToString().Trim()
+            Dim 权限合集 As String = ""
 
             If CheckBox1_权限_前台销售.Checked = True Then
-                password += ProcessPatcher.LoadResourceString(136028)
+                权限合集 += ProcessPatcher.LoadResourceString(136028)
             End If
             If CheckBox1_权限_商品中心.Checked = True Then
-                password += ProcessPatcher.LoadResourceString(136042)
+                权限合集 += ProcessPatcher.LoadResourceString(136042)
             End If
             If CheckBox1_权限_采购进库.Checked = True Then
-                password += ProcessPatcher.LoadResourceString(136056)
+                权限合集 += ProcessPatcher.LoadResourceString(136056)
             End If
             If CheckBox1_权限_日销售明细.Checked = True Then
-                password += ProcessPatcher.LoadResourceString(136070)
+                权限合集 += ProcessPatcher.LoadResourceString(136070)
             End If
             If CheckBox1_权限_销售统计分析.Checked = True Then
-                password += ProcessPatcher.LoadResourceString(136086)
+                权限合集 += ProcessPatcher.LoadResourceString(136086)
             End If
             If CheckBox1_权限_进货统计分析.Checked = True Then
-                password += ProcessPatcher.LoadResourceString(136104)
+                权限合集 += ProcessPatcher.LoadResourceString(136104)
             End If
             If CheckBox1_权限_调整库存.Checked = True Then
-                password += ProcessPatcher.LoadResourceString(136122)
+                权限合集 += ProcessPatcher.LoadResourceString(136122)
             End If
             If CheckBox1_权限_库存调拨.Checked = True Then
-                password += ProcessPatcher.LoadResourceString(136136)
+                权限合集 += ProcessPatcher.LoadResourceString(136136)
             End If
             If CheckBox1_权限_库存盘点.Checked = True Then
-                password += ProcessPatcher.LoadResourceString(136150)
+                权限合集 += ProcessPatcher.LoadResourceString(136150)
             End If
             If CheckBox1_权限_公司资料.Checked = True Then
-                password += ProcessPatcher.LoadResourceString(136164)
+                权限合集 += ProcessPatcher.LoadResourceString(136164)
             End If
             If CheckBox1_权限_供应商管理.Checked = True Then
-                password += ProcessPatcher.LoadResourceString(136178)
+                权限合集 += ProcessPatcher.LoadResourceString(136178)
             End If
             If CheckBox1_权限_商品类别管理.Checked = True Then
-                password += ProcessPatcher.LoadResourceString(136194)
+                权限合集 += ProcessPatcher.LoadResourceString(136194)
             End If
             If CheckBox1_权限_商品颜色管理.Checked = True Then
-                password += ProcessPatcher.LoadResourceString(136212)
+                权限合集 += ProcessPatcher.LoadResourceString(136212)
             End If
             If CheckBox1_权限_商品单位管理.Checked = True Then
-                password += ProcessPatcher.LoadResourceString(136230)
+                权限合集 += ProcessPatcher.LoadResourceString(136230)
             End If
 
             If CheckBox1_权限_VIP会员分组.Checked = True Then
-                password += ProcessPatcher.LoadResourceString(136248)
+                权限合集 += ProcessPatcher.LoadResourceString(136248)
             End If
             If CheckBox1_权限_多仓库管理.Checked = True Then
-                password += ProcessPatcher.LoadResourceString(136268)
+                权限合集 += ProcessPatcher.LoadResourceString(136268)
             End If
 
             If CheckBox1_权限_VIP会员管理.Checked = True Then
-                password += ProcessPatcher.LoadResourceString(136284)
+                权限合集 += ProcessPatcher.LoadResourceString(136284)
 
             End If
 
 
             If CheckBox1_权限_员工中心.Checked = True Then
-                password += ProcessPatcher.LoadResourceString(136304)
+                权限合集 += ProcessPatcher.LoadResourceString(136304)
 
             End If
             If CheckBox1_权限_程序设置.Checked = True Then
-                password += ProcessPatcher.LoadResourceString(136318)
+                权限合集 += ProcessPatcher.LoadResourceString(136318)
             End If
             ' The pieces are appended in the fixed checkbox order, and 去除末尾 is applied once to the
             ' finished string.
-            password = AppGlobals.ErrorLogger.去除末尾(password, AppGlobals.ErrorLogger.解析字符(ProcessPatcher.LoadResourceString(136332)))
+            权限合集 = AppGlobals.ErrorLogger.去除末尾(权限合集, AppGlobals.ErrorLogger.解析字符(ProcessPatcher.LoadResourceString(136332)))
 
-            ' When _isLoadingSettings is False, the statement carries no role id. When editing,
-            ' the statement has _selectedTabIndex appended.
-            If _isLoadingSettings = False Then
+            ' When _isEditingRole is False, the statement carries no role id. When editing,
+            ' the statement has _editingRoleId appended.
+            If _isEditingRole = False Then
                 ' Only the role name comes from user input, so only it has single quotes doubled.
                 ' The permission string is built entirely from resource strings.
-                DataAccess.Database.执行SQL(ProcessPatcher.LoadResourceString(136352) + userName.Replace("'", "''") + ProcessPatcher.LoadResourceString(136428) + password + ProcessPatcher.LoadResourceString(136438))
+                DataAccess.Database.执行SQL(ProcessPatcher.LoadResourceString(136352) + 角色名称.Replace("'", "''") + ProcessPatcher.LoadResourceString(136428) + 权限合集 + ProcessPatcher.LoadResourceString(136438))
                 MsgBox(ProcessPatcher.LoadResourceString(136446))
 
 
             Else
                 '判断是否是系统管理员，如果是系统管理员则不可以修改权限
-                If _selectedTabIndex = 1 Then
+                If _editingRoleId = 1 Then
                     MsgBox(ProcessPatcher.LoadResourceString(136458))
                     ' Returning here skips the reset below, so edit mode, the selected id, the
                     ' name and the checkboxes all stay as they were.
                     Return
                 Else
-                    DataAccess.Database.执行SQL(ProcessPatcher.LoadResourceString(136488) + userName.Replace("'", "''") + ProcessPatcher.LoadResourceString(136536) + password + ProcessPatcher.LoadResourceString(136552) & _selectedTabIndex)
+                    DataAccess.Database.执行SQL(ProcessPatcher.LoadResourceString(136488) + 角色名称.Replace("'", "''") + ProcessPatcher.LoadResourceString(136536) + 权限合集 + ProcessPatcher.LoadResourceString(136552) & _editingRoleId)
                     MsgBox(ProcessPatcher.LoadResourceString(136582))
                     ' Resetting both fields makes the next save take the non-editing path again.
-                    _selectedTabIndex = 0   '设置为默认值
-                    _isLoadingSettings = False
+                    _editingRoleId = 0   '设置为默认值
+                    _isEditingRole = False
                 End If
 
             End If
@@ -389,10 +389,10 @@ Partial Public Class Form2_程序设置
     Private Sub RunPromptedMaintenance(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         Try
-            Dim samp As String = InputBox(ProcessPatcher.LoadResourceString(136594), ProcessPatcher.LoadResourceString(136712), "")
+            Dim 口令 As String = InputBox(ProcessPatcher.LoadResourceString(136594), ProcessPatcher.LoadResourceString(136712), "")
             ' The maintenance statements run only when the entered text matches this resource
             ' string exactly, including case and spaces.
-            If samp = ProcessPatcher.LoadResourceString(136728) Then
+            If 口令 = ProcessPatcher.LoadResourceString(136728) Then
 
                 DataAccess.Database.执行SQL(ProcessPatcher.LoadResourceString(136744))
                 ' Each statement runs as its own call with no transaction around the group, so an

@@ -57,12 +57,11 @@ Partial Public Class Form2_程序设置
     ''' Dim at class level declares a private field, so these flags are visible only inside this
     ''' form.
     ''' </summary>
-    Dim mouse_xy As Boolean = False
+    Dim _isAddRolePanelHidden As Boolean = False
+
     Dim _isEditingRole As Boolean = False
 
-    Dim _isLoadingSettings As Boolean = False
-
-    Dim _selectedTabIndex As Integer = 0
+    Dim _editingRoleId As Integer = 0
 
     ''' <summary>
     ''' Every control field below is declared without New and stays Nothing until

@@ -131,7 +131,7 @@ Public Class Form2_商品中心_批量操作
             Dim 处理方式 As Integer = 1
             If RadioButton1下架处理.Checked Then 处理方式 = 0
             ' WHERE 1=1 lets every filter start with AND. With no filters chosen, every product
-            ' row is updated. ssxj becomes 0 for 下架处理 and 1 otherwise.
+            ' row is updated. 是否上架 becomes 0 for 下架处理 and 1 otherwise.
             If DataAccess.Database.ExecuteSql("UPDATE 商品表 SET 是否上架=" & CStr(处理方式) & " WHERE 1=1 " & 条件) Then
                 需要刷新的 = True
                 AppGlobals.ErrorLogger.ShowMessage("提示", "恭喜，批量操作完成！", True)
@@ -172,8 +172,8 @@ Public Class Form2_商品中心_批量操作
             Dim 供应商ID As String = CStr(ComboBox1批量折扣_供应商.SelectedValue)
             Dim 销售折扣 As String = TextBox1销售折扣.Text.Trim()
             Dim 折扣值 As Double
-            ' The label shows a 1–10 scale with 10 as the default. The parsed value is written to
-            ' ssxsfd as is.
+            ' The label shows a 1–10 scale with 10 as the default. The parsed value is divided by
+            ' 10 and written to 销售折扣.
             If Not Double.TryParse(销售折扣, 折扣值) Then Exit Sub
             销售折扣 = (折扣值 / 10).ToString(System.Globalization.CultureInfo.InvariantCulture)
 

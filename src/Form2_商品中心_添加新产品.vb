@@ -243,8 +243,8 @@ Public Class Form2_商品中心_添加新产品
                 PictureBox1产品图片.SizeMode = PictureBoxSizeMode.StretchImage
 
                 PictureBox1产品图片.ImageLocation = openFI.FileName
-                Dim 当前时间 As String = Date.Now.ToString("yyyyMMddhhmmss") & Path.GetFileName(openFI.FileName)
-                Dim 服务器文件路径 As String = AppGlobals.ErrorLogger.AppPath & "商品图片" & Path.DirectorySeparatorChar & 当前时间
+                Dim 图片文件名 As String = Date.Now.ToString("yyyyMMddhhmmss") & Path.GetFileName(openFI.FileName)
+                Dim 服务器文件路径 As String = AppGlobals.ErrorLogger.AppPath & "商品图片" & Path.DirectorySeparatorChar & 图片文件名
                 Directory.CreateDirectory(AppGlobals.ErrorLogger.AppPath & "商品图片")
                 If My.Computer.FileSystem.FileExists(服务器文件路径) Then File.Delete(服务器文件路径)
                 Try
@@ -255,7 +255,7 @@ Public Class Form2_商品中心_添加新产品
                     My.Computer.FileSystem.CopyFile(openFI.FileName, 服务器文件路径)
                 End Try
 
-                TextBox1产品图片.Text = 当前时间
+                TextBox1产品图片.Text = 图片文件名
             End If
 
         Catch ex As Exception
@@ -321,7 +321,6 @@ Public Class Form2_商品中心_添加新产品
             If 预设进货价.Trim = "" OrElse 预设进货价.StartsWith("[") Then 预设进货价 = "0"
             Dim 库存上限 As String = TextBox1库存上限.Text.Trim
             If 库存上限.Trim = "" OrElse 库存上限.StartsWith("[") Then 库存上限 = Int32.MaxValue
-            Dim 库存当前 As String = "0"
             Dim 库存下限 As String = TextBox1库存下限.Text.Trim
             If 库存下限.Trim = "" OrElse 库存下限.StartsWith("[") Then 库存下限 = "0"
             Dim 商品编码 As String = TextBox1商品编码.Text.Trim

@@ -35,7 +35,7 @@ Public Class Form2_商品条码_模板设计
         End Try
     End Sub
 
-    Private Sub Form2_Login帮助_商品条码_模板设计_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form2_商品条码_模板设计_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             ' Only an existing file is opened. Otherwise a message is shown and the form closes.
             If My.Computer.FileSystem.FileExists(模板路径) Then
@@ -238,7 +238,7 @@ Public Class Form2_商品条码_模板设计
         End Sub
 
         ' 显示用的类型
-        Public ReadOnly Property DisplyText() As String
+        Public ReadOnly Property DisplayText() As String
             Get
                 Return _displayText
             End Get

@@ -48,7 +48,7 @@ Public Class Form2基础信息_公司资料
         Try
             ' A name of only spaces counts as empty and is rejected before anything is saved.
             If Me.TextBox1公司名称.Text.Trim() = "" Then
-                Call MsgBox("请添写公司名称", 0 + 0 + 0, Nothing)
+                MsgBox("请添写公司名称")
                 Me.TextBox1公司名称.Focus()
                 Exit Sub
             End If
@@ -86,7 +86,7 @@ Public Class Form2基础信息_公司资料
             "',手机='" & SQL转义(手机) & _
             "',网址='" & SQL转义(网址) & _
             "',邮箱='" & SQL转义(邮箱) & "';")
-            Call MsgBox("保存成功....", 0 + 0 + 0, Nothing)
+            MsgBox("保存成功....")
             Me.Close()
         Catch ex As Exception
             AppGlobals.ErrorLogger.LogError(ex)

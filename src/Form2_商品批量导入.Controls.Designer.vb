@@ -57,7 +57,7 @@ Partial Class Form2_商品批量导入
     Friend WithEvents ListBox现在商品条码 As System.Windows.Forms.ListBox
     Friend WithEvents Panel4状态窗口 As System.Windows.Forms.Panel
     Friend WithEvents Button1 As System.Windows.Forms.Button
-    Friend WithEvents Label122222 As System.Windows.Forms.Label
+    Friend WithEvents Label1状态明细 As System.Windows.Forms.Label
     Friend WithEvents ProgressBar1状态窗口 As System.Windows.Forms.ProgressBar
     Friend WithEvents Label1状态窗口 As System.Windows.Forms.Label
     Friend WithEvents Label25 As System.Windows.Forms.Label

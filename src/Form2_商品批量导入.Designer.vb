@@ -18,7 +18,7 @@ Partial Class Form2_商品批量导入
         Me.ListBox现在商品条码 = New System.Windows.Forms.ListBox()
         Me.Panel4状态窗口 = New System.Windows.Forms.Panel()
         Me.Button1 = New System.Windows.Forms.Button()
-        Me.Label122222 = New System.Windows.Forms.Label()
+        Me.Label1状态明细 = New System.Windows.Forms.Label()
         Me.ProgressBar1状态窗口 = New System.Windows.Forms.ProgressBar()
         Me.Label1状态窗口 = New System.Windows.Forms.Label()
         Me.Label25 = New System.Windows.Forms.Label()
@@ -240,7 +240,7 @@ Partial Class Form2_商品批量导入
         Me.Panel4状态窗口.BackgroundImage = Global.Assets.ImageResources.ImageResource115()
         Me.Panel4状态窗口.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Panel4状态窗口.Controls.Add(Me.Button1)
-        Me.Panel4状态窗口.Controls.Add(Me.Label122222)
+        Me.Panel4状态窗口.Controls.Add(Me.Label1状态明细)
         Me.Panel4状态窗口.Controls.Add(Me.ProgressBar1状态窗口)
         Me.Panel4状态窗口.Controls.Add(Me.Label1状态窗口)
         Me.Panel4状态窗口.Location = New System.Drawing.Point(387, 23)
@@ -258,15 +258,15 @@ Partial Class Form2_商品批量导入
         Me.Button1.Text = "X"
         Me.Button1.UseVisualStyleBackColor = True
         '
-        'Label122222
+        'Label1状态明细
         '
-        Me.Label122222.AutoSize = True
-        Me.Label122222.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.Label122222.Location = New System.Drawing.Point(3, 49)
-        Me.Label122222.Name = "Label122222"
-        Me.Label122222.Size = New System.Drawing.Size(41, 12)
-        Me.Label122222.TabIndex = 6
-        Me.Label122222.Text = "Label2"
+        Me.Label1状态明细.AutoSize = True
+        Me.Label1状态明细.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.Label1状态明细.Location = New System.Drawing.Point(3, 49)
+        Me.Label1状态明细.Name = "Label1状态明细"
+        Me.Label1状态明细.Size = New System.Drawing.Size(41, 12)
+        Me.Label1状态明细.TabIndex = 6
+        Me.Label1状态明细.Text = "Label2"
         '
         'ProgressBar1状态窗口
         '

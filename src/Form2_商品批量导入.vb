@@ -194,7 +194,7 @@ Partial Public Class Form2_商品批量导入
                         If ListBox现在商品条码.Items.Contains(商品条码.Trim) Then
                             Try
                                 Label1状态窗口.Text = 行 & "行，加载成功" & 行数 + 1
-                                Label122222.Text = "商品名称：" & 商品名称.Trim
+                                Label1状态明细.Text = "商品名称：" & 商品名称.Trim
                                 ProgressBar1状态窗口.Value = 行
 
                             Catch ex As Exception
@@ -235,7 +235,7 @@ Partial Public Class Form2_商品批量导入
                         是否有数据导入成功 = True
                         Try
                             Label1状态窗口.Text = 行 & "行，加载成功" & 行数 + 1
-                            Label122222.Text = "商品名称：" & 商品名称.Trim
+                            Label1状态明细.Text = "商品名称：" & 商品名称.Trim
                             ProgressBar1状态窗口.Value = 行
                         Catch ex As Exception
                             AppGlobals.ErrorLogger.处理窗体错误日志(ex)
@@ -247,7 +247,7 @@ Partial Public Class Form2_商品批量导入
 
                     Try
                         Label1状态窗口.Text = "警告：此行条码为空，系统跳过此行添加"
-                        Label122222.Text = 行 & "行空行，跳过ابپ" & 行数 + 1
+                        Label1状态明细.Text = 行 & "行空行，跳过ابپ" & 行数 + 1
                         ProgressBar1状态窗口.Value = 行
                     Catch ex As Exception
                         AppGlobals.ErrorLogger.处理窗体错误日志(ex)

@@ -3,24 +3,24 @@ Partial Public Class Form2_商品批量导入
 
     Sub 开始导入数据()
         Try
-            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "商品名称", ComboBox商品名称.Text, LastFilePath)
-            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "商品编码", ComboBox商品编码.Text, LastFilePath)
-            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "商品条码", ComboBox商品条码.Text, LastFilePath)
-            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "规格型号", ComboBox规格型号.Text, LastFilePath)
-            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "预设进货价", ComboBox预设进货价.Text, LastFilePath)
-            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "最小库存", ComboBox库存下限.Text, LastFilePath)
-            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "最大库存", ComboBox库存上限.Text, LastFilePath)
-            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "销售价", ComboBox销售价.Text, LastFilePath)
-            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "备注", ComboBox备注.Text, LastFilePath)
-            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "会员价", ComboBox会员价.Text, LastFilePath)
+            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "商品名称", ComboBox商品名称.Text, 设置文件夹)
+            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "商品编码", ComboBox商品编码.Text, 设置文件夹)
+            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "商品条码", ComboBox商品条码.Text, 设置文件夹)
+            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "规格型号", ComboBox规格型号.Text, 设置文件夹)
+            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "预设进货价", ComboBox预设进货价.Text, 设置文件夹)
+            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "最小库存", ComboBox库存下限.Text, 设置文件夹)
+            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "最大库存", ComboBox库存上限.Text, 设置文件夹)
+            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "销售价", ComboBox销售价.Text, 设置文件夹)
+            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "备注", ComboBox备注.Text, 设置文件夹)
+            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "会员价", ComboBox会员价.Text, 设置文件夹)
 
 
-            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "积分", CheckBox积分.Checked, LastFilePath)
-            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "特价商品", CheckBox特价商品.Checked, LastFilePath)
-            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "上架", CheckBox1上架.Checked, LastFilePath)
+            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "积分", CheckBox积分.Checked, 设置文件夹)
+            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "特价商品", CheckBox特价商品.Checked, 设置文件夹)
+            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "上架", CheckBox1上架.Checked, 设置文件夹)
 
-            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "单位", ComboBox单位.Text, LastFilePath)
-            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "颜色", ComboBox颜色.Text, LastFilePath)
+            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "单位", ComboBox单位.Text, 设置文件夹)
+            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "颜色", ComboBox颜色.Text, 设置文件夹)
 
 
             Dim 行数 As Integer = DataGridView1.RowCount - 1
@@ -437,9 +437,9 @@ Partial Public Class Form2_商品批量导入
             MsgBox("请先选择商品类别！")
             Exit Sub
         End If
-        AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "文件", TextBox1Excel文件路径.Text, LastFilePath)
-        AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "表名", ComboBox1表名.Text, LastFilePath)
-        AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "第一行为标题", CheckBox1第一行为标题.Checked, LastFilePath)
+        AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "文件", TextBox1Excel文件路径.Text, 设置文件夹)
+        AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "表名", ComboBox1表名.Text, 设置文件夹)
+        AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "第一行为标题", CheckBox1第一行为标题.Checked, 设置文件夹)
         StopRequested = False
         IsBusy = True
         Button1确定导入.Enabled = False

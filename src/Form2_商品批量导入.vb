@@ -1,26 +1,26 @@
 Partial Public Class Form2_商品批量导入
     Inherits System.Windows.Forms.Form
 
-    Sub 开始导出数据()
+    Sub 开始导入数据()
         Try
-            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "商品名称", ComboBox商品名称.Text, LastFilePath)
-            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "商品编码", ComboBox商品编码.Text, LastFilePath)
-            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "商品条码", ComboBox商品条码.Text, LastFilePath)
-            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "规格型号", ComboBox规格型号.Text, LastFilePath)
-            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "预设进货价", ComboBox预设进货价.Text, LastFilePath)
-            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "最小库存", ComboBox库存下限.Text, LastFilePath)
-            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "最大库存", ComboBox库存上限.Text, LastFilePath)
-            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "销售价", ComboBox销售价.Text, LastFilePath)
-            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "备注", ComboBox备注.Text, LastFilePath)
-            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "会员价", ComboBox会员价.Text, LastFilePath)
+            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "商品名称", ComboBox商品名称.Text, 设置文件夹)
+            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "商品编码", ComboBox商品编码.Text, 设置文件夹)
+            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "商品条码", ComboBox商品条码.Text, 设置文件夹)
+            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "规格型号", ComboBox规格型号.Text, 设置文件夹)
+            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "预设进货价", ComboBox预设进货价.Text, 设置文件夹)
+            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "最小库存", ComboBox库存下限.Text, 设置文件夹)
+            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "最大库存", ComboBox库存上限.Text, 设置文件夹)
+            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "销售价", ComboBox销售价.Text, 设置文件夹)
+            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "备注", ComboBox备注.Text, 设置文件夹)
+            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "会员价", ComboBox会员价.Text, 设置文件夹)
 
 
-            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "积分", CheckBox积分.Checked, LastFilePath)
-            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "特价商品", CheckBox特价商品.Checked, LastFilePath)
-            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "上架", CheckBox1上架.Checked, LastFilePath)
+            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "积分", CheckBox积分.Checked, 设置文件夹)
+            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "特价商品", CheckBox特价商品.Checked, 设置文件夹)
+            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "上架", CheckBox1上架.Checked, 设置文件夹)
 
-            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "单位", ComboBox单位.Text, LastFilePath)
-            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "颜色", ComboBox颜色.Text, LastFilePath)
+            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "单位", ComboBox单位.Text, 设置文件夹)
+            AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "颜色", ComboBox颜色.Text, 设置文件夹)
 
 
             Dim 行数 As Integer = DataGridView1.RowCount - 1
@@ -49,17 +49,17 @@ Partial Public Class Form2_商品批量导入
                 Dim 最大存量 As String = 0
                 Dim 商品类别 As String = "其他"
                 Dim 供应商 As String = "00000"
-                Dim isJF As Integer = 0
-                Dim iSTJ As Integer = 0
-                Dim isTrendingGD As Integer = 0
+                Dim 是否积分 As Integer = 0
+                Dim 是否特价 As Integer = 0
+                Dim 是否上架 As Integer = 0
 
                 Dim 折扣数 As Integer = 0
                 Dim 零售价 As String = 0
                 Dim 拼音代码 As String = 0
 
-                If CheckBox积分.Checked = True Then isJF = 1
-                If CheckBox特价商品.Checked = True Then iSTJ = 1
-                If CheckBox1上架.Checked = True Then isTrendingGD = 1
+                If CheckBox积分.Checked = True Then 是否积分 = 1
+                If CheckBox特价商品.Checked = True Then 是否特价 = 1
+                If CheckBox1上架.Checked = True Then 是否上架 = 1
 
                 If ComboBox商品编码.Text.ToString.Trim <> "" Then
                     Try
@@ -107,9 +107,9 @@ Partial Public Class Form2_商品批量导入
                                 End If
                             Next
                             If 判断字段是否存在于列表 = False Then
-                                Dim ss2 As Integer = DataAccess.Database.SQL_ADD("INSERT INTO 颜色 (颜色) VALUES ('" & 字段 & "')")
-                                ListBox颜色.Items.Add(字段 & "/" & ss2)
-                                颜色 = ss2
+                                Dim 新颜色ID As Integer = DataAccess.Database.SQL_ADD("INSERT INTO 颜色 (颜色) VALUES ('" & 字段 & "')")
+                                ListBox颜色.Items.Add(字段 & "/" & 新颜色ID)
+                                颜色 = 新颜色ID
                             End If
                         End If
                     Catch
@@ -133,9 +133,9 @@ Partial Public Class Form2_商品批量导入
                                 End If
                             Next
                             If 判断字段是否存在于列表 = False Then
-                                Dim ssss2 As Integer = DataAccess.Database.SQL_ADD("INSERT INTO 单位表 (单位) VALUES ('" & 字段 & "')")
-                                ListBox单位.Items.Add(字段 & "/" & ssss2)
-                                单位 = ssss2
+                                Dim 新单位ID As Integer = DataAccess.Database.SQL_ADD("INSERT INTO 单位表 (单位) VALUES ('" & 字段 & "')")
+                                ListBox单位.Items.Add(字段 & "/" & 新单位ID)
+                                单位 = 新单位ID
                             End If
                         End If
                     Catch
@@ -194,7 +194,7 @@ Partial Public Class Form2_商品批量导入
                         If ListBox现在商品条码.Items.Contains(商品条码.Trim) Then
                             Try
                                 Label1状态窗口.Text = 行 & "行，加载成功" & 行数 + 1
-                                Label122222.Text = "商品名称：" & 商品名称.Trim
+                                Label1状态明细.Text = "商品名称：" & 商品名称.Trim
                                 ProgressBar1状态窗口.Value = 行
 
                             Catch ex As Exception
@@ -209,8 +209,8 @@ Partial Public Class Form2_商品批量导入
                              & "备注,类别,商品名称,单位,供应商,规格型号,会员价,预设进货价,库存上限,库存下限," _
                              & "商品编码,商品条码,是否上架,是否特价,销售价,颜色,拼音助记,积分) " _
                                                       & "VALUES ('" & 商品备注 & "','" & 商品类别 & "','" & 商品名称 & "','" & 单位 & "','" & 供应商 & "','" & 规格型号 & "','" & 会员价 _
-                                                      & "','" & 预设进货价 & "','" & 最大存量 & "','" & 最小存量 & "','" & 商品编码 & "','" & 商品条码 & "','" & isTrendingGD & "','" & iSTJ & "','" & 零售价 _
-                                                      & "','" & 颜色 & "','" & 拼音代码 & "','" & isJF & "')")
+                                                      & "','" & 预设进货价 & "','" & 最大存量 & "','" & 最小存量 & "','" & 商品编码 & "','" & 商品条码 & "','" & 是否上架 & "','" & 是否特价 & "','" & 零售价 _
+                                                      & "','" & 颜色 & "','" & 拼音代码 & "','" & 是否积分 & "')")
 
                     If shangp商品编号 > 0 Then
                         导入成功商品数 += 1
@@ -235,7 +235,7 @@ Partial Public Class Form2_商品批量导入
                         是否有数据导入成功 = True
                         Try
                             Label1状态窗口.Text = 行 & "行，加载成功" & 行数 + 1
-                            Label122222.Text = "商品名称：" & 商品名称.Trim
+                            Label1状态明细.Text = "商品名称：" & 商品名称.Trim
                             ProgressBar1状态窗口.Value = 行
                         Catch ex As Exception
                             AppGlobals.ErrorLogger.处理窗体错误日志(ex)
@@ -247,7 +247,7 @@ Partial Public Class Form2_商品批量导入
 
                     Try
                         Label1状态窗口.Text = "警告：此行条码为空，系统跳过此行添加"
-                        Label122222.Text = 行 & "行空行，跳过ابپ" & 行数 + 1
+                        Label1状态明细.Text = 行 & "行空行，跳过ابپ" & 行数 + 1
                         ProgressBar1状态窗口.Value = 行
                     Catch ex As Exception
                         AppGlobals.ErrorLogger.处理窗体错误日志(ex)
@@ -261,7 +261,7 @@ Partial Public Class Form2_商品批量导入
                 Catch ex As Exception
 
                 End Try
-                If IsImporting = True Then GoTo 结束导入
+                If StopRequested = True Then GoTo 结束导入
             Next
             MsgBox("成功导入了" & 导入成功商品数 & "个商品。")
 结束导入:
@@ -403,7 +403,7 @@ Partial Public Class Form2_商品批量导入
         If 表名 >= 0 AndAlso 表名 < ComboBox1表名.Items.Count Then ComboBox1表名.SelectedIndex = 表名
     End Sub
 
-    '读取 开始导出数据 保存的文件、表名和匹配
+    '读取 开始导入数据 保存的文件、表名和匹配
     Private Sub Button1读取上次文件_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1读取上次文件.Click
         Dim 文件 As String = AppGlobals.ErrorLogger.读取注册表("导入商品", "文件", "", "")
         If 文件 = "" OrElse Not IO.File.Exists(文件) Then
@@ -437,10 +437,10 @@ Partial Public Class Form2_商品批量导入
             MsgBox("请先选择商品类别！")
             Exit Sub
         End If
-        AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "文件", TextBox1Excel文件路径.Text, LastFilePath)
-        AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "表名", ComboBox1表名.Text, LastFilePath)
-        AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "第一行为标题", CheckBox1第一行为标题.Checked, LastFilePath)
-        IsImporting = False
+        AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "文件", TextBox1Excel文件路径.Text, 设置文件夹)
+        AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "表名", ComboBox1表名.Text, 设置文件夹)
+        AppGlobals.ErrorLogger.保存设置到数据库("导入商品", "第一行为标题", CheckBox1第一行为标题.Checked, 设置文件夹)
+        StopRequested = False
         IsBusy = True
         Button1确定导入.Enabled = False
         Panel4状态窗口.Visible = True
@@ -452,7 +452,7 @@ Partial Public Class Form2_商品批量导入
     '状态窗口显示出来后开始导入
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Timer1.Enabled = False
-        开始导出数据()
+        开始导入数据()
         IsBusy = False
         Button1确定导入.Enabled = True
     End Sub
@@ -465,7 +465,7 @@ Partial Public Class Form2_商品批量导入
     '状态窗口的 X：导入时停止导入，否则关闭状态窗口
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If IsBusy Then
-            IsImporting = True
+            StopRequested = True
         Else
             Panel4状态窗口.Visible = False
         End If
@@ -476,7 +476,7 @@ Partial Public Class Form2_商品批量导入
     End Sub
 
     Private Sub Form2_商品批量导入_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
-        If IsBusy Then IsImporting = True
+        If IsBusy Then StopRequested = True
     End Sub
 
     Private Sub Form2_商品批量导入_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize

@@ -1,4 +1,4 @@
-' 库存调整 / 库存调拨 / 库存盘点 and 商品来往帐: the members and handlers that Form1.13–1.15 call
+' 库存调整 / 库存调拨 / 库存盘点 and 商品来往帐: the members and handlers that Form1.StockAdjustment, Form1.StockBill and Form1.StockHistoryLedger call
 ' or that their controls need.
 Partial Public Class Form1
 

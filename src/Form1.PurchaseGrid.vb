@@ -1,10 +1,3 @@
-Imports System.Array
-Imports System.Data.OleDb
-Imports Microsoft.Win32
-Imports Microsoft.VisualBasic
-Imports System.Math
-Imports System.Web.HttpUtility
-
 Partial Public Class Form1
   Inherits System.Windows.Forms.Form
 

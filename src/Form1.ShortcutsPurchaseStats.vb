@@ -1,8 +1,3 @@
-Imports Microsoft.Win32
-Imports System.Data.SqlClient
-Imports System.Drawing.Printing
-Imports System.Runtime.InteropServices
-Imports System.Management
 Imports AppGlobals
 Imports DataAccess
 

@@ -51,7 +51,7 @@ Partial Public Class Form1
             Dim 入仓库 As Object = If(_actionType = "调拨", ComboBox_库存调整_入仓库.SelectedValue, Nothing)
             Dim 金额 As Double = Val(Label_库存调整_金额合计.Text.Replace("金额合计：", ""))
             Dim 头 As Object() = {_actionType, TextBox_库存调整_单据编号.Text, DateTimePicker_库存调整_日期.Value, ComboBox_库存调整_仓库.SelectedValue, 入仓库,
-                                 TextBox_库存调整_调整原因.Text, TextBox_库存调整_备注.Text, Val(Label_库存调整_数量合计.Text), 金额, AppGlobals.ErrorLogger.s0lMaSxB1, _billId}
+                                 TextBox_库存调整_调整原因.Text, TextBox_库存调整_备注.Text, Val(Label_库存调整_数量合计.Text), 金额, AppGlobals.ErrorLogger.操作员编号, _billId}
             If _billId > 0 Then
                 If DataAccess.Database.参数查询("update 库存调整order set 调整日期=@p2,仓库_id=@p3,调入仓库id=@p4,调整原因=@p5,单据备注=@p6,单据数量=@p7,单据金额=@p8,Operator=@p9,最后更新时间=getdate() where 调整历史单据_id=@p10; " &
                                                 "delete from 库存调整明细 where 调整历史单据_id=@p10", 头) Is Nothing Then Exit Sub

@@ -1,26 +1,19 @@
-Imports Microsoft.Win32
-Imports System.Drawing.Drawing2D
-Imports System.Drawing.Imaging
-Imports System.Drawing.Printing
-Imports System.Data.OleDb
 Imports ProcessMemory
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 #Region "库存调整单"
-#End Region
-#Region "库存调整单"
-    '================================保存单据/删除本单据=============================================
-    Private Sub SaveBill(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1_库存调整_审核单据.Click
+    '================================审核单据/删除本单据=============================================
+    Private Sub ApproveBill(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1_库存调整_审核单据.Click
         Try
             Dim 单据号码 As String = ""
-            Dim ZB1id As Integer = 0
+            Dim 新单据id As Integer = 0
 
             If _actionType = "调整" Then
                 Dim 当前时间 As DateTime = DateTime.Now
                 单据号码 = 当前时间.ToString("yyyyMMdd")
                 Dim dts As Data.DataTable
-                dts = DataAccess.Database.E4ZqO82iF(ProcessPatcher.LoadResourceString(65268))
+                dts = DataAccess.Database.GetDataTable(ProcessPatcher.LoadResourceString(65268))
                 If dts.Rows.Count > 0 Then
                     单据号码 = 单据号码 & "A" & (dts.Rows.Count + 1)
                 Else
@@ -46,15 +39,15 @@ Partial Public Class Form1
                 End If
 
                 Dim 申请人 As Integer = 1
-                Dim 审核人 As String = CStr(AppGlobals.ErrorLogger.s0lMaSxB1)
+                Dim 审核人 As String = CStr(AppGlobals.ErrorLogger.操作员编号)
                 当前时间 = DateTime.Now
                 Dim 审核时间_str As String = 当前时间.ToString("yyyy-MM-dd HH:mm:ss")
 
-                ZB1id = DataAccess.Database.XTZiHjPm7(ProcessPatcher.LoadResourceString(65486) & 新单据号码 & ProcessPatcher.LoadResourceString(65746) & 操作时间_str & ProcessPatcher.LoadResourceString(65756) & 数量总计_str & ProcessPatcher.LoadResourceString(65764) & 金额总计 & ProcessPatcher.LoadResourceString(65770) & SqlText(开单时间1) & ProcessPatcher.LoadResourceString(65778) & SqlText(备注) & ProcessPatcher.LoadResourceString(65788) & 申请人 & ProcessPatcher.LoadResourceString(65796) & 审核人 & ProcessPatcher.LoadResourceString(65802) & 审核时间_str & ProcessPatcher.LoadResourceString(65810) & ComboBox_库存调整_仓库.SelectedValue & ProcessPatcher.LoadResourceString(65828))
+                新单据id = DataAccess.Database.InsertAndGetId(ProcessPatcher.LoadResourceString(65486) & 新单据号码 & ProcessPatcher.LoadResourceString(65746) & 操作时间_str & ProcessPatcher.LoadResourceString(65756) & 数量总计_str & ProcessPatcher.LoadResourceString(65764) & 金额总计 & ProcessPatcher.LoadResourceString(65770) & SqlText(开单时间1) & ProcessPatcher.LoadResourceString(65778) & SqlText(备注) & ProcessPatcher.LoadResourceString(65788) & 申请人 & ProcessPatcher.LoadResourceString(65796) & 审核人 & ProcessPatcher.LoadResourceString(65802) & 审核时间_str & ProcessPatcher.LoadResourceString(65810) & ComboBox_库存调整_仓库.SelectedValue & ProcessPatcher.LoadResourceString(65828))
 
-                If DataAccess.Database.QG05o0f9J(ProcessPatcher.LoadResourceString(65834) & 单据号码 & ProcessPatcher.LoadResourceString(65922) & _billId) Then
+                If DataAccess.Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(65834) & 单据号码 & ProcessPatcher.LoadResourceString(65922) & _billId) Then
                     Dim k As Integer
-                    For k = 0 To DataGridView1库存调整.RowCount - 1 Step +1
+                    For k = 0 To DataGridView1库存调整.RowCount - 1
                         If Not DataGridView1库存调整.Rows(k).Cells(ProcessPatcher.LoadResourceString(65958)).Value Is Nothing Then
                             If DataGridView1库存调整.Rows(k).Cells(ProcessPatcher.LoadResourceString(65996)).Value.ToString <> "" Then
 
@@ -70,8 +63,8 @@ Partial Public Class Form1
                                 Dim dg_cangku As Integer = ComboBox_库存调整_仓库.SelectedValue
 
                                 If dg_shoudlnumber > 0 Then
-                                    DataAccess.Database.QG05o0f9J(ProcessPatcher.LoadResourceString(66252) & dg_realnumber1 & ProcessPatcher.LoadResourceString(66308) & _billId & ProcessPatcher.LoadResourceString(66324) & dg_shoudlnumber & ProcessPatcher.LoadResourceString(66354) & dg_cangku)
-                                    DataAccess.Database.QG05o0f9J(ProcessPatcher.LoadResourceString(66378) & ZB1id & ProcessPatcher.LoadResourceString(66638) & ComboBox_库存调整_仓库.SelectedValue & ProcessPatcher.LoadResourceString(66644) & dg_shoudlnumber & ProcessPatcher.LoadResourceString(66650) & dg_jiner & ProcessPatcher.LoadResourceString(66656) & CDbl(dg_realnumber1) & ProcessPatcher.LoadResourceString(66662) & dg_shangpingbianhao & ProcessPatcher.LoadResourceString(66670) & dg_haocai & ProcessPatcher.LoadResourceString(66678) & dg_danjia & ProcessPatcher.LoadResourceString(66684) & dg_jiner & ProcessPatcher.LoadResourceString(66690))
+                                    DataAccess.Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(66252) & dg_realnumber1 & ProcessPatcher.LoadResourceString(66308) & _billId & ProcessPatcher.LoadResourceString(66324) & dg_shoudlnumber & ProcessPatcher.LoadResourceString(66354) & dg_cangku)
+                                    DataAccess.Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(66378) & 新单据id & ProcessPatcher.LoadResourceString(66638) & ComboBox_库存调整_仓库.SelectedValue & ProcessPatcher.LoadResourceString(66644) & dg_shoudlnumber & ProcessPatcher.LoadResourceString(66650) & dg_jiner & ProcessPatcher.LoadResourceString(66656) & CDbl(dg_realnumber1) & ProcessPatcher.LoadResourceString(66662) & dg_shangpingbianhao & ProcessPatcher.LoadResourceString(66670) & dg_haocai & ProcessPatcher.LoadResourceString(66678) & dg_danjia & ProcessPatcher.LoadResourceString(66684) & dg_jiner & ProcessPatcher.LoadResourceString(66690))
                                 End If
                             End If
                         End If
@@ -81,9 +74,9 @@ Partial Public Class Form1
                 End If
             Else
 
-                If DataAccess.Database.QG05o0f9J(ProcessPatcher.LoadResourceString(66696) & _billId) Then
+                If DataAccess.Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(66696) & _billId) Then
                     Dim k As Integer
-                    For k = 0 To DataGridView1库存调整.RowCount - 1 Step +1
+                    For k = 0 To DataGridView1库存调整.RowCount - 1
                         If Not DataGridView1库存调整.Rows(k).Cells(ProcessPatcher.LoadResourceString(66780)).Value Is Nothing Then
                             If DataGridView1库存调整.Rows(k).Cells(ProcessPatcher.LoadResourceString(66818)).Value.ToString <> "" Then
                                 Dim dg_shoudlnumber As String = DataGridView1库存调整.Rows(k).Cells(ProcessPatcher.LoadResourceString(66856)).Value
@@ -99,18 +92,18 @@ Partial Public Class Form1
                                 If dg_shoudlnumber > 0 Then
 
                                     If _actionType = ProcessPatcher.LoadResourceString(67004) Then
-                                        DataAccess.Database.QG05o0f9J(ProcessPatcher.LoadResourceString(67012) & dg_realnumber1 & ProcessPatcher.LoadResourceString(67068) & _billId & ProcessPatcher.LoadResourceString(67084) & dg_shoudlnumber & ProcessPatcher.LoadResourceString(67114) & dg_cangku)
+                                        DataAccess.Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(67012) & dg_realnumber1 & ProcessPatcher.LoadResourceString(67068) & _billId & ProcessPatcher.LoadResourceString(67084) & dg_shoudlnumber & ProcessPatcher.LoadResourceString(67114) & dg_cangku)
                                     End If
 
                                     If _actionType = ProcessPatcher.LoadResourceString(67138) Then
-                                        DataAccess.Database.QG05o0f9J(ProcessPatcher.LoadResourceString(67146) & dg_realnumber1 & ProcessPatcher.LoadResourceString(67202) & _billId & ProcessPatcher.LoadResourceString(67218) & dg_shoudlnumber & ProcessPatcher.LoadResourceString(67248) & dg_cangku)
+                                        DataAccess.Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(67146) & dg_realnumber1 & ProcessPatcher.LoadResourceString(67202) & _billId & ProcessPatcher.LoadResourceString(67218) & dg_shoudlnumber & ProcessPatcher.LoadResourceString(67248) & dg_cangku)
 
                                         Dim fjk3_dt As Data.DataTable
-                                        fjk3_dt = DataAccess.Database.E4ZqO82iF(ProcessPatcher.LoadResourceString(67272) & dg_shoudlnumber & ProcessPatcher.LoadResourceString(67336) & dg_cangku_ru)
+                                        fjk3_dt = DataAccess.Database.GetDataTable(ProcessPatcher.LoadResourceString(67272) & dg_shoudlnumber & ProcessPatcher.LoadResourceString(67336) & dg_cangku_ru)
                                         If fjk3_dt.Rows.Count > 0 Then
-                                            DataAccess.Database.QG05o0f9J(ProcessPatcher.LoadResourceString(67360) & dg_realnumber1 & ProcessPatcher.LoadResourceString(67416) & _billId & ProcessPatcher.LoadResourceString(67432) & dg_shoudlnumber & ProcessPatcher.LoadResourceString(67462) & dg_cangku_ru)
+                                            DataAccess.Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(67360) & dg_realnumber1 & ProcessPatcher.LoadResourceString(67416) & _billId & ProcessPatcher.LoadResourceString(67432) & dg_shoudlnumber & ProcessPatcher.LoadResourceString(67462) & dg_cangku_ru)
                                         Else
-                                            DataAccess.Database.QG05o0f9J(ProcessPatcher.LoadResourceString(67486) & dg_shoudlnumber & ProcessPatcher.LoadResourceString(67582) & dg_realnumber1 & ProcessPatcher.LoadResourceString(67588) & _billId & ProcessPatcher.LoadResourceString(67594) & dg_cangku_ru & ProcessPatcher.LoadResourceString(67600))
+                                            DataAccess.Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(67486) & dg_shoudlnumber & ProcessPatcher.LoadResourceString(67582) & dg_realnumber1 & ProcessPatcher.LoadResourceString(67588) & _billId & ProcessPatcher.LoadResourceString(67594) & dg_cangku_ru & ProcessPatcher.LoadResourceString(67600))
                                         End If
                                     End If
                                 End If
@@ -135,7 +128,7 @@ Partial Public Class Form1
             MsgBox(ProcessPatcher.LoadResourceString(67640))
 
         Catch ex As Exception
-            AppGlobals.ErrorLogger.kHyOFcEy8(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
 
     End Sub
@@ -144,8 +137,8 @@ Partial Public Class Form1
 
             If _billId > 0 Then
                 If MsgBox(ProcessPatcher.LoadResourceString(67998), MsgBoxStyle.YesNo Or MsgBoxStyle.Information, "删除单据") = MsgBoxResult.Yes Then
-                    If DataAccess.Database.QG05o0f9J(ProcessPatcher.LoadResourceString(68042) & _billId) Then
-                        AppGlobals.ErrorLogger.nvnYHKm4E(ProcessPatcher.LoadResourceString(68124), ProcessPatcher.LoadResourceString(68132), True)
+                    If DataAccess.Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(68042) & _billId) Then
+                        AppGlobals.ErrorLogger.ShowMessage(ProcessPatcher.LoadResourceString(68124), ProcessPatcher.LoadResourceString(68132), True)
                         _isLocked = True
                         NewBill(Me.Button1_库存调整_新建单据, Nothing)
 
@@ -155,7 +148,7 @@ Partial Public Class Form1
                 MsgBox("请先选择单据再操作！")
             End If
         Catch ex As Exception
-            AppGlobals.ErrorLogger.kHyOFcEy8(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -201,7 +194,7 @@ Partial Public Class Form1
             设置调整库存单号()
 
         Catch ex As Exception
-            AppGlobals.ErrorLogger.kHyOFcEy8(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -219,12 +212,12 @@ Partial Public Class Form1
                         If (Me.DataGridView1库存调整.CurrentRow.Cells(ProcessPatcher.LoadResourceString(67738)).Value.ToString = ProcessPatcher.LoadResourceString(67784)) Then
                         Else
                             Dim row_id As Integer = Me.DataGridView1库存调整.CurrentRow.Cells(ProcessPatcher.LoadResourceString(67790)).Value.ToString
-                            If Not DataAccess.Database.QG05o0f9J(ProcessPatcher.LoadResourceString(67836) & row_id) Then Exit Sub
+                            If Not DataAccess.Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(67836) & row_id) Then Exit Sub
                         End If
                     End If
 
                 Catch ex As Exception
-                    AppGlobals.ErrorLogger.kHyOFcEy8(ex)
+                    AppGlobals.ErrorLogger.LogError(ex)
                     Exit Sub
                 End Try
 
@@ -233,7 +226,7 @@ Partial Public Class Form1
                 库存调整合计()
             End If
         Catch ex As Exception
-            AppGlobals.ErrorLogger.kHyOFcEy8(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
 
     End Sub

@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 Public Class Form2_采购进货_历史单据
     Public 采购进货历史单据id As Integer = 0
     Public 审核单据 As Boolean = False

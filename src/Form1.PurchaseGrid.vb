@@ -158,7 +158,7 @@ Partial Public Class Form1
   ''' <summary>
   ''' Clearing the cell on entry makes typed input replace the old value instead of appending to it.
   ''' </summary>
-  Private Sub OnPriceCellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DataGridView1采购进货.CellEnter
+  Private Sub OnPurchaseCellEnter(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DataGridView1采购进货.CellEnter
     Try
       If (e.ColumnIndex = 6) Or (e.ColumnIndex = 7) Then
         Me.DataGridView1采购进货.CurrentCell.Value = ""
@@ -170,7 +170,7 @@ Partial Public Class Form1
   End Sub
 
 
-  Private Sub OnGridCellValueChanged2(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DataGridView1采购进货.CellEndEdit
+  Private Sub OnPurchaseCellEndEdit(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DataGridView1采购进货.CellEndEdit
     '单元格改变时，触发此函数，可在编辑DGV的过程中同时编辑总额
     Try
       If (e.ColumnIndex = 6) Or (e.ColumnIndex = 7) Then

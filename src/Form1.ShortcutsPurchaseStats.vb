@@ -186,7 +186,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub PurchaseOrdersCellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView_进货统计分析_订单.CellDoubleClick
+    Private Sub PurchaseOrdersCellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView_进货统计分析_订单.CellDoubleClick
         Try
             Dim sql As String = Me.DataGridView_进货统计分析_订单.CurrentRow.Cells("Column1_进货统计分析_单据编号").Value.ToString.Trim.Replace("'", "''")
             If sql.Trim <> "" Then

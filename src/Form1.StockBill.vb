@@ -231,7 +231,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub OnGridCellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1库存调整.CellEndEdit
+    Private Sub OnStockCellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1库存调整.CellEndEdit
         Try
             库存调整合计()
         Catch ex As Exception

@@ -3,7 +3,7 @@ Public Class Form2_盘点_分类批量导入
     Public 返回sql条件 As String = ""
     Private str产品类别 As String = ""
 
-    Private Sub Button1关闭本窗口_Click(ByVal 发件人 As System.Object, ByVal 事件 As System.EventArgs) Handles Button1关闭本窗口.Click
+    Private Sub Button1关闭本窗口_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1关闭本窗口.Click
         Try
             Me.Close()
         Catch ex As Exception
@@ -16,7 +16,6 @@ Public Class Form2_盘点_分类批量导入
             Catch ex As Exception
                 Global.AppGlobals.ErrorLogger.ShowErrorBox(ex)
             End Try
-            Dim str As String = ""
             Dim dtb As DataTable = Global.DataAccess.Database.数据库查询("select * from 商品类别表 where father=0")
             treeview填充(0, TreeView1类别.Nodes, dtb)
             TreeView1类别.ExpandAll()
@@ -37,14 +36,14 @@ Public Class Form2_盘点_分类批量导入
         Next
     End Sub
 
-    Private Sub Form2_商品名称管理_Load(ByVal 发件人 As System.Object, ByVal 事件 As System.EventArgs) Handles MyBase.Load
+    Private Sub Form2_盘点_分类批量导入_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Call 产品类别()
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub TreeView1类别_AfterSelect(ByVal 发件人 As System.Object, ByVal e As TreeViewEventArgs) Handles TreeView1类别.AfterSelect
+    Private Sub TreeView1类别_AfterSelect(ByVal sender As System.Object, ByVal e As TreeViewEventArgs) Handles TreeView1类别.AfterSelect
         Try
             Dim 当前分类 As String = TreeView1类别.SelectedNode.Tag.ToString
             Dim str(0) As Char
@@ -76,7 +75,7 @@ Public Class Form2_盘点_分类批量导入
             Global.AppGlobals.ErrorLogger.ShowErrorBox(ex)
         End Try
     End Sub
-    Private Sub Button1确定导入_Click(ByVal 发件人 As System.Object, ByVal 事件 As System.EventArgs) Handles Button1确定导入.Click
+    Private Sub Button1确定导入_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1确定导入.Click
         Try
             返回sql条件 = " and 类别 in (" & str产品类别.Replace("/", ",") & ")"
             If Me.RadioButton1全部分类商品.Checked = True Then

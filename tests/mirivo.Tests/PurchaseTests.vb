@@ -123,7 +123,7 @@ Public Class PurchaseTests
             加两行(f, 已有, 唯一名("N"))
             Dim g As DataGridView = 控件(f, "DataGridView1采购进货")
             g.Rows(0).Cells(6).Value = "10"
-            调用(f, "OnGridCellValueChanged2", Nothing, New DataGridViewCellEventArgs(6, 0))
+            调用(f, "OnPurchaseCellEndEdit", Nothing, New DataGridViewCellEventArgs(6, 0))
             Assert.Equal("¥65", CType(控件(f, "Label11_采购进货_进货合计金额"), Label).Text)
             调用(f, "OnDeleteRowClick", Nothing, New DataGridViewCellEventArgs(11, 1))
             Assert.Equal(1, g.Rows.Count)

@@ -180,7 +180,7 @@ Public Class StatisticsTests
 
             调用(f, "OnDateRangePresetClick", 控件(f, "Button_进货统计分析_本年"), EventArgs.Empty)
             订单.CurrentCell = 订单.Rows(列(订单, "Column1_进货统计分析_单据编号").ToList().IndexOf(今天单)).Cells(0)
-            调用(f, "PurchaseOrdersCellClick", 订单, New DataGridViewCellEventArgs(0, 订单.CurrentCell.RowIndex))
+            调用(f, "PurchaseOrdersCellDoubleClick", 订单, New DataGridViewCellEventArgs(0, 订单.CurrentCell.RowIndex))
             Assert.Equal(3, 明细.Rows.Count)
 
             CType(控件(f, "ComboBox_进货统计明细_筛选条件"), ComboBox).SelectedIndex = 1

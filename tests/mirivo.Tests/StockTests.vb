@@ -108,7 +108,7 @@ Public Class StockTests
             End Using
             Assert.Equal(2, g.Rows.Count)
             g.Rows(0).Cells("Column1_库存调整_实盘数").Value = "6"
-            调用(f, "OnGridCellValueChanged", Nothing, Nothing)
+            调用(f, "OnStockCellEndEdit", Nothing, Nothing)
             Assert.Equal(2.0, CDbl(g.Rows(0).Cells("Column1_库存调整_差异数").Value))
             Assert.Equal("2", CType(控件(f, "Label_库存调整_数量合计"), Label).Text)
             Assert.Equal("金额合计：6.00", CType(控件(f, "Label_库存调整_金额合计"), Label).Text)

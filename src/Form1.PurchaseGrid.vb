@@ -48,7 +48,7 @@ Partial Public Class Form1
       ' whose column 10 (产品ID) already holds that id is merged into; otherwise a new grid row is
       ' added and the product updated from the input boxes.
       If _currentPurchaseId > 0 Then
-        Dim isExit As Boolean = False
+        Dim 已有该行 As Boolean = False
         For i As Integer = 0 To Me.DataGridView1采购进货.Rows.Count - 1
           If Me.DataGridView1采购进货.Rows(i).Cells(10).Value.ToString = _currentPurchaseId.ToString Then
             ' Merging adds the new quantity to the old one and reprices the whole line at the
@@ -56,13 +56,13 @@ Partial Public Class Form1
             ' gives 22.5.
             Me.DataGridView1采购进货.Rows(i).Cells(6).Value = CInt(Me.DataGridView1采购进货.Rows(i).Cells(6).Value) + CInt(Me.TextBox1_采购进货_进货数量.Text.Trim)
             '保存进货总金额
-            Me.DataGridView1采购进货.Rows(i).Cells(8).Value = Convert.ToDouble(CInt(Me.DataGridView1采购进货.Rows(i).Cells(6).Value.ToString.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_进货价.Text.Trim))
-            Me.DataGridView1采购进货.Rows(i).Cells(9).Value = Convert.ToDouble(CInt(Me.DataGridView1采购进货.Rows(i).Cells(6).Value.ToString.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_销售价.Text.Trim))
-            isExit = True
+            Me.DataGridView1采购进货.Rows(i).Cells(8).Value = CInt(Me.DataGridView1采购进货.Rows(i).Cells(6).Value.ToString.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_进货价.Text.Trim)
+            Me.DataGridView1采购进货.Rows(i).Cells(9).Value = CInt(Me.DataGridView1采购进货.Rows(i).Cells(6).Value.ToString.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_销售价.Text.Trim)
+            已有该行 = True
             Exit For
           End If
         Next i
-        If isExit = False Then
+        If 已有该行 = False Then
           k = Me.DataGridView1采购进货.Rows.Add()
           Me.DataGridView1采购进货.Rows(k).Cells(0).Value = Me.TextBox1_采购进货_商品编码.Text.Trim
           Me.DataGridView1采购进货.Rows(k).Cells(1).Value = Me.TextBox1_采购进货_商品名称.Text.Trim
@@ -75,8 +75,8 @@ Partial Public Class Form1
           Me.DataGridView1采购进货.Rows(k).Cells(6).Value = Me.TextBox1_采购进货_进货数量.Text.Trim
           Me.DataGridView1采购进货.Rows(k).Cells(7).Value = Me.TextBox1_采购进货_进货价.Text.Trim
           '保存进货总金额
-          Me.DataGridView1采购进货.Rows(k).Cells(8).Value = Convert.ToDouble(CInt(Me.TextBox1_采购进货_进货数量.Text.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_进货价.Text.Trim))
-          Me.DataGridView1采购进货.Rows(k).Cells(9).Value = Convert.ToDouble(CInt(Me.TextBox1_采购进货_进货数量.Text.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_销售价.Text.Trim))
+          Me.DataGridView1采购进货.Rows(k).Cells(8).Value = CInt(Me.TextBox1_采购进货_进货数量.Text.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_进货价.Text.Trim)
+          Me.DataGridView1采购进货.Rows(k).Cells(9).Value = CInt(Me.TextBox1_采购进货_进货数量.Text.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_销售价.Text.Trim)
 
           Me.DataGridView1采购进货.Rows(k).Cells(10).Value = _currentPurchaseId
           ' This branch updates the existing buffer row and does not insert a new one.
@@ -96,8 +96,8 @@ Partial Public Class Form1
         Me.DataGridView1采购进货.Rows(k).Cells(5).Value = Me.TextBox1_采购进货_销售价.Text.Trim
         Me.DataGridView1采购进货.Rows(k).Cells(6).Value = Me.TextBox1_采购进货_进货数量.Text.Trim
         Me.DataGridView1采购进货.Rows(k).Cells(7).Value = Me.TextBox1_采购进货_进货价.Text.Trim
-        Me.DataGridView1采购进货.Rows(k).Cells(8).Value = Convert.ToDouble(CInt(Me.TextBox1_采购进货_进货数量.Text.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_进货价.Text.Trim))
-        Me.DataGridView1采购进货.Rows(k).Cells(9).Value = Convert.ToDouble(CInt(Me.TextBox1_采购进货_进货数量.Text.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_销售价.Text.Trim))
+        Me.DataGridView1采购进货.Rows(k).Cells(8).Value = CInt(Me.TextBox1_采购进货_进货数量.Text.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_进货价.Text.Trim)
+        Me.DataGridView1采购进货.Rows(k).Cells(9).Value = CInt(Me.TextBox1_采购进货_进货数量.Text.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_销售价.Text.Trim)
 
         Dim x_sql As String = "insert into 商品表  (商品编码, 商品条码, 类别,  商品名称, 单位, 规格型号,  预设进货价, 销售价, 会员价, 颜色, 制单时间, 供应商) values ('" & SqlText(Me.TextBox1_采购进货_商品编码.Text.Trim) & "' , '" & SqlText(Me.TextBox1_采购进货_商品编码.Text.Trim) & "' ,'" & shangpinleibie & "','" & SqlText(Me.TextBox1_采购进货_商品名称.Text.Trim.Replace("'", "")) & "', '" & Me.ComboBox1_采购进货_单位.SelectedValue & "','" & SqlText(Me.TextBox1_采购进货_规格型号.Text.Trim) & "', '" & SqlText(Me.TextBox1_采购进货_进货价.Text.Trim) & "', '" & SqlText(Me.TextBox1_采购进货_销售价.Text.Trim) & "', '" & SqlText(Me.TextBox1_采购进货_销售价.Text.Trim) & "', '" & Me.ComboBox1_采购进货_颜色.SelectedValue & "', '" & DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") & "', '" & Me.ComboBox1采购进货_供应商.SelectedValue & "' )"
         ' Ids above zero are the "buffer row exists" flag. When the insert yields 0 or less, the
@@ -108,11 +108,11 @@ Partial Public Class Form1
           ' Every item in the warehouse list must parse as an integer. A link is inserted only
           ' when the pair is not already present, so repeated adds never duplicate it.
           For j As Integer = 0 To Me.ListBox仓库.Items.Count - 1
-            Dim UseID As Integer
-            UseID = CInt(Me.ListBox仓库.Items(j).ToString)
-            Dim dt100 As DataTable = DataAccess.Database.ExecuteQuery("select * From cangku where 仓库=" & UseID & " And 商品ID =" & _currentPurchaseId)
-            If (dt100.Rows.Count = 0) Then
-              DataAccess.Database.ExecuteNonQuery("insert into cangku (仓库, 商品ID ) values ('" & UseID & "', '" & _currentPurchaseId & "')")
+            Dim 仓库id As Integer
+            仓库id = CInt(Me.ListBox仓库.Items(j).ToString)
+            Dim 已有关联 As DataTable = DataAccess.Database.ExecuteQuery("select * From cangku where 仓库=" & 仓库id & " And 商品ID =" & _currentPurchaseId)
+            If (已有关联.Rows.Count = 0) Then
+              DataAccess.Database.ExecuteNonQuery("insert into cangku (仓库, 商品ID ) values ('" & 仓库id & "', '" & _currentPurchaseId & "')")
             End If
           Next j
         End If
@@ -138,17 +138,17 @@ Partial Public Class Form1
   ''' </summary>
   Public Sub 采购进货DGV合计(ByVal dg As DataGridView)
     Try
-      Dim total999 As Double = 0.0
-      Dim total7891 As Double = 0.0
+      Dim 进货金额合计 As Double = 0.0
+      Dim 销售金额合计 As Double = 0.0
 
       Dim Num As Integer = 0
       For i As Integer = 0 To dg.Rows.Count - 1
-        total999 = total999 + Convert.ToDouble(dg.Rows(i).Cells(8).Value)
-        total7891 = total7891 + Convert.ToDouble(dg.Rows(i).Cells(9).Value)
+        进货金额合计 = 进货金额合计 + Convert.ToDouble(dg.Rows(i).Cells(8).Value)
+        销售金额合计 = 销售金额合计 + Convert.ToDouble(dg.Rows(i).Cells(9).Value)
         Num = Num + CInt(dg.Rows(i).Cells(6).Value)
       Next i
-      Me.Label11_采购进货_进货合计金额.Text = Language.counter_label_mon & Convert.ToDouble(total999)
-      Me.Label11_采购进货_金额合计.Text = Language.counter_label_mon & Convert.ToDouble(total7891)
+      Me.Label11_采购进货_进货合计金额.Text = Language.counter_label_mon & 进货金额合计
+      Me.Label11_采购进货_金额合计.Text = Language.counter_label_mon & 销售金额合计
       Me.Label11_采购进货_数量合计.Text = CStr(Num)
     Catch ex As Exception
       AppGlobals.ErrorLogger.LogError(ex)
@@ -183,8 +183,8 @@ Partial Public Class Form1
         ' Purchase total is quantity times purchase price (column 7). Sale total is quantity times
         ' sale price (column 5). CInt rounds fractional quantities to even, so 2.5 becomes 2 and
         ' 3.5 becomes 4.
-        Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(8).Value = Convert.ToDouble(CInt(Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(6).Value) * Convert.ToDouble(Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(7).Value))
-        Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(9).Value = Convert.ToDouble(CInt(Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(6).Value) * Convert.ToDouble(Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(5).Value))
+        Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(8).Value = CInt(Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(6).Value) * Convert.ToDouble(Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(7).Value)
+        Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(9).Value = CInt(Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(6).Value) * Convert.ToDouble(Me.DataGridView1采购进货.Rows(e.RowIndex).Cells(5).Value)
         Me.采购进货DGV合计(Me.DataGridView1采购进货)
       End If
     Catch ex As Exception

@@ -133,7 +133,7 @@ Partial Public Class Form1
     ''' </summary>
     Public Sub 进货统计()
         Try
-            Dim rq As String = ""
+            Dim 日期条件 As String = ""
             Try
                 If Me.DateTimePicker_进货统计分析_日期1.Value > Me.DateTimePicker_进货统计分析_日期2.Value Then
                     MsgBox("起始时间不能小于截至时间", MsgBoxStyle.OkOnly)
@@ -142,8 +142,8 @@ Partial Public Class Form1
             Catch ex As Exception
 
             End Try
-            rq = "'  and 单据日期  between '" & Me.DateTimePicker_进货统计分析_日期1.Value.Date.ToString("yyyy-MM-dd 00:00:00") & "' and '" & Me.DateTimePicker_进货统计分析_日期2.Value.Date.ToString("yyyy-MM-dd 23:59:59") & " '"
-            Dim dt As DataTable = Database.dbo_read("select 金额,最后操作员,备注,订单ID,订单单号,数量,供应商,最后更新日期 from 单据订单表 where 进货仓库='" & Convert.ToString(Me.ComboBox_进货统计分析_仓库.SelectedValue).Replace("'", "''") & rq & " order by 最后更新日期 desc ")
+            日期条件 = "'  and 单据日期  between '" & Me.DateTimePicker_进货统计分析_日期1.Value.Date.ToString("yyyy-MM-dd 00:00:00") & "' and '" & Me.DateTimePicker_进货统计分析_日期2.Value.Date.ToString("yyyy-MM-dd 23:59:59") & " '"
+            Dim dt As DataTable = Database.dbo_read("select 金额,最后操作员,备注,订单ID,订单单号,数量,供应商,最后更新日期 from 单据订单表 where 进货仓库='" & Convert.ToString(Me.ComboBox_进货统计分析_仓库.SelectedValue).Replace("'", "''") & 日期条件 & " order by 最后更新日期 desc ")
 
             Me.Column1_进货统计分析_成本金额.DataPropertyName = "金额"
             Me.Column1_进货统计分析_操作员工.DataPropertyName = "最后操作员"
@@ -153,20 +153,20 @@ Partial Public Class Form1
             Me.Column1_进货统计分析_数量.DataPropertyName = "数量"
             Me.Column1_进货统计分析_供应商.DataPropertyName = "供应商"
             Me.Column1_进货统计分析_更新日期.DataPropertyName = "最后更新日期"
-            Dim dh As String = ""
-            Dim c As Integer = 0
-            Dim zsl As Integer = 0
-            Dim zzje As Double = 0
+            Dim 单据编号列表 As String = ""
+            Dim 订单数 As Integer = 0
+            Dim 总数量 As Integer = 0
+            Dim 总金额 As Double = 0
             For Each dr As DataRow In dt.Rows
-                If c = 0 Then
-                    dh = dr("订单单号").ToString.Replace("'", "''")
+                If 订单数 = 0 Then
+                    单据编号列表 = dr("订单单号").ToString.Replace("'", "''")
                 Else
-                    dh = dh & "','" & dr("订单单号").ToString.Replace("'", "''")
+                    单据编号列表 = 单据编号列表 & "','" & dr("订单单号").ToString.Replace("'", "''")
 
                 End If
-                zsl = zsl + dr("数量")
-                zzje = zzje + dr("金额")
-                c = c + 1
+                总数量 = 总数量 + dr("数量")
+                总金额 = 总金额 + dr("金额")
+                订单数 = 订单数 + 1
 
             Next
             Dim dr2 As DataRow = dt.NewRow
@@ -175,12 +175,12 @@ Partial Public Class Form1
             Dim row As DataGridViewRow
             row = Me.DataGridView_进货统计分析_订单.Rows(Me.DataGridView_进货统计分析_订单.Rows.Count - 1)
             row.Cells("Column1_进货统计分析_操作员工").Value = "合计："
-            row.Cells("Column1_进货统计分析_数量").Value = zsl
-            row.Cells("Column1_进货统计分析_成本金额").Value = Convert.ToDouble(zzje).ToString(ErrorLogger.保留2位小数)
+            row.Cells("Column1_进货统计分析_数量").Value = 总数量
+            row.Cells("Column1_进货统计分析_成本金额").Value = 总金额.ToString(ErrorLogger.保留2位小数)
             row.DefaultCellStyle.BackColor = Color.FromArgb(227, 244, 255)
             row.DefaultCellStyle.Font = New System.Drawing.Font("宋体", 9, FontStyle.Bold)
             row.DefaultCellStyle.ForeColor = Color.Coral
-            读取进货统计明细("select * from 采购_副单 where 单据编号 in ('" & dh & "')")
+            读取进货统计明细("select * from 采购_副单 where 单据编号 in ('" & 单据编号列表 & "')")
         Catch ex As Exception
             ErrorLogger.捕获错误日志(ex)
         End Try
@@ -188,9 +188,9 @@ Partial Public Class Form1
 
     Private Sub PurchaseOrdersCellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView_进货统计分析_订单.CellDoubleClick
         Try
-            Dim sql As String = Me.DataGridView_进货统计分析_订单.CurrentRow.Cells("Column1_进货统计分析_单据编号").Value.ToString.Trim.Replace("'", "''")
-            If sql.Trim <> "" Then
-                读取进货统计明细("select * from 采购_副单 where 单据编号 in ('" & sql & "')")
+            Dim 单据编号 As String = Me.DataGridView_进货统计分析_订单.CurrentRow.Cells("Column1_进货统计分析_单据编号").Value.ToString.Trim.Replace("'", "''")
+            If 单据编号.Trim <> "" Then
+                读取进货统计明细("select * from 采购_副单 where 单据编号 in ('" & 单据编号 & "')")
             End If
         Catch ex As Exception
             ErrorLogger.捕获错误日志(ex)
@@ -218,14 +218,14 @@ Partial Public Class Form1
             Me.Column1_进货统计明细_最后更新时间.DataPropertyName = "最后更新时间"
             Me.Column1_进货统计明细_单据编号.DataPropertyName = "单据编号"
 
-            Dim zsl As Integer = 0
-            Dim zzje As Double = 0
-            Dim zch As Double = 0
+            Dim 总数量 As Integer = 0
+            Dim 总金额 As Double = 0
+            Dim 进货价合计 As Double = 0
             For Each dr As DataRow In dt.Rows
 
-                zsl = zsl + dr("数量")
-                zzje = zzje + dr("合计")
-                zch = zch + dr("限价价格")
+                总数量 = 总数量 + dr("数量")
+                总金额 = 总金额 + dr("合计")
+                进货价合计 = 进货价合计 + dr("限价价格")
 
             Next
             Dim dr2 As DataRow = dt.NewRow
@@ -234,9 +234,9 @@ Partial Public Class Form1
             Dim row As DataGridViewRow
             row = Me.DataGridView_进货统计分析_明细.Rows(Me.DataGridView_进货统计分析_明细.Rows.Count - 1)
             row.Cells("Column1_进货统计明细_商品名称").Value = "合计："
-            row.Cells("Column1_进货统计明细_数量").Value = zsl
-            row.Cells("Column1_进货统计明细_进货价").Value = Convert.ToDouble(zch).ToString(ErrorLogger.保留2位小数)
-            row.Cells("Column1_进货统计明细_合计").Value = Convert.ToDouble(zzje).ToString(ErrorLogger.保留2位小数)
+            row.Cells("Column1_进货统计明细_数量").Value = 总数量
+            row.Cells("Column1_进货统计明细_进货价").Value = 进货价合计.ToString(ErrorLogger.保留2位小数)
+            row.Cells("Column1_进货统计明细_合计").Value = 总金额.ToString(ErrorLogger.保留2位小数)
             row.DefaultCellStyle.BackColor = Color.FromArgb(227, 244, 255)
             row.DefaultCellStyle.Font = New System.Drawing.Font("宋体", 9, FontStyle.Bold)
             row.DefaultCellStyle.ForeColor = Color.Coral
@@ -248,21 +248,21 @@ Partial Public Class Form1
 
     Private Sub SearchPurchaseDetails(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_进货统计明细_开始筛选.Click
         Try
-            Dim cc As String = Me.ComboBox_进货统计明细_筛选条件.Text.Trim
-            Dim tj As String = ""
-            Dim nr As String = Me.TextBox_进货统计明细_筛选内容.Text.Trim.Replace("'", "''")
-            If nr.Trim <> "" Then
-                Select Case cc
+            Dim 筛选条件 As String = Me.ComboBox_进货统计明细_筛选条件.Text.Trim
+            Dim 条件 As String = ""
+            Dim 筛选内容 As String = Me.TextBox_进货统计明细_筛选内容.Text.Trim.Replace("'", "''")
+            If 筛选内容.Trim <> "" Then
+                Select Case 筛选条件
                     Case "供应商"
-                        tj = "  供应商 like '%" & nr & "%' "
+                        条件 = "  供应商 like '%" & 筛选内容 & "%' "
                     Case "商品名称"
-                        tj = "  商品名称 like '%" & nr & "%' "
+                        条件 = "  商品名称 like '%" & 筛选内容 & "%' "
                     Case "商品编码"
-                        tj = "  商品编码 like '%" & nr & "%' "
+                        条件 = "  商品编码 like '%" & 筛选内容 & "%' "
                     Case "操作员"
-                        tj = "  操作员工 like '%" & nr & "%' "
+                        条件 = "  操作员工 like '%" & 筛选内容 & "%' "
                     Case "采购ID"
-                        tj = "  采购ID like '%" & nr & "%' "
+                        条件 = "  采购ID like '%" & 筛选内容 & "%' "
 
                 End Select
                 Try
@@ -273,8 +273,8 @@ Partial Public Class Form1
 
                 End Try
 
-                tj = tj & " and  采购日期  between '" & Me.DateTimePicker_进货统计分析_日期1.Value.Date.ToString("yyyy-MM-dd 00:00:00") & "' and '" & Me.DateTimePicker_进货统计分析_日期2.Value.Date.ToString("yyyy-MM-dd 23:59:59") & " ' "
-                读取进货统计明细("select * from 采购_副单 where " & tj)
+                条件 = 条件 & " and  采购日期  between '" & Me.DateTimePicker_进货统计分析_日期1.Value.Date.ToString("yyyy-MM-dd 00:00:00") & "' and '" & Me.DateTimePicker_进货统计分析_日期2.Value.Date.ToString("yyyy-MM-dd 23:59:59") & " ' "
+                读取进货统计明细("select * from 采购_副单 where " & 条件)
             End If
         Catch ex As Exception
             ErrorLogger.捕获错误日志(ex)

@@ -7,11 +7,10 @@ Partial Public Class Form1
     Private Sub OnDateRangePresetClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_进货统计分析_昨天.Click, Button_进货统计分析_本年.Click, Button_进货统计分析_本月.Click, Button_进货统计分析_本季.Click, Button_进货统计分析_本周.Click, Button_进货统计分析_今天.Click
         Try
 
-            Dim 按钮之 As String = ""
-            按钮之 = CType(sender, Button).Text.Trim()
+            Dim 按钮文字 As String = CType(sender, Button).Text.Trim()
 
             Dim nowdt As Date = Date.Now
-            Select Case 按钮之
+            Select Case 按钮文字
                 Case "今天"
                     DateTimePicker_进货统计分析_日期1.Value = Date.Now.ToString("yyyy-MM-dd")
                     DateTimePicker_进货统计分析_日期2.Value = Date.Now.ToString("yyyy-MM-dd")
@@ -211,19 +210,19 @@ Partial Public Class Form1
 
     Sub 设置调整库存单号()
         Try
-            Dim ffss As String = DateTime.Now.ToString("yyyyMMdd")
+            Dim 单据编号 As String = DateTime.Now.ToString("yyyyMMdd")
             Dim dt As DataTable
             ' Bills of the current mode (_actionType: 调整, 调拨 or 盘点) are counted.
             dt = Database.参数查询("select 调整单据编号 from 库存调整order where 单据类型=@p0 order by 调整日期 desc", _actionType)
             If dt.Rows.Count > 0 Then
                 ' The suffix counts every bill in the table, not just today's; with 2 existing
                 ' bills the number becomes yyyyMMdd-3.
-                ffss = ffss + "-" + (dt.Rows.Count + 1).ToString
+                单据编号 = 单据编号 + "-" + (dt.Rows.Count + 1).ToString
             Else
-                ffss = ffss + "-1"
+                单据编号 = 单据编号 + "-1"
             End If
 
-            TextBox_库存调整_单据编号.Text = ffss ''按日期生成单号
+            TextBox_库存调整_单据编号.Text = 单据编号 ''按日期生成单号
         Catch ex As Exception
             ErrorLogger.LogError(ex)
         End Try
@@ -231,7 +230,7 @@ Partial Public Class Form1
 
     Private Sub Button_库存调整_选择商品_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_库存调整_选择商品.Click
         Try
-            Dim xzbh As String = ""
+            Dim 商品id As String = ""
             Dim form2 As Form2_商品中心 = New Form2_商品中心
 
             form2.Text = "选择商品"
@@ -249,8 +248,8 @@ Partial Public Class Form1
 
             If form2.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 If form2.前台销售选择商品id <> "" Then
-                    xzbh = form2.前台销售选择商品id
-                    库存调整读取商品数据(" and ID='" + Replace(xzbh, "'", "''") + "'")
+                    商品id = form2.前台销售选择商品id
+                    库存调整读取商品数据(" and ID='" + Replace(商品id, "'", "''") + "'")
                 End If
             End If
         Catch ex As Exception
@@ -265,12 +264,12 @@ Partial Public Class Form1
     ''' </summary>
     Sub 库存调整读取商品数据(ByVal strsql As String)
         Try
-            Dim 仓库之 As String = ComboBox_库存调整_仓库.SelectedValue
+            Dim 仓库id As String = ComboBox_库存调整_仓库.SelectedValue
             Dim dt As DataTable
 
 
             ' Only products in the warehouse picked in ComboBox_库存调整_仓库 are loaded.
-            dt = Database.GetDataTable("select *,0 as cgdjjjj from (select p.ID, p.商品编码, p.商品条码, p.商品名称, p.规格型号, p.类别, p.是否上架, p.预设进货价, u.单位, c.库存量 as 库存 from 商品表 p join cangku c on c.商品ID=p.ID left join 单位表 u on u.ID=p.单位 where c.仓库='" + Replace(仓库之, "'", "''") + "') s where 1=1" + strsql)
+            dt = Database.GetDataTable("select *,0 as cgdjjjj from (select p.ID, p.商品编码, p.商品条码, p.商品名称, p.规格型号, p.类别, p.是否上架, p.预设进货价, u.单位, c.库存量 as 库存 from 商品表 p join cangku c on c.商品ID=p.ID left join 单位表 u on u.ID=p.单位 where c.仓库='" + Replace(仓库id, "'", "''") + "') s where 1=1" + strsql)
 
             If dt.Rows.Count > 0 Then
 
@@ -300,32 +299,32 @@ Partial Public Class Form1
                     If 已有该行 Then Continue For
 
                     '不存在，新建一行
-                    Dim dd As Integer = DataGridView1库存调整.Rows.Add()
-                    DataGridView1库存调整.Rows(dd).Cells("Column1_库存调整_商品ID").Value = dr("id")
-                    DataGridView1库存调整.Rows(dd).Cells("Column1_库存调整_商品编码").Value = dr("商品编码")
-                    DataGridView1库存调整.Rows(dd).Cells("Column1_库存调整_商品名称").Value = dr("商品名称")
-                    DataGridView1库存调整.Rows(dd).Cells("Column1_库存调整_规格型号").Value = dr("规格型号")
-                    DataGridView1库存调整.Rows(dd).Cells("Column1_库存调整_单位").Value = dr("单位")
-                    DataGridView1库存调整.Rows(dd).Cells("Column1_库存调整_账面数").Value = CDbl(dr("库存")).ToString(ErrorLogger.QuantityFormat)
+                    Dim 行号 As Integer = DataGridView1库存调整.Rows.Add()
+                    DataGridView1库存调整.Rows(行号).Cells("Column1_库存调整_商品ID").Value = dr("id")
+                    DataGridView1库存调整.Rows(行号).Cells("Column1_库存调整_商品编码").Value = dr("商品编码")
+                    DataGridView1库存调整.Rows(行号).Cells("Column1_库存调整_商品名称").Value = dr("商品名称")
+                    DataGridView1库存调整.Rows(行号).Cells("Column1_库存调整_规格型号").Value = dr("规格型号")
+                    DataGridView1库存调整.Rows(行号).Cells("Column1_库存调整_单位").Value = dr("单位")
+                    DataGridView1库存调整.Rows(行号).Cells("Column1_库存调整_账面数").Value = CDbl(dr("库存")).ToString(ErrorLogger.QuantityFormat)
 
                     If _actionType = "盘点" Then
                         ' 实际库存 starts at the book quantity so the user only edits items that
                         ' differ.
-                        DataGridView1库存调整.Rows(dd).Cells("Column1_库存调整_实盘数").Value = dr("库存")
+                        DataGridView1库存调整.Rows(行号).Cells("Column1_库存调整_实盘数").Value = dr("库存")
                         ' When several products match, 所调数量 is left blank; a single match shows 0.
                         If dt.Rows.Count > 1 Then
-                            DataGridView1库存调整.Rows(dd).Cells("Column1_库存调整_调整数量").Value = ""
+                            DataGridView1库存调整.Rows(行号).Cells("Column1_库存调整_调整数量").Value = ""
                         Else
-                            DataGridView1库存调整.Rows(dd).Cells("Column1_库存调整_调整数量").Value = "0" '盘点时默认显示0 让他自己录入实际库存
+                            DataGridView1库存调整.Rows(行号).Cells("Column1_库存调整_调整数量").Value = "0" '盘点时默认显示0 让他自己录入实际库存
                         End If
                     Else
                         ' A scanned product starts at 1; each further scan adds 1.
-                        DataGridView1库存调整.Rows(dd).Cells("Column1_库存调整_调整数量").Value = If(CheckBox1库存调整_扫描枪录入.Checked, "1", "")
+                        DataGridView1库存调整.Rows(行号).Cells("Column1_库存调整_调整数量").Value = If(CheckBox1库存调整_扫描枪录入.Checked, "1", "")
                     End If
 
-                    DataGridView1库存调整.Rows(dd).Cells("Column1_库存调整_销售价").Value = dr("预设进货价")
+                    DataGridView1库存调整.Rows(行号).Cells("Column1_库存调整_销售价").Value = dr("预设进货价")
                     ' 成本金额 is left empty here.
-                    DataGridView1库存调整.Rows(dd).Cells("Column1_库存调整_金额合计").Value = ""
+                    DataGridView1库存调整.Rows(行号).Cells("Column1_库存调整_金额合计").Value = ""
 
                 Next
 

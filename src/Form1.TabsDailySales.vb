@@ -287,9 +287,9 @@ Partial Public Class Form1
             ' The MIN(操作时间) result is aliased 日期 in the query, so the column binds to that name.
             Me.Column1_日销售统计_订单列表_日期.DataPropertyName = "日期"
 
-            '累计单据时间段的销售人员
-            Dim membername As String = ""
-            Dim riqi As Integer = 0
+            '累计单据时间段的订单id
+            Dim 订单id列表 As String = ""
+            Dim 订单数 As Integer = 0
             Dim number_sum As Integer = 0
             Dim cash_origin As Double = 0
             Dim cash_real As Double = 0
@@ -298,16 +298,16 @@ Partial Public Class Form1
             ' The totals are summed over the query rows only. The blank total row is added after
             ' this loop, so it does not count itself.
             For Each dr In dt.Rows
-                If riqi = 0 Then
-                    membername = dr("订单id")
+                If 订单数 = 0 Then
+                    订单id列表 = dr("订单id")
                 Else
-                    membername = membername & "," & dr("订单id")
+                    订单id列表 = 订单id列表 & "," & dr("订单id")
                 End If
 
                 number_sum += dr("数量")
                 cash_origin += dr("原价金额")
                 cash_real += dr("实收金额")
-                riqi = riqi + 1
+                订单数 = 订单数 + 1
             Next
 
             ' The blank row is filled through the grid after binding, as the last grid row.
@@ -321,16 +321,16 @@ Partial Public Class Form1
 
                 ' The amounts are written as strings already formatted with gl_格式, so the column
                 ' Format does not format them again.
-                .Cells(4).Value = Convert.ToDouble(cash_origin).ToString(ErrorLogger.gl_格式)
-                .Cells(5).Value = Convert.ToDouble(cash_real).ToString(ErrorLogger.gl_格式)
+                .Cells(4).Value = cash_origin.ToString(ErrorLogger.gl_格式)
+                .Cells(5).Value = cash_real.ToString(ErrorLogger.gl_格式)
                 ' This total-row style is repeated in 读取日销售统计. Keep the two in step.
-                .DefaultCellStyle.BackColor = Color.FromArgb(CType(CType(227, Byte), Integer), CType(CType(244, Byte), Integer), CType(CType(255, Byte), Integer))
+                .DefaultCellStyle.BackColor = Color.FromArgb(227, 244, 255)
                 .DefaultCellStyle.Font = New Font("SimSun", 9.0!, FontStyle.Bold)
                 .DefaultCellStyle.ForeColor = Color.Coral
 
             End With
 
-            读取日销售统计(" where 订单id in ('" & Replace(membername, ",", "','") & "' ) ")
+            读取日销售统计(" where 订单id in ('" & Replace(订单id列表, ",", "','") & "' ) ")
 
 
         Catch ex As Exception
@@ -379,7 +379,7 @@ Partial Public Class Form1
             With DataGridView_日销售统计_明细.Rows(DataGridView_日销售统计_明细.Rows.Count - 1)
                 .Cells(4).Value = "合计："
                 .Cells(9).Value = Convert.ToDouble(total.Rows(0)("销售金额")).ToString(ErrorLogger.gl_格式)
-                .DefaultCellStyle.BackColor = Color.FromArgb(CType(CType(227, Byte), Integer), CType(CType(244, Byte), Integer), CType(CType(255, Byte), Integer))
+                .DefaultCellStyle.BackColor = Color.FromArgb(227, 244, 255)
                 .DefaultCellStyle.Font = New Font("SimSun", 9.0!, FontStyle.Bold)
                 .DefaultCellStyle.ForeColor = Color.Coral
 

@@ -32,41 +32,38 @@ Public Class Form2_库存调整历史记录
         End Try
     End Sub
     'Dim SQLStr这里格式化为  and so.customer_id='" &  & "' 使用时候一定要用()隔开，并且使用and前后空格
-    Dim 当前查询语句 As String = ""
     Public Sub 读取历史订单(ByVal sqlstr As String)
         Try
-            Dim CustomerId As String = "" '客户ID
-            Dim dtFrom As String = ""
+            Dim 审核条件 As String = ""
+            Dim 日期条件 As String = ""
             ' The status, date and sqlstr clauses follow the type condition, each with "and". Status codes follow the radio names: 1 reviewed, 0 not reviewed, 2 deleted.
             If RadioButton1全部.Checked = True Then
-                CustomerId = " and (S.调整历史单据_id>0) "
+                审核条件 = " and (S.调整历史单据_id>0) "
             ElseIf RadioButton1已审核.Checked = True Then
-                CustomerId = " and (S.IsChecked =1) "
+                审核条件 = " and (S.IsChecked =1) "
             ElseIf RadioButton1未审核.Checked = True Then
-                CustomerId = " and (S.IsChecked =0) and not S.调整历史单据_id is null "
+                审核条件 = " and (S.IsChecked =0) and not S.调整历史单据_id is null "
             ElseIf RadioButton1已删除.Checked = True Then
-                CustomerId = " and (S.IsChecked =2) "
+                审核条件 = " and (S.IsChecked =2) "
             End If
             ' Only ticked pickers filter: both give an inclusive range of days, one gives an
             ' open-ended bound, none gives no date filter.
             If DateTimePicker1从.Checked = True And DateTimePicker1到.Checked = True Then
-                dtFrom = " and (S.调整日期 >= @p1 and S.调整日期 < @p2) "
+                日期条件 = " and (S.调整日期 >= @p1 and S.调整日期 < @p2) "
             ElseIf DateTimePicker1从.Checked = True Then
-                dtFrom = " and S.调整日期 >= @p1 "
+                日期条件 = " and S.调整日期 >= @p1 "
             ElseIf DateTimePicker1到.Checked = True Then
-                dtFrom = " and S.调整日期 < @p2 "
+                日期条件 = " and S.调整日期 < @p2 "
             End If
             Try
                 ' The old binding is dropped before the new table is attached.
                 DataGridView1.DataSource = Nothing
             Catch ex As Exception
             End Try
-            当前查询语句 = ""
             ' Bills of the caller's kind (标记: 调整, 调拨 or 盘点), with their warehouses' names.
             Dim str As String = "select S.*, c1.仓库名称 as 调整仓, c2.仓库名称 as 调入仓, u.full_name 经办人" & _
                     " from 库存调整order S left join 仓库 c1 on c1.ID=S.仓库_id left join 仓库 c2 on c2.ID=S.调入仓库id left join tUser u on S.Operator = u.id" & _
-                    " where S.单据类型=@p0" & CustomerId & dtFrom & sqlstr & " Order By S.[调整日期] desc"
-            当前查询语句 = str
+                    " where S.单据类型=@p0" & 审核条件 & 日期条件 & sqlstr & " Order By S.[调整日期] desc"
             Dim Dt As DataTable = Global.DataAccess.Database.参数查询(str, 标记, DateTimePicker1从.Value.Date, DateTimePicker1到.Value.Date.AddDays(1))
             If Dt.Rows.Count > 0 Then
                 Column1单号.DataPropertyName = "调整单据编号"
@@ -89,15 +86,14 @@ Public Class Form2_库存调整历史记录
             ' Total errors are logged on their own, so the grid stays filled when a cell can't be
             ' summed.
             Try
-                Dim heji As Double = 0.0
-                Dim heji2 As Double = 0.0
-                Dim heji3 As Integer = 0
+                Dim 金额合计 As Double = 0.0
+                Dim 数量合计 As Integer = 0
                 For i As Integer = 0 To DataGridView1.Rows.Count - 1
-                    heji2 += Convert.ToDouble(DataGridView1.Rows(i).Cells("Column1金额").Value)
-                    heji3 += CInt(DataGridView1.Rows(i).Cells("Column1数量").Value)
+                    金额合计 += Convert.ToDouble(DataGridView1.Rows(i).Cells("Column1金额").Value)
+                    数量合计 += CInt(DataGridView1.Rows(i).Cells("Column1数量").Value)
                 Next
-                Me.Label1金额合计.Text = "合计 " & (Convert.ToDouble(heji2))
-                Me.Label1数量.Text = (heji3)
+                Me.Label1金额合计.Text = "合计 " & 金额合计
+                Me.Label1数量.Text = 数量合计
             Catch ex As Exception
                 Global.AppGlobals.ErrorLogger.LogError(ex)
             End Try

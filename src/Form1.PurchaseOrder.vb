@@ -20,11 +20,11 @@ Partial Public Class Form1
 
                 Dim 明细失败 As Boolean = False
                 Database.ExecuteNonQuery(CStr(修改语句 & 时间.ToString(ProcessPatcher.LoadResourceString(37964)) & ProcessPatcher.LoadResourceString(38006) & ErrorLogger.当前用户名 & ProcessPatcher.LoadResourceString(38034) & Label11_采购进货_进货合计金额.Text.Replace(ProcessPatcher.LoadResourceString(38060), "") & ProcessPatcher.LoadResourceString(38066) & Label11_采购进货_金额合计.Text.Replace(ProcessPatcher.LoadResourceString(38092), "") & ProcessPatcher.LoadResourceString(38098) & Label11_采购进货_数量合计.Text & ProcessPatcher.LoadResourceString(38120) & _currentOrderId))
-                For 显示次数 As Integer = 0 To DataGridView1采购进货.Rows.Count - 1
+                For 行号 As Integer = 0 To DataGridView1采购进货.Rows.Count - 1
                     Try
-                        Dim 商品_id As Integer = CInt(DataGridView1采购进货.Rows(显示次数).Cells(ProcessPatcher.LoadResourceString(38152)).Value)
-                        Dim 次数_id As Integer = CInt(DataGridView1采购进货.Rows(显示次数).Cells(ProcessPatcher.LoadResourceString(38180)).Value)
-                        Dim 批次_double As Double = CDbl(DataGridView1采购进货.Rows(显示次数).Cells(ProcessPatcher.LoadResourceString(38204)).Value)
+                        Dim 商品_id As Integer = CInt(DataGridView1采购进货.Rows(行号).Cells(ProcessPatcher.LoadResourceString(38152)).Value)
+                        Dim 次数_id As Integer = CInt(DataGridView1采购进货.Rows(行号).Cells(ProcessPatcher.LoadResourceString(38180)).Value)
+                        Dim 批次_double As Double = CDbl(DataGridView1采购进货.Rows(行号).Cells(ProcessPatcher.LoadResourceString(38204)).Value)
                         Dim 采购进货详细表_dt As DataTable = Database.ExecuteQuery(ProcessPatcher.LoadResourceString(38230) & _currentOrderId & ProcessPatcher.LoadResourceString(38316) & 商品_id)
                         If 采购进货详细表_dt.Rows.Count > 0 Then
 
@@ -53,11 +53,11 @@ Partial Public Class Form1
                 If _currentOrderId > 0 Then
                     '新建成功，
                     Dim 明细失败 As Boolean = False
-                    For 显示次数 As Integer = 0 To DataGridView1采购进货.Rows.Count - 1
+                    For 行号 As Integer = 0 To DataGridView1采购进货.Rows.Count - 1
                         Try
-                            Dim 商品_id As Integer = CInt(DataGridView1采购进货.Rows(显示次数).Cells(ProcessPatcher.LoadResourceString(39222)).Value)
-                            Dim 次数_id As Integer = CInt(DataGridView1采购进货.Rows(显示次数).Cells(ProcessPatcher.LoadResourceString(39250)).Value)
-                            Dim 批次_double As Double = CDbl(DataGridView1采购进货.Rows(显示次数).Cells(ProcessPatcher.LoadResourceString(39274)).Value)
+                            Dim 商品_id As Integer = CInt(DataGridView1采购进货.Rows(行号).Cells(ProcessPatcher.LoadResourceString(39222)).Value)
+                            Dim 次数_id As Integer = CInt(DataGridView1采购进货.Rows(行号).Cells(ProcessPatcher.LoadResourceString(39250)).Value)
+                            Dim 批次_double As Double = CDbl(DataGridView1采购进货.Rows(行号).Cells(ProcessPatcher.LoadResourceString(39274)).Value)
 
 
                             If Not Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(39300) & _currentOrderId & ProcessPatcher.LoadResourceString(39458) & 商品_id & ProcessPatcher.LoadResourceString(39464) & 次数_id & ProcessPatcher.LoadResourceString(39470) & 批次_double & ProcessPatcher.LoadResourceString(39476)) Then 明细失败 = True
@@ -153,10 +153,10 @@ Partial Public Class Form1
                 Dim 库存失败 As Boolean = False
                 If Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(41168) & 收货仓库 & ProcessPatcher.LoadResourceString(41248) & 备注 & ProcessPatcher.LoadResourceString(41272) & 供应商_id & ProcessPatcher.LoadResourceString(41302) & _currentOrderId) Then
 
-                    For 商品显示次数 As Integer = 0 To DataGridView1采购进货.Rows.Count - 1
+                    For 行号 As Integer = 0 To DataGridView1采购进货.Rows.Count - 1
                         Try
-                            Dim 商品_id As Integer = CInt(DataGridView1采购进货.Rows(商品显示次数).Cells(ProcessPatcher.LoadResourceString(41334)).Value)
-                            Dim 次数_id As Integer = CInt(DataGridView1采购进货.Rows(商品显示次数).Cells(ProcessPatcher.LoadResourceString(41362)).Value)
+                            Dim 商品_id As Integer = CInt(DataGridView1采购进货.Rows(行号).Cells(ProcessPatcher.LoadResourceString(41334)).Value)
+                            Dim 次数_id As Integer = CInt(DataGridView1采购进货.Rows(行号).Cells(ProcessPatcher.LoadResourceString(41362)).Value)
                             Dim 库存_dt As DataTable = Database.ExecuteQuery(ProcessPatcher.LoadResourceString(41386) & 收货仓库 & ProcessPatcher.LoadResourceString(41466) & 商品_id)
                             If 库存_dt.Rows.Count > 0 Then
                                 If Not Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(41490) & 次数_id & ProcessPatcher.LoadResourceString(41546) & 收货仓库 & ProcessPatcher.LoadResourceString(41574) & 商品_id) Then 库存失败 = True

@@ -87,8 +87,8 @@ Partial Public Class Form1
     End Sub
     Private Sub OpenPurchaseStats(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 进货统计分析ToolStripMenuItem.Click
         Try
-            If ErrorLogger.sl.Contains("122") = False Then
-                MsgBox(ErrorLogger.乱码, MsgBoxStyle.OkOnly)
+            If ErrorLogger.UserPermissions.Contains("122") = False Then
+                MsgBox(ErrorLogger.NoPermissionMessage, MsgBoxStyle.OkOnly)
                 Exit Sub
             End If
             Me.TabControl1.SelectTab(Me.TabPage1进货统计分析)

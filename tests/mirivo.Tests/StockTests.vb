@@ -5,8 +5,6 @@ Imports DataAccess
 ''' <summary>库存调整 / 调拨 / 盘点页和商品来往帐：每个操作经由 Form1 自己的处理程序。</summary>
 Public Class StockTests
 
-
-
     ''' <summary>两个仓库；商品 A 在仓库1（库存 10，进价 2.5），B 在仓库2（库存 4，进价 3）。</summary>
     Private Class 数据
         Public 仓库1, 仓库2, A, B As Integer

@@ -81,16 +81,15 @@ Partial Public Class Form1
 
     Private Sub LoadHistoryOrder(ByVal sender As Object, ByVal e As EventArgs) Handles Button1采购进货_历史订单.Click
         Try
-            Dim Form2_采购进货_历史单据 As New Form2_采购进货_历史单据
-            Form2_采购进货_历史单据.审核单据 = True
+            Dim 历史单据 As New Form2_采购进货_历史单据
+            历史单据.审核单据 = True
 
-            If Form2_采购进货_历史单据.ShowDialog = System.Windows.Forms.DialogResult.OK Then
-                Dim 采购进货历史单据_id As Integer = Form2_采购进货_历史单据.采购进货历史单据id
-                _orderAudited = Form2_采购进货_历史单据.订单是否审核
+            If 历史单据.ShowDialog = System.Windows.Forms.DialogResult.OK Then
+                Dim 采购进货历史单据_id As Integer = 历史单据.采购进货历史单据id
+                _orderAudited = 历史单据.订单是否审核
                 If _orderAudited = False Then
                     Button1_采购进货_添加商品.Enabled = True
                     Button1采购进货_审核订单.Enabled = True
-                    Button1_采购进货_添加商品.Enabled = True
                 Else
                     Button1采购进货_审核订单.Enabled = False
                     Button1_采购进货_添加商品.Enabled = False

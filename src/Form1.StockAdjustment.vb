@@ -125,7 +125,6 @@ Partial Public Class Form1
             DataGridView1库存调整.Columns("Column1_库存调整_金额合计").Visible = False
             DataGridView1库存调整.Columns("Column1_库存调整_差异数").Visible = False
             DataGridView1库存调整.Columns("Column1_库存调整_调整数量").Visible = True
-            DataGridView1库存调整.Columns("Column1_库存调整_调整数量").Visible = True
             ' The mode (调拨, 盘点, 调整) is the bill type that 设置调整库存单号 counts bills of, so it
             ' must be set before that call at the end of this handler.
             _actionType = "调拨"
@@ -157,7 +156,6 @@ Partial Public Class Form1
             DataGridView1库存调整.Columns("Column1_库存调整_账面数").Visible = True
             DataGridView1库存调整.Columns("Column1_库存调整_差异数").Visible = True
             DataGridView1库存调整.Columns("Column1_库存调整_实盘数").Visible = True
-            DataGridView1库存调整.Columns("Column1_库存调整_调整数量").Visible = False
             DataGridView1库存调整.Columns("Column1_库存调整_调整数量").Visible = False
             _actionType = "盘点"
             Label_库存调整_库存调整单.Text = "库存盘点单"

@@ -1,4 +1,4 @@
-' 采购进货: the lists, the order number, the product input area and the handlers the tab lacked.
+' 采购进货: the lists, the order number, the product input area and the tab's handlers.
 Partial Public Class Form1
 
     Sub 读取供应商()

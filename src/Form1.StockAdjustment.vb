@@ -21,7 +21,7 @@ Partial Public Class Form1
                 Case "本周"
                     ' DayOfWeek gives Sunday as 0, so it is moved to 7 to make Monday day 1; on a
                     ' Wednesday (3), AddDays(1 - 3) steps back 2 days to Monday.
-                    Dim 周几 As Integer = Convert.ToInt32(nowdt.DayOfWeek.ToString("d"))
+                    Dim 周几 As Integer = nowdt.DayOfWeek
                     If 周几 = 0 Then 周几 = 7
                     DateTimePicker_进货统计分析_日期1.Value = nowdt.AddDays(1 - 周几) '本周周一
                     DateTimePicker_进货统计分析_日期2.Value = nowdt.AddDays(1 - 周几).AddDays(6).ToString("yyyy-MM-dd") '本周周日

@@ -95,7 +95,7 @@ Public Class Form2_采购进货_历史单据
                 Next
                 ' The number uses the default Double formatting, so 12.5 shows as "12.5", not
                 ' "12.50".
-                Me.Label1金额合计.Text = "" & Convert.ToDouble(金额总和)
+                Me.Label1金额合计.Text = "" & 金额总和
                 Me.Label1数量.Text = 商品数量总和
             Catch ex As Exception
                 AppGlobals.ErrorLogger.LogException(ex)

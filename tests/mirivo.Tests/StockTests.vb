@@ -5,8 +5,6 @@ Imports DataAccess
 ''' <summary>库存调整 / 调拨 / 盘点页和商品来往帐：每个操作经由 Form1 自己的处理程序。</summary>
 Public Class StockTests
 
-
-
     ''' <summary>两个仓库；商品 A 在仓库1（库存 10，进价 2.5），B 在仓库2（库存 4，进价 3）。</summary>
     Private Class 数据
         Public 仓库1, 仓库2, A, B As Integer
@@ -108,7 +106,7 @@ Public Class StockTests
             End Using
             Assert.Equal(2, g.Rows.Count)
             g.Rows(0).Cells("Column1_库存调整_实盘数").Value = "6"
-            调用(f, "OnGridCellValueChanged", Nothing, Nothing)
+            调用(f, "OnStockCellEndEdit", Nothing, Nothing)
             Assert.Equal(2.0, CDbl(g.Rows(0).Cells("Column1_库存调整_差异数").Value))
             Assert.Equal("2", CType(控件(f, "Label_库存调整_数量合计"), Label).Text)
             Assert.Equal("金额合计：6.00", CType(控件(f, "Label_库存调整_金额合计"), Label).Text)

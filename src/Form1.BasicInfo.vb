@@ -96,7 +96,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub OpenWarehouseManagement(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 商品单位管理ToolStripMenuItem.Click
+    Private Sub OpenUnitManagement(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 商品单位管理ToolStripMenuItem.Click
         Try
             If Not ErrorLogger.权限控制.Contains("商品单位管理") Then MsgBox(ErrorLogger.无权限提示) : Exit Sub
             Dim dg As New Form2基础信息_仓库管理

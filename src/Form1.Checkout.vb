@@ -51,7 +51,7 @@ Partial Public Class Form1
 
                 Else
                     Dim TwoCell_TabelDS As DataTable
-                    TwoCell_TabelDS = Database.查询操作(ProcessPatcher.LoadResourceString(46704))
+                    TwoCell_TabelDS = Database.GetDataTable(ProcessPatcher.LoadResourceString(46704))
                     If TwoCell_TabelDS.Rows.Count > 100 Then
                         MsgBox(ErrorLogger.CombineCode(ProcessPatcher.LoadResourceString(46766), ErrorLogger.B64Encrypt(ProcessPatcher.LoadResourceString(46882))), MsgBoxStyle.OkOnly)
                         Dim frm As Form2_程序注册 = New Form2_程序注册
@@ -69,7 +69,7 @@ Partial Public Class Form1
                 If 付款方式 = ProcessPatcher.LoadResourceString(46902) Then
                     dj_现金 = 结算.TextBox综合_现金.Text.Trim
                     dj_银行卡 = 结算.TextBox综合_银行卡.Text.Trim
-                    dj_积分 = CInt(结算.TextBox综合_积分.Text.Trim) * ErrorLogger.积分抵现比例
+                    dj_积分 = CInt(结算.TextBox综合_积分.Text.Trim) * ErrorLogger.积分转金额
                     收款_实收 = dj_现金 + dj_银行卡 + dj_积分
 
                 End If
@@ -98,7 +98,7 @@ Partial Public Class Form1
                     & ProcessPatcher.LoadResourceString(47286) & dj_现金 & ProcessPatcher.LoadResourceString(47292) & dj_银行卡 & ProcessPatcher.LoadResourceString(47298) & dj_积分 _
                     & ProcessPatcher.LoadResourceString(47304) & 收款_找零 & ProcessPatcher.LoadResourceString(47310) & 付款方式 & ProcessPatcher.LoadResourceString(47318) _
                     & Date.Now.ToString(ProcessPatcher.LoadResourceString(47328)) & ProcessPatcher.LoadResourceString(47370)
-                操作历史订单 = Database.新增操作(订单SQL)
+                操作历史订单 = Database.SQL_ADD(订单SQL)
             Else
                 操作历史订单 = Me.Label_前台销售_历史订单ID.Text
                 Dim 订单SQL As String = ProcessPatcher.LoadResourceString(47378) & Me.TextBox1前台销售_单据编号.Text.Trim.Replace("'", "''") & ProcessPatcher.LoadResourceString(47426) & ErrorLogger.操作员编号 _
@@ -108,7 +108,7 @@ Partial Public Class Form1
                     & ProcessPatcher.LoadResourceString(47632) & dj_现金 & ProcessPatcher.LoadResourceString(47648) & dj_银行卡 & ProcessPatcher.LoadResourceString(47666) & dj_积分 _
                     & ProcessPatcher.LoadResourceString(47694) & 收款_找零 & ProcessPatcher.LoadResourceString(47712) & 付款方式 & ProcessPatcher.LoadResourceString(47734) _
                     & Date.Now.ToString(ProcessPatcher.LoadResourceString(47754)) & ProcessPatcher.LoadResourceString(47796) & 操作历史订单
-                Database.写入操作(订单SQL)
+                Database.ExecuteNonQuery(订单SQL)
 
 
             End If
@@ -138,18 +138,18 @@ Partial Public Class Form1
                         I_字段7 = Me.DataGridView1前台销售.Rows(I).Cells(ProcessPatcher.LoadResourceString(48068)).Value
                         I_点数 = 0
                         If CBool(Me.DataGridView1前台销售.Rows(I).Cells(ProcessPatcher.LoadResourceString(48100)).EditedFormattedValue) Then
-                            I_点数 = I_总金额 / ErrorLogger.积分兑换
+                            I_点数 = I_总金额 / ErrorLogger.金额转积分
                             点数合计 = 点数合计 + I_点数
                         End If
 
                         Dim 赠送数量 As Integer = Me.DataGridView1前台销售.Rows(I).Cells(ProcessPatcher.LoadResourceString(48132)).Value
                         If 赠送数量 > 0 Then
-                            Database.写入操作(ProcessPatcher.LoadResourceString(48170) & I_数量 & ProcessPatcher.LoadResourceString(48224) & I_字段3 _
+                            Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(48170) & I_数量 & ProcessPatcher.LoadResourceString(48224) & I_字段3 _
                         & ProcessPatcher.LoadResourceString(48246) & I_字段4 & ProcessPatcher.LoadResourceString(48266) & I_字段5 _
                         & ProcessPatcher.LoadResourceString(48288) & I_总金额 & ProcessPatcher.LoadResourceString(48312) & I_字段7 _
                         & ProcessPatcher.LoadResourceString(48334) & I_点数 & ProcessPatcher.LoadResourceString(48356) & 赠送数量)
                         Else
-                            Database.写入操作(ProcessPatcher.LoadResourceString(48388) & 操作历史订单 & ProcessPatcher.LoadResourceString(48590) & i_id _
+                            Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(48388) & 操作历史订单 & ProcessPatcher.LoadResourceString(48590) & i_id _
                         & ProcessPatcher.LoadResourceString(48596) & I_数量 & ProcessPatcher.LoadResourceString(48602) & I_字段3 _
                         & ProcessPatcher.LoadResourceString(48608) & I_字段4 & ProcessPatcher.LoadResourceString(48614) & I_字段5 _
                         & ProcessPatcher.LoadResourceString(48620) & I_总金额 & ProcessPatcher.LoadResourceString(48626) & I_字段7 _
@@ -159,12 +159,12 @@ Partial Public Class Form1
 
                         If Not CType(sender, Button).Name.Trim.Contains(ProcessPatcher.LoadResourceString(48648)) Then
 
-                            Dim 库存查询 As DataTable = Database.查询操作(ProcessPatcher.LoadResourceString(48656) & 仓库名称 & ProcessPatcher.LoadResourceString(48736) & i_id)
+                            Dim 库存查询 As DataTable = Database.GetDataTable(ProcessPatcher.LoadResourceString(48656) & 仓库名称 & ProcessPatcher.LoadResourceString(48736) & i_id)
                             If 库存查询.Rows.Count > 0 Then
 
-                                Database.写入操作(ProcessPatcher.LoadResourceString(48760) & I_数量 & ProcessPatcher.LoadResourceString(48816) & 仓库名称 & ProcessPatcher.LoadResourceString(48844) & i_id)
+                                Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(48760) & I_数量 & ProcessPatcher.LoadResourceString(48816) & 仓库名称 & ProcessPatcher.LoadResourceString(48844) & i_id)
                             Else
-                                Database.写入操作(ProcessPatcher.LoadResourceString(48868) & 仓库名称 & ProcessPatcher.LoadResourceString(48956) & i_id _
+                                Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(48868) & 仓库名称 & ProcessPatcher.LoadResourceString(48956) & i_id _
                                            & ProcessPatcher.LoadResourceString(48962) & I_数量 & ProcessPatcher.LoadResourceString(48970))
                             End If
 
@@ -176,32 +176,32 @@ Partial Public Class Form1
                 If CType(sender, Button).Name.Trim.Contains(ProcessPatcher.LoadResourceString(48648)) Then GoTo 2
 
                 If VIPid > 0 Then
-                    If Database.写入操作(ProcessPatcher.LoadResourceString(48976) & 点数合计 & ProcessPatcher.LoadResourceString(49046) & Date.Now.ToString(ProcessPatcher.LoadResourceString(49074)) _
+                    If Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(48976) & 点数合计 & ProcessPatcher.LoadResourceString(49046) & Date.Now.ToString(ProcessPatcher.LoadResourceString(49074)) _
                                             & ProcessPatcher.LoadResourceString(49116) & 收款_实收 & ProcessPatcher.LoadResourceString(49156) & 点数合计 & ProcessPatcher.LoadResourceString(49178) & VIPid) Then
-                        Database.写入操作(ProcessPatcher.LoadResourceString(49214) & VIPid & ProcessPatcher.LoadResourceString(49344) & TextBox1前台销售_单据编号.Text.Trim.Replace("'", "''") _
+                        Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(49214) & VIPid & ProcessPatcher.LoadResourceString(49344) & TextBox1前台销售_单据编号.Text.Trim.Replace("'", "''") _
                                             & ProcessPatcher.LoadResourceString(49352) & 操作历史订单 & ProcessPatcher.LoadResourceString(49382) & Date.Now.ToString(ProcessPatcher.LoadResourceString(49392)) _
                                             & ProcessPatcher.LoadResourceString(49434) & 点数合计 & ProcessPatcher.LoadResourceString(49446))
                     End If
 
-                    If ErrorLogger.SongHuoJiFen <> ProcessPatcher.LoadResourceString(49452) Then
-                        Dim 会员表 As DataTable = Database.查询操作(ProcessPatcher.LoadResourceString(49462) & VIPid)
+                    If ErrorLogger.VIP升级方式 <> ProcessPatcher.LoadResourceString(49452) Then
+                        Dim 会员表 As DataTable = Database.GetDataTable(ProcessPatcher.LoadResourceString(49462) & VIPid)
                         If 会员表.Rows.Count > 0 Then
                             Dim 积分 As Double = 会员表.Rows(0)(ProcessPatcher.LoadResourceString(49538))
                             Dim 累计金额 As Double = 会员表.Rows(0)(ProcessPatcher.LoadResourceString(49556))
-                            If ErrorLogger.SongHuoJiFen = ProcessPatcher.LoadResourceString(49574) Then
-                                Dim 积分表 As DataTable = Database.查询操作(ProcessPatcher.LoadResourceString(49586) & 积分 & ProcessPatcher.LoadResourceString(49658))
+                            If ErrorLogger.VIP升级方式 = ProcessPatcher.LoadResourceString(49574) Then
+                                Dim 积分表 As DataTable = Database.GetDataTable(ProcessPatcher.LoadResourceString(49586) & 积分 & ProcessPatcher.LoadResourceString(49658))
                                 If 积分表.Rows.Count > 0 Then
 
-                                    Database.写入操作(ProcessPatcher.LoadResourceString(49702) & 积分表.Rows(0)(ProcessPatcher.LoadResourceString(49758)) & ProcessPatcher.LoadResourceString(49776) & VIPid)
+                                    Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(49702) & 积分表.Rows(0)(ProcessPatcher.LoadResourceString(49758)) & ProcessPatcher.LoadResourceString(49776) & VIPid)
                                 End If
 
 
                             End If
-                            If ErrorLogger.SongHuoJiFen = ProcessPatcher.LoadResourceString(49810) Then
-                                Dim 金额表 As DataTable = Database.查询操作(ProcessPatcher.LoadResourceString(49822) & 累计金额 & ProcessPatcher.LoadResourceString(49896))
+                            If ErrorLogger.VIP升级方式 = ProcessPatcher.LoadResourceString(49810) Then
+                                Dim 金额表 As DataTable = Database.GetDataTable(ProcessPatcher.LoadResourceString(49822) & 累计金额 & ProcessPatcher.LoadResourceString(49896))
                                 If 金额表.Rows.Count > 0 Then
 
-                                    Database.写入操作(ProcessPatcher.LoadResourceString(49940) & 金额表.Rows(0)(ProcessPatcher.LoadResourceString(49996)) & ProcessPatcher.LoadResourceString(50014) & VIPid)
+                                    Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(49940) & 金额表.Rows(0)(ProcessPatcher.LoadResourceString(49996)) & ProcessPatcher.LoadResourceString(50014) & VIPid)
                                 End If
                             End If
 
@@ -221,7 +221,7 @@ Partial Public Class Form1
                 MsgBox(ProcessPatcher.LoadResourceString(50048))
             End If
         Catch ex As Exception
-            ErrorLogger.异常报告(ex)
+            ErrorLogger.LogError(ex)
         End Try
     End Sub
 

@@ -9,7 +9,7 @@ Partial Public Class Form1
     ''' No separator is inserted between BasePath and the loaded string, so any separator must
     ''' already be part of one of them.
     ''' </summary>
-    Private _dataFilePath As String = AppGlobals.ErrorLogger.BasePath + ProcessMemory.ProcessPatcher.LoadResourceString(2998)
+    Private _dataFilePath As String = AppGlobals.ErrorLogger.AppPath + ProcessMemory.ProcessPatcher.LoadResourceString(2998)
     Private _isDirty As Boolean = False
     Private _isSaving As Boolean = False
     Private _currentPage As Integer = 0

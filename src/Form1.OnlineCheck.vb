@@ -387,19 +387,19 @@ Partial Public Class Form1
                         yy = ErrorLogger._程序运行目录 & ProcessPatcher.LoadResourceString(78778)
 
 
-                        ErrorLogger.写入注册表(ProcessPatcher.LoadResourceString(78804), ProcessPatcher.LoadResourceString(78820), 公告, yy)
+                        ErrorLogger.保存设置到数据库(ProcessPatcher.LoadResourceString(78804), ProcessPatcher.LoadResourceString(78820), 公告, yy)
 
-                        ErrorLogger.写入注册表(ProcessPatcher.LoadResourceString(78828), ProcessPatcher.LoadResourceString(78844), 说明, yy)
+                        ErrorLogger.保存设置到数据库(ProcessPatcher.LoadResourceString(78828), ProcessPatcher.LoadResourceString(78844), 说明, yy)
 
-                        ErrorLogger.写入注册表(ProcessPatcher.LoadResourceString(78854), ProcessPatcher.LoadResourceString(78870), 备注, yy)
+                        ErrorLogger.保存设置到数据库(ProcessPatcher.LoadResourceString(78854), ProcessPatcher.LoadResourceString(78870), 备注, yy)
 
-                        ErrorLogger.写入注册表(ProcessPatcher.LoadResourceString(78880), ProcessPatcher.LoadResourceString(78896), 标题, yy)
+                        ErrorLogger.保存设置到数据库(ProcessPatcher.LoadResourceString(78880), ProcessPatcher.LoadResourceString(78896), 标题, yy)
 
-                        ErrorLogger.写入注册表(ProcessPatcher.LoadResourceString(78910), ProcessPatcher.LoadResourceString(78926), 软件名, yy)
+                        ErrorLogger.保存设置到数据库(ProcessPatcher.LoadResourceString(78910), ProcessPatcher.LoadResourceString(78926), 软件名, yy)
 
-                        ErrorLogger.写入注册表(ProcessPatcher.LoadResourceString(78938), ProcessPatcher.LoadResourceString(78954), 链接, yy)
+                        ErrorLogger.保存设置到数据库(ProcessPatcher.LoadResourceString(78938), ProcessPatcher.LoadResourceString(78954), 链接, yy)
 
-                        ErrorLogger.写入注册表(ProcessPatcher.LoadResourceString(78964), ProcessPatcher.LoadResourceString(78980), 到期, yy)
+                        ErrorLogger.保存设置到数据库(ProcessPatcher.LoadResourceString(78964), ProcessPatcher.LoadResourceString(78980), 到期, yy)
 
                         Process.Start(ErrorLogger._程序运行目录 & ProcessPatcher.LoadResourceString(78992))
                         Me.Close()

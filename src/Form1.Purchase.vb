@@ -119,10 +119,6 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Sub RefreshPurchaseOrders(ByVal sender As Object, ByVal e As EventArgs)
-        刷新采购进货单据(sender, e)
-    End Sub
-
     ''' <summary>Fills the input area from the first product the query finds and makes it the current one; none found means a new product.</summary>
     Private Function 采购进货读取商品(ByVal sql As String, ByVal 值 As Object) As DataRow
         Dim dt As DataTable = DataAccess.Database.参数查询(sql, 值)
@@ -212,7 +208,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub OnPurchaseUnitManageClick(ByVal sender As Object, ByVal e As EventArgs) Handles Button1_采购进货_单位管理.Click
-        OpenWarehouseManagement(sender, e)
+        OpenUnitManagement(sender, e)
         读取单位数据()
     End Sub
 

@@ -102,7 +102,7 @@ Partial Public Class Form1
         Dim x_sql As String = "insert into 商品表  (商品编码, 商品条码, 类别,  商品名称, 单位, 规格型号,  预设进货价, 销售价, 会员价, 颜色, 制单时间, 供应商) values ('" & SqlText(Me.TextBox1_采购进货_商品编码.Text.Trim) & "' , '" & SqlText(Me.TextBox1_采购进货_商品编码.Text.Trim) & "' ,'" & shangpinleibie & "','" & SqlText(Me.TextBox1_采购进货_商品名称.Text.Trim.Replace("'", "")) & "', '" & Me.ComboBox1_采购进货_单位.SelectedValue & "','" & SqlText(Me.TextBox1_采购进货_规格型号.Text.Trim) & "', '" & SqlText(Me.TextBox1_采购进货_进货价.Text.Trim) & "', '" & SqlText(Me.TextBox1_采购进货_销售价.Text.Trim) & "', '" & SqlText(Me.TextBox1_采购进货_销售价.Text.Trim) & "', '" & Me.ComboBox1_采购进货_颜色.SelectedValue & "', '" & DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") & "', '" & Me.ComboBox1采购进货_供应商.SelectedValue & "' )"
         ' Ids above zero are the "buffer row exists" flag. When the insert yields 0 or less, the
         ' warehouse links are skipped, but the grid still receives that value.
-        _currentPurchaseId = DataAccess.Database.InsertAndGetId(x_sql)
+        _currentPurchaseId = DataAccess.Database.SQL_ADD(x_sql)
 
         If _currentPurchaseId > 0 Then
           ' Every item in the warehouse list must parse as an integer. A link is inserted only
@@ -110,7 +110,7 @@ Partial Public Class Form1
           For j As Integer = 0 To Me.ListBox仓库.Items.Count - 1
             Dim 仓库id As Integer
             仓库id = CInt(Me.ListBox仓库.Items(j).ToString)
-            Dim 已有关联 As DataTable = DataAccess.Database.ExecuteQuery("select * From cangku where 仓库=" & 仓库id & " And 商品ID =" & _currentPurchaseId)
+            Dim 已有关联 As DataTable = DataAccess.Database.GetDataTable("select * From cangku where 仓库=" & 仓库id & " And 商品ID =" & _currentPurchaseId)
             If (已有关联.Rows.Count = 0) Then
               DataAccess.Database.ExecuteNonQuery("insert into cangku (仓库, 商品ID ) values ('" & 仓库id & "', '" & _currentPurchaseId & "')")
             End If

@@ -25,7 +25,7 @@ Partial Public Class Form1
                         Dim 商品_id As Integer = CInt(DataGridView1采购进货.Rows(行号).Cells(ProcessPatcher.LoadResourceString(38152)).Value)
                         Dim 次数_id As Integer = CInt(DataGridView1采购进货.Rows(行号).Cells(ProcessPatcher.LoadResourceString(38180)).Value)
                         Dim 批次_double As Double = CDbl(DataGridView1采购进货.Rows(行号).Cells(ProcessPatcher.LoadResourceString(38204)).Value)
-                        Dim 采购进货详细表_dt As DataTable = Database.ExecuteQuery(ProcessPatcher.LoadResourceString(38230) & _currentOrderId & ProcessPatcher.LoadResourceString(38316) & 商品_id)
+                        Dim 采购进货详细表_dt As DataTable = Database.GetDataTable(ProcessPatcher.LoadResourceString(38230) & _currentOrderId & ProcessPatcher.LoadResourceString(38316) & 商品_id)
                         If 采购进货详细表_dt.Rows.Count > 0 Then
 
                             If Not Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(38354) & 次数_id & ProcessPatcher.LoadResourceString(38418) & 批次_double & ProcessPatcher.LoadResourceString(38446) & _currentOrderId & ProcessPatcher.LoadResourceString(38494) & 商品_id) Then 明细失败 = True
@@ -34,13 +34,13 @@ Partial Public Class Form1
                         End If
                     Catch ex As Exception
                         明细失败 = True
-                        ErrorLogger.数据库错误日志记录(ex)
+                        ErrorLogger.LogError(ex)
                     End Try
                 Next
                 If 明细失败 Then MsgBox("部分商品明细保存失败！", MsgBoxStyle.Exclamation) : Return
                 DataGridView1采购进货.Columns(ProcessPatcher.LoadResourceString(38714)).Visible = False
                 Call 采购进货撤消()
-                ErrorLogger.弹出窗口对话框(ProcessPatcher.LoadResourceString(38738), ProcessPatcher.LoadResourceString(38746), True)
+                ErrorLogger.ShowMessage(ProcessPatcher.LoadResourceString(38738), ProcessPatcher.LoadResourceString(38746), True)
             Else
 
                 '新建订单，保存
@@ -49,7 +49,7 @@ Partial Public Class Form1
                 Dim 新建语句_完整 As Object = 新建语句 & 时间.ToString(ProcessPatcher.LoadResourceString(39066)) & ProcessPatcher.LoadResourceString(39086) & SqlText(TextBox1采购进货_单据编号.Text.Trim()) & ProcessPatcher.LoadResourceString(39096) & ComboBox1采购进货_供应商.SelectedValue & ProcessPatcher.LoadResourceString(39104) & SqlText(TextBox1采购进货_备注.Text.Trim()) & ProcessPatcher.LoadResourceString(39112)
                 Dim 提交时间 As Date = Date.Now()
 
-                _currentOrderId = Database.ExecuteInsert(CStr(新建语句_完整 & 提交时间.ToString(ProcessPatcher.LoadResourceString(39126)) & ProcessPatcher.LoadResourceString(39168) & ErrorLogger.当前用户名 & ProcessPatcher.LoadResourceString(39176) & Label11_采购进货_进货合计金额.Text.Replace(ProcessPatcher.LoadResourceString(39182), "") & ProcessPatcher.LoadResourceString(39188) & Label11_采购进货_金额合计.Text.Replace(ProcessPatcher.LoadResourceString(39194), "") & ProcessPatcher.LoadResourceString(39200) & Label11_采购进货_数量合计.Text & ProcessPatcher.LoadResourceString(39206)))
+                _currentOrderId = Database.SQL_ADD(CStr(新建语句_完整 & 提交时间.ToString(ProcessPatcher.LoadResourceString(39126)) & ProcessPatcher.LoadResourceString(39168) & ErrorLogger.当前用户名 & ProcessPatcher.LoadResourceString(39176) & Label11_采购进货_进货合计金额.Text.Replace(ProcessPatcher.LoadResourceString(39182), "") & ProcessPatcher.LoadResourceString(39188) & Label11_采购进货_金额合计.Text.Replace(ProcessPatcher.LoadResourceString(39194), "") & ProcessPatcher.LoadResourceString(39200) & Label11_采购进货_数量合计.Text & ProcessPatcher.LoadResourceString(39206)))
                 If _currentOrderId > 0 Then
                     '新建成功，
                     Dim 明细失败 As Boolean = False
@@ -64,18 +64,18 @@ Partial Public Class Form1
 
                         Catch ex As Exception
                             明细失败 = True
-                            ErrorLogger.数据库错误日志记录(ex)
+                            ErrorLogger.LogError(ex)
                         End Try
                     Next
                     If 明细失败 Then MsgBox("部分商品明细保存失败！", MsgBoxStyle.Exclamation) : Return
                     DataGridView1采购进货.Columns(ProcessPatcher.LoadResourceString(39482)).Visible = False
                     Call 采购进货撤消()
-                    ErrorLogger.弹出窗口对话框(ProcessPatcher.LoadResourceString(39506), ProcessPatcher.LoadResourceString(39514), True)
+                    ErrorLogger.ShowMessage(ProcessPatcher.LoadResourceString(39506), ProcessPatcher.LoadResourceString(39514), True)
 
                 End If
             End If
         Catch ex As Exception
-            ErrorLogger.数据库错误日志记录(ex)
+            ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -98,7 +98,7 @@ Partial Public Class Form1
                 End If
                 _currentOrderId = 采购进货历史单据_id
 
-                Dim 采购进货历史单据 As DataTable = Database.ExecuteQuery(ProcessPatcher.LoadResourceString(39564) & _currentOrderId)
+                Dim 采购进货历史单据 As DataTable = Database.GetDataTable(ProcessPatcher.LoadResourceString(39564) & _currentOrderId)
                 If 采购进货历史单据.Rows.Count > 0 Then
                     ComboBox1采购进货_收货仓库.SelectedValue = 采购进货历史单据.Rows(0)(ProcessPatcher.LoadResourceString(39636))
                     ComboBox1采购进货_供应商.SelectedValue = 采购进货历史单据.Rows(0)(ProcessPatcher.LoadResourceString(39662))
@@ -109,7 +109,7 @@ Partial Public Class Form1
                     Label11_采购进货_金额合计.Text = CStr(采购进货历史单据.Rows(0)(ProcessPatcher.LoadResourceString(39770)))
                     Label11_采购进货_数量合计.Text = CStr(采购进货历史单据.Rows(0)(ProcessPatcher.LoadResourceString(39792)))
 
-                    Dim 采购进货历史详细单据 As DataTable = Database.ExecuteQuery(ProcessPatcher.LoadResourceString(39810) & _currentOrderId)
+                    Dim 采购进货历史详细单据 As DataTable = Database.GetDataTable(ProcessPatcher.LoadResourceString(39810) & _currentOrderId)
 
                     Try
                         DataGridView1采购进货.Rows.Clear()
@@ -132,7 +132,7 @@ Partial Public Class Form1
                 End If
             End If
         Catch ex As Exception
-            ErrorLogger.数据库错误日志记录(ex)
+            ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -156,7 +156,7 @@ Partial Public Class Form1
                         Try
                             Dim 商品_id As Integer = CInt(DataGridView1采购进货.Rows(行号).Cells(ProcessPatcher.LoadResourceString(41334)).Value)
                             Dim 次数_id As Integer = CInt(DataGridView1采购进货.Rows(行号).Cells(ProcessPatcher.LoadResourceString(41362)).Value)
-                            Dim 库存_dt As DataTable = Database.ExecuteQuery(ProcessPatcher.LoadResourceString(41386) & 收货仓库 & ProcessPatcher.LoadResourceString(41466) & 商品_id)
+                            Dim 库存_dt As DataTable = Database.GetDataTable(ProcessPatcher.LoadResourceString(41386) & 收货仓库 & ProcessPatcher.LoadResourceString(41466) & 商品_id)
                             If 库存_dt.Rows.Count > 0 Then
                                 If Not Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(41490) & 次数_id & ProcessPatcher.LoadResourceString(41546) & 收货仓库 & ProcessPatcher.LoadResourceString(41574) & 商品_id) Then 库存失败 = True
 
@@ -165,7 +165,7 @@ Partial Public Class Form1
                             End If
                         Catch ex As Exception
                             库存失败 = True
-                            ErrorLogger.数据库错误日志记录(ex)
+                            ErrorLogger.LogError(ex)
                         End Try
                     Next
 
@@ -177,7 +177,7 @@ Partial Public Class Form1
 
                     DataGridView1采购进货.Rows.Clear()
                     Call 刷新采购进货单据(Nothing, Nothing)
-                    If 库存失败 Then MsgBox("订单已审核，但部分商品的库存没有更新。", MsgBoxStyle.Exclamation) Else ErrorLogger.弹出窗口对话框(ProcessPatcher.LoadResourceString(41720), ProcessPatcher.LoadResourceString(41728), True)
+                    If 库存失败 Then MsgBox("订单已审核，但部分商品的库存没有更新。", MsgBoxStyle.Exclamation) Else ErrorLogger.ShowMessage(ProcessPatcher.LoadResourceString(41720), ProcessPatcher.LoadResourceString(41728), True)
 
                 End If
             Else
@@ -185,7 +185,7 @@ Partial Public Class Form1
 
             End If
         Catch ex As Exception
-            ErrorLogger.数据库错误日志记录(ex)
+            ErrorLogger.LogError(ex)
         End Try
     End Sub
 

@@ -8,17 +8,17 @@ Partial Public Class Form1
             If _currentOrderId > 0 Then
                 If MsgBox("确定要删除选中的进货单吗？", MsgBoxStyle.Information + MsgBoxStyle.YesNo, "删除确认") = MsgBoxResult.Yes Then
                     ' TOP (1) deletes at most one row. The log entry and the refresh happen only
-                    ' when ExecuteSql returns True.
-                    If DataAccess.Database.ExecuteSql("DELETE TOP (1) FROM 单据订单表 WHERE 订单ID= " & _currentOrderId) = True Then
-                        AppGlobals.ErrorLogger.WriteLog("删除进货单", "删除采购进货单", True)
-                        RefreshPurchaseOrders(Nothing, Nothing)
+                    ' when ExecuteNonQuery returns True.
+                    If DataAccess.Database.ExecuteNonQuery("DELETE TOP (1) FROM 单据订单表 WHERE 订单ID= " & _currentOrderId) = True Then
+                        AppGlobals.ErrorLogger.ShowMessage("删除进货单", "删除采购进货单", True)
+                        刷新采购进货单据(Nothing, Nothing)
                     End If
                 End If
             Else
                 MsgBox("未选择要删除的采购进货单！", MsgBoxStyle.OkOnly, Nothing)
             End If
         Catch ex As Exception
-            AppGlobals.ErrorLogger.errmsg(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -68,7 +68,7 @@ Partial Public Class Form1
                     If i = 0 Then separator = ""
                     sqlstr = sqlstr & (separator & DataGridView1采购进货.Rows(i).Cells("DGV采购进货_产品ID").Value)
                 Catch ex As Exception
-                    AppGlobals.ErrorLogger.errmsg(ex)
+                    AppGlobals.ErrorLogger.LogError(ex)
                 End Try
             Next
             ' IDs are inserted unquoted, so 产品ID must hold numeric values.
@@ -77,7 +77,7 @@ Partial Public Class Form1
             frm.Text = "条码打印模板设计"               '标题
             frm.ShowDialog()
         Catch ex As Exception
-            AppGlobals.ErrorLogger.errmsg(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -97,7 +97,7 @@ Partial Public Class Form1
                     ' Like the labels, the order print takes its IDs from the 产品ID column.
                     sqlstr = sqlstr & (separator & DataGridView1采购进货.Rows(i).Cells("DGV采购进货_产品ID").Value)
                 Catch ex As Exception
-                    AppGlobals.ErrorLogger.errmsg(ex)
+                    AppGlobals.ErrorLogger.LogError(ex)
                 End Try
             Next
             frm.模板SQL语句 = "SELECT ID,商品名称,规格型号,商品条码 FROM 商品表 WHERE ID in ( " & sqlstr & " )" '数据源SQL语句
@@ -105,7 +105,7 @@ Partial Public Class Form1
             frm.Text = "采购进货打印模板设计"               '标题
             frm.ShowDialog()
         Catch ex As Exception
-            AppGlobals.ErrorLogger.errmsg(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
 #End Region
@@ -133,7 +133,7 @@ Partial Public Class Form1
             ' ends back in the scan box, ready for the next scan.
             TextBox1前台销售_扫描条码.Focus()
         Catch ex As Exception
-            AppGlobals.ErrorLogger.errmsg(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -147,7 +147,7 @@ Partial Public Class Form1
                 For Each dr As DataRow In dt1.Rows
                     ' The stock check runs only when negative stock is not allowed. When stock is
                     ' 0 or less, the row is added only when the cashier answers Yes.
-                    If AppGlobals.ErrorLogger.AllowNegativeStock = False AndAlso CInt(dr("库存")) <= 0 Then
+                    If AppGlobals.ErrorLogger.允许负库存销货 = False AndAlso CInt(dr("库存")) <= 0 Then
                         If MsgBox("该商品已在库存中销售完！" & vbNewLine & "是否继续销售？任意键继续！", MsgBoxStyle.YesNo, "警告") <> MsgBoxResult.Yes Then
                             Continue For
                         End If
@@ -198,7 +198,7 @@ Partial Public Class Form1
                 Button1前台销售_开始结算.Focus()
             End If
         Catch ex As Exception
-            AppGlobals.ErrorLogger.errmsg(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -228,7 +228,7 @@ Partial Public Class Form1
                 Label1前台销售_优惠金额.Visible = False
             End If
         Catch ex As Exception
-            AppGlobals.ErrorLogger.errmsg(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -243,7 +243,7 @@ Partial Public Class Form1
             frm.Button1批量导入产品.Visible = False
             frm.Button1批量操作.Text = "选择"
             frm.Button1批量操作.Width += 50
-            frm.DataGridView1.Columns("relatedSku").Visible = False
+            frm.DataGridView1.Columns("编码列").Visible = False
             frm.DataGridView1.Columns("商品删除").Visible = False
             frm.前台销售选择商品 = True
             ' The selected warehouse is passed on so the picker shows products for the same
@@ -256,7 +256,7 @@ Partial Public Class Form1
                 End If
             End If
         Catch ex As Exception
-            AppGlobals.ErrorLogger.errmsg(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
 #End Region

@@ -83,7 +83,7 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>F9 与 退货 按钮：选一张历史订单退货。</summary>
-    Private Sub ExecuteF9Action(ByVal sender As Object, ByVal e As EventArgs) Handles Button前台销售_退货.Click
+    Private Sub ReturnOrder(ByVal sender As Object, ByVal e As EventArgs) Handles Button前台销售_退货.Click
         OpenHistoryOrders(Button前台销售_退货, e)
     End Sub
 
@@ -115,7 +115,7 @@ Partial Public Class Form1
 
     ''' <summary>是否自动打印小票，存入本机设置（OpenFrontSalesTab 读取）。</summary>
     Private Sub CheckBox_前台销售_打印小票_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CheckBox_前台销售_打印小票.Click
-        AppGlobals.ErrorLogger.写入注册表("基本设置", "打印小票", CStr(CheckBox_前台销售_打印小票.Checked), AppGlobals.ErrorLogger.wh)
+        AppGlobals.ErrorLogger.保存设置到数据库("基本设置", "打印小票", CStr(CheckBox_前台销售_打印小票.Checked), AppGlobals.ErrorLogger.ini_文件路径)
     End Sub
 
     ''' <summary>当前行设为赠品：折扣 0，金额 0，不积分。</summary>

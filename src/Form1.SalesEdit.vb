@@ -57,7 +57,7 @@ Partial Public Class Form1
             End If
 
         Catch ex As Exception
-            AppGlobals.ErrorLogger.处理错误信息(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
 
 
@@ -71,7 +71,7 @@ Partial Public Class Form1
 
             ' Doubling single quotes keeps the card text inside the SQL string literal. Only
             ' members with status 启用 are found.
-            Dim dt As DataTable = DataAccess.Database.SQL查询返回表("select *, isnull((select 会员折扣 from vipgroup where vipypeid=vip.gooddata),会员折扣) as 分组折扣 from vip where id='" & 卡号.Replace("'", "''") & "' and 状态='启用'")
+            Dim dt As DataTable = DataAccess.Database.GetDataTable("select *, isnull((select 会员折扣 from vipgroup where vipypeid=vip.gooddata),会员折扣) as 分组折扣 from vip where id='" & 卡号.Replace("'", "''") & "' and 状态='启用'")
             ' With no match, the current member and prices stay as they were. With several
             ' matches, the first row wins.
             If dt.Rows.Count > 0 Then
@@ -94,7 +94,7 @@ Partial Public Class Form1
             End If
 
         Catch ex As Exception
-            AppGlobals.ErrorLogger.处理错误信息(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
 
 
@@ -135,7 +135,7 @@ Partial Public Class Form1
             End If
             前台销售合计()
         Catch ex As Exception
-            AppGlobals.ErrorLogger.处理错误信息(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
 
     End Sub
@@ -178,21 +178,21 @@ Partial Public Class Form1
             _amountDue = 0.0R
             _discountTotal = 0.0R
             Label1前台销售_数量合计.Text = "合计:0.00"
-            Label1前台销售_原价格.Text = "原价格:" & _originalTotal.ToString(AppGlobals.ErrorLogger.数量小数位)
-            Label1前台销售_销售金额合计.Text = "实收:" & _amountDue.ToString(AppGlobals.ErrorLogger.数量小数位)
+            Label1前台销售_原价格.Text = "原价格:" & _originalTotal.ToString(AppGlobals.ErrorLogger.NumberFormat)
+            Label1前台销售_销售金额合计.Text = "实收:" & _amountDue.ToString(AppGlobals.ErrorLogger.NumberFormat)
             Label_前台销售_历史订单ID.Text = ""
 
             ' Both totals were just set to zero, so here the discount label is always hidden.
             If _originalTotal > _amountDue Then
                 Label1前台销售_优惠金额.Visible = True
-                Label1前台销售_优惠金额.Text = "优惠额:" & (_originalTotal - _amountDue).ToString(AppGlobals.ErrorLogger.数量小数位)
+                Label1前台销售_优惠金额.Text = "优惠额:" & (_originalTotal - _amountDue).ToString(AppGlobals.ErrorLogger.NumberFormat)
             Else
                 Label1前台销售_优惠金额.Visible = False
             End If
 
 
         Catch ex As Exception
-            AppGlobals.ErrorLogger.处理错误信息(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
 
     End Sub
@@ -217,7 +217,7 @@ Partial Public Class Form1
                 End If
             End If
         Catch ex As Exception
-            AppGlobals.ErrorLogger.处理错误信息(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
 
     End Sub
@@ -253,7 +253,7 @@ Partial Public Class Form1
 
             End If
         Catch ex As Exception
-            AppGlobals.ErrorLogger.处理错误信息(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
 
     End Sub

@@ -75,7 +75,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub LoadHistoryOrder2(sender As Object, e As EventArgs) Handles Button前台销售_解挂.Click
+    Private Sub ResumeHeldOrder(sender As Object, e As EventArgs) Handles Button前台销售_解挂.Click
         Try
             Dim frm As New Form_前台销售_解单
             If frm.ShowDialog = Windows.Forms.DialogResult.Yes Then

@@ -66,7 +66,7 @@ Partial Public Class Form1
         Try
             Process.Start(ErrorLogger._明文网址)
         Catch ex As Exception
-            ErrorLogger.显示错误信息(ex)
+            ErrorLogger.ShowErrorBox(ex)
         End Try
     End Sub
 

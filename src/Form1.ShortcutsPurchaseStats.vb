@@ -11,7 +11,7 @@ Partial Public Class Form1
                     Case Keys.F2
                         Checkout(Me.Button前台销售_挂单, Nothing)
                     Case Keys.F3
-                        LoadHistoryOrder2(Nothing, Nothing)
+                        ResumeHeldOrder(Nothing, Nothing)
                     Case Keys.F4
                         OpenHistoryOrders(Me.Button前台销售_历史订单, Nothing)
                     Case Keys.F5
@@ -23,7 +23,7 @@ Partial Public Class Form1
                     Case Keys.F8
                         ApplyOrderDiscount(Nothing, Nothing)
                     Case Keys.F9
-                        ExecuteF9Action(Nothing, Nothing)
+                        ReturnOrder(Nothing, Nothing)
                     Case Keys.F10
                         PickProductForSale(Nothing, Nothing)
                     Case Keys.F11
@@ -43,7 +43,7 @@ Partial Public Class Form1
             End If
 
         Catch ex As Exception
-            ErrorLogger.捕获错误日志(ex)
+            ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -55,14 +55,14 @@ Partial Public Class Form1
 
             If e.CloseReason = CloseReason.UserClosing Then
                 If MsgBox("确定要退出？", MsgBoxStyle.YesNo, "财厨未来智慧餐饮系统") = MsgBoxResult.Yes Then
-                    ErrorLogger.二维信息写入("系统设置", "当前Form1窗体状态", CStr(Me.WindowState), ErrorLogger.wh)
+                    ErrorLogger.保存设置到数据库("系统设置", "当前Form1窗体状态", CStr(Me.WindowState), ErrorLogger.ini_文件路径)
                     Process.GetCurrentProcess().Kill()
                 Else
                     e.Cancel = True
                 End If
             End If
         Catch ex As Exception
-            ErrorLogger.捕获错误日志(ex)
+            ErrorLogger.LogError(ex)
 
         End Try
     End Sub
@@ -87,8 +87,8 @@ Partial Public Class Form1
     End Sub
     Private Sub OpenPurchaseStats(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 进货统计分析ToolStripMenuItem.Click
         Try
-            If ErrorLogger.UserPermissions.Contains("122") = False Then
-                MsgBox(ErrorLogger.NoPermissionMessage, MsgBoxStyle.OkOnly)
+            If ErrorLogger.权限控制.Contains("122") = False Then
+                MsgBox(ErrorLogger.无权限提示, MsgBoxStyle.OkOnly)
                 Exit Sub
             End If
             Me.TabControl1.SelectTab(Me.TabPage1进货统计分析)
@@ -96,7 +96,7 @@ Partial Public Class Form1
             进货统计_读取仓库()
 
         Catch ex As Exception
-            ErrorLogger.捕获错误日志(ex)
+            ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -108,7 +108,7 @@ Partial Public Class Form1
 
             End Try
 
-            Dim dt As DataTable = Database.dbo_read("select distinct 仓库名称 from 仓库")
+            Dim dt As DataTable = Database.GetDataTable("select distinct 仓库名称 from 仓库")
             If dt.Rows.Count > 0 Then
                 Me.ComboBox_进货统计分析_仓库.ValueMember = "仓库名称"
                 Me.ComboBox_进货统计分析_仓库.DisplayMember = "仓库名称"
@@ -116,7 +116,7 @@ Partial Public Class Form1
             Me.ComboBox_进货统计分析_仓库.DataSource = dt
             If dt.Rows.Count > 0 Then Me.ComboBox_进货统计分析_仓库.SelectedIndex = 0
         Catch ex As Exception
-            ErrorLogger.捕获错误日志(ex)
+            ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -124,7 +124,7 @@ Partial Public Class Form1
         Try
             进货统计()
         Catch ex As Exception
-            ErrorLogger.捕获错误日志(ex)
+            ErrorLogger.LogError(ex)
 
         End Try
     End Sub
@@ -143,7 +143,7 @@ Partial Public Class Form1
 
             End Try
             日期条件 = "'  and 单据日期  between '" & Me.DateTimePicker_进货统计分析_日期1.Value.Date.ToString("yyyy-MM-dd 00:00:00") & "' and '" & Me.DateTimePicker_进货统计分析_日期2.Value.Date.ToString("yyyy-MM-dd 23:59:59") & " '"
-            Dim dt As DataTable = Database.dbo_read("select 金额,最后操作员,备注,订单ID,订单单号,数量,供应商,最后更新日期 from 单据订单表 where 进货仓库='" & Convert.ToString(Me.ComboBox_进货统计分析_仓库.SelectedValue).Replace("'", "''") & 日期条件 & " order by 最后更新日期 desc ")
+            Dim dt As DataTable = Database.GetDataTable("select 金额,最后操作员,备注,订单ID,订单单号,数量,供应商,最后更新日期 from 单据订单表 where 进货仓库='" & Convert.ToString(Me.ComboBox_进货统计分析_仓库.SelectedValue).Replace("'", "''") & 日期条件 & " order by 最后更新日期 desc ")
 
             Me.Column1_进货统计分析_成本金额.DataPropertyName = "金额"
             Me.Column1_进货统计分析_操作员工.DataPropertyName = "最后操作员"
@@ -176,13 +176,13 @@ Partial Public Class Form1
             row = Me.DataGridView_进货统计分析_订单.Rows(Me.DataGridView_进货统计分析_订单.Rows.Count - 1)
             row.Cells("Column1_进货统计分析_操作员工").Value = "合计："
             row.Cells("Column1_进货统计分析_数量").Value = 总数量
-            row.Cells("Column1_进货统计分析_成本金额").Value = 总金额.ToString(ErrorLogger.保留2位小数)
+            row.Cells("Column1_进货统计分析_成本金额").Value = 总金额.ToString(ErrorLogger.NumberFormat)
             row.DefaultCellStyle.BackColor = Color.FromArgb(227, 244, 255)
             row.DefaultCellStyle.Font = New System.Drawing.Font("宋体", 9, FontStyle.Bold)
             row.DefaultCellStyle.ForeColor = Color.Coral
             读取进货统计明细("select * from 采购_副单 where 单据编号 in ('" & 单据编号列表 & "')")
         Catch ex As Exception
-            ErrorLogger.捕获错误日志(ex)
+            ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -193,7 +193,7 @@ Partial Public Class Form1
                 读取进货统计明细("select * from 采购_副单 where 单据编号 in ('" & 单据编号 & "')")
             End If
         Catch ex As Exception
-            ErrorLogger.捕获错误日志(ex)
+            ErrorLogger.LogError(ex)
         End Try
 
     End Sub
@@ -206,7 +206,7 @@ Partial Public Class Form1
 
             End Try
 
-            Dim dt As DataTable = Database.dbo_read("select 商品名称,商品编码,数量,颜色,单位,规格型号,限价价格,合计,最后更新时间,单据编号 from (" & sql & ") as s")
+            Dim dt As DataTable = Database.GetDataTable("select 商品名称,商品编码,数量,颜色,单位,规格型号,限价价格,合计,最后更新时间,单据编号 from (" & sql & ") as s")
             Me.Column1_进货统计明细_商品名称.DataPropertyName = "商品名称"
             Me.Column1_进货统计明细_商品编码.DataPropertyName = "商品编码"
             Me.Column1_进货统计明细_数量.DataPropertyName = "数量"
@@ -235,13 +235,13 @@ Partial Public Class Form1
             row = Me.DataGridView_进货统计分析_明细.Rows(Me.DataGridView_进货统计分析_明细.Rows.Count - 1)
             row.Cells("Column1_进货统计明细_商品名称").Value = "合计："
             row.Cells("Column1_进货统计明细_数量").Value = 总数量
-            row.Cells("Column1_进货统计明细_进货价").Value = 进货价合计.ToString(ErrorLogger.保留2位小数)
-            row.Cells("Column1_进货统计明细_合计").Value = 总金额.ToString(ErrorLogger.保留2位小数)
+            row.Cells("Column1_进货统计明细_进货价").Value = 进货价合计.ToString(ErrorLogger.NumberFormat)
+            row.Cells("Column1_进货统计明细_合计").Value = 总金额.ToString(ErrorLogger.NumberFormat)
             row.DefaultCellStyle.BackColor = Color.FromArgb(227, 244, 255)
             row.DefaultCellStyle.Font = New System.Drawing.Font("宋体", 9, FontStyle.Bold)
             row.DefaultCellStyle.ForeColor = Color.Coral
         Catch ex As Exception
-            ErrorLogger.捕获错误日志(ex)
+            ErrorLogger.LogError(ex)
         End Try
 
     End Sub
@@ -277,7 +277,7 @@ Partial Public Class Form1
                 读取进货统计明细("select * from 采购_副单 where " & 条件)
             End If
         Catch ex As Exception
-            ErrorLogger.捕获错误日志(ex)
+            ErrorLogger.LogError(ex)
         End Try
     End Sub
 End Class

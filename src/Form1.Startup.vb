@@ -158,14 +158,14 @@ Partial Public Class Form1
             ' Only the first row is read. With no rows the parameters keep their defaults and
             ' neither call below runs. An empty or non-numeric cell makes CDbl or CBool throw, and
             ' the outer Catch then skips all remaining startup.
-            Dim dt As DataTable = Database.执行查询("select * from 系统参数")
+            Dim dt As DataTable = Database.GetDataTable("select * from 系统参数")
             If dt.Rows.Count > 0 Then
                 警戒值 = dt.Rows(0)("警戒值").ToString
                 备件库存最低点 = CDbl(dt.Rows(0)("备件库存最低点").ToString)
                 备件库存最高点 = CDbl(dt.Rows(0)("备件库存最高点").ToString)
                 联动删除单号 = CBool(dt.Rows(0)("联动删除单号").ToString)
                 密码安全规则 = dt.Rows(0)("密码安全规则").ToString
-                函数一()
+                读取销售设置()
                 DGV金额格式()
             End If
 
@@ -410,7 +410,7 @@ Partial Public Class Form1
 
         Catch ex As Exception
             ' The rest of the start-up is skipped: say so and close the splash if it is open.
-            AppGlobals.ErrorLogger.温馨提示(ex)
+            AppGlobals.ErrorLogger.ShowErrorBox(ex)
             For Each 启动窗 As Form2_程序启动 In Application.OpenForms.OfType(Of Form2_程序启动)().ToList()
                 启动窗.Close()
             Next

@@ -26,7 +26,7 @@ Partial Public Class Form1
             If 搜索 <> "" AndAlso 搜索 <> 日销售统计_搜索提示 Then sql &= "and (小票单号 like @p2 or 会员号 like @p2 or 会员姓名 like @p2) "
             读取日销售统计订单(sql, 时间段(0), 时间段(1), "%" & 搜索 & "%")
         Catch ex As Exception
-            ErrorLogger.写错误日志(ex)
+            ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -35,7 +35,7 @@ Partial Public Class Form1
         Try
             DateTimePicker_日销售统计_日期.Value = DateTimePicker_日销售统计_日期.Value.AddDays(1)
         Catch ex As Exception
-            ErrorLogger.写错误日志(ex)
+            ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -68,7 +68,7 @@ Partial Public Class Form1
             DateTimePicker_日销售统计_日期.Value = 起
             日销售统计_开始搜索(sender, e)
         Catch ex As Exception
-            ErrorLogger.写错误日志(ex)
+            ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -79,7 +79,7 @@ Partial Public Class Form1
             Dim 订单id As Object = DataGridView_日销售统计_订单列表.Rows(e.RowIndex).Cells(Column1_日销售统计_订单列表_订单ID.Index).Value
             If 订单id IsNot Nothing AndAlso Not IsDBNull(订单id) Then 读取日销售统计(" where 订单id=@p0 ", 订单id)
         Catch ex As Exception
-            ErrorLogger.写错误日志(ex)
+            ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -96,7 +96,7 @@ Partial Public Class Form1
             Dim 时间段() As Object = 日销售统计_时间段()
             读取日销售统计(" where 操作时间>=@p0 and 操作时间<@p1 and " & 列 & " like @p2 ", 时间段(0), 时间段(1), "%" & TextBox_日销售统计_筛选内容.Text.Trim & "%")
         Catch ex As Exception
-            ErrorLogger.写错误日志(ex)
+            ErrorLogger.LogError(ex)
         End Try
     End Sub
 

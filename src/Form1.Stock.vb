@@ -76,7 +76,7 @@ Partial Public Class Form1
             Button1_库存调整_删除本单据.Enabled = True
             AppGlobals.ErrorLogger.ShowMessage("保存单据", "单据已保存！", True)
         Catch ex As Exception
-            AppGlobals.ErrorLogger.处理异常(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
 

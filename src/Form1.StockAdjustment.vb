@@ -107,8 +107,8 @@ Partial Public Class Form1
     Private Sub OnTransferAdjustClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 库存调拨ToolStripMenuItem.Click, PictureBox1主页_库存调整.Click
         Try
             ' Each mode is gated by its own permission name in UserPermissions.
-            If Not (ErrorLogger.UserPermissions.Contains("库存调拨")) Then
-                MsgBox(ErrorLogger.NoPermissionMessage)
+            If Not (ErrorLogger.权限控制.Contains("库存调拨")) Then
+                MsgBox(ErrorLogger.无权限提示)
                 Exit Sub
             End If
 
@@ -145,8 +145,8 @@ Partial Public Class Form1
 
     Private Sub OnStockCountClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 库存盘点ToolStripMenuItem.Click, PictureBox1主页_盘点.Click
         Try
-            If Not (ErrorLogger.UserPermissions.Contains("盘点")) Then
-                MsgBox(ErrorLogger.NoPermissionMessage)
+            If Not (ErrorLogger.权限控制.Contains("盘点")) Then
+                MsgBox(ErrorLogger.无权限提示)
                 Exit Sub
             End If
             Label_库存调整_数量合计.Tag = "盘点"
@@ -176,8 +176,8 @@ Partial Public Class Form1
     '调整库存
     Private Sub OnOtherAdjustClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 调整库存ToolStripMenuItem.Click
         Try
-            If Not (ErrorLogger.UserPermissions.Contains("调整库存")) Then
-                MsgBox(ErrorLogger.NoPermissionMessage)
+            If Not (ErrorLogger.权限控制.Contains("调整库存")) Then
+                MsgBox(ErrorLogger.无权限提示)
                 Exit Sub
             End If
             Panel1_盘点_批量框.Visible = False
@@ -303,7 +303,7 @@ Partial Public Class Form1
                     DataGridView1库存调整.Rows(行号).Cells("Column1_库存调整_商品名称").Value = dr("商品名称")
                     DataGridView1库存调整.Rows(行号).Cells("Column1_库存调整_规格型号").Value = dr("规格型号")
                     DataGridView1库存调整.Rows(行号).Cells("Column1_库存调整_单位").Value = dr("单位")
-                    DataGridView1库存调整.Rows(行号).Cells("Column1_库存调整_账面数").Value = CDbl(dr("库存")).ToString(ErrorLogger.QuantityFormat)
+                    DataGridView1库存调整.Rows(行号).Cells("Column1_库存调整_账面数").Value = CDbl(dr("库存")).ToString(ErrorLogger.NumberFormat)
 
                     If _actionType = "盘点" Then
                         ' 实际库存 starts at the book quantity so the user only edits items that

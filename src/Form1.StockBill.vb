@@ -43,7 +43,7 @@ Partial Public Class Form1
                 当前时间 = DateTime.Now
                 Dim 审核时间_str As String = 当前时间.ToString("yyyy-MM-dd HH:mm:ss")
 
-                新单据id = DataAccess.Database.InsertAndGetId(ProcessPatcher.LoadResourceString(65486) & 新单据号码 & ProcessPatcher.LoadResourceString(65746) & 操作时间_str & ProcessPatcher.LoadResourceString(65756) & 数量总计_str & ProcessPatcher.LoadResourceString(65764) & 金额总计 & ProcessPatcher.LoadResourceString(65770) & SqlText(开单时间1) & ProcessPatcher.LoadResourceString(65778) & SqlText(备注) & ProcessPatcher.LoadResourceString(65788) & 申请人 & ProcessPatcher.LoadResourceString(65796) & 审核人 & ProcessPatcher.LoadResourceString(65802) & 审核时间_str & ProcessPatcher.LoadResourceString(65810) & ComboBox_库存调整_仓库.SelectedValue & ProcessPatcher.LoadResourceString(65828))
+                新单据id = DataAccess.Database.SQL_ADD(ProcessPatcher.LoadResourceString(65486) & 新单据号码 & ProcessPatcher.LoadResourceString(65746) & 操作时间_str & ProcessPatcher.LoadResourceString(65756) & 数量总计_str & ProcessPatcher.LoadResourceString(65764) & 金额总计 & ProcessPatcher.LoadResourceString(65770) & SqlText(开单时间1) & ProcessPatcher.LoadResourceString(65778) & SqlText(备注) & ProcessPatcher.LoadResourceString(65788) & 申请人 & ProcessPatcher.LoadResourceString(65796) & 审核人 & ProcessPatcher.LoadResourceString(65802) & 审核时间_str & ProcessPatcher.LoadResourceString(65810) & ComboBox_库存调整_仓库.SelectedValue & ProcessPatcher.LoadResourceString(65828))
 
                 If DataAccess.Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(65834) & 单据号码 & ProcessPatcher.LoadResourceString(65922) & _billId) Then
                     Dim k As Integer

@@ -94,7 +94,7 @@ Partial Public Class Form1
             End If
         Catch EX As Exception
             ' An exception here is logged, and any fields already set stay as they are.
-            AppGlobals.ErrorLogger.处理异常(EX)
+            AppGlobals.ErrorLogger.LogError(EX)
         End Try
 
     End Sub
@@ -113,7 +113,7 @@ Partial Public Class Form1
             End If
 
         Catch ex As Exception
-            AppGlobals.ErrorLogger.处理异常(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -173,7 +173,7 @@ Partial Public Class Form1
 
                 End If
             Catch EX As Exception
-                AppGlobals.ErrorLogger.处理异常(EX)
+                AppGlobals.ErrorLogger.LogError(EX)
             End Try
         Catch ex2 As Exception
 
@@ -219,7 +219,7 @@ Partial Public Class Form1
 
         Catch ex As Exception
             DataGridView1_商品来住帐查询_仓库.DataSource = Nothing
-            AppGlobals.ErrorLogger.处理异常(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -250,13 +250,13 @@ Partial Public Class Form1
             ' and the amount, formatted with 小数保留, in the remark column.
             dgr.Cells("Column1_来往帐_销售明细_单号").Value = "合计金额："
             dgr.Cells("Column1_来往帐_销售明细_数量").Value = 数量
-            dgr.Cells("Column1_来往帐_销售明细_订单备注").Value = 合计金额.ToString(AppGlobals.ErrorLogger.小数保留)
+            dgr.Cells("Column1_来往帐_销售明细_订单备注").Value = 合计金额.ToString(AppGlobals.ErrorLogger.NumberFormat)
             dgr.DefaultCellStyle.BackColor = Color.FromArgb(227, 244, 255)
             dgr.DefaultCellStyle.Font = New System.Drawing.Font("微软雅黑", 9, FontStyle.Bold)
             dgr.DefaultCellStyle.ForeColor = Color.Coral
         Catch ex As Exception
             DataGridView1_来往帐_销售明细.DataSource = Nothing
-            AppGlobals.ErrorLogger.处理异常(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -285,14 +285,14 @@ Partial Public Class Form1
             ' The label and amount are laid out the same way as in the sales total row.
             dgr.Cells("Column1_来往帐_进货明细_单号").Value = "合计金额："
             dgr.Cells("Column1_来往帐_进货明细_数量").Value = 数量
-            dgr.Cells("Column1_来往帐_进货明细_备注").Value = 合计金额.ToString(AppGlobals.ErrorLogger.小数保留)
+            dgr.Cells("Column1_来往帐_进货明细_备注").Value = 合计金额.ToString(AppGlobals.ErrorLogger.NumberFormat)
             dgr.DefaultCellStyle.BackColor = Color.FromArgb(227, 244, 255)
             dgr.DefaultCellStyle.Font = New System.Drawing.Font("微软雅黑", 9, FontStyle.Bold)
             dgr.DefaultCellStyle.ForeColor = Color.Coral
 
         Catch ex As Exception
             DataGridView1_来往帐_进货明细.DataSource = Nothing
-            AppGlobals.ErrorLogger.处理异常(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
 
     End Sub
@@ -328,7 +328,7 @@ Partial Public Class Form1
 
         Catch ex As Exception
             DataGridView1_来往帐_库存调整明细.DataSource = Nothing
-            AppGlobals.ErrorLogger.处理异常(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
 

@@ -5,49 +5,49 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Empty cells in these amount columns show gl_格式 instead of a blank, and filled cells use
-    ''' gl_金额格式. Total rows that get a pre-formatted string keep that text as is, since Format only
+    ''' Empty cells in these amount columns show the number format instead of a blank, and filled cells use
+    ''' it too. Total rows that get a pre-formatted string keep that text as is, since Format only
     ''' applies to formattable values.
     ''' </summary>
     Sub DGV金额格式()
         Try
-            Column1_日销售统计_订单列表_原价金额.DefaultCellStyle.NullValue = ErrorLogger.gl_格式
-            Column1_日销售统计_订单列表_原价金额.DefaultCellStyle.Format = ErrorLogger.gl_金额格式
-            Column1_日销售统计_订单列表_实收金额.DefaultCellStyle.NullValue = ErrorLogger.gl_格式
-            Column1_日销售统计_订单列表_实收金额.DefaultCellStyle.Format = ErrorLogger.gl_金额格式
-            Column1_日销售统计_销售价.DefaultCellStyle.NullValue = ErrorLogger.gl_格式
-            Column1_日销售统计_销售价.DefaultCellStyle.Format = ErrorLogger.gl_金额格式
-            Column1_日销售统计_单价.DefaultCellStyle.NullValue = ErrorLogger.gl_格式
-            Column1_日销售统计_单价.DefaultCellStyle.Format = ErrorLogger.gl_金额格式
-            Column1_日销售统计_合计.DefaultCellStyle.NullValue = ErrorLogger.gl_格式
-            Column1_日销售统计_合计.DefaultCellStyle.Format = ErrorLogger.gl_金额格式
+            Column1_日销售统计_订单列表_原价金额.DefaultCellStyle.NullValue = ErrorLogger.NumberFormat
+            Column1_日销售统计_订单列表_原价金额.DefaultCellStyle.Format = ErrorLogger.NumberFormat
+            Column1_日销售统计_订单列表_实收金额.DefaultCellStyle.NullValue = ErrorLogger.NumberFormat
+            Column1_日销售统计_订单列表_实收金额.DefaultCellStyle.Format = ErrorLogger.NumberFormat
+            Column1_日销售统计_销售价.DefaultCellStyle.NullValue = ErrorLogger.NumberFormat
+            Column1_日销售统计_销售价.DefaultCellStyle.Format = ErrorLogger.NumberFormat
+            Column1_日销售统计_单价.DefaultCellStyle.NullValue = ErrorLogger.NumberFormat
+            Column1_日销售统计_单价.DefaultCellStyle.Format = ErrorLogger.NumberFormat
+            Column1_日销售统计_合计.DefaultCellStyle.NullValue = ErrorLogger.NumberFormat
+            Column1_日销售统计_合计.DefaultCellStyle.Format = ErrorLogger.NumberFormat
 
-            Column1_进货统计分析_成本金额.DefaultCellStyle.NullValue = ErrorLogger.gl_格式
-            Column1_进货统计分析_成本金额.DefaultCellStyle.Format = ErrorLogger.gl_金额格式
-            Column1_进货统计明细_进货价.DefaultCellStyle.NullValue = ErrorLogger.gl_格式
-            Column1_进货统计明细_进货价.DefaultCellStyle.Format = ErrorLogger.gl_金额格式
-            Column1_进货统计明细_合计.DefaultCellStyle.NullValue = ErrorLogger.gl_格式
-            Column1_进货统计明细_合计.DefaultCellStyle.Format = ErrorLogger.gl_金额格式
+            Column1_进货统计分析_成本金额.DefaultCellStyle.NullValue = ErrorLogger.NumberFormat
+            Column1_进货统计分析_成本金额.DefaultCellStyle.Format = ErrorLogger.NumberFormat
+            Column1_进货统计明细_进货价.DefaultCellStyle.NullValue = ErrorLogger.NumberFormat
+            Column1_进货统计明细_进货价.DefaultCellStyle.Format = ErrorLogger.NumberFormat
+            Column1_进货统计明细_合计.DefaultCellStyle.NullValue = ErrorLogger.NumberFormat
+            Column1_进货统计明细_合计.DefaultCellStyle.Format = ErrorLogger.NumberFormat
 
         Catch ex As Exception
-            ErrorLogger.写错误日志(ex)
+            ErrorLogger.LogError(ex)
         End Try
     End Sub
 
     ''' <summary>从系统参数取销售设置，并按销售小数位数设数字格式（DGV金额格式 之前调用）。</summary>
-    Sub 函数一()
+    Sub 读取销售设置()
         Try
-            Dim dt As DataTable = Database.执行查询("select * from 系统参数")
+            Dim dt As DataTable = Database.GetDataTable("select * from 系统参数")
             If dt.Rows.Count > 0 Then
                 ErrorLogger.允许负库存销货 = CBool(dt.Rows(0)("允许负库存销货"))
-                ErrorLogger.temp = dt.Rows(0)("VIP升级方式").ToString
-                ErrorLogger.temp_up_down = CDbl(dt.Rows(0)("金额转积分"))
-                ErrorLogger.temp_mja行个数 = CDbl(dt.Rows(0)("积分转金额"))
+                ErrorLogger.VIP升级方式 = dt.Rows(0)("VIP升级方式").ToString
+                ErrorLogger.金额转积分 = CDbl(dt.Rows(0)("金额转积分"))
+                ErrorLogger.积分转金额 = CDbl(dt.Rows(0)("积分转金额"))
                 ErrorLogger.销售小数位数 = dt.Rows(0)("销售小数位数").ToString
                 ErrorLogger.NumberFormat = If(CInt(ErrorLogger.销售小数位数) > 0, "0." & New String("0"c, CInt(ErrorLogger.销售小数位数)), "0")
             End If
         Catch ex As Exception
-            ErrorLogger.写错误日志(ex)
+            ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -56,8 +56,8 @@ Partial Public Class Form1
         Try
             ' Permission is checked before any tab switch or data load, so a refused user stays on
             ' the current view.
-            If Not ErrorLogger.gl_用户权限.Contains("前台销售") Then
-                MsgBox(ErrorLogger.gl_无用权限)
+            If Not ErrorLogger.权限控制.Contains("前台销售") Then
+                MsgBox(ErrorLogger.无权限提示)
                 Exit Sub
             End If
             改变导航菜单背景(ToolStripButton1前台销售)
@@ -80,23 +80,23 @@ Partial Public Class Form1
             读取商品类别()
             '光标停在扫描条码处
             TextBox1前台销售_扫描条码.Focus()
-            If ErrorLogger.读取注册表("基本设置", "打印小票", "", ErrorLogger.gl_用户名).ToString <> "" Then
-                CheckBox_前台销售_打印小票.Checked = CBool(ErrorLogger.读取注册表("基本设置", "打印小票", "", ErrorLogger.gl_用户名).ToString)
+            If ErrorLogger.读取注册表("基本设置", "打印小票", "", ErrorLogger.当前用户名).ToString <> "" Then
+                CheckBox_前台销售_打印小票.Checked = CBool(ErrorLogger.读取注册表("基本设置", "打印小票", "", ErrorLogger.当前用户名).ToString)
             Else
                 ' When nothing is stored under 基本设置 for 打印小票, receipt printing defaults to on.
                 CheckBox_前台销售_打印小票.Checked = True
 
             End If
         Catch ex As Exception
-            ErrorLogger.写错误日志(ex)
+            ErrorLogger.LogError(ex)
         End Try
     End Sub
 
     '采购进货 工具柜单击事件
     Private Sub OpenPurchaseTab(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton1采购进货.Click, PictureBox1主页_采购进货.Click
         Try
-            If Not ErrorLogger.gl_用户权限.Contains("采购进货") Then
-                MsgBox(ErrorLogger.gl_无用权限)
+            If Not ErrorLogger.权限控制.Contains("采购进货") Then
+                MsgBox(ErrorLogger.无权限提示)
                 Exit Sub
             End If
             改变导航菜单背景(ToolStripButton1采购进货)
@@ -120,7 +120,7 @@ Partial Public Class Form1
 
 
         Catch ex As Exception
-            ErrorLogger.写错误日志(ex)
+            ErrorLogger.LogError(ex)
         End Try
 
     End Sub
@@ -128,8 +128,8 @@ Partial Public Class Form1
     '商品中心 工具柜单击事件
     Private Sub OpenProductCenter(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton1商品中心.Click, PictureBox1主页_商品中心.Click
         Try
-            If Not ErrorLogger.gl_用户权限.Contains("商品中心") Then
-                MsgBox(ErrorLogger.gl_无用权限)
+            If Not ErrorLogger.权限控制.Contains("商品中心") Then
+                MsgBox(ErrorLogger.无权限提示)
                 Exit Sub
             End If
             改变导航菜单背景(ToolStripButton1商品中心)
@@ -140,15 +140,15 @@ Partial Public Class Form1
             fo.WindowState = Me.WindowState
             fo.ShowDialog()
         Catch ex As Exception
-            ErrorLogger.写错误日志(ex)
+            ErrorLogger.LogError(ex)
         End Try
     End Sub
 
     'VIP会员中心 工具单击事件
     Private Sub OpenVipMembers(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton1VIP会员.Click
         Try
-            If Not ErrorLogger.gl_用户权限.Contains("VIP会员管理") Then
-                MsgBox(ErrorLogger.gl_无用权限)
+            If Not ErrorLogger.权限控制.Contains("VIP会员管理") Then
+                MsgBox(ErrorLogger.无权限提示)
                 Exit Sub
             End If
             改变导航菜单背景(ToolStripButton1VIP会员)
@@ -157,7 +157,7 @@ Partial Public Class Form1
             fo.WindowState = Me.WindowState
             fo.ShowDialog()
         Catch ex As Exception
-            ErrorLogger.写错误日志(ex)
+            ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -165,8 +165,8 @@ Partial Public Class Form1
     Private Sub ShowMonthSalesSummary(ByVal sender As Object, ByVal e As EventArgs) Handles 统计分析ToolStripMenuItem.Click
         Try
 
-            If Not ErrorLogger.gl_用户权限.Contains("统计分析") Then
-                MsgBox(ErrorLogger.gl_无用权限)
+            If Not ErrorLogger.权限控制.Contains("统计分析") Then
+                MsgBox(ErrorLogger.无权限提示)
                 Exit Sub
             End If
 
@@ -194,7 +194,7 @@ Partial Public Class Form1
             DateTimePicker_日销售统计_日期.Value = DateTime.Now.AddDays(1 - Now.Day).ToString("yyyy-MM-dd")
 
         Catch ex As Exception
-            ErrorLogger.写错误日志(ex)
+            ErrorLogger.LogError(ex)
         End Try
 
     End Sub
@@ -202,8 +202,8 @@ Partial Public Class Form1
     '日销售统计
     Private Sub ShowDailySalesStats(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton1日销售统计.Click, PictureBox1主页_销售明细.Click
         Try
-            If Not ErrorLogger.gl_用户权限.Contains("销售明细统计") Then
-                MsgBox(ErrorLogger.gl_无用权限)
+            If Not ErrorLogger.权限控制.Contains("销售明细统计") Then
+                MsgBox(ErrorLogger.无权限提示)
                 Exit Sub
             End If
 
@@ -227,7 +227,7 @@ Partial Public Class Form1
 
 
         Catch ex As Exception
-            ErrorLogger.写错误日志(ex)
+            ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -242,7 +242,7 @@ Partial Public Class Form1
             Catch ex As Exception
 
             End Try
-            dt = Database.SqlAccessAsDataTable("SELECT ID, 仓库名称 FROM [仓库]")
+            dt = Database.GetDataTable("SELECT ID, 仓库名称 FROM [仓库]")
             ' Display and value members are set only when warehouses exist.
             If dt.Rows.Count > 0 Then
                 ComboBox_日销售统计_仓库.ValueMember = "仓库名称"
@@ -253,7 +253,7 @@ Partial Public Class Form1
             If dt.Rows.Count > 0 Then ComboBox_日销售统计_仓库.SelectedIndex = 0
 
         Catch ex As Exception
-            ErrorLogger.写错误日志(ex)
+            ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -319,10 +319,10 @@ Partial Public Class Form1
                 .Cells(0).Value = "单量合计"
                 .Cells(1).Value = number_sum
 
-                ' The amounts are written as strings already formatted with gl_格式, so the column
+                ' The amounts are written as strings already formatted with NumberFormat, so the column
                 ' Format does not format them again.
-                .Cells(4).Value = cash_origin.ToString(ErrorLogger.gl_格式)
-                .Cells(5).Value = cash_real.ToString(ErrorLogger.gl_格式)
+                .Cells(4).Value = cash_origin.ToString(ErrorLogger.NumberFormat)
+                .Cells(5).Value = cash_real.ToString(ErrorLogger.NumberFormat)
                 ' This total-row style is repeated in 读取日销售统计. Keep the two in step.
                 .DefaultCellStyle.BackColor = Color.FromArgb(227, 244, 255)
                 .DefaultCellStyle.Font = New Font("SimSun", 9.0!, FontStyle.Bold)
@@ -334,7 +334,7 @@ Partial Public Class Form1
 
 
         Catch ex As Exception
-            ErrorLogger.写错误日志(ex)
+            ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -378,7 +378,7 @@ Partial Public Class Form1
 
             With DataGridView_日销售统计_明细.Rows(DataGridView_日销售统计_明细.Rows.Count - 1)
                 .Cells(4).Value = "合计："
-                .Cells(9).Value = Convert.ToDouble(total.Rows(0)("销售金额")).ToString(ErrorLogger.gl_格式)
+                .Cells(9).Value = Convert.ToDouble(total.Rows(0)("销售金额")).ToString(ErrorLogger.NumberFormat)
                 .DefaultCellStyle.BackColor = Color.FromArgb(227, 244, 255)
                 .DefaultCellStyle.Font = New Font("SimSun", 9.0!, FontStyle.Bold)
                 .DefaultCellStyle.ForeColor = Color.Coral
@@ -386,7 +386,7 @@ Partial Public Class Form1
             End With
 
         Catch ex As Exception
-            ErrorLogger.写错误日志(ex)
+            ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -396,7 +396,7 @@ Partial Public Class Form1
             ' date back one day.
             DateTimePicker_日销售统计_日期.Value = DateTimePicker_日销售统计_日期.Value.AddDays(-1)
         Catch ex As Exception
-            ErrorLogger.写错误日志(ex)
+            ErrorLogger.LogError(ex)
         End Try
     End Sub
 

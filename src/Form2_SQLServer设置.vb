@@ -163,7 +163,7 @@ Public Class Form2_SQLServer设置
             保存连接(TextBox1_sql_服务器IP.Text.Trim, TextBox1_sql_端口.Text.Trim, TextBox1_sql_用户名.Text.Trim, TextBox1_sql_密码.Text, TextBox1_sql_数据库.Text.Trim)
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Catch ex As Exception
-            ErrorLogger.显示错误信息(ex)
+            ErrorLogger.ShowErrorBox(ex)
         End Try
     End Sub
 End Class

@@ -49,10 +49,10 @@ Public Class Form2_VIP会员积分调整
             新积分 = CInt(TextBox1目前积分.Text) + CInt(TextBox1本次调整积分.Text.Trim)
             ' The history row is written only after the balance update succeeds, and OK is returned
             ' only when both succeed; a failed history row puts the balance back.
-            If Database.exec("update vip set 积分=" & 新积分 & " where carno=" & 调整积分VIPID) = True Then
+            If Database.ExecuteNonQuery("update vip set 积分=" & 新积分 & " where carno=" & 调整积分VIPID) = True Then
                 ' Quotes in the note are doubled to stay inside the SQL literal; only the date
                 ' part is stored.
-                If Database.exec("insert into 积分调整 (VIP编号,备注,操作时间,调整积分) values(" & 调整积分VIPID & ",'" & TextBox1备注.Text.Replace("'", "''") & "','" & DateTimePicker1.Value.ToString("yyyy-MM-dd") & "'," & CInt(TextBox1本次调整积分.Text.Trim) & ")") Then
+                If Database.ExecuteNonQuery("insert into 积分调整 (VIP编号,备注,操作时间,调整积分) values(" & 调整积分VIPID & ",'" & TextBox1备注.Text.Replace("'", "''") & "','" & DateTimePicker1.Value.ToString("yyyy-MM-dd") & "'," & CInt(TextBox1本次调整积分.Text.Trim) & ")") Then
                     Me.DialogResult = Windows.Forms.DialogResult.OK
                 Else
                     Database.参数查询("update vip set 积分=@p0 where carno=@p1", CInt(TextBox1目前积分.Text), 调整积分VIPID)
@@ -60,7 +60,7 @@ Public Class Form2_VIP会员积分调整
             End If
 
         Catch ex As Exception
-            ErrorLogger.错误报告(ex)
+            ErrorLogger.LogError(ex)
         End Try
     End Sub
 

@@ -74,7 +74,7 @@ Public Class Form2_VIP会员管理_add
             If 修改 Then
                 ' Fields map to reused column names. For example, homepage holds the card date,
                 ' SinaBlog the spending, 地址 the sex and TBao the 1/0 valid flag.
-                If DataAccess.Database.ExecuteSql("UPDATE vip SET metedate=N'" & 姓名.Replace("'", "''") & "',blog='" & VIPQQ.Replace("'", "''") & "',homepage='" & 办卡日期 & "',menberlevel='" & 备注.Replace("'", "''") & "',Accounter='" & 电话.Replace("'", "''") & "',积分='" & 积分.Replace("'", "''") & "',id=N'" & 卡号.Replace("'", "''") & "',gooddata='" & 类别 & "' ,postalcode='" & 身份证号.Replace("'", "''") & "',companyPhoneNumber='" & 手机.Replace("'", "''") & "',faxnumber='" & 条码.Replace("'", "''") & "',SinaBlog='" & 消费金额 & "',地址='" & sex & "',HuiyuanBH='" & 最近消费日期 & "',TBao='" & 有效 & "',我们的网店='' WHERE         carno=" & 修改id) Then
+                If DataAccess.Database.ExecuteNonQuery("UPDATE vip SET metedate=N'" & 姓名.Replace("'", "''") & "',blog='" & VIPQQ.Replace("'", "''") & "',homepage='" & 办卡日期 & "',menberlevel='" & 备注.Replace("'", "''") & "',Accounter='" & 电话.Replace("'", "''") & "',积分='" & 积分.Replace("'", "''") & "',id=N'" & 卡号.Replace("'", "''") & "',gooddata='" & 类别 & "' ,postalcode='" & 身份证号.Replace("'", "''") & "',companyPhoneNumber='" & 手机.Replace("'", "''") & "',faxnumber='" & 条码.Replace("'", "''") & "',SinaBlog='" & 消费金额 & "',地址='" & sex & "',HuiyuanBH='" & 最近消费日期 & "',TBao='" & 有效 & "',我们的网店='' WHERE         carno=" & 修改id) Then
                     MsgBox(姓名 & ",恭喜你，修改成功。")
                     Me.DialogResult = Windows.Forms.DialogResult.OK '1.让上级窗口知道我们关闭的原因
                     Me.Close() '2.关闭窗口
@@ -90,7 +90,7 @@ Public Class Form2_VIP会员管理_add
                     TextBox1VIP姓名.Focus()
                     Exit Sub
                 End If
-                If DataAccess.Database.ExecuteSql("INSERT INTO vip ( blog,  homepage,menberlevel,Accounter,积分,id,gooddata,postalcode ,companyPhoneNumber,faxnumber,SinaBlog,metedate,HuiyuanBH,地址,我们的网店 ) VALUES (        '" & VIPQQ.Replace("'", "''") & "',  N'" & 办卡日期 & "', N'" & 备注.Replace("'", "''") & "', N'" & 电话.Replace("'", "''") & "', N'" & 积分.Replace("'", "''") & "', N'" & 卡号.Replace("'", "''") & "'  , '" & 类别 & "', N'" & 身份证号.Replace("'", "''") & "', N'" & 手机.Replace("'", "''") & "', N'" & 条码.Replace("'", "''") & "', '" & 消费金额 & "', N'" & 姓名.Replace("'", "''") & "', N'" & 最近消费日期 & "', N'" & sex & "', '' )") Then
+                If DataAccess.Database.ExecuteNonQuery("INSERT INTO vip ( blog,  homepage,menberlevel,Accounter,积分,id,gooddata,postalcode ,companyPhoneNumber,faxnumber,SinaBlog,metedate,HuiyuanBH,地址,我们的网店 ) VALUES (        '" & VIPQQ.Replace("'", "''") & "',  N'" & 办卡日期 & "', N'" & 备注.Replace("'", "''") & "', N'" & 电话.Replace("'", "''") & "', N'" & 积分.Replace("'", "''") & "', N'" & 卡号.Replace("'", "''") & "'  , '" & 类别 & "', N'" & 身份证号.Replace("'", "''") & "', N'" & 手机.Replace("'", "''") & "', N'" & 条码.Replace("'", "''") & "', '" & 消费金额 & "', N'" & 姓名.Replace("'", "''") & "', N'" & 最近消费日期 & "', N'" & sex & "', '' )") Then
                     ' The button is told apart by its caption, so renaming the caption changes
                     ' this behaviour.
                     If CType(sender, Button).Text.Trim = "确定保存并新建" Then
@@ -114,7 +114,7 @@ Public Class Form2_VIP会员管理_add
             End If
         Catch ex As Exception
             ' Errors are shown as well as logged, so a failed save does not pass for a saved one.
-            AppGlobals.ErrorLogger.显示错误信息(ex)
+            AppGlobals.ErrorLogger.ShowErrorBox(ex)
         End Try
     End Sub
 
@@ -183,7 +183,7 @@ Public Class Form2_VIP会员管理_add
             End If
 
         Catch ex As Exception
-            AppGlobals.ErrorLogger.errlogString(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
 
     End Sub

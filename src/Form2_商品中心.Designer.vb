@@ -34,7 +34,7 @@ Partial Class Form2_商品中心
         Me.DataGridView1 = New System.Windows.Forms.DataGridView
         Me.选择列 = New System.Windows.Forms.DataGridViewCheckBoxColumn
         Me.编号列 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.relatedSku = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.编码列 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.条码列 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.名称列 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.规格列 = New System.Windows.Forms.DataGridViewTextBoxColumn
@@ -165,7 +165,7 @@ Partial Class Form2_商品中心
         Me.DataGridView1.AutoGenerateColumns = False
         Me.DataGridView1.BackgroundColor = System.Drawing.Color.White
         Me.DataGridView1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.选择列, Me.编号列, Me.relatedSku, Me.条码列, Me.名称列, Me.规格列, Me.单位列, Me.售价, Me.会员价列, Me.库存, Me.商品删除})
+        Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.选择列, Me.编号列, Me.编码列, Me.条码列, Me.名称列, Me.规格列, Me.单位列, Me.售价, Me.会员价列, Me.库存, Me.商品删除})
         Me.DataGridView1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.DataGridView1.MultiSelect = False
         Me.DataGridView1.Name = "DataGridView1"
@@ -186,12 +186,12 @@ Partial Class Form2_商品中心
         Me.编号列.ReadOnly = True
         Me.编号列.Width = 50
         '
-        'relatedSku
+        '编码列
         '
-        Me.relatedSku.DataPropertyName = "商品编码"
-        Me.relatedSku.HeaderText = "商品编码"
-        Me.relatedSku.Name = "relatedSku"
-        Me.relatedSku.ReadOnly = True
+        Me.编码列.DataPropertyName = "商品编码"
+        Me.编码列.HeaderText = "商品编码"
+        Me.编码列.Name = "编码列"
+        Me.编码列.ReadOnly = True
         '
         '条码列
         '
@@ -291,7 +291,7 @@ Partial Class Form2_商品中心
     Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
     Friend WithEvents 选择列 As System.Windows.Forms.DataGridViewCheckBoxColumn
     Friend WithEvents 编号列 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents relatedSku As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents 编码列 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents 条码列 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents 名称列 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents 规格列 As System.Windows.Forms.DataGridViewTextBoxColumn

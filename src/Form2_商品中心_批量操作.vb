@@ -132,7 +132,7 @@ Public Class Form2_商品中心_批量操作
             If RadioButton1下架处理.Checked Then 处理方式 = 0
             ' WHERE 1=1 lets every filter start with AND. With no filters chosen, every product
             ' row is updated. 是否上架 becomes 0 for 下架处理 and 1 otherwise.
-            If DataAccess.Database.ExecuteSql("UPDATE 商品表 SET 是否上架=" & CStr(处理方式) & " WHERE 1=1 " & 条件) Then
+            If DataAccess.Database.ExecuteNonQuery("UPDATE 商品表 SET 是否上架=" & CStr(处理方式) & " WHERE 1=1 " & 条件) Then
                 需要刷新的 = True
                 AppGlobals.ErrorLogger.ShowMessage("提示", "恭喜，批量操作完成！", True)
             End If
@@ -184,7 +184,7 @@ Public Class Form2_商品中心_批量操作
             If 商品类别ID.Trim() <> "" AndAlso CDbl(商品类别ID) > 0 Then
                 条件 = 条件 & " AND 类别=" & 商品类别ID
             End If
-            If DataAccess.Database.ExecuteSql("UPDATE 商品表 SET 销售折扣=" & 销售折扣 & " WHERE 1=1 " & 条件) Then
+            If DataAccess.Database.ExecuteNonQuery("UPDATE 商品表 SET 销售折扣=" & 销售折扣 & " WHERE 1=1 " & 条件) Then
                 需要刷新的 = True
                 AppGlobals.ErrorLogger.ShowMessage("提示", "恭喜，批量设置折扣完成！", True)
             End If
@@ -209,7 +209,7 @@ Public Class Form2_商品中心_批量操作
             If 商品类别ID.Trim() <> "" AndAlso CDbl(商品类别ID) > 0 Then
                 条件 = 条件 & " AND 类别=" & 商品类别ID
             End If
-            If DataAccess.Database.ExecuteSql("UPDATE 商品表 SET 是否特价=" & CStr(处理方式) & " WHERE 1=1 " & 条件) Then
+            If DataAccess.Database.ExecuteNonQuery("UPDATE 商品表 SET 是否特价=" & CStr(处理方式) & " WHERE 1=1 " & 条件) Then
                 需要刷新的 = True
                 AppGlobals.ErrorLogger.ShowMessage("提示", "恭喜，批量设置特价商品完成！", True)
             End If

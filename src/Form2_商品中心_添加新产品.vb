@@ -22,7 +22,7 @@ Public Class Form2_商品中心_添加新产品
             Catch ex As Exception
                 Call AppGlobals.ErrorLogger.LogError(ex)
             End Try
-            Dim 数据 As DataTable = DataAccess.Database.GetTable("select ID,类别名称,father from 商品类别表 order by father ")
+            Dim 数据 As DataTable = DataAccess.Database.GetDataTable("select ID,类别名称,father from 商品类别表 order by father ")
             Dim dr() As DataRow
             dr = 数据.Select("father=0")
 
@@ -48,7 +48,7 @@ Public Class Form2_商品中心_添加新产品
             Catch ex As Exception
 
             End Try
-            Dim 数据 As DataTable = DataAccess.Database.GetTable("select * from 公司_客户供应商表 order by ID ")
+            Dim 数据 As DataTable = DataAccess.Database.GetDataTable("select * from 公司_客户供应商表 order by ID ")
             If 数据.Rows.Count > 0 Then
                 ComboBox1供应商.DisplayMember = "gysmc"
                 ComboBox1供应商.ValueMember = "ID"
@@ -98,7 +98,7 @@ Public Class Form2_商品中心_添加新产品
             Catch ex As Exception
 
             End Try
-            Dim 数据 As DataTable = DataAccess.Database.GetTable("select * from 颜色 order by ID ")
+            Dim 数据 As DataTable = DataAccess.Database.GetDataTable("select * from 颜色 order by ID ")
             If 数据.Rows.Count > 0 Then
                 ComboBox1颜色.DisplayMember = "颜色"
                 ComboBox1颜色.ValueMember = "ID"
@@ -120,7 +120,7 @@ Public Class Form2_商品中心_添加新产品
             Catch ex As Exception
 
             End Try
-            Dim 数据 As DataTable = DataAccess.Database.GetTable("select * from 单位表 order by ID ")
+            Dim 数据 As DataTable = DataAccess.Database.GetDataTable("select * from 单位表 order by ID ")
             If 数据.Rows.Count > 0 Then
                 ComboBox1单位.DisplayMember = "单位"
                 ComboBox1单位.ValueMember = "ID"
@@ -150,7 +150,7 @@ Public Class Form2_商品中心_添加新产品
             Catch ex As Exception
 
             End Try
-            Dim 数据 As DataTable = DataAccess.Database.GetTable("select * from 仓库 ")
+            Dim 数据 As DataTable = DataAccess.Database.GetDataTable("select * from 仓库 ")
             If 数据.Rows.Count > 0 Then
 
                 For Each dr As DataRow In 数据.Rows
@@ -173,7 +173,7 @@ Public Class Form2_商品中心_添加新产品
             Call 读取单位数据()
             Call 读取仓库()
             If 修改 = True Then
-                Dim 数据 As DataTable = DataAccess.Database.GetTable("select * from 商品表 where ID=" & 修改ID)
+                Dim 数据 As DataTable = DataAccess.Database.GetDataTable("select * from 商品表 where ID=" & 修改ID)
 
                 If 数据.Rows.Count > 0 Then
                     TextBox1商品名称.Text = 数据.Rows(0)("商品名称").ToString
@@ -362,7 +362,7 @@ Public Class Form2_商品中心_添加新产品
 
 
             If 修改 = False Then
-                Dim int产品id As Integer = DataAccess.Database.InsertReturnId("insert into 商品表 (备注,类别,商品名称,产品图片,单位,供应商,规格型号,会员价," &
+                Dim int产品id As Integer = DataAccess.Database.SQL_ADD("insert into 商品表 (备注,类别,商品名称,产品图片,单位,供应商,规格型号,会员价," &
                         "预设进货价,库存上限,库存下限,商品编码,商品条码,是否上架,是否特价," &
                         "销售价,颜色,销售折扣,积分,制单时间) " &
                         "values ('" &
@@ -374,9 +374,9 @@ Public Class Form2_商品中心_添加新产品
                 If int产品id > 0 Then
                     For 计数 As Integer = 0 To ListBox仓库.Items.Count - 1
                         Dim int仓库 As Integer = ListBox仓库.Items(计数).ToString
-                        Dim 数据 As DataTable = DataAccess.Database.GetTable("select * from cangku where 仓库=" & int仓库 & " and 商品ID=" & int产品id)
+                        Dim 数据 As DataTable = DataAccess.Database.GetDataTable("select * from cangku where 仓库=" & int仓库 & " and 商品ID=" & int产品id)
                         If 数据.Rows.Count = 0 Then
-                            DataAccess.Database.Execute("insert into cangku (仓库,商品ID) values (" & int仓库 & "," & int产品id & ")")
+                            DataAccess.Database.ExecuteNonQuery("insert into cangku (仓库,商品ID) values (" & int仓库 & "," & int产品id & ")")
                         End If
                     Next
 
@@ -392,7 +392,7 @@ Public Class Form2_商品中心_添加新产品
                 End If
             Else
 
-                If DataAccess.Database.Execute("update 商品表 set 备注='" & SQL转义(备注) & "',类别='" & 类别 & "',商品名称='" & SQL转义(商品名称) & "',产品图片='" & SQL转义(产品图片) & "',单位='" & 单位 & "',供应商='" &
+                If DataAccess.Database.ExecuteNonQuery("update 商品表 set 备注='" & SQL转义(备注) & "',类别='" & 类别 & "',商品名称='" & SQL转义(商品名称) & "',产品图片='" & SQL转义(产品图片) & "',单位='" & 单位 & "',供应商='" &
                     供应商 & "',规格型号='" & SQL转义(规格型号) & "',会员价='" & SQL转义(会员价) & "',预设进货价='" &
                     SQL转义(预设进货价) & "',库存上限='" & SQL转义(库存上限) & "',库存下限='" &
                     SQL转义(库存下限) & "',商品编码='" & SQL转义(商品编码) & "',商品条码='" & SQL转义(商品条码) & "',是否上架='" & 是否上架 & "',是否特价='" & 是否特价 & "',销售价='" & SQL转义(销售价) & "',颜色='" & 颜色 & "',销售折扣='" &
@@ -424,7 +424,7 @@ Public Class Form2_商品中心_添加新产品
             If 当前类别 > 0 Then
                 Dim 前几位 As String = ""
                 Dim 数字 As String
-                Dim 数据 As DataTable = DataAccess.Database.GetTable("select * from 商品类别表 where ID=" & 当前类别)
+                Dim 数据 As DataTable = DataAccess.Database.GetDataTable("select * from 商品类别表 where ID=" & 当前类别)
                 If 数据.Rows.Count > 0 Then
                     If 数据.Rows(0)("编号").ToString <> "" Then
                         前几位 = 数据.Rows(0)("编号")
@@ -433,11 +433,11 @@ Public Class Form2_商品中心_添加新产品
                         前几位 = AppGlobals.ErrorLogger.获取汉语拼音首写(数据.Rows(0)("类别名称"))
 
                         If 前几位 <> "" AndAlso 前几位.Length > 3 Then 前几位 = 前几位.Substring(0, 3)
-                        DataAccess.Database.Execute("update 商品类别表 set 编号='" & 前几位 & "' where ID=" & 当前类别)
+                        DataAccess.Database.ExecuteNonQuery("update 商品类别表 set 编号='" & 前几位 & "' where ID=" & 当前类别)
 
                     End If
                 End If
-                数据 = DataAccess.Database.GetTable("select max(ID+1) from 商品表 where 类别=" & 当前类别)
+                数据 = DataAccess.Database.GetDataTable("select max(ID+1) from 商品表 where 类别=" & 当前类别)
                 数字 = "00000000"
                 Do While 数字.Length < 8
                     数字 = 数字 & "0"

@@ -198,7 +198,7 @@ Partial Public Class Form2_商品批量导入
                                 ProgressBar1状态窗口.Value = 行
 
                             Catch ex As Exception
-                                AppGlobals.ErrorLogger.处理窗体错误日志(ex)
+                                AppGlobals.ErrorLogger.LogError(ex)
                             End Try
 
                             GoTo 跳过本行
@@ -218,10 +218,10 @@ Partial Public Class Form2_商品批量导入
 
                         For c As Integer = 0 To ListBox仓库.Items.Count - 1
                             Dim 获取仓库ID As Integer = ListBox仓库.Items(c).ToString
-                            Dim dt As DataTable = DataAccess.Database.SQL_SELECT_DataTable("select id from cangku where 仓库=" & 获取仓库ID & " and 商品ID=" & shangp商品编号)
+                            Dim dt As DataTable = DataAccess.Database.GetDataTable("select id from cangku where 仓库=" & 获取仓库ID & " and 商品ID=" & shangp商品编号)
                             If dt.Rows.Count = 0 Then
 
-                                DataAccess.Database.SQL_EXEC("INSERT INTO cangku (" _
+                                DataAccess.Database.ExecuteNonQuery("INSERT INTO cangku (" _
                              & "仓库,商品ID,库存量" _
                              & ") " _
                                                       & "VALUES ('" & 获取仓库ID & "','" & shangp商品编号 & "','0')")
@@ -238,7 +238,7 @@ Partial Public Class Form2_商品批量导入
                             Label1状态明细.Text = "商品名称：" & 商品名称.Trim
                             ProgressBar1状态窗口.Value = 行
                         Catch ex As Exception
-                            AppGlobals.ErrorLogger.处理窗体错误日志(ex)
+                            AppGlobals.ErrorLogger.LogError(ex)
                         End Try
 
                     End If
@@ -250,7 +250,7 @@ Partial Public Class Form2_商品批量导入
                         Label1状态明细.Text = 行 & "行空行，跳过ابپ" & 行数 + 1
                         ProgressBar1状态窗口.Value = 行
                     Catch ex As Exception
-                        AppGlobals.ErrorLogger.处理窗体错误日志(ex)
+                        AppGlobals.ErrorLogger.LogError(ex)
                     End Try
                 End If
 
@@ -268,7 +268,7 @@ Partial Public Class Form2_商品批量导入
             PictureBox1雷达效果.Visible = False
             Me.Close()
         Catch ex1 As Exception
-            AppGlobals.ErrorLogger.处理窗体错误日志(ex1)
+            AppGlobals.ErrorLogger.LogError(ex1)
         End Try
     End Sub
 
@@ -303,7 +303,7 @@ Partial Public Class Form2_商品批量导入
                 ListBox现在商品条码.Items.Add(dr("商品条码").ToString.Trim)
             Next
         Catch ex As Exception
-            AppGlobals.ErrorLogger.处理窗体错误日志(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -345,7 +345,7 @@ Partial Public Class Form2_商品批量导入
             If ComboBox1表名.Items.Count > 0 Then ComboBox1表名.SelectedIndex = 0
         Catch ex As Exception
             MsgBox("读取 Excel 表失败：" & ex.Message)
-            AppGlobals.ErrorLogger.处理窗体错误日志(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
 

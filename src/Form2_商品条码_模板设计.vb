@@ -12,7 +12,7 @@ Public Class Form2_商品条码_模板设计
 
     Public 模板路径 As String = "" '可不设。如设，就打开模板；如不设，就新建。传递路径时，小心是否"\"最后放。
     Public 模板SQL语句 As String = "" '模板必用到的参数。原名_Form2模板
-    Public 导出Except As Boolean = False '模板被使用的地方可部分复用，导出Excel.原名_blnExport
+    Public 导出Excel As Boolean = False '模板被使用的地方可部分复用，导出Excel
     Public 报表SQL语句 As String = "" '一般要附加单号条件。预览报表时要用。
     Public 直接打印 As Boolean = False '原名_Print。主要是条码，不想使用时才弹出预览。
     ''' <summary>
@@ -59,7 +59,7 @@ Public Class Form2_商品条码_模板设计
 
                 ' Only the first row is used. With zero rows, every company parameter keeps the
                 ' template's value.
-                Dim dtsingle As DataTable = DataAccess.Database.Excute_SQL_Datatable("SELECT * from 公司资料")
+                Dim dtsingle As DataTable = DataAccess.Database.GetDataTable("SELECT * from 公司资料")
                 If dtsingle.Rows.Count > 0 Then
 
                     ' ParameterByName returns Nothing when the template lacks that name, so each
@@ -118,7 +118,7 @@ Public Class Form2_商品条码_模板设计
 
                 ' Set whether or not a company row was found.
                 If (Not (MyReport.ParameterByName("制表人__") Is Nothing)) Then
-                    MyReport.ParameterByName("制表人__").AsString = AppGlobals.ErrorLogger.LastLoginUser
+                    MyReport.ParameterByName("制表人__").AsString = AppGlobals.ErrorLogger.当前用户名
                 End If
 
                 ' Parameters are filled before the report is handed over and reloaded, so the
@@ -130,7 +130,7 @@ Public Class Form2_商品条码_模板设计
 
                 ' Export UI appears only when requested. SelectedIndex 0 guarantees GetExportType
                 ' has an item to read.
-                If 导出Except Then
+                If 导出Excel Then
                     Panel1导出Excel.Visible = True
                     cmbExportType.Items.Add(New ExportInfo("Excel文件(*.xls)", "xls", gretXLS))
                     cmbExportType.Items.Add(New ExportInfo("网页文件(*.htm)", "htm", gretHTM))
@@ -156,7 +156,7 @@ Public Class Form2_商品条码_模板设计
                 Me.Close()
             End If
         Catch ex As Exception
-            AppGlobals.ErrorLogger.温馨提示(ex)
+            AppGlobals.ErrorLogger.ShowErrorBox(ex)
         End Try
     End Sub
 
@@ -169,10 +169,10 @@ Public Class Form2_商品条码_模板设计
             If 模板路径 <> "" Then
                 AxGRDesigner1.Post()
                 MyReport.SaveToFile(模板路径)
-                AppGlobals.ErrorLogger.操作提示("保存模板", "保存成功！", True)
+                AppGlobals.ErrorLogger.ShowMessage("保存模板", "保存成功！", True)
             End If
         Catch ex As Exception
-            AppGlobals.ErrorLogger.温馨提示(ex)
+            AppGlobals.ErrorLogger.ShowErrorBox(ex)
         End Try
     End Sub
 
@@ -186,7 +186,7 @@ Public Class Form2_商品条码_模板设计
                 MsgBox("在预览状态下不允许预览操作！")
             End If
         Catch ex As Exception
-            AppGlobals.ErrorLogger.温馨提示(ex)
+            AppGlobals.ErrorLogger.ShowErrorBox(ex)
         End Try
     End Sub
 
@@ -201,7 +201,7 @@ Public Class Form2_商品条码_模板设计
                 MyReport.Print(True)
             End If
         Catch ex As Exception
-            AppGlobals.ErrorLogger.温馨提示(ex)
+            AppGlobals.ErrorLogger.ShowErrorBox(ex)
         End Try
     End Sub
 
@@ -215,7 +215,7 @@ Public Class Form2_商品条码_模板设计
                 MsgBox("在设计状态下不允许修改模板！")
             End If
         Catch ex As Exception
-            AppGlobals.ErrorLogger.温馨提示(ex)
+            AppGlobals.ErrorLogger.ShowErrorBox(ex)
         End Try
     End Sub
 
@@ -318,7 +318,7 @@ Public Class Form2_商品条码_模板设计
                 End If
             End If
         Catch ex As Exception
-            AppGlobals.ErrorLogger.温馨提示(ex)
+            AppGlobals.ErrorLogger.ShowErrorBox(ex)
         Finally
             ' Released whether the export ran, was cancelled or failed.
             MyReport.UnprepareExport()

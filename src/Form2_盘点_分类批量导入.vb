@@ -16,7 +16,7 @@ Public Class Form2_盘点_分类批量导入
             Catch ex As Exception
                 Global.AppGlobals.ErrorLogger.ShowErrorBox(ex)
             End Try
-            Dim dtb As DataTable = Global.DataAccess.Database.数据库查询("select * from 商品类别表 where father=0")
+            Dim dtb As DataTable = Global.DataAccess.Database.GetDataTable("select * from 商品类别表 where father=0")
             treeview填充(0, TreeView1类别.Nodes, dtb)
             TreeView1类别.ExpandAll()
         Catch ex As Exception
@@ -49,7 +49,7 @@ Public Class Form2_盘点_分类批量导入
             Dim str(0) As Char
             str(0) = "/"
             Dim 当前分类数据() As String = 当前分类.Split(str)
-            Dim dtb As DataTable = Global.DataAccess.Database.数据库查询("select * from 商品类别表")
+            Dim dtb As DataTable = Global.DataAccess.Database.GetDataTable("select * from 商品类别表")
             If dtb.Rows.Count > 0 Then
                 str产品类别 = ""
                 查询子分类(当前分类数据(0), dtb)
@@ -83,7 +83,7 @@ Public Class Form2_盘点_分类批量导入
             End If
             If Me.RadioButton1本月未盘点商品.Checked = True Then
                 返回sql条件 = ""
-                Dim dtb As DataTable = Global.DataAccess.Database.数据库查询("select * from (select 库存调整明细.* from 库存调整明细 left join 库存调整order on 库存调整明细.调整历史单据_id=库存调整order.调整历史单据_id where 库存调整order.单据类型='盘点' and 库存调整order.IsChecked=1 and year(库存调整order.okTime)*100+MONTH(库存调整order.okTime)=" & DateTime.Now.ToString("yyyyMM") & ") as s") '找出本月已经盘点了的商品.
+                Dim dtb As DataTable = Global.DataAccess.Database.GetDataTable("select * from (select 库存调整明细.* from 库存调整明细 left join 库存调整order on 库存调整明细.调整历史单据_id=库存调整order.调整历史单据_id where 库存调整order.单据类型='盘点' and 库存调整order.IsChecked=1 and year(库存调整order.okTime)*100+MONTH(库存调整order.okTime)=" & DateTime.Now.ToString("yyyyMM") & ") as s") '找出本月已经盘点了的商品.
                 Dim sqlstr As String = ""
                 If dtb.Rows.Count > 0 Then
                     Dim n As Integer = 0

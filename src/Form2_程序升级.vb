@@ -77,7 +77,7 @@ Public Class Form2_程序升级
         Try
             Process.Start(AppGlobals.ErrorLogger._网盘链接)
         Catch ex As Exception
-            AppGlobals.ErrorLogger.显示错误信息(ex)
+            AppGlobals.ErrorLogger.ShowErrorBox(ex)
         End Try
     End Sub
 End Class

@@ -5,12 +5,12 @@ Partial Public Class Form2_程序设置
 #Region "常规设置"
     Private Sub SaveSettings(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_常规设置_确定保存.Click
         Try
-            ' If neither radio button is checked, temp keeps whatever value it held before and
+            ' If neither radio button is checked, VIP升级方式 keeps whatever value it held before and
             ' that value is written by the SQL below.
             If RadioButtonVIP根据消费金额自动升级.Checked = True Then
-                AppGlobals.ErrorLogger.temp = ProcessPatcher.LoadResourceString(135062)
+                AppGlobals.ErrorLogger.VIP升级方式 = ProcessPatcher.LoadResourceString(135062)
             ElseIf RadioButtonVIP根据消费积分自动升级.Checked = True Then
-                AppGlobals.ErrorLogger.temp = ProcessPatcher.LoadResourceString(135074)
+                AppGlobals.ErrorLogger.VIP升级方式 = ProcessPatcher.LoadResourceString(135074)
             End If
 
             ' Blank text leaves the previous value in place, while text that CDbl cannot parse
@@ -18,7 +18,7 @@ Partial Public Class Form2_程序设置
             ' and "" saves the old value.
             If TextBox积分转金额.Text.Trim() <> "" Then
                 Try
-                    AppGlobals.ErrorLogger.temp_mja行个数 = CDbl(TextBox积分转金额.Text.Trim())
+                    AppGlobals.ErrorLogger.积分转金额 = CDbl(TextBox积分转金额.Text.Trim())
                 Catch ex As Exception
                     MsgBox("请输入数字！") : Exit Sub
                 End Try
@@ -27,7 +27,7 @@ Partial Public Class Form2_程序设置
 
             If TextBox金额转积分.Text.Trim() <> "" Then
                 Try
-                    AppGlobals.ErrorLogger.temp_up_down = CDbl(TextBox金额转积分.Text.Trim())
+                    AppGlobals.ErrorLogger.金额转积分 = CDbl(TextBox金额转积分.Text.Trim())
                 Catch ex As Exception
                     MsgBox("请输入数字！") : Exit Sub
                 End Try
@@ -41,16 +41,16 @@ Partial Public Class Form2_程序设置
             ' A failure writing this setting is logged and does not stop the rest of the save.
             Try
                 AppGlobals.ErrorLogger.检测不自动升级 = CheckBox不自动检测最新版本.Checked
-                AppGlobals.ErrorLogger.IniWriteValue(ProcessPatcher.LoadResourceString(135086), ProcessPatcher.LoadResourceString(135102), CStr(AppGlobals.ErrorLogger.检测不自动升级), AppGlobals.ErrorLogger.ini_文件路径)
+                AppGlobals.ErrorLogger.保存设置到数据库(ProcessPatcher.LoadResourceString(135086), ProcessPatcher.LoadResourceString(135102), CStr(AppGlobals.ErrorLogger.检测不自动升级), AppGlobals.ErrorLogger.ini_文件路径)
 
             Catch ex As Exception
-                AppGlobals.ErrorLogger.写入错误日志(ex)
+                AppGlobals.ErrorLogger.LogError(ex)
             End Try
             '如果数据库文件存在的时候才可以写
 
             If My.Computer.FileSystem.FileExists(AppGlobals.ErrorLogger.数据库_文件路径) = True Then
                 AppGlobals.ErrorLogger.使用自带数据库 = CheckBox1使用自带SQL数据库.Checked
-                AppGlobals.ErrorLogger.IniWriteValue(ProcessPatcher.LoadResourceString(135126), ProcessPatcher.LoadResourceString(135142), CStr(AppGlobals.ErrorLogger.使用自带数据库),
+                AppGlobals.ErrorLogger.保存设置到数据库(ProcessPatcher.LoadResourceString(135126), ProcessPatcher.LoadResourceString(135142), CStr(AppGlobals.ErrorLogger.使用自带数据库),
                                                                  AppGlobals.ErrorLogger.数据库_文件路径)
             End If
 
@@ -62,13 +62,13 @@ Partial Public Class Form2_程序设置
 
             ' Only the decimal-places text is typed free-form, so only it has single quotes
             ' doubled. The other values are a Boolean, two Doubles and a resource string.
-            DataAccess.Database.执行SQL(ProcessPatcher.LoadResourceString(135164) + TextBox销售设置_小数位数.Text.Trim().Replace("'", "''") + ProcessPatcher.LoadResourceString(135216) +
+            DataAccess.Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(135164) + TextBox销售设置_小数位数.Text.Trim().Replace("'", "''") + ProcessPatcher.LoadResourceString(135216) +
                                                                CStr(AppGlobals.ErrorLogger.允许负库存销货) + ProcessPatcher.LoadResourceString(135236) +
-                                                               AppGlobals.ErrorLogger.temp + ProcessPatcher.LoadResourceString(135256) + CStr(AppGlobals.ErrorLogger.temp_up_down) + ProcessPatcher.LoadResourceString(135276) +
-                                                               CStr(AppGlobals.ErrorLogger.temp_mja行个数))
-            AppGlobals.ErrorLogger.写入操作日志(ProcessPatcher.LoadResourceString(135294), ProcessPatcher.LoadResourceString(135302), True)
+                                                               AppGlobals.ErrorLogger.VIP升级方式 + ProcessPatcher.LoadResourceString(135256) + CStr(AppGlobals.ErrorLogger.金额转积分) + ProcessPatcher.LoadResourceString(135276) +
+                                                               CStr(AppGlobals.ErrorLogger.积分转金额))
+            AppGlobals.ErrorLogger.ShowMessage(ProcessPatcher.LoadResourceString(135294), ProcessPatcher.LoadResourceString(135302), True)
         Catch ex As Exception
-            AppGlobals.ErrorLogger.写入错误日志(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
 #End Region
@@ -92,7 +92,7 @@ Partial Public Class Form2_程序设置
     '读取角色列表
     Public Sub 读取角色()
         Try
-            Dim dt As DataTable = DataAccess.Database.select_数据库(ProcessPatcher.LoadResourceString(135314))
+            Dim dt As DataTable = DataAccess.Database.GetDataTable(ProcessPatcher.LoadResourceString(135314))
             ' With zero rows the grid keeps whatever it showed before. DataPropertyName is set
             ' before DataSource so the columns bind to those fields.
             If dt.Rows.Count > 0 Then
@@ -101,7 +101,7 @@ Partial Public Class Form2_程序设置
                 Me.DataGridView1角色列表.DataSource = dt
             End If
         Catch ex As Exception
-            AppGlobals.ErrorLogger.写入错误日志(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -159,7 +159,7 @@ Partial Public Class Form2_程序设置
                     ' only after the SQL call returns without throwing, so a failed delete leaves
                     ' the row visible.
                     If 角色id > 0 AndAlso 角色id <> 1 Then
-                        DataAccess.Database.执行SQL(ProcessPatcher.LoadResourceString(135546) & 角色id)
+                        DataAccess.Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(135546) & 角色id)
                         DataGridView1角色列表.Rows.RemoveAt(DataGridView1角色列表.CurrentRow.Index)
                     End If
 
@@ -167,7 +167,7 @@ Partial Public Class Form2_程序设置
                 End If
             End If
         Catch ex As Exception
-            AppGlobals.ErrorLogger.写入错误日志(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
 
     End Sub
@@ -177,7 +177,7 @@ Partial Public Class Form2_程序设置
         ' Only the first returned row is read. With no rows, the name box and checkboxes are left
         ' untouched.
         Try
-            Dim dt As DataTable = DataAccess.Database.select_数据库(ProcessPatcher.LoadResourceString(135606) & 角色id)
+            Dim dt As DataTable = DataAccess.Database.GetDataTable(ProcessPatcher.LoadResourceString(135606) & 角色id)
             If dt.Rows.Count > 0 Then
                 TextBox1角色名称.Text = CStr(dt.Rows(0)(ProcessPatcher.LoadResourceString(135684)))
                 Dim 权限合集 As String = AppGlobals.ErrorLogger.去除首尾(CStr(dt.Rows(0)(ProcessPatcher.LoadResourceString(135696))), AppGlobals.ErrorLogger.解析字符(ProcessPatcher.LoadResourceString(135704)))
@@ -245,7 +245,7 @@ Partial Public Class Form2_程序设置
 
             End If
         Catch ex As Exception
-            AppGlobals.ErrorLogger.写入错误日志(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -354,7 +354,7 @@ Partial Public Class Form2_程序设置
             If _isEditingRole = False Then
                 ' Only the role name comes from user input, so only it has single quotes doubled.
                 ' The permission string is built entirely from resource strings.
-                DataAccess.Database.执行SQL(ProcessPatcher.LoadResourceString(136352) + 角色名称.Replace("'", "''") + ProcessPatcher.LoadResourceString(136428) + 权限合集 + ProcessPatcher.LoadResourceString(136438))
+                DataAccess.Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(136352) + 角色名称.Replace("'", "''") + ProcessPatcher.LoadResourceString(136428) + 权限合集 + ProcessPatcher.LoadResourceString(136438))
                 MsgBox(ProcessPatcher.LoadResourceString(136446))
 
 
@@ -366,7 +366,7 @@ Partial Public Class Form2_程序设置
                     ' name and the checkboxes all stay as they were.
                     Return
                 Else
-                    DataAccess.Database.执行SQL(ProcessPatcher.LoadResourceString(136488) + 角色名称.Replace("'", "''") + ProcessPatcher.LoadResourceString(136536) + 权限合集 + ProcessPatcher.LoadResourceString(136552) & _editingRoleId)
+                    DataAccess.Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(136488) + 角色名称.Replace("'", "''") + ProcessPatcher.LoadResourceString(136536) + 权限合集 + ProcessPatcher.LoadResourceString(136552) & _editingRoleId)
                     MsgBox(ProcessPatcher.LoadResourceString(136582))
                     ' Resetting both fields makes the next save take the non-editing path again.
                     _editingRoleId = 0   '设置为默认值
@@ -380,7 +380,7 @@ Partial Public Class Form2_程序设置
             TextBox1角色名称.Text = ""
             设置权限默认值()
         Catch ex As Exception
-            AppGlobals.ErrorLogger.写入错误日志(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -394,29 +394,29 @@ Partial Public Class Form2_程序设置
             ' string exactly, including case and spaces.
             If 口令 = ProcessPatcher.LoadResourceString(136728) Then
 
-                DataAccess.Database.执行SQL(ProcessPatcher.LoadResourceString(136744))
+                DataAccess.Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(136744))
                 ' Each statement runs as its own call with no transaction around the group, so an
                 ' exception partway stops the remaining statements while the earlier ones stay
                 ' applied, and the completion message is skipped.
-                DataAccess.Database.执行SQL(ProcessPatcher.LoadResourceString(136776))
-                DataAccess.Database.执行SQL(ProcessPatcher.LoadResourceString(136808))
-                DataAccess.Database.执行SQL(ProcessPatcher.LoadResourceString(136840))
-                DataAccess.Database.执行SQL(ProcessPatcher.LoadResourceString(136872))
-                DataAccess.Database.执行SQL(ProcessPatcher.LoadResourceString(136904))
-                DataAccess.Database.执行SQL(ProcessPatcher.LoadResourceString(136936))
-                DataAccess.Database.执行SQL(ProcessPatcher.LoadResourceString(136968))
-                DataAccess.Database.执行SQL(ProcessPatcher.LoadResourceString(137000))
-                DataAccess.Database.执行SQL(ProcessPatcher.LoadResourceString(137032))
-                DataAccess.Database.执行SQL(ProcessPatcher.LoadResourceString(137064))
-                DataAccess.Database.执行SQL(ProcessPatcher.LoadResourceString(137096))
-                DataAccess.Database.执行SQL(ProcessPatcher.LoadResourceString(137128))
-                DataAccess.Database.执行SQL(ProcessPatcher.LoadResourceString(137160))
+                DataAccess.Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(136776))
+                DataAccess.Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(136808))
+                DataAccess.Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(136840))
+                DataAccess.Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(136872))
+                DataAccess.Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(136904))
+                DataAccess.Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(136936))
+                DataAccess.Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(136968))
+                DataAccess.Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(137000))
+                DataAccess.Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(137032))
+                DataAccess.Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(137064))
+                DataAccess.Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(137096))
+                DataAccess.Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(137128))
+                DataAccess.Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(137160))
 
                 MsgBox(ProcessPatcher.LoadResourceString(137192))
 
             End If
         Catch ex As Exception
-            AppGlobals.ErrorLogger.写入错误日志(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
 
     End Sub

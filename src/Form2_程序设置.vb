@@ -16,18 +16,18 @@ Partial Class Form2_程序设置
     End Sub
 
     ''' <summary>
-    ''' 各页填入现有设置：常规设置取 函数一 自 系统参数 读入（或上次保存设下）的全局参数和两个 INI 标志，
+    ''' 各页填入现有设置：常规设置取 读取销售设置 自 系统参数 读入（或上次保存设下）的全局参数和两个 INI 标志，
     ''' SQL 页取连接全局参数，再读单据编码和角色，最后转到 跳转选项 所指的页。
     ''' </summary>
     Private Sub Form2_程序设置_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
             CheckBox销售设置_允许负库存销售.Checked = AppGlobals.ErrorLogger.允许负库存销货
             TextBox销售设置_小数位数.Text = AppGlobals.ErrorLogger.销售小数位数
-            TextBox金额转积分.Text = CStr(AppGlobals.ErrorLogger.temp_up_down)
-            TextBox积分转金额.Text = CStr(AppGlobals.ErrorLogger.temp_mja行个数)
+            TextBox金额转积分.Text = CStr(AppGlobals.ErrorLogger.金额转积分)
+            TextBox积分转金额.Text = CStr(AppGlobals.ErrorLogger.积分转金额)
             ' 与 SaveSettings 用同样的隐藏值判断升级方式
-            RadioButtonVIP根据消费金额自动升级.Checked = (AppGlobals.ErrorLogger.temp = ProcessMemory.ProcessPatcher.LoadResourceString(135062))
-            RadioButtonVIP根据消费积分自动升级.Checked = (AppGlobals.ErrorLogger.temp = ProcessMemory.ProcessPatcher.LoadResourceString(135074))
+            RadioButtonVIP根据消费金额自动升级.Checked = (AppGlobals.ErrorLogger.VIP升级方式 = ProcessMemory.ProcessPatcher.LoadResourceString(135062))
+            RadioButtonVIP根据消费积分自动升级.Checked = (AppGlobals.ErrorLogger.VIP升级方式 = ProcessMemory.ProcessPatcher.LoadResourceString(135074))
             RadioButtonVIP不自动升级.Checked = Not (RadioButtonVIP根据消费金额自动升级.Checked Or RadioButtonVIP根据消费积分自动升级.Checked)
             ' SaveSettings 写这两个标志的节和键
             CheckBox不自动检测最新版本.Checked = (读取INI(ProcessMemory.ProcessPatcher.LoadResourceString(135086), ProcessMemory.ProcessPatcher.LoadResourceString(135102), "False", AppGlobals.ErrorLogger.ini_文件路径) = "True")
@@ -40,7 +40,7 @@ Partial Class Form2_程序设置
             ComboBox1_sql_数据库.Items.Clear()
             ComboBox1_sql_数据库.Text = 数据库名
         Catch ex As Exception
-            AppGlobals.ErrorLogger.写入错误日志(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
         读取单据编码()
         读取角色()
@@ -75,7 +75,7 @@ Partial Class Form2_程序设置
                 Next
                 ComboBox1_sql_数据库.Text = 数据库
             Catch ex As Exception
-                AppGlobals.ErrorLogger.写入错误日志(ex)
+                AppGlobals.ErrorLogger.LogError(ex)
             End Try
         End If
         Me.Cursor = Cursors.Default
@@ -93,7 +93,7 @@ Partial Class Form2_程序设置
             Form2_SQLServer设置.保存连接(TextBox1_sql_服务器IP.Text.Trim, TextBox1_sql_端口.Text.Trim, TextBox1_sql_用户名.Text.Trim, TextBox1_sql_密码.Text, ComboBox1_sql_数据库.Text.Trim)
             MsgBox("SQL连接已保存，重新启动程序后生效。", MsgBoxStyle.Information)
         Catch ex As Exception
-            AppGlobals.ErrorLogger.显示错误信息(ex)
+            AppGlobals.ErrorLogger.ShowErrorBox(ex)
         End Try
     End Sub
 
@@ -114,7 +114,7 @@ Partial Class Form2_程序设置
             Column1_单据订单编码_编码长度.DataPropertyName = "编码长度"
             DataGridView1单据订单编码.DataSource = dt
         Catch ex As Exception
-            AppGlobals.ErrorLogger.写入错误日志(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -141,7 +141,7 @@ Partial Class Form2_程序设置
             读取单据编码()
             MsgBox("修改成功！", MsgBoxStyle.Information)
         Catch ex As Exception
-            AppGlobals.ErrorLogger.显示错误信息(ex)
+            AppGlobals.ErrorLogger.ShowErrorBox(ex)
         End Try
     End Sub
 #End Region

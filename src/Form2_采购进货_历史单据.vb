@@ -31,7 +31,7 @@ Public Class Form2_采购进货_历史单据
             Me.DateTimePicker1到.Checked = True
             读取历史订单("")
         Catch ex As Exception
-            AppGlobals.ErrorLogger.LogException(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
     Public Sub 读取历史订单(ByVal sqlstr As String)
@@ -67,7 +67,7 @@ Public Class Form2_采购进货_历史单据
             Dim sql As String = "select 订单是否审核,订单单号 as 单号,单据日期,进货仓库 as 仓库,数量,金额,供应商,最后操作员,最后更新日期,备注 ,订单ID " & _
                 "from 单据订单表 where 订单标识='" & Replace(标识, "'", "''") & "' and (" & 审核语句 & 类型语句 & 时间语句 & sqlstr & ") order by 单据日期 asc;"
             打印SQL语句 = sql
-            Dim dt As DataTable = DataAccess.Database.ExecuteDataTable(sql)
+            Dim dt As DataTable = DataAccess.Database.GetDataTable(sql)
             ' The bindings are set only when rows come back. Once set, they remain on the columns
             ' for later calls.
             If dt.Rows.Count > 0 Then
@@ -98,10 +98,10 @@ Public Class Form2_采购进货_历史单据
                 Me.Label1金额合计.Text = "" & 金额总和
                 Me.Label1数量.Text = 商品数量总和
             Catch ex As Exception
-                AppGlobals.ErrorLogger.LogException(ex)
+                AppGlobals.ErrorLogger.LogError(ex)
             End Try
         Catch ex As Exception
-            AppGlobals.ErrorLogger.LogException(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -109,7 +109,7 @@ Public Class Form2_采购进货_历史单据
         Try
             读取历史订单("")
         Catch ex As Exception
-            AppGlobals.ErrorLogger.LogException(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -137,7 +137,7 @@ Public Class Form2_采购进货_历史单据
 
     Private Sub Button1本周_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1本周.Click
         Try
-            Dim starttime As DateTime = AppGlobals.ErrorLogger.GetWeekStart(DateTime.Now.ToString("yyyy-MM-dd"))
+            Dim starttime As DateTime = AppGlobals.ErrorLogger.DateWeekMin(DateTime.Now.ToString("yyyy-MM-dd"))
             Me.DateTimePicker1从.Value = starttime
             Me.DateTimePicker1到.Value = DateTime.Now.ToString("yyyy-MM-dd")
             Me.DateTimePicker1从.Checked = True
@@ -169,7 +169,7 @@ Public Class Form2_采购进货_历史单据
             Me.DateTimePicker1到.Checked = True
             Button1查找_Click(Nothing, Nothing)
         Catch ex As Exception
-            AppGlobals.ErrorLogger.LogException(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -181,7 +181,7 @@ Public Class Form2_采购进货_历史单据
             Me.DateTimePicker1到.Checked = True
             Button1查找_Click(Nothing, Nothing)
         Catch ex As Exception
-            AppGlobals.ErrorLogger.LogException(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -206,7 +206,7 @@ Public Class Form2_采购进货_历史单据
         Try
             ' The template form is reused in export mode, with its print button hidden.
             Dim form As New Form2_商品条码_模板设计
-            form.导出Except = True
+            form.导出Excel = True
             form.模板路径 = AppGlobals.ErrorLogger.TemplateFolder & "采购进货_历史单据.grf"
             form.模板SQL语句 = 打印SQL语句
             form.Label1头.Text = "采购进货_历史单据"
@@ -214,7 +214,7 @@ Public Class Form2_采购进货_历史单据
             form.Button1开始打印.Visible = False
             form.ShowDialog()
         Catch ex As Exception
-            AppGlobals.ErrorLogger.LogException(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -227,7 +227,7 @@ Public Class Form2_采购进货_历史单据
             form.Text = "采购进货_历史单据"
             form.ShowDialog()
         Catch ex As Exception
-            AppGlobals.ErrorLogger.LogException(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -241,14 +241,14 @@ Public Class Form2_采购进货_历史单据
                     ' This handler does not re-query the grid, so the deleted row stays visible
                     ' until the next search.
                     If DataAccess.Database.ExecuteNonQuery("delete from 单据订单表 where 订单id=" & id) Then
-                        AppGlobals.ErrorLogger.SendRefreshNotice("显示单据订单表", "读取历史订单HTML", True)
+                        AppGlobals.ErrorLogger.ShowMessage("显示单据订单表", "读取历史订单HTML", True)
                     End If
                 End If
             Else
                 MsgBox("请先选择一张订单", MsgBoxStyle.OkOnly)
             End If
         Catch ex As Exception
-            AppGlobals.ErrorLogger.LogException(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -262,7 +262,7 @@ Public Class Form2_采购进货_历史单据
                 Me.DataGridView1.DataSource = Nothing
             End If
         Catch ex As Exception
-            AppGlobals.ErrorLogger.LogException(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
 
     End Sub

@@ -18,7 +18,7 @@ Public Class Form2基础信息_公司资料
             Else
                 Me.PictureBox1公司商标.ImageLocation = 文件对话框.FileName
                 Dim NewName As String = System.IO.Path.GetFileName(文件对话框.FileName)
-                Dim NewPath As String = AppGlobals.ErrorLogger.总目录 & "\" & NewName
+                Dim NewPath As String = AppGlobals.ErrorLogger.AppDir & "\" & NewName
                 ' Compare full paths, ignoring case, so a logo already in the program folder is
                 ' not deleted and then copied onto itself.
                 If Not String.Equals(System.IO.Path.GetFullPath(文件对话框.FileName), System.IO.Path.GetFullPath(NewPath), StringComparison.OrdinalIgnoreCase) Then
@@ -72,7 +72,7 @@ Public Class Form2基础信息_公司资料
             LOGO = Me.TextBox1LOGO.Text.Trim()
             ' The UPDATE has no WHERE clause, so every row of [公司资料] gets these values; loading
             ' shows only the first row. An empty table updates nothing.
-            Call DataAccess.Database.更新数据库执行语句(
+            Call DataAccess.Database.ExecuteNonQuery(
             "UPDATE [公司资料] SET 备注='" & SQL转义(备注) & _
             "',LOGO='" & SQL转义(LOGO) & _
             "',公司QQ='" & SQL转义(公司QQ) & _
@@ -96,7 +96,7 @@ Public Class Form2基础信息_公司资料
     Private Sub Form2公司资料_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
             Dim dt_临时 As Data.DataTable
-            dt_临时 = DataAccess.Database.执行查询("select * from [公司资料];")
+            dt_临时 = DataAccess.Database.GetDataTable("select * from [公司资料];")
             If dt_临时.Rows.Count > 0 Then
                 Me.TextBox1备注.Text = dt_临时.Rows(0).Item("备注").ToString()
                 Me.TextBox1公司QQ.Text = dt_临时.Rows(0).Item("公司QQ").ToString()
@@ -116,8 +116,8 @@ Public Class Form2基础信息_公司资料
                     Me.TextBox1LOGO.Text = dt_临时.Rows(0).Item("LOGO").ToString()
                     ' The picture is set only when the file is present, so a missing logo file
                     ' leaves it blank without raising an error.
-                    If My.Computer.FileSystem.FileExists(AppGlobals.ErrorLogger.总目录 & "\" & dt_临时.Rows(0).Item("LOGO").ToString()) Then
-                        Me.PictureBox1公司商标.ImageLocation = AppGlobals.ErrorLogger.总目录 & "\" & dt_临时.Rows(0).Item("LOGO").ToString()
+                    If My.Computer.FileSystem.FileExists(AppGlobals.ErrorLogger.AppDir & "\" & dt_临时.Rows(0).Item("LOGO").ToString()) Then
+                        Me.PictureBox1公司商标.ImageLocation = AppGlobals.ErrorLogger.AppDir & "\" & dt_临时.Rows(0).Item("LOGO").ToString()
                     End If
                 End If
                 Me.TextBox1公司名称.SelectionStart = 0

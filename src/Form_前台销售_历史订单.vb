@@ -19,7 +19,7 @@ Public Class Form_前台销售_历史订单
                 Me.Timer1.Interval = 100
                 Timer1.Enabled = True
             Catch ex As Exception
-                AppGlobals.ErrorLogger.系统错误处理(ex)
+                AppGlobals.ErrorLogger.LogError(ex)
             End Try
 
         Catch ex As Exception
@@ -35,7 +35,7 @@ Public Class Form_前台销售_历史订单
             End If
             ' At most 50 rows come back. 天数 counts day boundaries from 归档日期 to the server clock,
             ' so an order from three days back gives 3.
-            Dim dt As DataTable = DataAccess.Database.ExecuteDataTable("select top 50 *,datediff(day,归档日期,getdate()) as 天数 from 前台销售_历史订单 where 1=1 " + sql + " order by 订单id desc")
+            Dim dt As DataTable = DataAccess.Database.GetDataTable("select top 50 *,datediff(day,归档日期,getdate()) as 天数 from 前台销售_历史订单 where 1=1 " + sql + " order by 订单id desc")
             '读取当前表数据到表格中
             If dt.Rows.Count > 0 Then
                 Column1单号.DataPropertyName = "单号"
@@ -52,7 +52,7 @@ Public Class Form_前台销售_历史订单
 
             Me.DataGridView1.Focus()
         Catch ex As Exception
-            AppGlobals.ErrorLogger.系统错误处理(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -147,7 +147,7 @@ Public Class Form_前台销售_历史订单
                     Me.Close()
             End Select
         Catch ex As Exception
-            AppGlobals.ErrorLogger.系统错误处理(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick

@@ -47,7 +47,7 @@ Public Class Form_前台销售_整单打折
             ' Callers should read only the field that matches 整单打折方式.
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Catch ex As Exception
-            Global.AppGlobals.ErrorLogger.显示错误信息(ex)
+            Global.AppGlobals.ErrorLogger.ShowErrorBox(ex)
         End Try
     End Sub
     '金额
@@ -91,7 +91,7 @@ Public Class Form_前台销售_整单打折
                     Button确定_Click(Nothing, Nothing)
             End Select
         Catch ex As Exception
-            Global.AppGlobals.ErrorLogger.显示错误信息(ex)
+            Global.AppGlobals.ErrorLogger.ShowErrorBox(ex)
         End Try
     End Sub
 

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' 结算：显示应收款、原价、优惠，收款后显示找零。付款方式为 综合支付 时由现金、银行卡和积分
-''' （会员才有，积分 × 积分抵现比例 抵现，不超过会员积分）组成收款。Enter 确定（返回 OK），Esc 取消。
+''' （会员才有，积分 × 积分转金额 抵现，不超过会员积分）组成收款。Enter 确定（返回 OK），Esc 取消。
 ''' </summary>
 Public Class Form_前台销售_结算
     Inherits System.Windows.Forms.Form
@@ -102,10 +102,10 @@ Public Class Form_前台销售_结算
         计算找零(sender, e)
     End Sub
 
-    ''' <summary>综合支付时 收款 = 现金 + 银行卡 + 积分 × 积分抵现比例；找零 = 收款 − 应收款。</summary>
+    ''' <summary>综合支付时 收款 = 现金 + 银行卡 + 积分 × 积分转金额；找零 = 收款 − 应收款。</summary>
     Private Sub 计算找零(ByVal sender As Object, ByVal e As EventArgs) Handles TextBox收款.TextChanged, TextBox综合_现金.TextChanged, TextBox综合_银行卡.TextChanged, TextBox综合_积分.TextChanged
         If TextBox收款.ReadOnly AndAlso sender IsNot TextBox收款 Then
-            TextBox收款.Text = (Val(TextBox综合_现金.Text) + Val(TextBox综合_银行卡.Text) + Val(TextBox综合_积分.Text) * AppGlobals.ErrorLogger.积分抵现比例).ToString(AppGlobals.ErrorLogger.NumberFormat)
+            TextBox收款.Text = (Val(TextBox综合_现金.Text) + Val(TextBox综合_银行卡.Text) + Val(TextBox综合_积分.Text) * AppGlobals.ErrorLogger.积分转金额).ToString(AppGlobals.ErrorLogger.NumberFormat)
         End If
         Label找零.Text = (Val(TextBox收款.Text) - 应收款).ToString(AppGlobals.ErrorLogger.NumberFormat)
     End Sub

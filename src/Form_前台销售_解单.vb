@@ -4,7 +4,7 @@ Public Class Form_前台销售_解单
     Private Sub Form_前台销售_解单_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             DataGridView1.AutoGenerateColumns = False
-            Dim dt As DataTable = DataAccess.Database.select获取所有行数据("select * from 前台销售_历史订单 where 正常1删除2=1 and 已结算1未结算2=2 order by 订单id desc")
+            Dim dt As DataTable = DataAccess.Database.GetDataTable("select * from 前台销售_历史订单 where 正常1删除2=1 and 已结算1未结算2=2 order by 订单id desc")
             ' With no matching orders the grid is left unbound and empty.
             If dt.Rows.Count > 0 Then
                 '设置显示列 
@@ -23,7 +23,7 @@ Public Class Form_前台销售_解单
             Timer1.Interval = 100
             Timer1.Enabled = True
         Catch ex As Exception
-            AppGlobals.ErrorLogger.处理(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
 
@@ -57,8 +57,8 @@ Public Class Form_前台销售_解单
                     Dim 订单id As Integer = DataGridView1.CurrentRow.Cells(6).Value.ToString
                     ' Lines are deleted before the order header, so a failure between the two
                     ' statements leaves a header with no lines rather than lines with no header.
-                    If DataAccess.Database.DeleteReader("delete from 销售明细 where 订单id=" & 订单id) _
-                        AndAlso DataAccess.Database.DeleteReader("delete from 前台销售_历史订单 where 订单id=" & 订单id) Then
+                    If DataAccess.Database.ExecuteNonQuery("delete from 销售明细 where 订单id=" & 订单id) _
+                        AndAlso DataAccess.Database.ExecuteNonQuery("delete from 前台销售_历史订单 where 订单id=" & 订单id) Then
                         ' The grid row is removed only after both deletes succeed; otherwise it
                         ' stays visible and the cashier is told.
                         DataGridView1.Rows.RemoveAt(DataGridView1.CurrentCell.RowIndex)
@@ -83,7 +83,7 @@ Public Class Form_前台销售_解单
                     Me.Close()
             End Select
         Catch ex As Exception
-            AppGlobals.ErrorLogger.处理(ex)
+            AppGlobals.ErrorLogger.LogError(ex)
         End Try
     End Sub
 

@@ -5,7 +5,6 @@ Namespace Global.AppGlobals
 
     ''' <summary>
     ''' 程序共用的日志、提示、权限、格式、路径、INI 读写和设置值。
-    ''' 同一操作在各文件中有多个名字：每个操作只写一次，其余名字调用它。
     ''' </summary>
     Public NotInheritable Class ErrorLogger
 
@@ -31,58 +30,6 @@ Namespace Global.AppGlobals
             End Try
         End Sub
 
-        Public Shared Sub kHyOFcEy8(ByVal ex As Exception)
-            LogError(ex)
-        End Sub
-        Public Shared Sub LogException(ByVal ex As Exception)
-            LogError(ex)
-        End Sub
-        Public Shared Sub errmsg(ByVal ex As Exception)
-            LogError(ex)
-        End Sub
-        Public Shared Sub errlogString(ByVal ex As Exception)
-            LogError(ex)
-        End Sub
-        Public Shared Sub 写错误日志(ByVal ex As Exception)
-            LogError(ex)
-        End Sub
-        Public Shared Sub 写入错误日志(ByVal ex As Exception)
-            LogError(ex)
-        End Sub
-        Public Shared Sub 处理(ByVal ex As Exception)
-            LogError(ex)
-        End Sub
-        Public Shared Sub 处理异常(ByVal ex As Exception)
-            LogError(ex)
-        End Sub
-        Public Shared Sub 处理窗体错误日志(ByVal ex As Exception)
-            LogError(ex)
-        End Sub
-        Public Shared Sub 处理错误信息(ByVal ex As Exception)
-            LogError(ex)
-        End Sub
-        Public Shared Sub 捕获错误日志(ByVal ex As Exception)
-            LogError(ex)
-        End Sub
-        Public Shared Sub 数据库错误日志记录(ByVal ex As Exception)
-            LogError(ex)
-        End Sub
-        Public Shared Sub 系统错误处理(ByVal ex As Exception)
-            LogError(ex)
-        End Sub
-        Public Shared Sub 错误报告(ByVal ex As Exception)
-            LogError(ex)
-        End Sub
-        Public Shared Sub 异常报告(ByVal ex As Exception)
-            LogError(ex)
-        End Sub
-        Public Shared Sub 显示错误信息(ByVal ex As Exception)
-            ShowErrorBox(ex)
-        End Sub
-        Public Shared Sub 温馨提示(ByVal ex As Exception)
-            ShowErrorBox(ex)
-        End Sub
-
         ' ---- 提示并记入操作日志 ----
         Public Shared Sub ShowMessage(ByVal 标题 As String, ByVal 内容 As String, ByVal 成功 As Boolean)
             Try
@@ -90,25 +37,6 @@ Namespace Global.AppGlobals
             Catch
             End Try
             MsgBox(内容, If(成功, MsgBoxStyle.Information, MsgBoxStyle.Exclamation), 标题)
-        End Sub
-
-        Public Shared Sub nvnYHKm4E(ByVal a As String, ByVal b As String, ByVal ok As Boolean)
-            ShowMessage(a, b, ok)
-        End Sub
-        Public Shared Sub WriteLog(ByVal a As String, ByVal b As String, ByVal ok As Boolean)
-            ShowMessage(a, b, ok)
-        End Sub
-        Public Shared Sub 写入操作日志(ByVal a As String, ByVal b As String, ByVal ok As Boolean)
-            ShowMessage(a, b, ok)
-        End Sub
-        Public Shared Sub 弹出窗口对话框(ByVal a As String, ByVal b As String, ByVal ok As Boolean)
-            ShowMessage(a, b, ok)
-        End Sub
-        Public Shared Sub 操作提示(ByVal a As String, ByVal b As String, ByVal ok As Boolean)
-            ShowMessage(a, b, ok)
-        End Sub
-        Public Shared Sub SendRefreshNotice(ByVal a As String, ByVal b As String, ByVal ok As Boolean)
-            ShowMessage(a, b, ok)
         End Sub
 
         ' ---- 隐藏字符串的替身：原样返回，不做任何解密或加密 ----
@@ -172,89 +100,15 @@ Namespace Global.AppGlobals
 
         ' ---- 权限 ----
         Public Shared 权限控制 As String = ""
-        Public Shared Property gl_用户权限 As String
-            Get
-                Return 权限控制
-            End Get
-            Set(value As String)
-                权限控制 = value
-            End Set
-        End Property
-        Public Shared Property UserPermissions As String
-            Get
-                Return 权限控制
-            End Get
-            Set(value As String)
-                权限控制 = value
-            End Set
-        End Property
-        Public Shared Property sl As String
-            Get
-                Return 权限控制
-            End Get
-            Set(value As String)
-                权限控制 = value
-            End Set
-        End Property
         Public Shared 无权限提示 As String = "对不起，您没有此项操作权限！"
-        Public Shared ReadOnly Property gl_无用权限 As String
-            Get
-                Return 无权限提示
-            End Get
-        End Property
-        Public Shared ReadOnly Property NoPermissionMessage As String
-            Get
-                Return 无权限提示
-            End Get
-        End Property
-        Public Shared ReadOnly Property 乱码 As String
-            Get
-                Return 无权限提示
-            End Get
-        End Property
 
-        ' ---- 数字格式（函数一 按系统参数的小数位设置） ----
+        ' ---- 数字格式（读取销售设置 按系统参数的小数位设置） ----
         Public Shared NumberFormat As String = "0.00"
-        Public Shared ReadOnly Property QuantityFormat As String
-            Get
-                Return NumberFormat
-            End Get
-        End Property
-        Public Shared ReadOnly Property gl_格式 As String
-            Get
-                Return NumberFormat
-            End Get
-        End Property
-        Public Shared ReadOnly Property gl_金额格式 As String
-            Get
-                Return NumberFormat
-            End Get
-        End Property
-        Public Shared ReadOnly Property 保留2位小数 As String
-            Get
-                Return NumberFormat
-            End Get
-        End Property
-        Public Shared ReadOnly Property 小数保留 As String
-            Get
-                Return NumberFormat
-            End Get
-        End Property
-        Public Shared ReadOnly Property 数量小数位 As String
-            Get
-                Return NumberFormat
-            End Get
-        End Property
 
         ' ---- 路径 ----
         Public Shared ReadOnly Property AppDir As String
             Get
                 Return System.Windows.Forms.Application.StartupPath
-            End Get
-        End Property
-        Public Shared ReadOnly Property 总目录 As String
-            Get
-                Return AppDir
             End Get
         End Property
         Public Shared ReadOnly Property AppPath As String
@@ -267,11 +121,6 @@ Namespace Global.AppGlobals
                 Return mirivo.程序硬盘号
             End Get
         End Property
-        Public Shared ReadOnly Property BasePath As String
-            Get
-                Return mirivo.程序硬盘号
-            End Get
-        End Property
         Public Shared ReadOnly Property ini_文件路径 As String
             Get
                 Return mirivo.本地配置文件
@@ -280,11 +129,6 @@ Namespace Global.AppGlobals
         Public Shared ReadOnly Property 数据库_文件路径 As String
             Get
                 Return mirivo.全局参数文件
-            End Get
-        End Property
-        Public Shared ReadOnly Property wh As String
-            Get
-                Return mirivo.本地配置文件
             End Get
         End Property
         Public Shared 定位和选择文件窗口标题 As String = "请选择保存位置"
@@ -328,16 +172,6 @@ Namespace Global.AppGlobals
             IO.File.WriteAllLines(file, lines, Encoding.UTF8)
         End Sub
 
-        Public Shared Sub IniWriteValue(ByVal section As String, ByVal key As String, ByVal value As String, ByVal file As String)
-            保存设置到数据库(section, key, value, file)
-        End Sub
-        Public Shared Sub 二维信息写入(ByVal section As String, ByVal key As String, ByVal value As String, ByVal file As String)
-            保存设置到数据库(section, key, value, file)
-        End Sub
-        Public Shared Sub 写入注册表(ByVal section As String, ByVal key As String, ByVal value As String, ByVal file As String)
-            保存设置到数据库(section, key, value, file)
-        End Sub
-
         ''' <summary>读取本机的设置（本地配置文件）；没有该键时返回 default。</summary>
         Public Shared Function 读取注册表(ByVal section As String, ByVal key As String, ByVal [default] As String, ByVal 用户 As String) As String
             Return mirivo.读取INI(section, key, [default], mirivo.本地配置文件)
@@ -345,62 +179,18 @@ Namespace Global.AppGlobals
 
         ' ---- 设置值 ----
         Public Shared 允许负库存销货 As Boolean
-        Public Shared ReadOnly Property AllowNegativeStock As Boolean
-            Get
-                Return 允许负库存销货
-            End Get
-        End Property
         Public Shared 检测不自动升级, 使用自带数据库 As Boolean
         Public Shared 销售小数位数 As String = "2"
         ''' <summary>会员自动升级方式。</summary>
-        Public Shared temp As String = ""
-        Public Shared ReadOnly Property SongHuoJiFen As String
-            Get
-                Return temp
-            End Get
-        End Property
+        Public Shared VIP升级方式 As String = ""
         ''' <summary>多少元积 1 分。</summary>
-        Public Shared temp_up_down As Double = 1
-        Public Shared ReadOnly Property 积分兑换 As Double
-            Get
-                Return temp_up_down
-            End Get
-        End Property
+        Public Shared 金额转积分 As Double = 1
         ''' <summary>1 积分抵多少元。</summary>
-        Public Shared temp_mja行个数 As Double = 0
-        Public Shared ReadOnly Property 积分抵现比例 As Double
-            Get
-                Return temp_mja行个数
-            End Get
-        End Property
+        Public Shared 积分转金额 As Double = 0
 
         ' ---- 当前用户 ----
         Public Shared 当前用户名 As String = ""
-        Public Shared Property gl_用户名 As String
-            Get
-                Return 当前用户名
-            End Get
-            Set(value As String)
-                当前用户名 = value
-            End Set
-        End Property
-        Public Shared Property LastLoginUser As String
-            Get
-                Return 当前用户名
-            End Get
-            Set(value As String)
-                当前用户名 = value
-            End Set
-        End Property
-        Public Shared s0lMaSxB1 As Integer
-        Public Shared Property 操作员编号 As Integer
-            Get
-                Return s0lMaSxB1
-            End Get
-            Set(value As Integer)
-                s0lMaSxB1 = value
-            End Set
-        End Property
+        Public Shared 操作员编号 As Integer
         Public Shared 软件开发者 As String = ""
         ''' <summary>厂家密码无从得知：每次启动取一个无人知道的值，清空单据的口令因此始终不符。</summary>
         Public Shared ReadOnly AdminPassword As String = Guid.NewGuid().ToString("N")
@@ -445,9 +235,6 @@ Namespace Global.AppGlobals
         ''' <summary>d 所在星期的星期一。</summary>
         Public Shared Function DateWeekMin(ByVal d As Date) As DateTime
             Return d.Date.AddDays(-((CInt(d.DayOfWeek) + 6) Mod 7))
-        End Function
-        Public Shared Function GetWeekStart(ByVal d As Date) As DateTime
-            Return DateWeekMin(d)
         End Function
 
         ''' <summary>每个汉字取拼音首字母（大写），字母和数字照留，其它字符略去。</summary>

@@ -26,7 +26,7 @@ Namespace Global.DataAccess
             Return dt
         End Function
 
-        Public Shared Function 执行SQL(ByVal sql As String) As Boolean
+        Public Shared Function ExecuteNonQuery(ByVal sql As String) As Boolean
             Try
                 Using cn As New SqlConnection(sqlcon), cmd As New SqlCommand(sql, cn)
                     cn.Open()
@@ -76,96 +76,6 @@ Namespace Global.DataAccess
                 AppGlobals.ErrorLogger.LogError(New Exception(ex.Message & " SQL: " & sql, ex))
                 Return Nothing
             End Try
-        End Function
-
-        ' 同一查询的其它名字
-        Public Shared Function E4ZqO82iF(ByVal sql As String) As DataTable
-            Return GetDataTable(sql)
-        End Function
-        Public Shared Function GetTable(ByVal sql As String) As DataTable
-            Return GetDataTable(sql)
-        End Function
-        Public Shared Function ExecuteQuery(ByVal sql As String) As DataTable
-            Return GetDataTable(sql)
-        End Function
-        Public Shared Function ExecuteDataTable(ByVal sql As String) As DataTable
-            Return GetDataTable(sql)
-        End Function
-        Public Shared Function SqlAccessAsDataTable(ByVal sql As String) As DataTable
-            Return GetDataTable(sql)
-        End Function
-        Public Shared Function SQL查询返回表(ByVal sql As String) As DataTable
-            Return GetDataTable(sql)
-        End Function
-        Public Shared Function 查询操作(ByVal sql As String) As DataTable
-            Return GetDataTable(sql)
-        End Function
-        Public Shared Function 执行查询(ByVal sql As String) As DataTable
-            Return GetDataTable(sql)
-        End Function
-        Public Shared Function 数据库查询(ByVal sql As String) As DataTable
-            Return GetDataTable(sql)
-        End Function
-        Public Shared Function select_数据库(ByVal sql As String) As DataTable
-            Return GetDataTable(sql)
-        End Function
-        Public Shared Function select获取所有行数据(ByVal sql As String) As DataTable
-            Return GetDataTable(sql)
-        End Function
-        Public Shared Function SQL_SELECT_DataTable(ByVal sql As String) As DataTable
-            Return GetDataTable(sql)
-        End Function
-        Public Shared Function Excute_SQL_Datatable(ByVal sql As String) As DataTable
-            Return GetDataTable(sql)
-        End Function
-        Public Shared Function dbo_read(ByVal sql As String) As DataTable
-            Return GetDataTable(sql)
-        End Function
-
-        ' 同一执行的其它名字
-        Public Shared Function QG05o0f9J(ByVal sql As String) As Boolean
-            Return 执行SQL(sql)
-        End Function
-        Public Shared Function ExecuteNonQuery(ByVal sql As String) As Boolean
-            Return 执行SQL(sql)
-        End Function
-        Public Shared Function ExecuteSql(ByVal sql As String) As Boolean
-            Return 执行SQL(sql)
-        End Function
-        Public Shared Function Execute(ByVal sql As String) As Boolean
-            Return 执行SQL(sql)
-        End Function
-        Public Shared Function exec(ByVal sql As String) As Boolean
-            Return 执行SQL(sql)
-        End Function
-        Public Shared Function 写入操作(ByVal sql As String) As Boolean
-            Return 执行SQL(sql)
-        End Function
-        Public Shared Function 更新数据库执行语句(ByVal sql As String) As Boolean
-            Return 执行SQL(sql)
-        End Function
-        Public Shared Function SQL_EXEC(ByVal sql As String) As Boolean
-            Return 执行SQL(sql)
-        End Function
-        Public Shared Function DeleteReader(ByVal sql As String) As Boolean
-            Return 执行SQL(sql)
-        End Function
-
-        ' 同一插入的其它名字
-        Public Shared Function XTZiHjPm7(ByVal sql As String) As Integer
-            Return SQL_ADD(sql)
-        End Function
-        Public Shared Function InsertAndGetId(ByVal sql As String) As Integer
-            Return SQL_ADD(sql)
-        End Function
-        Public Shared Function InsertReturnId(ByVal sql As String) As Integer
-            Return SQL_ADD(sql)
-        End Function
-        Public Shared Function ExecuteInsert(ByVal sql As String) As Integer
-            Return SQL_ADD(sql)
-        End Function
-        Public Shared Function 新增操作(ByVal sql As String) As Integer
-            Return SQL_ADD(sql)
         End Function
     End Class
 End Namespace

@@ -13,12 +13,12 @@ Public Class DatabaseTests
         Assert.True(id > 1)
         Dim dt As DataTable = Database.GetDataTable("select ID,仓库名称 from [仓库] where ID=" & id)
         Assert.Equal(名, dt.Rows(0)("仓库名称"))
-        Assert.True(Database.执行SQL("update 仓库 set 仓库名称=N'" & 名 & "改' where ID=" & id))
+        Assert.True(Database.ExecuteNonQuery("update 仓库 set 仓库名称=N'" & 名 & "改' where ID=" & id))
         Assert.Equal(名 & "改", Database.参数查询("select 仓库名称 from 仓库 where ID=@p0", id).Rows(0)(0))
         Dim 错 As DataTable = Database.GetDataTable("select nosuchcolumn from 仓库")
         Assert.NotNull(错)
         Assert.Equal(0, 错.Rows.Count)
-        Assert.False(Database.执行SQL("update nosuchtable set a=1"))
+        Assert.False(Database.ExecuteNonQuery("update nosuchtable set a=1"))
         Assert.True(Database.SQL_ADD("insert into nosuchtable(a) values(1)") <= 0)
         Assert.Null(Database.参数查询("select nosuchcolumn from 仓库"))
     End Sub
@@ -26,7 +26,7 @@ Public Class DatabaseTests
     <Fact>
     Public Sub 程序所用的TSQL写法在种子库上运行()
         Dim 单号 As String = TestSupport.唯一名("测试单")
-        Assert.True(Database.执行SQL("insert into 前台销售_历史订单(单号,归档日期,金额) values(N'" & 单号 & "',getdate(),12.5)"))
+        Assert.True(Database.ExecuteNonQuery("insert into 前台销售_历史订单(单号,归档日期,金额) values(N'" & 单号 & "',getdate(),12.5)"))
         Dim dt As DataTable = Database.GetDataTable("select top 1 [单号], isnull(金额,0) as 金额, datediff(day,归档日期,getdate()) as 天数 from 前台销售_历史订单 where 单号=N'" & 单号 & "' and 归档日期 >= dateadd(day,-1,getdate()) order by 订单id desc")
         Assert.Equal(1, dt.Rows.Count)
         Assert.Equal(12.5, CDbl(dt.Rows(0)("金额")))

@@ -11,7 +11,7 @@ Public Class PurchaseTests
     ''' <summary>安装、给采购进货权限、打开采购进货页（Form1 不显示）。</summary>
     Private Shared Function 打开采购页() As Form1
         安装到临时目录()
-        ErrorLogger.gl_用户权限 = "采购进货"
+        ErrorLogger.权限控制 = "采购进货"
         Dim f As New Form1()
         调用(f, "OpenPurchaseTab", Nothing, EventArgs.Empty)
         Return f

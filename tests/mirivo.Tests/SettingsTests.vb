@@ -50,7 +50,7 @@ Public Class SettingsTests
         Dim 原权限 As String = ErrorLogger.权限控制
         ErrorLogger.权限控制 = "程序设置"
         Using f As New Form1()
-            f.函数一()
+            f.读取销售设置()
             Try
                 Dim 所显示 As String = ""
                 点项(f, "ToolStripButton1程序设置", "Form2_程序设置",
@@ -65,12 +65,12 @@ Public Class SettingsTests
                 Assert.Equal("False|2|1000", 所显示)
                 Assert.True(ErrorLogger.允许负库存销货)
                 Assert.Equal("0.000", ErrorLogger.NumberFormat)
-                Assert.Equal(200.0, ErrorLogger.temp_mja行个数)
+                Assert.Equal(200.0, ErrorLogger.积分转金额)
                 点项(f, "ToolStripButton1程序设置", "Form2_程序设置",
                     Sub(窗) 所显示 = 框(窗, "CheckBox销售设置_允许负库存销售") & "|" & 框(窗, "TextBox销售设置_小数位数") & "|" & 框(窗, "TextBox金额转积分"))
                 Assert.Equal("True|3|500", 所显示)
             Finally
-                f.函数一()
+                f.读取销售设置()
                 ErrorLogger.权限控制 = 原权限
             End Try
         End Using

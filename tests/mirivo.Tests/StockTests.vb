@@ -27,7 +27,7 @@ Public Class StockTests
 
     ''' <summary>给三种权限、用 处理程序 打开一种模式（Form1 不显示），选中 仓库。</summary>
     Private Shared Function 打开(ByVal 处理程序 As String, ByVal 仓库 As Integer) As Form1
-        ErrorLogger.gl_用户权限 = "调整库存,库存调拨,盘点"
+        ErrorLogger.权限控制 = "调整库存,库存调拨,盘点"
         Dim f As New Form1()
         换模式(f, 处理程序)
         CType(控件(f, "ComboBox_库存调整_仓库"), ComboBox).SelectedValue = 仓库

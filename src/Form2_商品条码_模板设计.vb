@@ -11,10 +11,10 @@ Imports grproLib.GRExportType
 Public Class Form2_商品条码_模板设计
 
     Public 模板路径 As String = "" '可不设。如设，就打开模板；如不设，就新建。传递路径时，小心是否"\"最后放。
-    Public 模板SQL语句 As String = "" '模板必用到的参数。原名_Form2模板
+    Public 模板SQL语句 As String = "" '模板必用到的参数。
     Public 导出Excel As Boolean = False '模板被使用的地方可部分复用，导出Excel
     Public 报表SQL语句 As String = "" '一般要附加单号条件。预览报表时要用。
-    Public 直接打印 As Boolean = False '原名_Print。主要是条码，不想使用时才弹出预览。
+    Public 直接打印 As Boolean = False '主要是条码，不想使用时才弹出预览。
     ''' <summary>
     ''' One report object is shared by the designer, save, print and export. Load attaches it to the
     ''' designer, so Post in the save step writes designer edits back into it.

@@ -68,7 +68,7 @@ Partial Public Class Form1
           Me.DataGridView1采购进货.Rows(k).Cells(1).Value = Me.TextBox1_采购进货_商品名称.Text.Trim
           Me.DataGridView1采购进货.Rows(k).Cells(2).Value = Me.TextBox1_采购进货_规格型号.Text.Trim
           ' The selected category's id is what gets written to 类别 (a selection is checked above).
-          Dim shangpinleibie As Integer = CInt(CType(Me.ComboBox1_采购进货_商品类别.SelectedItem, AppGlobals.ErrorLogger.ComboItem).GetId().ToString.Trim)
+          Dim 类别id As Integer = CInt(CType(Me.ComboBox1_采购进货_商品类别.SelectedItem, AppGlobals.ErrorLogger.ComboItem).GetId())
           Me.DataGridView1采购进货.Rows(k).Cells(3).Value = Me.ComboBox1_采购进货_颜色.Text
           Me.DataGridView1采购进货.Rows(k).Cells(4).Value = Me.ComboBox1_采购进货_单位.Text
           Me.DataGridView1采购进货.Rows(k).Cells(5).Value = Me.TextBox1_采购进货_销售价.Text.Trim
@@ -80,7 +80,7 @@ Partial Public Class Form1
 
           Me.DataGridView1采购进货.Rows(k).Cells(10).Value = _currentPurchaseId
           ' This branch updates the existing buffer row and does not insert a new one.
-          DataAccess.Database.ExecuteNonQuery("update 商品表 set 类别='" & shangpinleibie & "', 商品名称='" & SqlText(Me.TextBox1_采购进货_商品名称.Text.Trim) & "', 单位='" & Me.ComboBox1_采购进货_单位.SelectedValue & "', 规格型号='" & SqlText(Me.TextBox1_采购进货_规格型号.Text.Trim) & "', 预设进货价='" & SqlText(Me.TextBox1_采购进货_进货价.Text.Trim) & "', 销售价='" & SqlText(Me.TextBox1_采购进货_销售价.Text.Trim) & "', 颜色='" & Me.ComboBox1_采购进货_颜色.SelectedValue & "' where ID=" & _currentPurchaseId)
+          DataAccess.Database.ExecuteNonQuery("update 商品表 set 类别='" & 类别id & "', 商品名称='" & SqlText(Me.TextBox1_采购进货_商品名称.Text.Trim) & "', 单位='" & Me.ComboBox1_采购进货_单位.SelectedValue & "', 规格型号='" & SqlText(Me.TextBox1_采购进货_规格型号.Text.Trim) & "', 预设进货价='" & SqlText(Me.TextBox1_采购进货_进货价.Text.Trim) & "', 销售价='" & SqlText(Me.TextBox1_采购进货_销售价.Text.Trim) & "', 颜色='" & Me.ComboBox1_采购进货_颜色.SelectedValue & "' where ID=" & _currentPurchaseId)
           Me.DataGridView1采购进货.Columns(11).Visible = True
         End If
         Me.采购进货DGV合计(Me.DataGridView1采购进货)
@@ -90,7 +90,7 @@ Partial Public Class Form1
         Me.DataGridView1采购进货.Rows(k).Cells(0).Value = Me.TextBox1_采购进货_商品编码.Text.Trim
         Me.DataGridView1采购进货.Rows(k).Cells(1).Value = Me.TextBox1_采购进货_商品名称.Text.Trim
         Me.DataGridView1采购进货.Rows(k).Cells(2).Value = Me.TextBox1_采购进货_规格型号.Text.Trim
-        Dim shangpinleibie As Integer = CInt(CType(Me.ComboBox1_采购进货_商品类别.SelectedItem, AppGlobals.ErrorLogger.ComboItem).GetId().ToString.Trim)
+        Dim 类别id As Integer = CInt(CType(Me.ComboBox1_采购进货_商品类别.SelectedItem, AppGlobals.ErrorLogger.ComboItem).GetId())
         Me.DataGridView1采购进货.Rows(k).Cells(3).Value = Me.ComboBox1_采购进货_颜色.Text
         Me.DataGridView1采购进货.Rows(k).Cells(4).Value = Me.ComboBox1_采购进货_单位.Text
         Me.DataGridView1采购进货.Rows(k).Cells(5).Value = Me.TextBox1_采购进货_销售价.Text.Trim
@@ -99,17 +99,16 @@ Partial Public Class Form1
         Me.DataGridView1采购进货.Rows(k).Cells(8).Value = CInt(Me.TextBox1_采购进货_进货数量.Text.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_进货价.Text.Trim)
         Me.DataGridView1采购进货.Rows(k).Cells(9).Value = CInt(Me.TextBox1_采购进货_进货数量.Text.Trim) * Convert.ToDouble(Me.TextBox1_采购进货_销售价.Text.Trim)
 
-        Dim x_sql As String = "insert into 商品表  (商品编码, 商品条码, 类别,  商品名称, 单位, 规格型号,  预设进货价, 销售价, 会员价, 颜色, 制单时间, 供应商) values ('" & SqlText(Me.TextBox1_采购进货_商品编码.Text.Trim) & "' , '" & SqlText(Me.TextBox1_采购进货_商品编码.Text.Trim) & "' ,'" & shangpinleibie & "','" & SqlText(Me.TextBox1_采购进货_商品名称.Text.Trim.Replace("'", "")) & "', '" & Me.ComboBox1_采购进货_单位.SelectedValue & "','" & SqlText(Me.TextBox1_采购进货_规格型号.Text.Trim) & "', '" & SqlText(Me.TextBox1_采购进货_进货价.Text.Trim) & "', '" & SqlText(Me.TextBox1_采购进货_销售价.Text.Trim) & "', '" & SqlText(Me.TextBox1_采购进货_销售价.Text.Trim) & "', '" & Me.ComboBox1_采购进货_颜色.SelectedValue & "', '" & DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") & "', '" & Me.ComboBox1采购进货_供应商.SelectedValue & "' )"
+        Dim 新增商品语句 As String = "insert into 商品表  (商品编码, 商品条码, 类别,  商品名称, 单位, 规格型号,  预设进货价, 销售价, 会员价, 颜色, 制单时间, 供应商) values ('" & SqlText(Me.TextBox1_采购进货_商品编码.Text.Trim) & "' , '" & SqlText(Me.TextBox1_采购进货_商品编码.Text.Trim) & "' ,'" & 类别id & "','" & SqlText(Me.TextBox1_采购进货_商品名称.Text.Trim.Replace("'", "")) & "', '" & Me.ComboBox1_采购进货_单位.SelectedValue & "','" & SqlText(Me.TextBox1_采购进货_规格型号.Text.Trim) & "', '" & SqlText(Me.TextBox1_采购进货_进货价.Text.Trim) & "', '" & SqlText(Me.TextBox1_采购进货_销售价.Text.Trim) & "', '" & SqlText(Me.TextBox1_采购进货_销售价.Text.Trim) & "', '" & Me.ComboBox1_采购进货_颜色.SelectedValue & "', '" & DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") & "', '" & Me.ComboBox1采购进货_供应商.SelectedValue & "' )"
         ' Ids above zero are the "buffer row exists" flag. When the insert yields 0 or less, the
         ' warehouse links are skipped, but the grid still receives that value.
-        _currentPurchaseId = DataAccess.Database.SQL_ADD(x_sql)
+        _currentPurchaseId = DataAccess.Database.SQL_ADD(新增商品语句)
 
         If _currentPurchaseId > 0 Then
           ' Every item in the warehouse list must parse as an integer. A link is inserted only
           ' when the pair is not already present, so repeated adds never duplicate it.
           For j As Integer = 0 To Me.ListBox仓库.Items.Count - 1
-            Dim 仓库id As Integer
-            仓库id = CInt(Me.ListBox仓库.Items(j).ToString)
+            Dim 仓库id As Integer = CInt(Me.ListBox仓库.Items(j).ToString)
             Dim 已有关联 As DataTable = DataAccess.Database.GetDataTable("select * From cangku where 仓库=" & 仓库id & " And 商品ID =" & _currentPurchaseId)
             If (已有关联.Rows.Count = 0) Then
               DataAccess.Database.ExecuteNonQuery("insert into cangku (仓库, 商品ID ) values ('" & 仓库id & "', '" & _currentPurchaseId & "')")
@@ -200,11 +199,11 @@ Partial Public Class Form1
     Try
       ' Column 11 (删除) is the click target that removes a row.
       If e.ColumnIndex = 11 Then
-        Dim Aid As Integer
+        Dim 商品id As Integer
         If _currentOrderId > 0 Then
-          Aid = CInt(Me.DataGridView1采购进货.CurrentRow.Cells(10).Value)
-          If Aid > 0 Then
-            DataAccess.Database.ExecuteNonQuery("delete From 采购_副单 Where 采购ID=" & _currentOrderId & " And 商品id =" & Aid)
+          商品id = CInt(Me.DataGridView1采购进货.CurrentRow.Cells(10).Value)
+          If 商品id > 0 Then
+            DataAccess.Database.ExecuteNonQuery("delete From 采购_副单 Where 采购ID=" & _currentOrderId & " And 商品id =" & 商品id)
           End If
         End If
         Me.DataGridView1采购进货.Rows.RemoveAt(e.RowIndex)

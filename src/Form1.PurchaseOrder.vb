@@ -15,11 +15,11 @@ Partial Public Class Form1
                 Return
             End If
             If _currentOrderId > 0 Then
-                Dim 修改语句 As Object = ProcessPatcher.LoadResourceString(37754) & ComboBox1采购进货_收货仓库.SelectedValue & ProcessPatcher.LoadResourceString(37818) & DateTimePicker1采购进货_单据日期.Value & ProcessPatcher.LoadResourceString(37846) & SqlText(TextBox1采购进货_单据编号.Text.Trim()) & ProcessPatcher.LoadResourceString(37876) & ComboBox1采购进货_供应商.SelectedValue & ProcessPatcher.LoadResourceString(37906) & SqlText(TextBox1采购进货_备注.Text.Trim()) & ProcessPatcher.LoadResourceString(37930)
+                Dim 修改语句 As String = ProcessPatcher.LoadResourceString(37754) & ComboBox1采购进货_收货仓库.SelectedValue & ProcessPatcher.LoadResourceString(37818) & DateTimePicker1采购进货_单据日期.Value & ProcessPatcher.LoadResourceString(37846) & SqlText(TextBox1采购进货_单据编号.Text.Trim()) & ProcessPatcher.LoadResourceString(37876) & ComboBox1采购进货_供应商.SelectedValue & ProcessPatcher.LoadResourceString(37906) & SqlText(TextBox1采购进货_备注.Text.Trim()) & ProcessPatcher.LoadResourceString(37930)
                 Dim 时间 As Date = Date.Now()
 
                 Dim 明细失败 As Boolean = False
-                Database.ExecuteNonQuery(CStr(修改语句 & 时间.ToString(ProcessPatcher.LoadResourceString(37964)) & ProcessPatcher.LoadResourceString(38006) & ErrorLogger.当前用户名 & ProcessPatcher.LoadResourceString(38034) & Label11_采购进货_进货合计金额.Text.Replace(ProcessPatcher.LoadResourceString(38060), "") & ProcessPatcher.LoadResourceString(38066) & Label11_采购进货_金额合计.Text.Replace(ProcessPatcher.LoadResourceString(38092), "") & ProcessPatcher.LoadResourceString(38098) & Label11_采购进货_数量合计.Text & ProcessPatcher.LoadResourceString(38120) & _currentOrderId))
+                Database.ExecuteNonQuery(修改语句 & 时间.ToString(ProcessPatcher.LoadResourceString(37964)) & ProcessPatcher.LoadResourceString(38006) & ErrorLogger.当前用户名 & ProcessPatcher.LoadResourceString(38034) & Label11_采购进货_进货合计金额.Text.Replace(ProcessPatcher.LoadResourceString(38060), "") & ProcessPatcher.LoadResourceString(38066) & Label11_采购进货_金额合计.Text.Replace(ProcessPatcher.LoadResourceString(38092), "") & ProcessPatcher.LoadResourceString(38098) & Label11_采购进货_数量合计.Text & ProcessPatcher.LoadResourceString(38120) & _currentOrderId)
                 For 行号 As Integer = 0 To DataGridView1采购进货.Rows.Count - 1
                     Try
                         Dim 商品_id As Integer = CInt(DataGridView1采购进货.Rows(行号).Cells(ProcessPatcher.LoadResourceString(38152)).Value)
@@ -39,17 +39,17 @@ Partial Public Class Form1
                 Next
                 If 明细失败 Then MsgBox("部分商品明细保存失败！", MsgBoxStyle.Exclamation) : Return
                 DataGridView1采购进货.Columns(ProcessPatcher.LoadResourceString(38714)).Visible = False
-                Call 采购进货撤消()
+                采购进货撤消()
                 ErrorLogger.ShowMessage(ProcessPatcher.LoadResourceString(38738), ProcessPatcher.LoadResourceString(38746), True)
             Else
 
                 '新建订单，保存
-                Dim 新建语句 As Object = ProcessPatcher.LoadResourceString(38758) & ComboBox1采购进货_收货仓库.SelectedValue & ProcessPatcher.LoadResourceString(39052) & DateTimePicker1采购进货_单据日期.Value & ProcessPatcher.LoadResourceString(39060)
+                Dim 新建语句 As String = ProcessPatcher.LoadResourceString(38758) & ComboBox1采购进货_收货仓库.SelectedValue & ProcessPatcher.LoadResourceString(39052) & DateTimePicker1采购进货_单据日期.Value & ProcessPatcher.LoadResourceString(39060)
                 Dim 时间 As Date = Date.Now()
-                Dim 新建语句_完整 As Object = 新建语句 & 时间.ToString(ProcessPatcher.LoadResourceString(39066)) & ProcessPatcher.LoadResourceString(39086) & SqlText(TextBox1采购进货_单据编号.Text.Trim()) & ProcessPatcher.LoadResourceString(39096) & ComboBox1采购进货_供应商.SelectedValue & ProcessPatcher.LoadResourceString(39104) & SqlText(TextBox1采购进货_备注.Text.Trim()) & ProcessPatcher.LoadResourceString(39112)
+                Dim 新建语句_完整 As String = 新建语句 & 时间.ToString(ProcessPatcher.LoadResourceString(39066)) & ProcessPatcher.LoadResourceString(39086) & SqlText(TextBox1采购进货_单据编号.Text.Trim()) & ProcessPatcher.LoadResourceString(39096) & ComboBox1采购进货_供应商.SelectedValue & ProcessPatcher.LoadResourceString(39104) & SqlText(TextBox1采购进货_备注.Text.Trim()) & ProcessPatcher.LoadResourceString(39112)
                 Dim 提交时间 As Date = Date.Now()
 
-                _currentOrderId = Database.SQL_ADD(CStr(新建语句_完整 & 提交时间.ToString(ProcessPatcher.LoadResourceString(39126)) & ProcessPatcher.LoadResourceString(39168) & ErrorLogger.当前用户名 & ProcessPatcher.LoadResourceString(39176) & Label11_采购进货_进货合计金额.Text.Replace(ProcessPatcher.LoadResourceString(39182), "") & ProcessPatcher.LoadResourceString(39188) & Label11_采购进货_金额合计.Text.Replace(ProcessPatcher.LoadResourceString(39194), "") & ProcessPatcher.LoadResourceString(39200) & Label11_采购进货_数量合计.Text & ProcessPatcher.LoadResourceString(39206)))
+                _currentOrderId = Database.SQL_ADD(新建语句_完整 & 提交时间.ToString(ProcessPatcher.LoadResourceString(39126)) & ProcessPatcher.LoadResourceString(39168) & ErrorLogger.当前用户名 & ProcessPatcher.LoadResourceString(39176) & Label11_采购进货_进货合计金额.Text.Replace(ProcessPatcher.LoadResourceString(39182), "") & ProcessPatcher.LoadResourceString(39188) & Label11_采购进货_金额合计.Text.Replace(ProcessPatcher.LoadResourceString(39194), "") & ProcessPatcher.LoadResourceString(39200) & Label11_采购进货_数量合计.Text & ProcessPatcher.LoadResourceString(39206))
                 If _currentOrderId > 0 Then
                     '新建成功，
                     Dim 明细失败 As Boolean = False
@@ -69,7 +69,7 @@ Partial Public Class Form1
                     Next
                     If 明细失败 Then MsgBox("部分商品明细保存失败！", MsgBoxStyle.Exclamation) : Return
                     DataGridView1采购进货.Columns(ProcessPatcher.LoadResourceString(39482)).Visible = False
-                    Call 采购进货撤消()
+                    采购进货撤消()
                     ErrorLogger.ShowMessage(ProcessPatcher.LoadResourceString(39506), ProcessPatcher.LoadResourceString(39514), True)
 
                 End If
@@ -171,12 +171,12 @@ Partial Public Class Form1
 
                     _orderAudited = True
                     _currentOrderId = 0
-                    Call 采购进货撤消()
+                    采购进货撤消()
                     Button1_采购进货_添加商品.Enabled = False
                     Button1采购进货_审核订单.Enabled = False
 
                     DataGridView1采购进货.Rows.Clear()
-                    Call 刷新采购进货单据(Nothing, Nothing)
+                    刷新采购进货单据(Nothing, Nothing)
                     If 库存失败 Then MsgBox("订单已审核，但部分商品的库存没有更新。", MsgBoxStyle.Exclamation) Else ErrorLogger.ShowMessage(ProcessPatcher.LoadResourceString(41720), ProcessPatcher.LoadResourceString(41728), True)
 
                 End If

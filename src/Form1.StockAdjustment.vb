@@ -7,10 +7,8 @@ Partial Public Class Form1
     Private Sub OnDateRangePresetClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_进货统计分析_昨天.Click, Button_进货统计分析_本年.Click, Button_进货统计分析_本月.Click, Button_进货统计分析_本季.Click, Button_进货统计分析_本周.Click, Button_进货统计分析_今天.Click
         Try
 
-            Dim 按钮文字 As String = CType(sender, Button).Text.Trim()
-
             Dim nowdt As Date = Date.Now
-            Select Case 按钮文字
+            Select Case CType(sender, Button).Text.Trim()
                 Case "今天"
                     DateTimePicker_进货统计分析_日期1.Value = Date.Now.ToString("yyyy-MM-dd")
                     DateTimePicker_进货统计分析_日期2.Value = Date.Now.ToString("yyyy-MM-dd")
@@ -106,8 +104,8 @@ Partial Public Class Form1
     '库存调拨
     Private Sub OnTransferAdjustClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 库存调拨ToolStripMenuItem.Click, PictureBox1主页_库存调整.Click
         Try
-            ' Each mode is gated by its own permission name in UserPermissions.
-            If Not (ErrorLogger.权限控制.Contains("库存调拨")) Then
+            ' Each mode is gated by its own permission name in 权限控制.
+            If Not ErrorLogger.权限控制.Contains("库存调拨") Then
                 MsgBox(ErrorLogger.无权限提示)
                 Exit Sub
             End If
@@ -145,7 +143,7 @@ Partial Public Class Form1
 
     Private Sub OnStockCountClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 库存盘点ToolStripMenuItem.Click, PictureBox1主页_盘点.Click
         Try
-            If Not (ErrorLogger.权限控制.Contains("盘点")) Then
+            If Not ErrorLogger.权限控制.Contains("盘点") Then
                 MsgBox(ErrorLogger.无权限提示)
                 Exit Sub
             End If
@@ -176,7 +174,7 @@ Partial Public Class Form1
     '调整库存
     Private Sub OnOtherAdjustClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 调整库存ToolStripMenuItem.Click
         Try
-            If Not (ErrorLogger.权限控制.Contains("调整库存")) Then
+            If Not ErrorLogger.权限控制.Contains("调整库存") Then
                 MsgBox(ErrorLogger.无权限提示)
                 Exit Sub
             End If
@@ -228,7 +226,6 @@ Partial Public Class Form1
 
     Private Sub Button_库存调整_选择商品_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_库存调整_选择商品.Click
         Try
-            Dim 商品id As String = ""
             Dim form2 As Form2_商品中心 = New Form2_商品中心
 
             form2.Text = "选择商品"
@@ -246,8 +243,7 @@ Partial Public Class Form1
 
             If form2.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 If form2.前台销售选择商品id <> "" Then
-                    商品id = form2.前台销售选择商品id
-                    库存调整读取商品数据(" and ID='" + Replace(商品id, "'", "''") + "'")
+                    库存调整读取商品数据(" and ID='" + Replace(form2.前台销售选择商品id, "'", "''") + "'")
                 End If
             End If
         Catch ex As Exception

@@ -98,9 +98,8 @@ Partial Public Class Form1
                                     If _actionType = ProcessPatcher.LoadResourceString(67138) Then
                                         DataAccess.Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(67146) & dg_realnumber1 & ProcessPatcher.LoadResourceString(67202) & _billId & ProcessPatcher.LoadResourceString(67218) & dg_shoudlnumber & ProcessPatcher.LoadResourceString(67248) & dg_cangku)
 
-                                        Dim fjk3_dt As Data.DataTable
-                                        fjk3_dt = DataAccess.Database.GetDataTable(ProcessPatcher.LoadResourceString(67272) & dg_shoudlnumber & ProcessPatcher.LoadResourceString(67336) & dg_cangku_ru)
-                                        If fjk3_dt.Rows.Count > 0 Then
+                                        Dim 入仓库_dt As Data.DataTable = DataAccess.Database.GetDataTable(ProcessPatcher.LoadResourceString(67272) & dg_shoudlnumber & ProcessPatcher.LoadResourceString(67336) & dg_cangku_ru)
+                                        If 入仓库_dt.Rows.Count > 0 Then
                                             DataAccess.Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(67360) & dg_realnumber1 & ProcessPatcher.LoadResourceString(67416) & _billId & ProcessPatcher.LoadResourceString(67432) & dg_shoudlnumber & ProcessPatcher.LoadResourceString(67462) & dg_cangku_ru)
                                         Else
                                             DataAccess.Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(67486) & dg_shoudlnumber & ProcessPatcher.LoadResourceString(67582) & dg_realnumber1 & ProcessPatcher.LoadResourceString(67588) & _billId & ProcessPatcher.LoadResourceString(67594) & dg_cangku_ru & ProcessPatcher.LoadResourceString(67600))

@@ -69,25 +69,25 @@ Partial Public Class Form1
                     Label_库存调整_金额合计.Text = "金额合计：" & dt.Rows(0)("单据金额")
                     ' The detail query does not filter on 单据类型, so every line stored under this id
                     ' is loaded.
-                    Dim dt2 As DataTable = DataAccess.Database.GetDataTable("select * from  库存调整明细 where 调整历史单据_id = " & dg.调整历史单据id)
+                    Dim 明细表 As DataTable = DataAccess.Database.GetDataTable("select * from  库存调整明细 where 调整历史单据_id = " & dg.调整历史单据id)
                     Try
                         ' A failure to clear is ignored, and the loaded lines are still appended.
                         DataGridView1库存调整.Rows.Clear()
                     Catch ex As Exception
 
                     End Try
-                    For Each dr As DataRow In dt2.Rows
-                        Dim row As Integer = DataGridView1库存调整.Rows.Add
-                        DataGridView1库存调整.Rows(row).Cells("Column1_库存调整_商品ID").Value = dr("商品id")
-                        DataGridView1库存调整.Rows(row).Cells("Column1_库存调整_规格型号").Value = dr("品名规格")
-                        DataGridView1库存调整.Rows(row).Cells("Column1_库存调整_销售价").Value = dr("单据原价格")
-                        DataGridView1库存调整.Rows(row).Cells("Column1_库存调整_调整数量").Value = dr("单据数量")
-                        DataGridView1库存调整.Rows(row).Cells("Column1_库存调整_金额合计").Value = dr("单据金额")
-                        DataGridView1库存调整.Rows(row).Cells("Column1_库存调整_备注").Value = dr("单据备注")
+                    For Each dr As DataRow In 明细表.Rows
+                        Dim 行号 As Integer = DataGridView1库存调整.Rows.Add
+                        DataGridView1库存调整.Rows(行号).Cells("Column1_库存调整_商品ID").Value = dr("商品id")
+                        DataGridView1库存调整.Rows(行号).Cells("Column1_库存调整_规格型号").Value = dr("品名规格")
+                        DataGridView1库存调整.Rows(行号).Cells("Column1_库存调整_销售价").Value = dr("单据原价格")
+                        DataGridView1库存调整.Rows(行号).Cells("Column1_库存调整_调整数量").Value = dr("单据数量")
+                        DataGridView1库存调整.Rows(行号).Cells("Column1_库存调整_金额合计").Value = dr("单据金额")
+                        DataGridView1库存调整.Rows(行号).Cells("Column1_库存调整_备注").Value = dr("单据备注")
                         ' 标签 (the product code the bill was saved with) goes into the 商品编码 column.
-                        DataGridView1库存调整.Rows(row).Cells("Column1_库存调整_商品编码").Value = dr("标签")
+                        DataGridView1库存调整.Rows(行号).Cells("Column1_库存调整_商品编码").Value = dr("标签")
 
-                        DataGridView1库存调整.Rows(row).Cells("Column1_库存调整_商品名称").Value = dr("商品名")
+                        DataGridView1库存调整.Rows(行号).Cells("Column1_库存调整_商品名称").Value = dr("商品名")
                     Next
                     库存调整合计()
                 End If
@@ -247,7 +247,7 @@ Partial Public Class Form1
             DataGridView1_来往帐_销售明细.DataSource = dt 'datasource要的是 datatable
             Dim dgr As DataGridViewRow = DataGridView1_来往帐_销售明细.Rows(DataGridView1_来往帐_销售明细.Rows.Count - 1)
             ' The total row puts its label in the bill-number column (the price column is numeric)
-            ' and the amount, formatted with 小数保留, in the remark column.
+            ' and the amount, formatted with NumberFormat, in the remark column.
             dgr.Cells("Column1_来往帐_销售明细_单号").Value = "合计金额："
             dgr.Cells("Column1_来往帐_销售明细_数量").Value = 数量
             dgr.Cells("Column1_来往帐_销售明细_订单备注").Value = 合计金额.ToString(AppGlobals.ErrorLogger.NumberFormat)

@@ -169,8 +169,7 @@ Partial Public Class Form1
                 订单数 = 订单数 + 1
 
             Next
-            Dim dr2 As DataRow = dt.NewRow
-            dt.Rows.Add(dr2)
+            dt.Rows.Add(dt.NewRow)
             Me.DataGridView_进货统计分析_订单.DataSource = dt
             Dim row As DataGridViewRow
             row = Me.DataGridView_进货统计分析_订单.Rows(Me.DataGridView_进货统计分析_订单.Rows.Count - 1)
@@ -228,8 +227,7 @@ Partial Public Class Form1
                 进货价合计 = 进货价合计 + dr("限价价格")
 
             Next
-            Dim dr2 As DataRow = dt.NewRow
-            dt.Rows.Add(dr2)
+            dt.Rows.Add(dt.NewRow)
             Me.DataGridView_进货统计分析_明细.DataSource = dt
             Dim row As DataGridViewRow
             row = Me.DataGridView_进货统计分析_明细.Rows(Me.DataGridView_进货统计分析_明细.Rows.Count - 1)

@@ -9,7 +9,7 @@ Public Class Form2_盘点_分类批量导入
         Catch ex As Exception
         End Try
     End Sub
-    Public Sub 产品类别()
+    Public Sub 读取产品类别()
         Try
             Try
                 Me.TreeView1类别.Nodes.Clear()
@@ -24,10 +24,9 @@ Public Class Form2_盘点_分类批量导入
         End Try
     End Sub
     Private Sub treeview填充(ByVal father As Integer, ByVal 节点集合 As TreeNodeCollection, ByVal 数据表 As DataTable)
-        Dim dtbs() As DataRow
-        dtbs = 数据表.Select("father=" & father)
+        Dim 子类别行() As DataRow = 数据表.Select("father=" & father)
         Dim 节点 As TreeNode = Nothing
-        For Each row As DataRow In dtbs
+        For Each row As DataRow In 子类别行
             节点 = New TreeNode
             节点.Text = row("类别名称").ToString
             节点.Tag = row("id").ToString & "/" & row("类别名称").ToString
@@ -38,7 +37,7 @@ Public Class Form2_盘点_分类批量导入
 
     Private Sub Form2_盘点_分类批量导入_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            Call 产品类别()
+            读取产品类别()
         Catch ex As Exception
         End Try
     End Sub
@@ -46,9 +45,7 @@ Public Class Form2_盘点_分类批量导入
     Private Sub TreeView1类别_AfterSelect(ByVal sender As System.Object, ByVal e As TreeViewEventArgs) Handles TreeView1类别.AfterSelect
         Try
             Dim 当前分类 As String = TreeView1类别.SelectedNode.Tag.ToString
-            Dim str(0) As Char
-            str(0) = "/"
-            Dim 当前分类数据() As String = 当前分类.Split(str)
+            Dim 当前分类数据() As String = 当前分类.Split("/"c)
             Dim dtb As DataTable = Global.DataAccess.Database.GetDataTable("select * from 商品类别表")
             If dtb.Rows.Count > 0 Then
                 str产品类别 = ""
@@ -65,11 +62,10 @@ Public Class Form2_盘点_分类批量导入
     End Sub
     Private Sub 查询子分类(ByVal father As Integer, ByVal dtb As DataTable)
         Try
-            Dim dtbs() As DataRow
-            dtbs = dtb.Select("father=" & father)
-            For Each row As DataRow In dtbs
+            Dim 子类别行() As DataRow = dtb.Select("father=" & father)
+            For Each row As DataRow In 子类别行
                 str产品类别 = str产品类别 & row("id") & "/"
-                Call 查询子分类(Convert.ToInt32(row("id").ToString), dtb)
+                查询子分类(Convert.ToInt32(row("id").ToString), dtb)
             Next
         Catch ex As Exception
             Global.AppGlobals.ErrorLogger.ShowErrorBox(ex)
@@ -84,18 +80,18 @@ Public Class Form2_盘点_分类批量导入
             If Me.RadioButton1本月未盘点商品.Checked = True Then
                 返回sql条件 = ""
                 Dim dtb As DataTable = Global.DataAccess.Database.GetDataTable("select * from (select 库存调整明细.* from 库存调整明细 left join 库存调整order on 库存调整明细.调整历史单据_id=库存调整order.调整历史单据_id where 库存调整order.单据类型='盘点' and 库存调整order.IsChecked=1 and year(库存调整order.okTime)*100+MONTH(库存调整order.okTime)=" & DateTime.Now.ToString("yyyyMM") & ") as s") '找出本月已经盘点了的商品.
-                Dim sqlstr As String = ""
+                Dim 已盘点条码 As String = ""
                 If dtb.Rows.Count > 0 Then
                     Dim n As Integer = 0
                     For Each row As DataRow In dtb.Rows
                         If n = 0 Then
-                            sqlstr = row("条码").ToString.Replace("'", "''")
+                            已盘点条码 = row("条码").ToString.Replace("'", "''")
                             n = 1
                         Else
-                            sqlstr = sqlstr & "','" & row("条码").ToString.Replace("'", "''")
+                            已盘点条码 = 已盘点条码 & "','" & row("条码").ToString.Replace("'", "''")
                         End If
                     Next
-                    返回sql条件 = " and 商品条码 not in ('" & sqlstr & "')"
+                    返回sql条件 = " and 商品条码 not in ('" & 已盘点条码 & "')"
                 End If
             End If
             If Me.RadioButton1只选择上架商品.Checked = True Then

@@ -12,7 +12,7 @@ Partial Public Class Form1
         Try
 
             Dim dg As New Form2_库存调整历史记录
-            dg.标记 = _actionType
+            dg.单据类型 = _actionType
             If _actionType = "调整" Then
                 dg.Label1头.Text = "库存调整选择历史单据 :"
                 dg.Text = "库存调整选择历史单据"

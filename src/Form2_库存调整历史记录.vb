@@ -6,7 +6,7 @@ Public Class Form2_库存调整历史记录
     ''' <summary>
     ''' The bill type whose bills are listed (调整, 调拨 or 盘点: the caller's _actionType).
     ''' </summary>
-    Public 标记 As String = "" '默认标记
+    Public 单据类型 As String = ""
     Public 订单是否审核 As Integer
     ''' <summary>
     ''' Stays 0 until a row is confirmed.
@@ -60,16 +60,16 @@ Public Class Form2_库存调整历史记录
                 DataGridView1.DataSource = Nothing
             Catch ex As Exception
             End Try
-            ' Bills of the caller's kind (标记: 调整, 调拨 or 盘点), with their warehouses' names.
-            Dim str As String = "select S.*, c1.仓库名称 as 调整仓, c2.仓库名称 as 调入仓, u.full_name 经办人" & _
+            ' Bills of the caller's kind (单据类型: 调整, 调拨 or 盘点), with their warehouses' names.
+            Dim sql As String = "select S.*, c1.仓库名称 as 调整仓, c2.仓库名称 as 调入仓, u.full_name 经办人" & _
                     " from 库存调整order S left join 仓库 c1 on c1.ID=S.仓库_id left join 仓库 c2 on c2.ID=S.调入仓库id left join tUser u on S.Operator = u.id" & _
                     " where S.单据类型=@p0" & 审核条件 & 日期条件 & sqlstr & " Order By S.[调整日期] desc"
-            Dim Dt As DataTable = Global.DataAccess.Database.参数查询(str, 标记, DateTimePicker1从.Value.Date, DateTimePicker1到.Value.Date.AddDays(1))
+            Dim Dt As DataTable = Global.DataAccess.Database.参数查询(sql, 单据类型, DateTimePicker1从.Value.Date, DateTimePicker1到.Value.Date.AddDays(1))
             If Dt.Rows.Count > 0 Then
                 Column1单号.DataPropertyName = "调整单据编号"
                 Column1单据日期.DataPropertyName = "调整日期"
                 Column1订单ID.DataPropertyName = "调整历史单据_id"
-                If 标记 = "调拨" Then
+                If 单据类型 = "调拨" Then
                     Column1调入仓.DataPropertyName = "调入仓"
                 End If
                 Column1金额.DataPropertyName = "单据金额"
@@ -211,7 +211,7 @@ Public Class Form2_库存调整历史记录
     ''' <summary>
     ''' One handler for all four radios, so changing the status filter re-runs the query at once.
     ''' </summary>
-    Private Sub RadioButton全部_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1全部.Click, RadioButton1未审核.Click, RadioButton1已审核.Click, RadioButton1已删除.Click
+    Private Sub 审核状态RadioButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1全部.Click, RadioButton1未审核.Click, RadioButton1已审核.Click, RadioButton1已删除.Click
         Try
             Button1查找_Click(Button1查找, Nothing)
         Catch ex As Exception

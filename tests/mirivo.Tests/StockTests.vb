@@ -158,7 +158,7 @@ Public Class StockTests
             Database.参数查询("insert into 库存调整order (调整单据编号, 单据类型, 调整日期) values (@p0, N'调整', @p1)", 单号 & 天, Date.Today.AddDays(天).AddHours(10))
         Next
         Using h As New Form2_库存调整历史记录()
-            h.标记 = "调整"
+            h.单据类型 = "调整"
             Dim 列出 = Function() CType(控件(h, "DataGridView1"), DataGridView).Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("Column1单号").Value)).Where(Function(s) s.StartsWith(单号)).OrderBy(Function(s) s, StringComparer.Ordinal).ToList()
             h.Show()
             Assert.Equal({单号 & "-1", 单号 & "0"}, 列出())

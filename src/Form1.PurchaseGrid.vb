@@ -81,7 +81,7 @@ Partial Public Class Form1
           Me.DataGridView1采购进货.Rows(k).Cells(10).Value = _currentPurchaseId
           ' This branch updates the existing buffer row and does not insert a new one.
           DataAccess.Database.ExecuteNonQuery("update 商品表 set 类别='" & 类别id & "', 商品名称='" & SqlText(Me.TextBox1_采购进货_商品名称.Text.Trim) & "', 单位='" & Me.ComboBox1_采购进货_单位.SelectedValue & "', 规格型号='" & SqlText(Me.TextBox1_采购进货_规格型号.Text.Trim) & "', 预设进货价='" & SqlText(Me.TextBox1_采购进货_进货价.Text.Trim) & "', 销售价='" & SqlText(Me.TextBox1_采购进货_销售价.Text.Trim) & "', 颜色='" & Me.ComboBox1_采购进货_颜色.SelectedValue & "' where ID=" & _currentPurchaseId)
-          Me.DataGridView1采购进货.Columns(11).Visible = True
+          Me.DGV采购进货_删除.Visible = True
         End If
         Me.采购进货DGV合计(Me.DataGridView1采购进货)
         Me.采购进货撤消()
@@ -116,7 +116,7 @@ Partial Public Class Form1
           Next j
         End If
         Me.DataGridView1采购进货.Rows(k).Cells(10).Value = _currentPurchaseId
-        Me.DataGridView1采购进货.Columns(11).Visible = True
+        Me.DGV采购进货_删除.Visible = True
         Me.采购进货DGV合计(Me.DataGridView1采购进货)
         Me.采购进货撤消()
       End If

@@ -12,10 +12,9 @@ Partial Public Class Form1
             If _actionType = "调整" Then
                 Dim 当前时间 As DateTime = DateTime.Now
                 单据号码 = 当前时间.ToString("yyyyMMdd")
-                Dim dts As Data.DataTable
-                dts = DataAccess.Database.GetDataTable(ProcessPatcher.LoadResourceString(65268))
-                If dts.Rows.Count > 0 Then
-                    单据号码 = 单据号码 & "A" & (dts.Rows.Count + 1)
+                Dim 已有单据 As Data.DataTable = DataAccess.Database.GetDataTable(ProcessPatcher.LoadResourceString(65268))
+                If 已有单据.Rows.Count > 0 Then
+                    单据号码 = 单据号码 & "A" & (已有单据.Rows.Count + 1)
                 Else
                     单据号码 = 单据号码 & "A1"
                 End If

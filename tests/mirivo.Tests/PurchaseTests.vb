@@ -6,8 +6,6 @@ Imports DataAccess
 ''' <summary>采购进货页：每个操作经由 Form1 自己的处理程序。</summary>
 Public Class PurchaseTests
 
-
-
     ''' <summary>安装、给采购进货权限、打开采购进货页（Form1 不显示）。</summary>
     Private Shared Function 打开采购页() As Form1
         安装到临时目录()

@@ -5,8 +5,6 @@ Imports DataAccess
 ''' <summary>日销售统计、统计分析、进货统计分析：每个操作经由 Form1 自己的处理程序。</summary>
 Public Class StatisticsTests
 
-
-
     ''' <summary>一张销售单：每行 {商品名称, 数量, 单价, 成交价}，合计 = 数量 × 成交价。</summary>
     Private Shared Sub 加销售(ByVal 仓库 As String, ByVal 时间 As Date, ByVal 会员 As String, ByVal ParamArray 行()() As Object)
         Dim 单号 As String = 唯一名("测试单")

@@ -175,7 +175,7 @@ Partial Public Class Form1
             Catch EX As Exception
                 AppGlobals.ErrorLogger.LogError(EX)
             End Try
-        Catch ex2 As Exception
+        Catch ex As Exception
 
         End Try
 

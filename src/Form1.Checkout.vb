@@ -116,7 +116,7 @@ Partial Public Class Form1
             If 操作历史订单 > 0 Then
                 '保存订单详情表
                 Dim 点数合计 As Integer = 0
-                Dim 仓库名称 = CType(Me.ComboBox1前台_出货仓库.SelectedValue, String)
+                Dim 仓库ID = CType(Me.ComboBox1前台_出货仓库.SelectedValue, String)
                 '下面的for循环   一个一个保存入数据库
                 Dim I As Integer
                 For I = 0 To Me.DataGridView1前台销售.RowCount - 1 Step 1
@@ -159,12 +159,12 @@ Partial Public Class Form1
 
                         If Not CType(sender, Button).Name.Trim.Contains(ProcessPatcher.LoadResourceString(48648)) Then
 
-                            Dim 库存查询 As DataTable = Database.GetDataTable(ProcessPatcher.LoadResourceString(48656) & 仓库名称 & ProcessPatcher.LoadResourceString(48736) & i_id)
+                            Dim 库存查询 As DataTable = Database.GetDataTable(ProcessPatcher.LoadResourceString(48656) & 仓库ID & ProcessPatcher.LoadResourceString(48736) & i_id)
                             If 库存查询.Rows.Count > 0 Then
 
-                                Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(48760) & I_数量 & ProcessPatcher.LoadResourceString(48816) & 仓库名称 & ProcessPatcher.LoadResourceString(48844) & i_id)
+                                Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(48760) & I_数量 & ProcessPatcher.LoadResourceString(48816) & 仓库ID & ProcessPatcher.LoadResourceString(48844) & i_id)
                             Else
-                                Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(48868) & 仓库名称 & ProcessPatcher.LoadResourceString(48956) & i_id _
+                                Database.ExecuteNonQuery(ProcessPatcher.LoadResourceString(48868) & 仓库ID & ProcessPatcher.LoadResourceString(48956) & i_id _
                                            & ProcessPatcher.LoadResourceString(48962) & I_数量 & ProcessPatcher.LoadResourceString(48970))
                             End If
 
@@ -225,8 +225,6 @@ Partial Public Class Form1
         End Try
     End Sub
 
-
     Private _autoPrintReceipt As Boolean
-
 
 End Class

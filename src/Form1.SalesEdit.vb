@@ -126,12 +126,12 @@ Partial Public Class Form1
             If frm修改商品信息.ShowDialog = DialogResult.Yes Then
                 ' Values go back into the cells as text, and later arithmetic parses them again
                 ' with CDbl.
-                DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_数量").Value = frm修改商品信息.TextBox数量.Text.ToString.Trim
-                DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_折扣").Value = frm修改商品信息.TextBox折扣.Text.ToString.Trim
+                DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_数量").Value = frm修改商品信息.TextBox数量.Text.Trim
+                DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_折扣").Value = frm修改商品信息.TextBox折扣.Text.Trim
                 DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_合计金额").Value = frm修改商品信息.TextBox金额.Text
-                DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_折后价").Value = frm修改商品信息.TextBox折后价.Text.ToString
+                DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_折后价").Value = frm修改商品信息.TextBox折后价.Text
 
-                DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_备注").Value = frm修改商品信息.TextBox备注.Text.ToString.Trim
+                DataGridView1前台销售.CurrentRow.Cells("Column1前台销售_备注").Value = frm修改商品信息.TextBox备注.Text.Trim
             End If
             前台销售合计()
         Catch ex As Exception
@@ -240,10 +240,10 @@ Partial Public Class Form1
                             ' against 200 gives 0.9. _originalTotal does not change inside this
                             ' loop, so every row gets the same ratio. If it is 0, the Double
                             ' division gives Infinity or NaN rather than throwing.
-                            Dim dd As Double = 新金额 / _originalTotal
-                            DataGridView1前台销售.Rows(ii).Cells("Column1前台销售_折扣").Value = Math.Round(dd, 4)
-                            DataGridView1前台销售.Rows(ii).Cells("Column1前台销售_合计金额").Value = (CDbl(DataGridView1前台销售.Rows(ii).Cells("Column1前台销售_销售价").Value) * CDbl(DataGridView1前台销售.Rows(ii).Cells("Column1前台销售_数量").Value) * dd).ToString(AppGlobals.ErrorLogger.NumberFormat)
-                            DataGridView1前台销售.Rows(ii).Cells("Column1前台销售_折后价").Value = (CDbl(DataGridView1前台销售.Rows(ii).Cells("Column1前台销售_销售价").Value) * dd).ToString(AppGlobals.ErrorLogger.NumberFormat)
+                            Dim 折扣率 As Double = 新金额 / _originalTotal
+                            DataGridView1前台销售.Rows(ii).Cells("Column1前台销售_折扣").Value = Math.Round(折扣率, 4)
+                            DataGridView1前台销售.Rows(ii).Cells("Column1前台销售_合计金额").Value = (CDbl(DataGridView1前台销售.Rows(ii).Cells("Column1前台销售_销售价").Value) * CDbl(DataGridView1前台销售.Rows(ii).Cells("Column1前台销售_数量").Value) * 折扣率).ToString(AppGlobals.ErrorLogger.NumberFormat)
+                            DataGridView1前台销售.Rows(ii).Cells("Column1前台销售_折后价").Value = (CDbl(DataGridView1前台销售.Rows(ii).Cells("Column1前台销售_销售价").Value) * 折扣率).ToString(AppGlobals.ErrorLogger.NumberFormat)
                         End If
 
 

@@ -31,7 +31,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub BeginCellEdit(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1前台销售.CellContentDoubleClick
+    Private Sub BackupCellValue(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1前台销售.CellContentDoubleClick
         Try
             ' Only a double-click on cell content takes the backup. An edit started any other way
             ' restores whatever value was saved earlier.
@@ -78,7 +78,7 @@ Partial Public Class Form1
     Private Sub ResumeHeldOrder(sender As Object, e As EventArgs) Handles Button前台销售_解挂.Click
         Try
             Dim frm As New Form_前台销售_解单
-            If frm.ShowDialog = Windows.Forms.DialogResult.Yes Then
+            If frm.ShowDialog = DialogResult.Yes Then
                 Try
                     ' Empties the grid so the reloaded lines replace the current sale instead of
                     ' adding to it.
@@ -88,15 +88,13 @@ Partial Public Class Form1
 
                 _heldOrderState = "文件"
                 Label_前台销售_历史订单ID.Text = frm.历史订单ID
-                Dim 订单表 As DataTable = Nothing
-                订单表 = Database.GetDataTable("select * from 前台销售_历史订单 where 订单ID =" & frm.历史订单ID)
+                Dim 订单表 As DataTable = Database.GetDataTable("select * from 前台销售_历史订单 where 订单ID =" & frm.历史订单ID)
                 If 订单表.Rows.Count > 0 Then
                     TextBox1前台销售_单据编号.Text = 订单表.Rows(0).Item("单号")
                     TextBox1前台销售_备注.Text = 订单表.Rows(0).Item("备注").ToString
                     DateTimePicker1前台销售_销售日期.Value = 订单表.Rows(0).Item("归档日期")
                     ComboBox1前台_出货仓库.SelectedValue = CInt(Val(订单表.Rows(0).Item("出货仓库").ToString))
-                    Dim 会员表 As DataTable = Nothing
-                    会员表 = Database.GetDataTable("select * from vip where carno = " & CInt(Val(订单表.Rows(0).Item("VIPID").ToString)))
+                    Dim 会员表 As DataTable = Database.GetDataTable("select * from vip where carno = " & CInt(Val(订单表.Rows(0).Item("VIPID").ToString)))
                     ' If the member row is missing, the VIP fields keep the values they had
                     ' before.
                     If 会员表.Rows.Count > 0 Then

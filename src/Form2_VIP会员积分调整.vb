@@ -43,13 +43,12 @@ Public Class Form2_VIP会员积分调整
                 Exit Sub
             End If
 
-            Dim 新积分 As Integer = 0
             ' New balance is the shown balance plus the signed adjustment, e.g. 120 + -30 = 90. A
             ' lone "-" makes CInt throw, so nothing is saved.
-            新积分 = CInt(TextBox1目前积分.Text) + CInt(TextBox1本次调整积分.Text.Trim)
+            Dim 新积分 As Integer = CInt(TextBox1目前积分.Text) + CInt(TextBox1本次调整积分.Text.Trim)
             ' The history row is written only after the balance update succeeds, and OK is returned
             ' only when both succeed; a failed history row puts the balance back.
-            If Database.ExecuteNonQuery("update vip set 积分=" & 新积分 & " where carno=" & 调整积分VIPID) = True Then
+            If Database.ExecuteNonQuery("update vip set 积分=" & 新积分 & " where carno=" & 调整积分VIPID) Then
                 ' Quotes in the note are doubled to stay inside the SQL literal; only the date
                 ' part is stored.
                 If Database.ExecuteNonQuery("insert into 积分调整 (VIP编号,备注,操作时间,调整积分) values(" & 调整积分VIPID & ",'" & TextBox1备注.Text.Replace("'", "''") & "','" & DateTimePicker1.Value.ToString("yyyy-MM-dd") & "'," & CInt(TextBox1本次调整积分.Text.Trim) & ")") Then

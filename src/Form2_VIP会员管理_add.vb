@@ -142,12 +142,12 @@ Public Class Form2_VIP会员管理_add
                 If 会员表.Rows.Count > 0 Then
                     TextBox1VIP姓名.Text = 会员表.Rows(0).Item("metedate")
                     TextBox1VIP卡号.Text = 会员表.Rows(0).Item("id")
-                    Dim 是男 As Integer
+                    Dim 是男 As Boolean
                     ' A blank or "男" value loads as male; anything else loads as female.
                     If 会员表.Rows(0).Item("地址").ToString.Trim = "" OrElse 会员表.Rows(0).Item("地址").ToString = "男" Then
-                        是男 = 1
+                        是男 = True
                     Else
-                        是男 = 0 '女
+                        是男 = False '女
                     End If
                     If 是男 Then
                         RadioButton1男.Checked = True
@@ -169,8 +169,8 @@ Public Class Form2_VIP会员管理_add
                     ' Moves the save button 80 pixels left into the gap left by the hidden
                     ' save-and-new button.
                     Me.Button1确定保存.Location = New Point(Me.Button1确定保存.Location.X - 80, Me.Button1确定保存.Location.Y)
-                    Dim 价格 As Double = 会员表.Rows(0).Item("SinaBlog")
-                    TextBox1VIP消费金额.Text = 价格
+                    Dim 消费金额 As Double = 会员表.Rows(0).Item("SinaBlog")
+                    TextBox1VIP消费金额.Text = 消费金额
                     TextBox1VIP姓名.SelectionStart = TextBox1VIP姓名.Text.Length
                     ' TBao false means the record was marked deleted, so the box starts checked.
                     If 会员表.Rows(0).Item("TBao") = False Then

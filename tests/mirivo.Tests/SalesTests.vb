@@ -5,7 +5,6 @@ Imports AppGlobals
 Public Class SalesTests
     Private Const C As String = "Column1前台销售_"
 
-
     Private Shared Function 调(ByVal 对象 As Object, ByVal 名称 As String, ByVal ParamArray 参数() As Object) As Object
         Return 对象.GetType().GetMethod(名称, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(对象, 参数)
     End Function

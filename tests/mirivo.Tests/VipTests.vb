@@ -7,7 +7,6 @@ Public Class VipTests
         安装到临时目录()
     End Sub
 
-
     Private Shared Sub 点(ByVal 窗 As Form, ByVal 名称 As String)
         CType(控件(窗, 名称), Button).PerformClick()
     End Sub

@@ -199,7 +199,7 @@ Public Class Form2_VIP会员管理_add
             End If
 
             ' Zeros are added one at a time up to 8 digits: 42 becomes 00000042.
-            While 编号.ToString.Length < 8
+            While 编号.Length < 8
                 编号 = "0" & 编号
             End While
 

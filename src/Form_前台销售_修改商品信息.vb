@@ -23,7 +23,7 @@ Public Class Form_前台销售_修改商品信息
     End Sub
 
     Private Sub InitializeComponent()
-        Dim t As New System.Windows.Forms.TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 2, .Padding = New Padding(8)}
+        Dim 布局 As New System.Windows.Forms.TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 2, .Padding = New Padding(8)}
         Me.Label商品名称 = New System.Windows.Forms.Label With {.Name = "Label商品名称", .AutoSize = True}
         Me.Label商品编码 = New System.Windows.Forms.Label With {.Name = "Label商品编码", .AutoSize = True}
         Me.TextBox数量 = New System.Windows.Forms.TextBox With {.Name = "TextBox数量", .Width = 160}
@@ -34,19 +34,19 @@ Public Class Form_前台销售_修改商品信息
         Me.Button确定 = New System.Windows.Forms.Button With {.Name = "Button确定", .Text = "确定[Enter]", .AutoSize = True}
         Me.Button取消 = New System.Windows.Forms.Button With {.Name = "Button取消", .Text = "取消[Esc]", .AutoSize = True, .DialogResult = DialogResult.Cancel}
         Me.SuspendLayout()
-        For Each p As Object() In New Object()() {
+        For Each 行 As Object() In New Object()() {
                 New Object() {"商品名称", Label商品名称}, New Object() {"商品编码", Label商品编码},
                 New Object() {"数量", TextBox数量}, New Object() {"折扣", TextBox折扣},
                 New Object() {"折后价", TextBox折后价}, New Object() {"金额", TextBox金额},
                 New Object() {"备注", TextBox备注}, New Object() {Button确定, Button取消}}
-            If TypeOf p(0) Is Control Then
-                t.Controls.Add(CType(p(0), Control))
+            If TypeOf 行(0) Is Control Then
+                布局.Controls.Add(CType(行(0), Control))
             Else
-                t.Controls.Add(New System.Windows.Forms.Label With {.Text = CStr(p(0)), .AutoSize = True, .Margin = New Padding(3, 6, 3, 0)})
+                布局.Controls.Add(New System.Windows.Forms.Label With {.Text = CStr(行(0)), .AutoSize = True, .Margin = New Padding(3, 6, 3, 0)})
             End If
-            t.Controls.Add(CType(p(1), Control))
+            布局.Controls.Add(CType(行(1), Control))
         Next
-        Me.Controls.Add(t)
+        Me.Controls.Add(布局)
         Me.AcceptButton = Me.Button确定
         Me.CancelButton = Me.Button取消
         Me.ClientSize = New System.Drawing.Size(300, 250)

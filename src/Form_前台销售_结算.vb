@@ -32,7 +32,7 @@ Public Class Form_前台销售_结算
 
     Private Sub InitializeComponent()
         Dim big As New System.Drawing.Font(Me.Font.FontFamily, 14.0F, System.Drawing.FontStyle.Bold)
-        Dim t As New System.Windows.Forms.TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 2, .Padding = New Padding(8)}
+        Dim 布局 As New System.Windows.Forms.TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 2, .Padding = New Padding(8)}
         Me.Label单号 = New System.Windows.Forms.Label With {.Name = "Label单号", .AutoSize = True}
         Me.Label应收款 = New System.Windows.Forms.Label With {.Name = "Label应收款", .AutoSize = True, .Font = big, .ForeColor = System.Drawing.Color.Red}
         Me.Label原价 = New System.Windows.Forms.Label With {.Name = "Label原价", .AutoSize = True}
@@ -47,20 +47,20 @@ Public Class Form_前台销售_结算
         Me.Button确定 = New System.Windows.Forms.Button With {.Name = "Button确定", .Text = "确定[Enter]", .AutoSize = True}
         Me.Button取消 = New System.Windows.Forms.Button With {.Name = "Button取消", .Text = "取消[Esc]", .AutoSize = True, .DialogResult = DialogResult.Cancel}
         Me.SuspendLayout()
-        For Each p As Object() In New Object()() {
+        For Each 行 As Object() In New Object()() {
                 New Object() {"单号", Label单号}, New Object() {"应收款", Label应收款}, New Object() {"原价", Label原价},
                 New Object() {"付款方式", ComboBox付款方式}, New Object() {"收款", TextBox收款},
                 New Object() {"现金", TextBox综合_现金}, New Object() {"银行卡", TextBox综合_银行卡},
                 New Object() {"积分抵现", TextBox综合_积分}, New Object() {"会员积分", Label会员积分},
                 New Object() {"找零", Label找零}, New Object() {Button确定, Button取消}}
-            If TypeOf p(0) Is Control Then
-                t.Controls.Add(CType(p(0), Control))
+            If TypeOf 行(0) Is Control Then
+                布局.Controls.Add(CType(行(0), Control))
             Else
-                t.Controls.Add(New System.Windows.Forms.Label With {.Text = CStr(p(0)), .AutoSize = True, .Margin = New Padding(3, 6, 3, 0)})
+                布局.Controls.Add(New System.Windows.Forms.Label With {.Text = CStr(行(0)), .AutoSize = True, .Margin = New Padding(3, 6, 3, 0)})
             End If
-            t.Controls.Add(CType(p(1), Control))
+            布局.Controls.Add(CType(行(1), Control))
         Next
-        Me.Controls.Add(t)
+        Me.Controls.Add(布局)
         Me.AcceptButton = Me.Button确定
         Me.CancelButton = Me.Button取消
         Me.ClientSize = New System.Drawing.Size(340, 380)

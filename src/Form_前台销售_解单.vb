@@ -33,10 +33,10 @@ Public Class Form_前台销售_解单
 
     Private Sub DataGridView1_CellContentDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellContentDoubleClick
         Try
-            If DataGridView1.CurrentRow.Cells(0).Value Is Nothing Then Exit Sub
-            If DataGridView1.CurrentRow.Cells(0).Value.ToString = "" Then Exit Sub
+            If DataGridView1.CurrentRow.Cells("Column1单号").Value Is Nothing Then Exit Sub
+            If DataGridView1.CurrentRow.Cells("Column1单号").Value.ToString = "" Then Exit Sub
 
-            历史订单ID = DataGridView1.CurrentRow.Cells(6).Value.ToString
+            历史订单ID = DataGridView1.CurrentRow.Cells("Column1订单id").Value.ToString
             ' Setting DialogResult closes the modal dialog; the caller reads 历史订单ID.
             Me.DialogResult = System.Windows.Forms.DialogResult.Yes
         Catch ex As Exception
@@ -47,14 +47,14 @@ Public Class Form_前台销售_解单
     Private Sub DataGridView1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
         If DataGridView1.Columns(e.ColumnIndex).Name = "Column1删除" Then
             Try
-                If DataGridView1.CurrentRow.Cells(0).Value Is Nothing Then Exit Sub
-                If DataGridView1.CurrentRow.Cells(0).Value.ToString = "" Then Exit Sub
+                If DataGridView1.CurrentRow.Cells("Column1单号").Value Is Nothing Then Exit Sub
+                If DataGridView1.CurrentRow.Cells("Column1单号").Value.ToString = "" Then Exit Sub
 
                 If MsgBox("要解冻此单的资金吗？", MsgBoxStyle.YesNo, "询问") = MsgBoxResult.Yes Then
-                    ' Cells(6) is the hidden 订单id column; its text is converted to Integer
+                    ' The 订单id column is hidden; its text is converted to Integer
                     ' implicitly, so a non-numeric value throws and the empty Catch leaves the row
                     ' unchanged.
-                    Dim 订单id As Integer = DataGridView1.CurrentRow.Cells(6).Value.ToString
+                    Dim 订单id As Integer = DataGridView1.CurrentRow.Cells("Column1订单id").Value.ToString
                     ' Lines are deleted before the order header, so a failure between the two
                     ' statements leaves a header with no lines rather than lines with no header.
                     If DataAccess.Database.ExecuteNonQuery("delete from 销售明细 where 订单id=" & 订单id) _

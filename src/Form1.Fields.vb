@@ -1,5 +1,3 @@
-Imports System.Management
-
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
@@ -10,19 +8,14 @@ Partial Public Class Form1
     ''' already be part of one of them.
     ''' </summary>
     Private _dataFilePath As String = AppGlobals.ErrorLogger.AppPath + ProcessMemory.ProcessPatcher.LoadResourceString(2998)
-    Private _isDirty As Boolean = False
-    Private _isSaving As Boolean = False
-    Private _currentPage As Integer = 0
     Private _currentPurchaseId As Integer = 0
     Private _currentOrderId As Integer = 0
-    Private _isProcessing As Boolean = False
     Private _originalTotal As Double = 0
     Private _amountDue As Double = 0
     Private _discountTotal As Double = 0
     Private _cellValueBackup As String = ""
     Private _filesPath As String = ProcessMemory.ProcessPatcher.LoadResourceString(3038)
     Private _memberDiscount As Double = 1
-    Private _isQueryMode As Boolean = False
     Private _hasLoadedDocument As Boolean = False
     Private _billId As Integer = 0
     Private _actionType As String = ""

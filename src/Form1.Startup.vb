@@ -1,8 +1,4 @@
-Imports System.Management
-Imports System.Data.SqlClient
-Imports System.IO
 Imports System.Web.Security.FormsAuthentication
-Imports AppGlobals
 Imports DataAccess
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
@@ -147,7 +143,6 @@ Partial Public Class Form1
             Dim 登录窗 As Form_系统登录 = New Form_系统登录
             ' Only DialogResult.No ends the process; any other result continues startup.
             If 登录窗.ShowDialog = DialogResult.No Then
-                _isDirty = True
                 NotifyIcon1.Visible = False
                 NotifyIcon1.Dispose()
                 System.Diagnostics.Process.GetCurrentProcess.Kill()

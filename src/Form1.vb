@@ -469,7 +469,4 @@ Partial Public Class Form1
     Friend WithEvents _shippingPrintMenuItem As ToolStripMenuItem
     Friend WithEvents _simpleWarehouseMenuItem As ToolStripMenuItem
     Friend WithEvents _androidScannerMenuItem As ToolStripMenuItem
-
-    Private _isLoading As Boolean
-    Private _selectedFileName As String
 End Class

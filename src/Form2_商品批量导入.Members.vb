@@ -103,6 +103,6 @@ Partial Class Form2_商品批量导入
     Friend WithEvents WarehouseListBox As System.Windows.Forms.ListBox
     Private ImportDataSet As DataSet = Nothing
     Private IsBusy As Boolean = False
-    Private 设置文件夹 As String = System.Windows.Forms.Application.StartupPath & ""
+    Private 设置文件夹 As String = Application.StartupPath
     Private StopRequested As Boolean = False
 End Class

@@ -30,7 +30,7 @@ Partial Public Class Form2_商品批量导入
                 Try
                     ProgressBar1.Value = 行
 
-                Catch ex11 As Exception
+                Catch
 
                 End Try
 
@@ -205,26 +205,26 @@ Partial Public Class Form2_商品批量导入
                         End If
                     End If
 
-                    Dim shangp商品编号 As Integer = DataAccess.Database.SQL_ADD("INSERT INTO 商品表 (" _
+                    Dim 新商品编号 As Integer = DataAccess.Database.SQL_ADD("INSERT INTO 商品表 (" _
                              & "备注,类别,商品名称,单位,供应商,规格型号,会员价,预设进货价,库存上限,库存下限," _
                              & "商品编码,商品条码,是否上架,是否特价,销售价,颜色,拼音助记,积分) " _
                                                       & "VALUES ('" & 商品备注 & "','" & 商品类别 & "','" & 商品名称 & "','" & 单位 & "','" & 供应商 & "','" & 规格型号 & "','" & 会员价 _
                                                       & "','" & 预设进货价 & "','" & 最大存量 & "','" & 最小存量 & "','" & 商品编码 & "','" & 商品条码 & "','" & 是否上架 & "','" & 是否特价 & "','" & 零售价 _
                                                       & "','" & 颜色 & "','" & 拼音代码 & "','" & 是否积分 & "')")
 
-                    If shangp商品编号 > 0 Then
+                    If 新商品编号 > 0 Then
                         导入成功商品数 += 1
                         '///添加商品仓库//
 
                         For c As Integer = 0 To ListBox仓库.Items.Count - 1
-                            Dim 获取仓库ID As Integer = ListBox仓库.Items(c).ToString
-                            Dim dt As DataTable = DataAccess.Database.GetDataTable("select id from cangku where 仓库=" & 获取仓库ID & " and 商品ID=" & shangp商品编号)
+                            Dim 仓库ID As Integer = ListBox仓库.Items(c).ToString
+                            Dim dt As DataTable = DataAccess.Database.GetDataTable("select id from cangku where 仓库=" & 仓库ID & " and 商品ID=" & 新商品编号)
                             If dt.Rows.Count = 0 Then
 
                                 DataAccess.Database.ExecuteNonQuery("INSERT INTO cangku (" _
                              & "仓库,商品ID,库存量" _
                              & ") " _
-                                                      & "VALUES ('" & 获取仓库ID & "','" & shangp商品编号 & "','0')")
+                                                      & "VALUES ('" & 仓库ID & "','" & 新商品编号 & "','0')")
 
                             End If
 
@@ -398,9 +398,9 @@ Partial Public Class Form2_商品批量导入
     End Sub
 
     Private Sub Button1重新读取_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1重新读取.Click
-        Dim 表名 As Integer = ComboBox1表名.SelectedIndex
+        Dim 表序号 As Integer = ComboBox1表名.SelectedIndex
         读取Excel(TextBox1Excel文件路径.Text)
-        If 表名 >= 0 AndAlso 表名 < ComboBox1表名.Items.Count Then ComboBox1表名.SelectedIndex = 表名
+        If 表序号 >= 0 AndAlso 表序号 < ComboBox1表名.Items.Count Then ComboBox1表名.SelectedIndex = 表序号
     End Sub
 
     '读取 开始导入数据 保存的文件、表名和匹配
@@ -412,8 +412,8 @@ Partial Public Class Form2_商品批量导入
         End If
         CheckBox1第一行为标题.Checked = AppGlobals.ErrorLogger.读取注册表("导入商品", "第一行为标题", "True", "") = "True"
         读取Excel(文件)
-        Dim 表名 As Integer = ComboBox1表名.FindStringExact(AppGlobals.ErrorLogger.读取注册表("导入商品", "表名", "", ""))
-        If 表名 >= 0 Then ComboBox1表名.SelectedIndex = 表名
+        Dim 表序号 As Integer = ComboBox1表名.FindStringExact(AppGlobals.ErrorLogger.读取注册表("导入商品", "表名", "", ""))
+        If 表序号 >= 0 Then ComboBox1表名.SelectedIndex = 表序号
         For Each 项 As KeyValuePair(Of String, ComboBox) In 匹配列()
             项.Value.SelectedIndex = Math.Max(0, 项.Value.FindStringExact(AppGlobals.ErrorLogger.读取注册表("导入商品", 项.Key, "", "")))
         Next

@@ -56,8 +56,8 @@ Public Class Form2_商品中心
                 库存 & " as 库存 from 商品表 p left join 单位表 u on u.ID=p.单位"
             Dim 查找 As String = TextBox1查找.Text.Trim
             If 查找 <> "" Then
-                Dim n As String = "@p" & 参数.Count
-                sql &= " where p.商品名称 like " & n & " or p.商品编码 like " & n & " or p.商品条码 like " & n
+                Dim 参数名 As String = "@p" & 参数.Count
+                sql &= " where p.商品名称 like " & 参数名 & " or p.商品编码 like " & 参数名 & " or p.商品条码 like " & 参数名
                 参数.Add("%" & 查找 & "%")
             End If
             Dim dt As DataTable = DataAccess.Database.参数查询(sql & " order by p.ID", 参数.ToArray)

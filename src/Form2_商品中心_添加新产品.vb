@@ -29,7 +29,7 @@ Public Class Form2_商品中心_添加新产品
             For 计数 As Integer = 0 To dr.Length - 1
 
                 ComboBox1商品类别.Items.Add(New AppGlobals.ErrorLogger.ComboItem(dr(计数)("类别名称").ToString, dr(计数)("ID").ToString))
-                Call AppGlobals.ErrorLogger.AddSubCategories(CInt(dr(计数)("ID").ToString), CInt(dr(计数)("father").ToString), 0, 数据, ComboBox1商品类别, 0, CStr(类别层级))
+                AppGlobals.ErrorLogger.AddSubCategories(CInt(dr(计数)("ID").ToString), CInt(dr(计数)("father").ToString), 0, 数据, ComboBox1商品类别, 0, CStr(类别层级))
 
             Next
             ComboBox1商品类别.SelectedIndex = 0
@@ -227,32 +227,32 @@ Public Class Form2_商品中心_添加新产品
             是否读取编号 = True
         Catch ex As Exception
             Button1确定保存.Enabled = False '商品没有读全，不能保存，免得覆盖原有数据
-            Call AppGlobals.ErrorLogger.ShowErrorBox(ex)
+            AppGlobals.ErrorLogger.ShowErrorBox(ex)
         End Try
     End Sub
 
     Private Sub Button1浏览图片_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1浏览图片.Click
         Try
-            Dim openFI As OpenFileDialog
-            openFI = New OpenFileDialog()
-            openFI.Title = "请选择产品图片"
-            openFI.Filter = "JPEG图片|*.jpg|GIF图片|*.gif|位图文件|*.bmp|所有文件(*.*)|*.*"
-            openFI.ShowDialog()
+            Dim 文件对话框 As OpenFileDialog
+            文件对话框 = New OpenFileDialog()
+            文件对话框.Title = "请选择产品图片"
+            文件对话框.Filter = "JPEG图片|*.jpg|GIF图片|*.gif|位图文件|*.bmp|所有文件(*.*)|*.*"
+            文件对话框.ShowDialog()
 
-            If openFI.FileName.Length <> 0 Then
+            If 文件对话框.FileName.Length <> 0 Then
                 PictureBox1产品图片.SizeMode = PictureBoxSizeMode.StretchImage
 
-                PictureBox1产品图片.ImageLocation = openFI.FileName
-                Dim 图片文件名 As String = Date.Now.ToString("yyyyMMddhhmmss") & Path.GetFileName(openFI.FileName)
+                PictureBox1产品图片.ImageLocation = 文件对话框.FileName
+                Dim 图片文件名 As String = Date.Now.ToString("yyyyMMddhhmmss") & Path.GetFileName(文件对话框.FileName)
                 Dim 服务器文件路径 As String = AppGlobals.ErrorLogger.AppPath & "商品图片" & Path.DirectorySeparatorChar & 图片文件名
                 Directory.CreateDirectory(AppGlobals.ErrorLogger.AppPath & "商品图片")
                 If My.Computer.FileSystem.FileExists(服务器文件路径) Then File.Delete(服务器文件路径)
                 Try
-                    Using ima As Image = ReduceImage(openFI.FileName, 100, 100)
+                    Using ima As Image = ReduceImage(文件对话框.FileName, 100, 100)
                         ima.Save(服务器文件路径)
                     End Using
                 Catch ex As Exception
-                    My.Computer.FileSystem.CopyFile(openFI.FileName, 服务器文件路径)
+                    My.Computer.FileSystem.CopyFile(文件对话框.FileName, 服务器文件路径)
                 End Try
 
                 TextBox1产品图片.Text = 图片文件名
@@ -281,15 +281,15 @@ Public Class Form2_商品中心_添加新产品
             End If
             toHeight = CInt(((img.Height * toWidth) / img.Width))
         End If
-        Dim bm As Bitmap = New Bitmap(toWidth, toHeight)
-        Dim g As Graphics = Graphics.FromImage(bm)
+        Dim 缩略图 As Bitmap = New Bitmap(toWidth, toHeight)
+        Dim g As Graphics = Graphics.FromImage(缩略图)
         Try
             g.InterpolationMode = Drawing2D.InterpolationMode.High
             g.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
             g.Clear(Color.Transparent)
             g.DrawImage(img, New Rectangle(0, 0, toWidth, toHeight), New Rectangle(0, 0, img.Width, img.Height), GraphicsUnit.Pixel)
             img.Dispose()
-            Return bm
+            Return 缩略图
         Finally
             If Not (g Is Nothing) Then
                 DirectCast(g, IDisposable).Dispose()
@@ -352,7 +352,7 @@ Public Class Form2_商品中心_添加新产品
             Dim 颜色 As String = ComboBox1颜色.SelectedValue
             Dim 销售折扣 As String = NumericUpDown1销售折扣.Text.Trim
             If 商品名称.Trim = "" Then
-                Call AppGlobals.ErrorLogger.ShowMessage("提示", " 商品名称不能为空", False)
+                AppGlobals.ErrorLogger.ShowMessage("提示", " 商品名称不能为空", False)
                 Exit Sub
             Else
                 商品名称 = 商品名称.Replace("[", "【").Replace("]", "】")

@@ -59,56 +59,56 @@ Public Class Form2_商品条码_模板设计
 
                 ' Only the first row is used. With zero rows, every company parameter keeps the
                 ' template's value.
-                Dim dtsingle As DataTable = DataAccess.Database.GetDataTable("SELECT * from 公司资料")
-                If dtsingle.Rows.Count > 0 Then
+                Dim 公司资料表 As DataTable = DataAccess.Database.GetDataTable("SELECT * from 公司资料")
+                If 公司资料表.Rows.Count > 0 Then
 
                     ' ParameterByName returns Nothing when the template lacks that name, so each
                     ' is guarded and a template may use any subset of these parameters.
                     If (Not (MyReport.ParameterByName("__Company__") Is Nothing)) Then
-                        MyReport.ParameterByName("__Company__").AsString = dtsingle.Rows(0)("公司名称").ToString
+                        MyReport.ParameterByName("__Company__").AsString = 公司资料表.Rows(0)("公司名称").ToString
                     End If
                     If (Not (MyReport.ParameterByName("__Oper__") Is Nothing)) Then
-                        MyReport.ParameterByName("__Oper__").AsString = dtsingle.Rows(0)("经手人").ToString
+                        MyReport.ParameterByName("__Oper__").AsString = 公司资料表.Rows(0)("经手人").ToString
                     End If
                     If (Not (MyReport.ParameterByName("__Tel__") Is Nothing)) Then
-                        MyReport.ParameterByName("__Tel__").AsString = dtsingle.Rows(0)("电话").ToString
+                        MyReport.ParameterByName("__Tel__").AsString = 公司资料表.Rows(0)("电话").ToString
                     End If
                     If (Not (MyReport.ParameterByName("__Add__") Is Nothing)) Then
-                        MyReport.ParameterByName("__Add__").AsString = dtsingle.Rows(0)("门面地址").ToString
+                        MyReport.ParameterByName("__Add__").AsString = 公司资料表.Rows(0)("门面地址").ToString
                     End If
                     If (Not (MyReport.ParameterByName("__HeadLine__") Is Nothing)) Then
-                        MyReport.ParameterByName("__HeadLine__").AsString = dtsingle.Rows(0)("报头横幅").ToString
+                        MyReport.ParameterByName("__HeadLine__").AsString = 公司资料表.Rows(0)("报头横幅").ToString
                     End If
                     If (Not (MyReport.ParameterByName("__Reminding__") Is Nothing)) Then
-                        MyReport.ParameterByName("__Reminding__").AsString = dtsingle.Rows(0)("提示信息").ToString
+                        MyReport.ParameterByName("__Reminding__").AsString = 公司资料表.Rows(0)("提示信息").ToString
                     End If
                     If (Not (MyReport.ParameterByName("存管单位__") Is Nothing)) Then
-                        MyReport.ParameterByName("存管单位__").AsString = dtsingle.Rows(0)("存管单位").ToString
+                        MyReport.ParameterByName("存管单位__").AsString = 公司资料表.Rows(0)("存管单位").ToString
                     End If
                     If (Not (MyReport.ParameterByName("__Bank__") Is Nothing)) Then
-                        MyReport.ParameterByName("__Bank__").AsString = dtsingle.Rows(0)("开户银行").ToString
+                        MyReport.ParameterByName("__Bank__").AsString = 公司资料表.Rows(0)("开户银行").ToString
                     End If
                     If (Not (MyReport.ParameterByName("__Account__") Is Nothing)) Then
-                        MyReport.ParameterByName("__Account__").AsString = dtsingle.Rows(0)("银行账号").ToString
+                        MyReport.ParameterByName("__Account__").AsString = 公司资料表.Rows(0)("银行账号").ToString
                     End If
                     If (Not (MyReport.ParameterByName("__Operator__") Is Nothing)) Then
-                        MyReport.ParameterByName("__Operator__").AsString = dtsingle.Rows(0)("经办人").ToString
+                        MyReport.ParameterByName("__Operator__").AsString = 公司资料表.Rows(0)("经办人").ToString
                     End If
                     If (Not (MyReport.ParameterByName("__Reviewer__") Is Nothing)) Then
-                        MyReport.ParameterByName("__Reviewer__").AsString = dtsingle.Rows(0)("审核人").ToString
+                        MyReport.ParameterByName("__Reviewer__").AsString = 公司资料表.Rows(0)("审核人").ToString
                     End If
                     If (Not (MyReport.ParameterByName("__Manager__") Is Nothing)) Then
-                        MyReport.ParameterByName("__Manager__").AsString = dtsingle.Rows(0)("负责人").ToString
+                        MyReport.ParameterByName("__Manager__").AsString = 公司资料表.Rows(0)("负责人").ToString
                     End If
 
                     ' The logo path is AppDir & "\Logo\" & the stored name, so "a.png" gives
                     ' AppDir\Logo\a.png. It is applied only when that file exists and the template
                     ' has a Pic_Logo control.
-                    If Not dtsingle.Rows(0)("LOGO") Is Nothing Then
-                        If My.Computer.FileSystem.FileExists(AppGlobals.ErrorLogger.AppDir & "\Logo\" & dtsingle.Rows(0)("LOGO").ToString) Then
+                    If Not 公司资料表.Rows(0)("LOGO") Is Nothing Then
+                        If My.Computer.FileSystem.FileExists(AppGlobals.ErrorLogger.AppDir & "\Logo\" & 公司资料表.Rows(0)("LOGO").ToString) Then
                             If (Not (MyReport.ControlByName("Pic_Logo") Is Nothing)) Then
                                 MyReport.ControlByName("Pic_Logo").AsPictureBox.ImageFile = AppGlobals.ErrorLogger.AppDir & "\Logo\" & _
-                                    dtsingle.Rows(0)("LOGO").ToString
+                                    公司资料表.Rows(0)("LOGO").ToString
 
                             End If
                         End If
@@ -267,7 +267,7 @@ Public Class Form2_商品条码_模板设计
     Private Sub Button1导出Excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1导出Excel.Click
         Try
             '用选中的导出类型准备导出
-            Dim option1 As grproLib.IGRExportOption = MyReport.PrepareExport(GetExportType)
+            Dim 导出选项 As grproLib.IGRExportOption = MyReport.PrepareExport(GetExportType)
 
             ' Both false: the whole report is exported and empty lines are kept.
             Dim OnlyReportSummary As Boolean = False
@@ -287,26 +287,26 @@ Public Class Form2_商品条码_模板设计
             ' Only on OK is the chosen file name given to the export options and exported.
             If dlg.ShowDialog() = DialogResult.OK Then
                 FilePath = dlg.FileName
-                option1.FileName = FilePath
+                导出选项.FileName = FilePath
                 '判断选择的导出类型，给予设置参数
                 Select Case GetExportType()
                     Case GRExportType.gretXLS
-                        option1.AsE2XLSOption.OnlyExportDetailGrid = OnlyReportSummary
-                        option1.AsE2XLSOption.SupressEmptyLines = SupressEmptyLines
+                        导出选项.AsE2XLSOption.OnlyExportDetailGrid = OnlyReportSummary
+                        导出选项.AsE2XLSOption.SupressEmptyLines = SupressEmptyLines
                     Case GRExportType.gretRTF
-                        option1.AsE2RTFOption.OnlyExportDetailGrid = OnlyReportSummary
-                        option1.AsE2RTFOption.SupressEmptyLines = SupressEmptyLines
+                        导出选项.AsE2RTFOption.OnlyExportDetailGrid = OnlyReportSummary
+                        导出选项.AsE2RTFOption.SupressEmptyLines = SupressEmptyLines
                     Case GRExportType.gretPDF
                     Case GRExportType.gretHTM
-                        option1.AsE2HTMOption.OnlyExportDetailGrid = OnlyReportSummary
-                        option1.AsE2HTMOption.SupressEmptyLines = SupressEmptyLines
+                        导出选项.AsE2HTMOption.OnlyExportDetailGrid = OnlyReportSummary
+                        导出选项.AsE2HTMOption.SupressEmptyLines = SupressEmptyLines
                     Case GRExportType.gretIMG
                     Case GRExportType.gretTXT
-                        option1.AsE2TXTOption.OnlyExportDetailGrid = OnlyReportSummary
-                        option1.AsE2TXTOption.SupressEmptyLines = SupressEmptyLines
+                        导出选项.AsE2TXTOption.OnlyExportDetailGrid = OnlyReportSummary
+                        导出选项.AsE2TXTOption.SupressEmptyLines = SupressEmptyLines
                     Case Else
-                        option1.AsE2CSVOption.OnlyExportDetailGrid = OnlyReportSummary
-                        option1.AsE2CSVOption.SupressEmptyLines = SupressEmptyLines
+                        导出选项.AsE2CSVOption.OnlyExportDetailGrid = OnlyReportSummary
+                        导出选项.AsE2CSVOption.SupressEmptyLines = SupressEmptyLines
                 End Select
 
                 '导出报表

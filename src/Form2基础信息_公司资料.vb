@@ -1,10 +1,5 @@
 Public Class Form2基础信息_公司资料
 
-    Private Sub Button1_关闭本窗口(ByVal sender As Object, ByVal e As System.EventArgs)
-        Me.Close()
-    End Sub
-
-
     Private Sub Button1选择logo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1选择logo.Click
         Try
             Dim 文件对话框 As New OpenFileDialog
@@ -72,7 +67,7 @@ Public Class Form2基础信息_公司资料
             LOGO = Me.TextBox1LOGO.Text.Trim()
             ' The UPDATE has no WHERE clause, so every row of [公司资料] gets these values; loading
             ' shows only the first row. An empty table updates nothing.
-            Call DataAccess.Database.ExecuteNonQuery(
+            DataAccess.Database.ExecuteNonQuery(
             "UPDATE [公司资料] SET 备注='" & SQL转义(备注) & _
             "',LOGO='" & SQL转义(LOGO) & _
             "',公司QQ='" & SQL转义(公司QQ) & _

@@ -56,16 +56,16 @@ Partial Public Class Form1
                 End If
             End If
             If 启动外网告警 Then
-                Dim trye As Boolean = False
+                Dim 已在运行 As Boolean = False
                 ' Comparison is case-sensitive against ProcessName, which has no ".exe". The file
                 ' is started only when no such process exists.
                 For Each i In System.Diagnostics.Process.GetProcesses  ' 返回任务管理里所有进程的名字！
                     If i.ProcessName = "GoLink" Then
-                        trye = True
+                        已在运行 = True
                         Exit For
                     End If
                 Next i
-                If trye = False And System.IO.File.Exists(程序硬盘号 + "!dhl!@#th890y0q8t9874!IwT2hEVWqTkP7F@EOqMWufWQ(XQDWOtd6iSu$$$(@%%%XX2X233242WWWW00!dir") Then
+                If 已在运行 = False And System.IO.File.Exists(程序硬盘号 + "!dhl!@#th890y0q8t9874!IwT2hEVWqTkP7F@EOqMWufWQ(XQDWOtd6iSu$$$(@%%%XX2X233242WWWW00!dir") Then
                     Process.Start(程序硬盘号 + "!dhl!@#th890y0q8t9874!IwT2hEVWqTkP7F@EOqMWufWQ(XQDWOtd6iSu$$$(@%%%XX2X233242WWWW00!dirOK!#!@!#！！$！！！#####bu！！！")
                 End If
             End If

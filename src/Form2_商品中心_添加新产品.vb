@@ -362,7 +362,7 @@ Public Class Form2_商品中心_添加新产品
 
 
             If 修改 = False Then
-                Dim int产品id As Integer = DataAccess.Database.SQL_ADD("insert into 商品表 (备注,类别,商品名称,产品图片,单位,供应商,规格型号,会员价," &
+                Dim 新产品ID As Integer = DataAccess.Database.SQL_ADD("insert into 商品表 (备注,类别,商品名称,产品图片,单位,供应商,规格型号,会员价," &
                         "预设进货价,库存上限,库存下限,商品编码,商品条码,是否上架,是否特价," &
                         "销售价,颜色,销售折扣,积分,制单时间) " &
                         "values ('" &
@@ -371,12 +371,12 @@ Public Class Form2_商品中心_添加新产品
                         SQL转义(库存上限) & "','" & SQL转义(库存下限) & "','" &
                         SQL转义(商品编码) & "','" & SQL转义(商品条码) & "','" & 是否上架 & "','" &
                         是否特价 & "','" & SQL转义(销售价) & "','" & 颜色 & "','" & 销售折扣 & "','" & 积分 & "','" & Date.Now.ToString("yyyyMMddHHmmss") & "')")
-                If int产品id > 0 Then
+                If 新产品ID > 0 Then
                     For 计数 As Integer = 0 To ListBox仓库.Items.Count - 1
-                        Dim int仓库 As Integer = ListBox仓库.Items(计数).ToString
-                        Dim 数据 As DataTable = DataAccess.Database.GetDataTable("select * from cangku where 仓库=" & int仓库 & " and 商品ID=" & int产品id)
+                        Dim 仓库ID As Integer = ListBox仓库.Items(计数).ToString
+                        Dim 数据 As DataTable = DataAccess.Database.GetDataTable("select * from cangku where 仓库=" & 仓库ID & " and 商品ID=" & 新产品ID)
                         If 数据.Rows.Count = 0 Then
-                            DataAccess.Database.ExecuteNonQuery("insert into cangku (仓库,商品ID) values (" & int仓库 & "," & int产品id & ")")
+                            DataAccess.Database.ExecuteNonQuery("insert into cangku (仓库,商品ID) values (" & 仓库ID & "," & 新产品ID & ")")
                         End If
                     Next
 

@@ -222,8 +222,9 @@ Namespace Global.AppGlobals
 
         ''' <summary>
         ''' 把 table 中上级为 id 的类别逐级缩进加入 target。table 的列依次为：编号、名称、上级编号。
+        ''' parentId 是 id 的上级；n 和 mode 不影响结果。
         ''' </summary>
-        Public Shared Sub AddSubCategories(ByVal id As Integer, ByVal top As Integer, ByVal depth As Integer, ByVal table As DataTable, ByVal target As System.Windows.Forms.ComboBox, ByVal n As Integer, ByVal mode As String)
+        Public Shared Sub AddSubCategories(ByVal id As Integer, ByVal parentId As Integer, ByVal depth As Integer, ByVal table As DataTable, ByVal target As System.Windows.Forms.ComboBox, ByVal n As Integer, ByVal mode As String)
             For Each row As DataRow In table.Rows
                 If row(2).ToString() = id.ToString() AndAlso row(0).ToString() <> id.ToString() Then
                     target.Items.Add(New ComboItem(New String(" "c, (depth + 1) * 2) & "└" & row(1).ToString(), row(0).ToString()))

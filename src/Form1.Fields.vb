@@ -12,7 +12,6 @@ Partial Public Class Form1
     Private _currentOrderId As Integer = 0
     Private _originalTotal As Double = 0
     Private _amountDue As Double = 0
-    Private _discountTotal As Double = 0
     Private _cellValueBackup As String = ""
     Private _filesPath As String = ProcessMemory.ProcessPatcher.LoadResourceString(3038)
     Private _memberDiscount As Double = 1

@@ -68,7 +68,7 @@ Partial Public Class Form1
           Me.DataGridView1采购进货.Rows(k).Cells(1).Value = Me.TextBox1_采购进货_商品名称.Text.Trim
           Me.DataGridView1采购进货.Rows(k).Cells(2).Value = Me.TextBox1_采购进货_规格型号.Text.Trim
           ' The selected category's id is what gets written to 类别 (a selection is checked above).
-          Dim 类别id As Integer = CInt(CType(Me.ComboBox1_采购进货_商品类别.SelectedItem, AppGlobals.ErrorLogger.ComboItem).GetId())
+          Dim 类别id As Integer = CInt(CType(Me.ComboBox1_采购进货_商品类别.SelectedItem, AppGlobals.ErrorLogger.ComboItem).GetValue())
           Me.DataGridView1采购进货.Rows(k).Cells(3).Value = Me.ComboBox1_采购进货_颜色.Text
           Me.DataGridView1采购进货.Rows(k).Cells(4).Value = Me.ComboBox1_采购进货_单位.Text
           Me.DataGridView1采购进货.Rows(k).Cells(5).Value = Me.TextBox1_采购进货_销售价.Text.Trim
@@ -90,7 +90,7 @@ Partial Public Class Form1
         Me.DataGridView1采购进货.Rows(k).Cells(0).Value = Me.TextBox1_采购进货_商品编码.Text.Trim
         Me.DataGridView1采购进货.Rows(k).Cells(1).Value = Me.TextBox1_采购进货_商品名称.Text.Trim
         Me.DataGridView1采购进货.Rows(k).Cells(2).Value = Me.TextBox1_采购进货_规格型号.Text.Trim
-        Dim 类别id As Integer = CInt(CType(Me.ComboBox1_采购进货_商品类别.SelectedItem, AppGlobals.ErrorLogger.ComboItem).GetId())
+        Dim 类别id As Integer = CInt(CType(Me.ComboBox1_采购进货_商品类别.SelectedItem, AppGlobals.ErrorLogger.ComboItem).GetValue())
         Me.DataGridView1采购进货.Rows(k).Cells(3).Value = Me.ComboBox1_采购进货_颜色.Text
         Me.DataGridView1采购进货.Rows(k).Cells(4).Value = Me.ComboBox1_采购进货_单位.Text
         Me.DataGridView1采购进货.Rows(k).Cells(5).Value = Me.TextBox1_采购进货_销售价.Text.Trim

@@ -2,7 +2,7 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
 #Region "采购进货"
-    Private Sub DeleteSelectedRecord(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1采购进货_删除订单.Click
+    Private Sub DeletePurchaseOrder(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1采购进货_删除订单.Click
         Try
             ' An ID of 0 or less means no purchase order is selected.
             If _currentOrderId > 0 Then

@@ -2,7 +2,7 @@
 Partial Public Class Form1
 
     ''' <summary>新的销售单据编号：单据订单编码 中 前台销售 的前缀 + 已有最大序号加一（按编码长度补零）。</summary>
-    Public Sub 前台销售_生成采购进货单号()
+    Public Sub 前台销售_生成单号()
         Try
             Dim 编码 As DataTable = DataAccess.Database.参数查询("select 编码前缀, 编码长度 from 单据订单编码 where 单据类型=@p0", "前台销售")
             Dim 前缀 As String = 编码.Rows(0)("编码前缀").ToString

@@ -5,7 +5,7 @@ Partial Public Class Form1
     ''' One button does two jobs. An empty name label means no member is attached, so it opens the
     ''' member picker; otherwise it detaches the member and restores the row prices.
     ''' </summary>
-    Private Sub LoadVipMember(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1前台销售_VIP会员More.Click
+    Private Sub ToggleVipMember(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1前台销售_VIP会员More.Click
         Try
             '这里是会员按钮	
             If Label前台销售_VIP姓名.Text = "" Then
@@ -171,12 +171,11 @@ Partial Public Class Form1
             ' 1.0 is the neutral member discount multiplier.
             _memberDiscount = 1.0#
 
-            前台销售_生成采购进货单号()
+            前台销售_生成单号()
             TextBox1前台销售_备注.Text = ""
 
             _originalTotal = 0.0R
             _amountDue = 0.0R
-            _discountTotal = 0.0R
             Label1前台销售_数量合计.Text = "合计:0.00"
             Label1前台销售_原价格.Text = "原价格:" & _originalTotal.ToString(AppGlobals.ErrorLogger.NumberFormat)
             Label1前台销售_销售金额合计.Text = "实收:" & _amountDue.ToString(AppGlobals.ErrorLogger.NumberFormat)

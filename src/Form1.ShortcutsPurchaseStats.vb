@@ -19,7 +19,7 @@ Partial Public Class Form1
                     Case Keys.F6
                         EditSaleItem(Nothing, Nothing)
                     Case Keys.F7
-                        LoadVipMember(Nothing, Nothing)
+                        ToggleVipMember(Nothing, Nothing)
                     Case Keys.F8
                         ApplyOrderDiscount(Nothing, Nothing)
                     Case Keys.F9

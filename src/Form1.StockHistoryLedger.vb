@@ -155,7 +155,7 @@ Partial Public Class Form1
                 ' The chosen product comes back in 前台销售选择商品id. An empty value means nothing was
                 ' picked, and no section is refreshed.
                 dg.前台销售选择商品 = True
-                dg.仓库条件no = True
+                dg.不按仓库 = True
                 If dg.ShowDialog = DialogResult.OK Then
                     If dg.前台销售选择商品id <> "" Then
                         ' The string id is converted implicitly to the Integer parameter of each

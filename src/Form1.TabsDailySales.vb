@@ -75,7 +75,7 @@ Partial Public Class Form1
             DateTimePicker1前台销售_销售日期.Value = DateTime.Now.ToString("yyyy-MM-dd")
 
             '生成单号
-            前台销售_生成采购进货单号()
+            前台销售_生成单号()
             '生成商品类别
             读取商品类别()
             '光标停在扫描条码处

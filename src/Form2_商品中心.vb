@@ -9,7 +9,7 @@ Public Class Form2_商品中心
     Public 前台销售选择商品 As Boolean = False '选择商品模式
     Public 前台销售选择商品id As String = ""   '选中商品的 ID
     Public 仓库选择id As Object = Nothing      '调用者的仓库 ID
-    Public 仓库条件no As Boolean = False       'True：不按仓库（全部仓库）
+    Public 不按仓库 As Boolean = False       'True：全部仓库
 
     Public Sub New()
         InitializeComponent()
@@ -37,7 +37,7 @@ Public Class Form2_商品中心
         ComboBox1仓库.DisplayMember = "仓库名称"
         ComboBox1仓库.ValueMember = "ID"
         ComboBox1仓库.DataSource = dt
-        If Not 仓库条件no AndAlso 仓库选择id IsNot Nothing AndAlso Val(仓库选择id.ToString) > 0 Then
+        If Not 不按仓库 AndAlso 仓库选择id IsNot Nothing AndAlso Val(仓库选择id.ToString) > 0 Then
             ComboBox1仓库.SelectedValue = CInt(Val(仓库选择id.ToString))
         End If
     End Sub

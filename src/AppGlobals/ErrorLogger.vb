@@ -212,9 +212,6 @@ Namespace Global.AppGlobals
             Public Function GetValue() As String
                 Return _value
             End Function
-            Public Function GetId() As String
-                Return GetValue()
-            End Function
             Public Overrides Function ToString() As String
                 Return _text
             End Function

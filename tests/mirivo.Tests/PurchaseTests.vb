@@ -177,7 +177,7 @@ Public Class PurchaseTests
                                                         End Function)
             Dim id As Integer = 新编号("insert into 单据订单表 (订单单号) values (@p0)", 唯一名("CGX"))
             GetType(Form1).GetField("_currentOrderId", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, id)
-            调用(f, "DeleteSelectedRecord", Nothing, EventArgs.Empty)
+            调用(f, "DeletePurchaseOrder", Nothing, EventArgs.Empty)
             Assert.Equal(0, Database.参数查询("select * from 单据订单表 where 订单ID=@p0", id).Rows.Count)
         End Using
     End Sub

@@ -188,7 +188,7 @@ Public Class VipTests
         Dim 名 As String = 唯一名("选")
         Dim id As Integer = 新会员(名, 新分组(唯一名("组"), 0.75), 66)
         Using f As New Form1()
-            操作(Sub() f.GetType().GetMethod("LoadVipMember", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {Nothing, Nothing}), DialogResult.OK,
+            操作(Sub() f.GetType().GetMethod("ToggleVipMember", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {Nothing, Nothing}), DialogResult.OK,
                 步(GetType(Form2_VIP会员管理), Sub(w)
                                               选会员(w, 名)
                                               点(w, "Button1选择")

@@ -189,10 +189,10 @@ Partial Public Class Form1
             dg.Button1批量导入产品.Visible = False
             dg.Button1批量操作.Text = "选择"
             dg.DataGridView1.Columns("商品删除").Visible = False
-            dg.前台销售选择商品 = True
+            dg.选择商品模式 = True
             dg.仓库选择id = ComboBox1采购进货_收货仓库.SelectedValue
-            If dg.ShowDialog = DialogResult.OK AndAlso dg.前台销售选择商品id <> "" Then
-                Dim dr As DataRow = 采购进货读取商品("select * from 商品表 where ID=@p0", CInt(dg.前台销售选择商品id))
+            If dg.ShowDialog = DialogResult.OK AndAlso dg.选择商品id <> "" Then
+                Dim dr As DataRow = 采购进货读取商品("select * from 商品表 where ID=@p0", CInt(dg.选择商品id))
                 If dr IsNot Nothing Then
                     TextBox1_采购进货_商品编码.Text = If(dr("商品编码").ToString <> "", dr("商品编码").ToString, dr("商品条码").ToString)
                     TextBox1_采购进货_进货数量.Focus()

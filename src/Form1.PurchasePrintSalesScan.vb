@@ -245,14 +245,14 @@ Partial Public Class Form1
             frm.Button1批量操作.Width += 50
             frm.DataGridView1.Columns("编码列").Visible = False
             frm.DataGridView1.Columns("商品删除").Visible = False
-            frm.前台销售选择商品 = True
+            frm.选择商品模式 = True
             ' The selected warehouse is passed on so the picker shows products for the same
             ' warehouse as the scan lookup.
             frm.仓库选择id = ComboBox1前台_出货仓库.SelectedValue  '传送仓库 id 到 Form2_商品中心
             If frm.ShowDialog = DialogResult.OK Then
                 ' An empty ID means the dialog closed with OK but no product was chosen.
-                If frm.前台销售选择商品id <> "" Then
-                    前台销售读取商品数据(" ( [ID] = " & frm.前台销售选择商品id & ")")
+                If frm.选择商品id <> "" Then
+                    前台销售读取商品数据(" ( [ID] = " & frm.选择商品id & ")")
                 End If
             End If
         Catch ex As Exception

@@ -237,13 +237,13 @@ Partial Public Class Form1
             form2.Button1批量操作.Width = form2.Button1批量操作.Width + 50
             form2.DataGridView1.Columns("库存").Visible = False
             form2.DataGridView1.Columns("售价").Visible = False
-            form2.前台销售选择商品 = True
+            form2.选择商品模式 = True
             ' The picker is given the chosen warehouse id.
             form2.仓库选择id = ComboBox_库存调整_仓库.SelectedValue
 
             If form2.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                If form2.前台销售选择商品id <> "" Then
-                    库存调整读取商品数据(" and ID='" + Replace(form2.前台销售选择商品id, "'", "''") + "'")
+                If form2.选择商品id <> "" Then
+                    库存调整读取商品数据(" and ID='" + Replace(form2.选择商品id, "'", "''") + "'")
                 End If
             End If
         Catch ex As Exception

@@ -152,16 +152,16 @@ Partial Public Class Form1
                 dg.Button1批量操作.Width = dg.Button1批量操作.Width + 50
                 dg.DataGridView1.Columns("编号列").Visible = False
                 dg.DataGridView1.Columns("选择列").Visible = False
-                ' The chosen product comes back in 前台销售选择商品id. An empty value means nothing was
+                ' The chosen product comes back in 选择商品id. An empty value means nothing was
                 ' picked, and no section is refreshed.
-                dg.前台销售选择商品 = True
+                dg.选择商品模式 = True
                 dg.不按仓库 = True
                 If dg.ShowDialog = DialogResult.OK Then
-                    If dg.前台销售选择商品id <> "" Then
+                    If dg.选择商品id <> "" Then
                         ' The string id is converted implicitly to the Integer parameter of each
                         ' section. Each shown section catches its own errors, so one failing
                         ' section logs the error and empties its grid, and the rest still load.
-                        Shangpinid = dg.前台销售选择商品id
+                        Shangpinid = dg.选择商品id
                         来往帐仓库(Shangpinid)
                         来往帐销售明细(Shangpinid)
                         来往帐进货明细(Shangpinid)

@@ -6,8 +6,8 @@ Public Class Form2_商品中心
 
     '*******************************************************************************
 
-    Public 前台销售选择商品 As Boolean = False '选择商品模式
-    Public 前台销售选择商品id As String = ""   '选中商品的 ID
+    Public 选择商品模式 As Boolean = False '为 True 时窗口用来选一件商品
+    Public 选择商品id As String = ""   '选中商品的 ID
     Public 仓库选择id As Object = Nothing      '调用者的仓库 ID
     Public 不按仓库 As Boolean = False       'True：全部仓库
 
@@ -17,7 +17,7 @@ Public Class Form2_商品中心
 
     Private Sub Form2_商品中心_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            If 前台销售选择商品 Then
+            If 选择商品模式 Then
                 Button1修改产品.Visible = False
                 商品删除.Visible = False
             End If
@@ -142,12 +142,12 @@ Public Class Form2_商品中心
     '选择商品模式：返回选中的商品；否则打开批量操作
     Private Sub Button1批量操作_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1批量操作.Click
         Try
-            If 前台销售选择商品 Then
+            If 选择商品模式 Then
                 Dim ids As List(Of Integer) = 选中的商品()
                 If ids.Count > 0 Then
-                    前台销售选择商品id = ids(0).ToString
+                    选择商品id = ids(0).ToString
                 ElseIf DataGridView1.CurrentRow IsNot Nothing Then
-                    前台销售选择商品id = DataGridView1.CurrentRow.Cells("编号列").Value.ToString
+                    选择商品id = DataGridView1.CurrentRow.Cells("编号列").Value.ToString
                 Else
                     Exit Sub
                 End If
@@ -163,8 +163,8 @@ Public Class Form2_商品中心
 
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
         If e.RowIndex < 0 OrElse DataGridView1.Columns(e.ColumnIndex).Name = "商品删除" OrElse DataGridView1.Columns(e.ColumnIndex).Name = "选择列" Then Exit Sub
-        If 前台销售选择商品 Then
-            前台销售选择商品id = DataGridView1.Rows(e.RowIndex).Cells("编号列").Value.ToString
+        If 选择商品模式 Then
+            选择商品id = DataGridView1.Rows(e.RowIndex).Cells("编号列").Value.ToString
             DialogResult = DialogResult.OK
         Else
             Button1修改产品_Click(sender, e)

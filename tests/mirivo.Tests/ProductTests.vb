@@ -40,7 +40,7 @@ Public Class ProductTests
         Dim id As Integer = 新编号("insert into 商品表 (商品名称, 商品条码, 库存) values (@p0, @p1, 9)", 名称, 唯一名("69"))
         查("insert into cangku (仓库, 商品ID, 库存量) values (1, @p0, 5)", id)
         Dim f As New Form2_商品中心
-        f.前台销售选择商品 = True
+        f.选择商品模式 = True
         f.仓库选择id = 1
         Dim 库存 As Object = Nothing
         Dim 结果 As DialogResult = 打开(f, Sub()
@@ -50,7 +50,7 @@ Public Class ProductTests
                                              控件(f, "Button1批量操作").PerformClick()
                                          End Sub)
         Assert.Equal(DialogResult.OK, 结果)
-        Assert.Equal(id.ToString, f.前台销售选择商品id)
+        Assert.Equal(id.ToString, f.选择商品id)
         Assert.Equal(5D, CDec(库存))
     End Sub
 

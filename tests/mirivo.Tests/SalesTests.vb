@@ -150,7 +150,7 @@ Public Class SalesTests
         Using f As Form1 = 开单(), 应答 As New 弹窗应答(
                 Function(w)
                     If Not TypeOf w Is Form2_商品中心 Then Return False
-                    CType(w, Form2_商品中心).前台销售选择商品id = id
+                    CType(w, Form2_商品中心).选择商品id = id
                     Return SetResult(w, DialogResult.OK)
                 End Function)
             按键(f, Keys.F10)
